@@ -1,0 +1,31 @@
+Option Strict On
+Option Explicit On
+
+
+Partial Public Class myAdministrator_Tools_Default
+    Implements System.Web.SessionState.IRequiresSessionState
+
+    '''<summary>
+    '''Profile property.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated property.
+    '''</remarks>
+    Protected ReadOnly Property Profile() As System.Web.Profile.DefaultProfile
+        Get
+            Return CType(Me.Context.Profile, System.Web.Profile.DefaultProfile)
+        End Get
+    End Property
+
+    '''<summary>
+    '''ApplicationInstance property.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated property.
+    '''</remarks>
+    Protected ReadOnly Property ApplicationInstance() As ASP.global_asax
+        Get
+            Return CType(Me.Context.ApplicationInstance, ASP.global_asax)
+        End Get
+    End Property
+End Class

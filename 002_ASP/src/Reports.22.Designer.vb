@@ -1,0 +1,681 @@
+Partial Public Class Reports
+    Inherits Global.System.Data.DataSet
+
+    <Global.System.Serializable(),  _
+     Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema"),  _
+     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")>  _
+    Public Class rptTodayFeesPaymentsDataTable
+        Inherits Global.System.Data.TypedTableBase(Of rptTodayFeesPaymentsRow)
+        
+        Private columnStudentID As Global.System.Data.DataColumn
+        
+        Private columnSchoolID As Global.System.Data.DataColumn
+        
+        Private columnStudentName As Global.System.Data.DataColumn
+        
+        Private columnClassName As Global.System.Data.DataColumn
+        
+        Private columnAmount As Global.System.Data.DataColumn
+        
+        Private columnReceiptNo As Global.System.Data.DataColumn
+        
+        Private columnPaymentDate As Global.System.Data.DataColumn
+        
+        Private columnDayBoarding As Global.System.Data.DataColumn
+        
+        Private columnTermID As Global.System.Data.DataColumn
+        
+        Private columnTermName As Global.System.Data.DataColumn
+        
+        Private columnClassID As Global.System.Data.DataColumn
+        
+        Private columnAcademicYear As Global.System.Data.DataColumn
+        
+        Private columnBankName As Global.System.Data.DataColumn
+        
+        Private columnPaymentVoucher As Global.System.Data.DataColumn
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "rptTodayFeesPayments"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub New(ByVal table As Global.System.Data.DataTable)
+            MyBase.New
+            Me.TableName = table.TableName
+            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
+                Me.CaseSensitive = table.CaseSensitive
+            End If
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
+                Me.Locale = table.Locale
+            End If
+            If (table.Namespace <> table.DataSet.Namespace) Then
+                Me.Namespace = table.Namespace
+            End If
+            Me.Prefix = table.Prefix
+            Me.MinimumCapacity = table.MinimumCapacity
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
+            MyBase.New(info, context)
+            Me.InitVars
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property StudentIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnStudentID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property SchoolIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSchoolID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property StudentNameColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnStudentName
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property ClassNameColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnClassName
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property AmountColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnAmount
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property ReceiptNoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnReceiptNo
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property PaymentDateColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPaymentDate
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property DayBoardingColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDayBoarding
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property TermIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTermID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property TermNameColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTermName
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property ClassIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnClassID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property AcademicYearColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnAcademicYear
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property BankNameColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnBankName
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property PaymentVoucherColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPaymentVoucher
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Browsable(false)>  _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Default ReadOnly Property Item(ByVal index As Integer) As rptTodayFeesPaymentsRow
+            Get
+                Return CType(Me.Rows(index),rptTodayFeesPaymentsRow)
+            End Get
+        End Property
+        
+        Public Event rptTodayFeesPaymentsRowChanging As rptTodayFeesPaymentsRowChangeEventHandler
+        
+        Public Event rptTodayFeesPaymentsRowChanged As rptTodayFeesPaymentsRowChangeEventHandler
+        
+        Public Event rptTodayFeesPaymentsRowDeleting As rptTodayFeesPaymentsRowChangeEventHandler
+        
+        Public Event rptTodayFeesPaymentsRowDeleted As rptTodayFeesPaymentsRowChangeEventHandler
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Sub AddrptTodayFeesPaymentsRow(ByVal row As rptTodayFeesPaymentsRow)
+            Me.Rows.Add(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Function AddrptTodayFeesPaymentsRow( _
+                    ByVal StudentID As String,  _
+                    ByVal SchoolID As String,  _
+                    ByVal StudentName As String,  _
+                    ByVal ClassName As String,  _
+                    ByVal Amount As Double,  _
+                    ByVal ReceiptNo As String,  _
+                    ByVal PaymentDate As Date,  _
+                    ByVal DayBoarding As String,  _
+                    ByVal TermID As String,  _
+                    ByVal TermName As String,  _
+                    ByVal ClassID As String,  _
+                    ByVal AcademicYear As String,  _
+                    ByVal BankName As String,  _
+                    ByVal PaymentVoucher As String) As rptTodayFeesPaymentsRow
+            Dim rowrptTodayFeesPaymentsRow As rptTodayFeesPaymentsRow = CType(Me.NewRow,rptTodayFeesPaymentsRow)
+            Dim columnValuesArray() As Object = New Object() {StudentID, SchoolID, StudentName, ClassName, Amount, ReceiptNo, PaymentDate, DayBoarding, TermID, TermName, ClassID, AcademicYear, BankName, PaymentVoucher}
+            rowrptTodayFeesPaymentsRow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowrptTodayFeesPaymentsRow)
+            Return rowrptTodayFeesPaymentsRow
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As rptTodayFeesPaymentsDataTable = CType(MyBase.Clone,rptTodayFeesPaymentsDataTable)
+            cln.InitVars
+            Return cln
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New rptTodayFeesPaymentsDataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub InitVars()
+            Me.columnStudentID = MyBase.Columns("StudentID")
+            Me.columnSchoolID = MyBase.Columns("SchoolID")
+            Me.columnStudentName = MyBase.Columns("StudentName")
+            Me.columnClassName = MyBase.Columns("ClassName")
+            Me.columnAmount = MyBase.Columns("Amount")
+            Me.columnReceiptNo = MyBase.Columns("ReceiptNo")
+            Me.columnPaymentDate = MyBase.Columns("PaymentDate")
+            Me.columnDayBoarding = MyBase.Columns("DayBoarding")
+            Me.columnTermID = MyBase.Columns("TermID")
+            Me.columnTermName = MyBase.Columns("TermName")
+            Me.columnClassID = MyBase.Columns("ClassID")
+            Me.columnAcademicYear = MyBase.Columns("AcademicYear")
+            Me.columnBankName = MyBase.Columns("BankName")
+            Me.columnPaymentVoucher = MyBase.Columns("PaymentVoucher")
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitClass()
+            Me.columnStudentID = New Global.System.Data.DataColumn("StudentID", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnStudentID)
+            Me.columnSchoolID = New Global.System.Data.DataColumn("SchoolID", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnSchoolID)
+            Me.columnStudentName = New Global.System.Data.DataColumn("StudentName", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnStudentName)
+            Me.columnClassName = New Global.System.Data.DataColumn("ClassName", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnClassName)
+            Me.columnAmount = New Global.System.Data.DataColumn("Amount", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnAmount)
+            Me.columnReceiptNo = New Global.System.Data.DataColumn("ReceiptNo", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnReceiptNo)
+            Me.columnPaymentDate = New Global.System.Data.DataColumn("PaymentDate", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPaymentDate)
+            Me.columnDayBoarding = New Global.System.Data.DataColumn("DayBoarding", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDayBoarding)
+            Me.columnTermID = New Global.System.Data.DataColumn("TermID", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTermID)
+            Me.columnTermName = New Global.System.Data.DataColumn("TermName", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTermName)
+            Me.columnClassID = New Global.System.Data.DataColumn("ClassID", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnClassID)
+            Me.columnAcademicYear = New Global.System.Data.DataColumn("AcademicYear", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnAcademicYear)
+            Me.columnBankName = New Global.System.Data.DataColumn("BankName", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnBankName)
+            Me.columnPaymentVoucher = New Global.System.Data.DataColumn("PaymentVoucher", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPaymentVoucher)
+            Me.columnStudentID.MaxLength = 50
+            Me.columnSchoolID.AllowDBNull = false
+            Me.columnSchoolID.MaxLength = 50
+            Me.columnStudentName.ReadOnly = true
+            Me.columnStudentName.MaxLength = 453
+            Me.columnClassName.AllowDBNull = false
+            Me.columnClassName.MaxLength = 50
+            Me.columnAmount.AllowDBNull = false
+            Me.columnReceiptNo.MaxLength = 50
+            Me.columnPaymentDate.AllowDBNull = false
+            Me.columnDayBoarding.ReadOnly = true
+            Me.columnDayBoarding.MaxLength = 8
+            Me.columnTermID.AllowDBNull = false
+            Me.columnTermID.MaxLength = 50
+            Me.columnTermName.AllowDBNull = false
+            Me.columnTermName.MaxLength = 50
+            Me.columnClassID.AllowDBNull = false
+            Me.columnClassID.MaxLength = 50
+            Me.columnAcademicYear.AllowDBNull = false
+            Me.columnAcademicYear.MaxLength = 50
+            Me.columnBankName.AllowDBNull = false
+            Me.columnBankName.MaxLength = 150
+            Me.columnPaymentVoucher.MaxLength = 50
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function NewrptTodayFeesPaymentsRow() As rptTodayFeesPaymentsRow
+            Return CType(Me.NewRow,rptTodayFeesPaymentsRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New rptTodayFeesPaymentsRow(builder)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(rptTodayFeesPaymentsRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            RaiseEvent rptTodayFeesPaymentsRowChanged(Me, New rptTodayFeesPaymentsRowChangeEvent(CType(e.Row,rptTodayFeesPaymentsRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            RaiseEvent rptTodayFeesPaymentsRowChanging(Me, New rptTodayFeesPaymentsRowChangeEvent(CType(e.Row,rptTodayFeesPaymentsRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            RaiseEvent rptTodayFeesPaymentsRowDeleted(Me, New rptTodayFeesPaymentsRowChangeEvent(CType(e.Row,rptTodayFeesPaymentsRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            RaiseEvent rptTodayFeesPaymentsRowDeleting(Me, New rptTodayFeesPaymentsRowChangeEvent(CType(e.Row,rptTodayFeesPaymentsRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub RemoverptTodayFeesPaymentsRow(ByVal row As rptTodayFeesPaymentsRow)
+            Me.Rows.Remove(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Shared Function GetTypedTableSchema(ByVal xs As Global.System.Xml.Schema.XmlSchemaSet) As Global.System.Xml.Schema.XmlSchemaComplexType
+            Dim type As Global.System.Xml.Schema.XmlSchemaComplexType = New Global.System.Xml.Schema.XmlSchemaComplexType
+            Dim sequence As Global.System.Xml.Schema.XmlSchemaSequence = New Global.System.Xml.Schema.XmlSchemaSequence
+            Dim ds As Reports = New Reports
+            Dim any1 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny
+            any1.Namespace = "http://www.w3.org/2001/XMLSchema"
+            any1.MinOccurs = New Decimal(0)
+            any1.MaxOccurs = Decimal.MaxValue
+            any1.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any1)
+            Dim any2 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny
+            any2.Namespace = "urn:schemas-microsoft-com:xml-diffgram-v1"
+            any2.MinOccurs = New Decimal(1)
+            any2.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any2)
+            Dim attribute1 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute
+            attribute1.Name = "namespace"
+            attribute1.FixedValue = ds.Namespace
+            type.Attributes.Add(attribute1)
+            Dim attribute2 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute
+            attribute2.Name = "tableTypeName"
+            attribute2.FixedValue = "rptTodayFeesPaymentsDataTable"
+            type.Attributes.Add(attribute2)
+            type.Particle = sequence
+            Dim dsSchema As Global.System.Xml.Schema.XmlSchema = ds.GetSchemaSerializable
+            If xs.Contains(dsSchema.TargetNamespace) Then
+                Dim s1 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream
+                Dim s2 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream
+                Try 
+                    Dim schema As Global.System.Xml.Schema.XmlSchema = Nothing
+                    dsSchema.Write(s1)
+                    Dim schemas As Global.System.Collections.IEnumerator = xs.Schemas(dsSchema.TargetNamespace).GetEnumerator
+                    Do While schemas.MoveNext
+                        schema = CType(schemas.Current,Global.System.Xml.Schema.XmlSchema)
+                        s2.SetLength(0)
+                        schema.Write(s2)
+                        If (s1.Length = s2.Length) Then
+                            s1.Position = 0
+                            s2.Position = 0
+                            
+                            Do While ((s1.Position <> s1.Length)  _
+                                        AndAlso (s1.ReadByte = s2.ReadByte))
+                                
+                                
+                            Loop
+                            If (s1.Position = s1.Length) Then
+                                Return type
+                            End If
+                        End If
+                        
+                    Loop
+                Finally
+                    If (Not (s1) Is Nothing) Then
+                        s1.Close
+                    End If
+                    If (Not (s2) Is Nothing) Then
+                        s2.Close
+                    End If
+                End Try
+            End If
+            xs.Add(dsSchema)
+            Return type
+        End Function
+    End Class
+    
+    '''<summary>
+    '''Represents the strongly named DataTable class.
+    '''</summary>
+    <Global.System.Serializable(),  _
+     Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema"),  _
+     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")>  _
+    Partial Public Class rptTodayOtherPaymentsDataTable
+        Inherits Global.System.Data.TypedTableBase(Of rptTodayOtherPaymentsRow)
+        
+        Private columnTermID As Global.System.Data.DataColumn
+        
+        Private columnSchoolID As Global.System.Data.DataColumn
+        
+        Private columnType As Global.System.Data.DataColumn
+        
+        Private columnAmount As Global.System.Data.DataColumn
+        
+        Private columnDescr As Global.System.Data.DataColumn
+        
+        Private columnReceiptNo As Global.System.Data.DataColumn
+        
+        Private columnCashierID As Global.System.Data.DataColumn
+        
+        Private columnPaymentDate As Global.System.Data.DataColumn
+        
+        Private columnTermName As Global.System.Data.DataColumn
+        
+        Private columnAcademicYear As Global.System.Data.DataColumn
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "rptTodayOtherPayments"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub New(ByVal table As Global.System.Data.DataTable)
+            MyBase.New
+            Me.TableName = table.TableName
+            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
+                Me.CaseSensitive = table.CaseSensitive
+            End If
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
+                Me.Locale = table.Locale
+            End If
+            If (table.Namespace <> table.DataSet.Namespace) Then
+                Me.Namespace = table.Namespace
+            End If
+            Me.Prefix = table.Prefix
+            Me.MinimumCapacity = table.MinimumCapacity
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
+            MyBase.New(info, context)
+            Me.InitVars
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property TermIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTermID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property SchoolIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSchoolID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property TypeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnType
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property AmountColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnAmount
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property DescrColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDescr
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property ReceiptNoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnReceiptNo
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property CashierIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCashierID
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property PaymentDateColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPaymentDate
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property TermNameColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTermName
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property AcademicYearColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnAcademicYear
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Browsable(false)>  _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Default ReadOnly Property Item(ByVal index As Integer) As rptTodayOtherPaymentsRow
+            Get
+                Return CType(Me.Rows(index),rptTodayOtherPaymentsRow)
+            End Get
+        End Property
+        
+        Public Event rptTodayOtherPaymentsRowChanging As rptTodayOtherPaymentsRowChangeEventHandler
+        
+        Public Event rptTodayOtherPaymentsRowChanged As rptTodayOtherPaymentsRowChangeEventHandler
+        
+        Public Event rptTodayOtherPaymentsRowDeleted As rptTodayOtherPaymentsRowChangeEventHandler
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Sub AddrptTodayOtherPaymentsRow(ByVal row As rptTodayOtherPaymentsRow)
+            Me.Rows.Add(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Function AddrptTodayOtherPaymentsRow(ByVal TermID As String, ByVal SchoolID As String, ByVal Type As String, ByVal Amount As Double, ByVal Descr As String, ByVal ReceiptNo As String, ByVal CashierID As String, ByVal PaymentDate As Date, ByVal TermName As String, ByVal AcademicYear As String) As rptTodayOtherPaymentsRow
+            Dim rowrptTodayOtherPaymentsRow As rptTodayOtherPaymentsRow = CType(Me.NewRow,rptTodayOtherPaymentsRow)
+            Dim columnValuesArray() As Object = New Object() {TermID, SchoolID, Type, Amount, Descr, ReceiptNo, CashierID, PaymentDate, TermName, AcademicYear}
+            rowrptTodayOtherPaymentsRow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowrptTodayOtherPaymentsRow)
+            Return rowrptTodayOtherPaymentsRow
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As rptTodayOtherPaymentsDataTable = CType(MyBase.Clone,rptTodayOtherPaymentsDataTable)
+            cln.InitVars
+            Return cln
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New rptTodayOtherPaymentsDataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub InitVars()
+            Me.columnTermID = MyBase.Columns("TermID")
+            Me.columnSchoolID = MyBase.Columns("SchoolID")
+            Me.columnType = MyBase.Columns("Type")
+            Me.columnAmount = MyBase.Columns("Amount")
+            Me.columnDescr = MyBase.Columns("Descr")
+            Me.columnReceiptNo = MyBase.Columns("ReceiptNo")
+            Me.columnCashierID = MyBase.Columns("CashierID")
+            Me.columnPaymentDate = MyBase.Columns("PaymentDate")
+            Me.columnTermName = MyBase.Columns("TermName")
+            Me.columnAcademicYear = MyBase.Columns("AcademicYear")
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitClass()
+            Me.columnTermID = New Global.System.Data.DataColumn("TermID", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTermID)
+            Me.columnSchoolID = New Global.System.Data.DataColumn("SchoolID", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnSchoolID)
+            Me.columnType = New Global.System.Data.DataColumn("Type", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnType)
+            Me.columnAmount = New Global.System.Data.DataColumn("Amount", GetType(Double), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnAmount)
+            Me.columnDescr = New Global.System.Data.DataColumn("Descr", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDescr)
+            Me.columnReceiptNo = New Global.System.Data.DataColumn("ReceiptNo", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnReceiptNo)
+            Me.columnCashierID = New Global.System.Data.DataColumn("CashierID", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCashierID)
+            Me.columnPaymentDate = New Global.System.Data.DataColumn("PaymentDate", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPaymentDate)
+            Me.columnTermName = New Global.System.Data.DataColumn("TermName", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTermName)
+            Me.columnAcademicYear = New Global.System.Data.DataColumn("AcademicYear", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnAcademicYear)
+            Me.columnTermID.AllowDBNull = false
+            Me.columnTermID.MaxLength = 50
+            Me.columnSchoolID.AllowDBNull = false
+            Me.columnSchoolID.MaxLength = 50
+            Me.columnType.AllowDBNull = false
+            Me.columnType.MaxLength = 150
+            Me.columnAmount.AllowDBNull = false
+            Me.columnDescr.MaxLength = 150
+            Me.columnReceiptNo.MaxLength = 50
+            Me.columnCashierID.AllowDBNull = false
+            Me.columnCashierID.MaxLength = 50
+            Me.columnPaymentDate.AllowDBNull = false
+            Me.columnTermName.AllowDBNull = false
+            Me.columnTermName.MaxLength = 50
+            Me.columnAcademicYear.AllowDBNull = false
+            Me.columnAcademicYear.MaxLength = 50
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function NewrptTodayOtherPaymentsRow() As rptTodayOtherPaymentsRow
+            Return CType(Me.NewRow,rptTodayOtherPaymentsRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New rptTodayOtherPaymentsRow(builder)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(rptTodayOtherPaymentsRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            RaiseEvent rptTodayOtherPaymentsRowChanged(Me, New rptTodayOtherPaymentsRowChangeEvent(CType(e.Row,rptTodayOtherPaymentsRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            RaiseEvent rptTodayOtherPaymentsRowChanging(Me, New rptTodayOtherPaymentsRowChangeEvent(CType(e.Row,rptTodayOtherPaymentsRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            RaiseEvent rptTodayOtherPaymentsRowDeleted(Me, New rptTodayOtherPaymentsRowChangeEvent(CType(e.Row,rptTodayOtherPaymentsRow), e.Action))
+        End Sub
+        
+    End Class
+    
+End Class

@@ -1,0 +1,17 @@
+Partial Public Class Controls_StdPass
+
+    '''<summary>
+    '''hdnStudentID control.
+    '''</summary>
+    Protected hdnStudentID As Global.System.Web.UI.WebControls.HiddenField
+
+    '''<summary>
+    '''fmViewPassport control.
+    '''</summary>
+    Protected fmViewPassport As Global.System.Web.UI.WebControls.FormView
+
+    '''<summary>
+    '''ObjectDataSource1 control.
+    '''</summary>
+    Protected ObjectDataSource1 As Global.System.Web.UI.WebControls.ObjectDataSource
+End Class

@@ -1,0 +1,133 @@
+Imports VelveRia.Classes
+Imports VelveRia.Classes.Utilities
+Imports OfficeOpenXml
+Imports System.IO
+
+Partial Class myAdministrator_Tools_Imports_Students
+    Inherits BasePage
+
+    ''' <summary>
+    ''' The current term is read once on first load and kept in the hidden field across postbacks.
+    ''' If it is empty, uploads are ignored.
+    ''' </summary>
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Not IsPostBack Then
+            hdnTermID.Value = New Utilities.Services.DataUtil().currentTermID
+            If hdnTermID.Value.Length <= 0 Then
+                Alert.Show("Please setup the Current Term before you Import Data")
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Does nothing without a current term or a posted file. The upload is stored in App_Data under
+    ''' the client's file name, so a later upload with the same name overwrites it.
+    ''' </summary>
+    Protected Sub btnUpload_Click(ByVal sender As Object, ByVal e As System.Web.UI.ImageClickEventArgs) Handles btnUpload.Click
+        If hdnTermID.Value.Length > 0 Then
+            If fpUpload.HasFile Then
+                Dim strFileName As String = IO.Path.GetFileName(fpUpload.PostedFile.FileName)
+                Dim strFileSavePath As String = Server.MapPath("~/App_Data/" & strFileName)
+                fpUpload.SaveAs(strFileSavePath)
+                Dim fileextension As String = System.IO.Path.GetExtension(fpUpload.PostedFile.FileName)
+                importDataTable(strFileSavePath, fileextension)
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' deleteTempFile runs in Finally whatever bulkInsert returns or throws. Errors go to the
+    ''' page's error panel, and lblError keeps no view state, so the message clears on the next
+    ''' postback.
+    ''' </summary>
+    Private Sub importDataTable(ByVal fileName As String, ByVal extension As String)
+        Dim [imports] As New Utilities.dataImports
+        Dim dt As DataTable = [imports].getExcelRecords(fileName, extension)
+        Dim dt2 As DataTable = prepareTable(dt)
+        Try
+            If [imports].bulkInsert(dt2, "pupil.Students") Then
+                Alert.Show("Students Data Imported Successfully")
+            Else
+                Alert.Show("There was an error importing Data!")
+            End If
+        Catch ex As Exception
+            lblError.Text = ex.Message
+            pnlError.Visible = True
+        Finally
+            [imports].deleteTempFile(fileName)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Every row gets fixed defaults: MaritalStatus "Single", the school's country, today as DOB
+    ''' and DOA, and the current term as FirstTermID. If the sheet already has one of these columns,
+    ''' Add throws and the table comes back without some defaults.
+    ''' </summary>
+    Private Function prepareTable(ByVal dt As DataTable) As DataTable
+        Dim SchoolID As String = New Utilities.GetUser().SchoolID
+        Dim CountryID As String = New Utilities.Services.DataUtil().countryID(SchoolID)
+        Dim dt2 As DataTable = dt
+        Try
+            dt2.Columns.Add("SchoolID", GetType(String))
+            dt2.Columns.Add("MaritalStatus", GetType(String))
+            dt2.Columns.Add("CountryID", GetType(String))
+            dt2.Columns.Add("DOB", GetType(DateTime))
+            dt2.Columns.Add("DOA", GetType(DateTime))
+            dt2.Columns.Add("FirstTermID", GetType(String))
+            For I As Integer = 0 To dt2.Rows.Count - 1
+                dt2.Rows(I)("SchoolID") = SchoolID
+                dt2.Rows(I)("MaritalStatus") = "Single"
+                dt2.Rows(I)("CountryID") = CountryID
+                dt2.Rows(I)("DOB") = Date.Today
+                dt2.Rows(I)("DOA") = Date.Today
+                dt2.Rows(I)("FirstTermID") = hdnTermID.Value
+            Next
+            Return dt2
+        Catch
+            Return dt
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Headers come from the ";"-separated column list of pupil.Students. The workbook is cached in
+    ''' Application state under "Students" and built once per application lifetime. Any failure
+    ''' shows "Template not loaded!".
+    ''' </summary>
+    Protected Sub ltbnDownload_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ltbnDownload.Click
+        Try
+            Dim cols As String = New Utilities.dataImports().getColumns("pupil.Students")
+            Dim ar() As String = cols.Split(";"c)
+
+            Dim fileDescription As String = "Students"
+            If Application(fileDescription) Is Nothing Then
+                Dim pkg As ExcelPackage = New ExcelPackage
+                pkg.Workbook.Properties.Author = "velveRia"
+                pkg.Workbook.Properties.Title = "velveRia " & fileDescription & " Data Imports"
+                pkg.Workbook.Properties.Company = "Valbeto (GH) Systems Ltd."
+                pkg.Workbook.Properties.Subject = "velveRia Imports"
+                pkg.Workbook.Worksheets.Add(fileDescription)
+                Dim ws As ExcelWorksheet = pkg.Workbook.Worksheets(1)
+                ws.Name = fileDescription
+                For I As Integer = 0 To ar.Length - 1
+                    ws.Cells(1, I + 1).Value = ar(I)
+                    ws.Cells(1, I + 1).Style.Font.Bold = True
+                    ws.Column(I + 1).BestFit = True
+                Next
+                pkg.Save()
+                Application(fileDescription) = pkg.Stream
+            End If
+
+            Dim strm As IO.MemoryStream = New System.IO.MemoryStream()
+            Dim pkg1 As ExcelPackage = New ExcelPackage(strm, TryCast(Application(fileDescription), IO.Stream))
+
+            Response.Clear()
+            Response.ContentType = "application/vnd.openxmlformats-officedocument.spreadsheetml.sheet"
+            Response.AddHeader("content-disposition", String.Format(System.Globalization.CultureInfo.InvariantCulture, "attachment; filename={0}", fileDescription & ".xlsx"))
+            Response.BinaryWrite(pkg1.GetAsByteArray())
+            Response.End()
+        Catch
+            Alert.Show("Template not loaded!")
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,7 @@
+Partial Class iUserLog_iLog
+    Inherits System.Web.UI.MasterPage
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs)
+
+    End Sub
+End Class
