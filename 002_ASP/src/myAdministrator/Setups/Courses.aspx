@@ -1,4 +1,4 @@
-<%@ Page Title="Administrator: Subjects" Language="VB" MasterPageFile="~/myAdministrator/iAdmin.master" AutoEventWireup="true" CodeFile="Courses.aspx.vb" Inherits="myAdministrator_Setups_Courses" %>
+<%@ Page Title="Administrator: Subjects" Language="VB" MasterPageFile="~/myAdministrator/iAdmin.master" AutoEventWireup="true" CodeBehind="Courses.aspx.vb" Inherits="myAdministrator_Setups_Courses" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="mainContent" runat="server">
 <br />

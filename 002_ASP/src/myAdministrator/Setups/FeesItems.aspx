@@ -1,5 +1,5 @@
 <%@ Page Language="VB" MasterPageFile="~/myAdministrator/iAdmin.master" AutoEventWireup="false"
-    CodeFile="FeesItems.aspx.vb" Inherits="myAdministrator_Setups_FeesItems" Title="Untitled Page" %>
+    CodeBehind="FeesItems.aspx.vb" Inherits="myAdministrator_Setups_FeesItems" Title="Untitled Page" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="headContent" runat="server">
     <asp:ScriptManager ID="ScriptManager1" runat="server">

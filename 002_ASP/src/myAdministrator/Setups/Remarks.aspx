@@ -1,5 +1,5 @@
 <%@ Page Language="VB" MasterPageFile="~/myAdministrator/iAdmin.master" AutoEventWireup="false"
-    CodeFile="Remarks.aspx.vb" Inherits="myAdministrator_Setups_Remarks" Title="Untitled Page" %>
+    CodeBehind="Remarks.aspx.vb" Inherits="myAdministrator_Setups_Remarks" Title="Untitled Page" %>
 <asp:Content ContentPlaceHolderID="headContent" runat="server">
     <asp:ScriptManager ID="ScriptManager1" runat="server" />
     <asp:HiddenField ID="hdnID" runat="server" />

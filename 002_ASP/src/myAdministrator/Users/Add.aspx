@@ -1,4 +1,4 @@
-<%@ Page Title="Administrator: Add User" Language="VB" MasterPageFile="~/myAdministrator/iAdmin.master" CodeFile="Add.aspx.vb" Inherits="myAdministrator_Users_Add" %>
+<%@ Page Title="Administrator: Add User" Language="VB" MasterPageFile="~/myAdministrator/iAdmin.master" CodeBehind="Add.aspx.vb" Inherits="myAdministrator_Users_Add" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="mainContent" runat="server">
     <table class="admintable">

@@ -1,5 +1,5 @@
 <%@ Page Language="vb" MasterPageFile="~/myFinance/Finance.master" AutoEventWireup="true"
-    Inherits="myFinance_Expenses_NewExpense" CodeFile="NewExpense.aspx.vb" MaintainScrollPositionOnPostBack="true" Title="Untitled Page" %>
+    Inherits="myFinance_Expenses_NewExpense" CodeBehind="NewExpense.aspx.vb" MaintainScrollPositionOnPostBack="true" Title="Untitled Page" %>
 
 <%@ Register TagPrefix="basicframe" Namespace="BasicFrame.WebControls" Assembly="BasicFrame.WebControls.BasicDatePicker" %>
 

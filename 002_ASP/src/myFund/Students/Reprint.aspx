@@ -1,4 +1,4 @@
-<%@ Page Title="Untitled Page" Language="vb" MasterPageFile="~/myFund/iFund.master" AutoEventWireup="true" CodeFile="Reprint.aspx.vb" MaintainScrollPositionOnPostBack="true" Inherits="myFund_Students_Reprint" %>
+<%@ Page Title="Untitled Page" Language="vb" MasterPageFile="~/myFund/iFund.master" AutoEventWireup="true" CodeBehind="Reprint.aspx.vb" MaintainScrollPositionOnPostBack="true" Inherits="myFund_Students_Reprint" %>
 <%@ Import Namespace="System.Data" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="mainContent" runat="server">

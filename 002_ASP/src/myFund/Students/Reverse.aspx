@@ -1,5 +1,5 @@
 <%@ Page Title="Untitled Page" Language="vb" AutoEventWireup="true" MasterPageFile="~/myFund/iFund.master"
-    CodeFile="Reverse.aspx.vb" Inherits="myFund_Students_Reverse" %>
+    CodeBehind="Reverse.aspx.vb" Inherits="myFund_Students_Reverse" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="mainContent" runat="Server">
 <script src="../../Scripts/Scripts.js" type="text/javascript"></script>

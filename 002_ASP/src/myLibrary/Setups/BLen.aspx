@@ -1,4 +1,4 @@
-<%@ Page Language="VB" MasterPageFile="~/myLibrary/Lib.master" Debug="true" CodeFile="BLen.aspx.vb" Inherits="myLibrary_Setups_BLen" Title="Untitled Page" %>
+<%@ Page Language="VB" MasterPageFile="~/myLibrary/Lib.master" Debug="true" CodeBehind="BLen.aspx.vb" Inherits="myLibrary_Setups_BLen" Title="Untitled Page" %>
 
 
 <asp:Content ID="Content1" ContentPlaceHolderID="headContent" Runat="Server">

@@ -1,4 +1,4 @@
-<%@ Page Language="VB" MasterPageFile="~/myLibrary/Lib.master" Debug="true" CodeFile="MediaType.aspx.vb" Inherits="myLibrary_Setups_MediaType" Title="Untitled Page" %>
+<%@ Page Language="VB" MasterPageFile="~/myLibrary/Lib.master" Debug="true" CodeBehind="MediaType.aspx.vb" Inherits="myLibrary_Setups_MediaType" Title="Untitled Page" %>
 
 
 <asp:Content ID="Content1" ContentPlaceHolderID="headContent" Runat="Server">

@@ -1,4 +1,4 @@
-<%@ Page Title="Untitled Page" MasterPageFile="~/myLibrary/Lib.master" Language="VB" AutoEventWireup="true" CodeFile="Add.aspx.vb" Inherits="myLibrary_Users_Add" %>
+<%@ Page Title="Untitled Page" MasterPageFile="~/myLibrary/Lib.master" Language="VB" AutoEventWireup="true" CodeBehind="Add.aspx.vb" Inherits="myLibrary_Users_Add" %>
 <asp:Content ID="Content1" ContentPlaceHolderID="headContent" runat="Server">
 </asp:Content>
 

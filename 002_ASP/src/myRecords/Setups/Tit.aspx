@@ -1,5 +1,5 @@
 <%@ Page Title="Untitled Page" Language="VB" MasterPageFile="~/myRecords/iRecord.master" AutoEventWireup="false"
-    CodeFile="Tit.aspx.vb" Inherits="myRecords_Setups_Tit" %>
+    CodeBehind="Tit.aspx.vb" Inherits="myRecords_Setups_Tit" %>
 <asp:Content ID="Content1" ContentPlaceHolderID="headContent" runat="Server">
 </asp:Content>
 

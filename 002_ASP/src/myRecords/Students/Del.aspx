@@ -1,4 +1,4 @@
-<%@ Page Language="VB" MasterPageFile="~/myRecords/iRecord.master" AutoEventWireup="true" CodeFile="Del.aspx.vb" Inherits="myRecords_Students_Del" title="Untitled Page" %>
+<%@ Page Language="VB" MasterPageFile="~/myRecords/iRecord.master" AutoEventWireup="true" CodeBehind="Del.aspx.vb" Inherits="myRecords_Students_Del" title="Untitled Page" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="headContent" runat="Server">
 </asp:Content>

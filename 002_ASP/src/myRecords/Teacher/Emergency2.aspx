@@ -1,5 +1,5 @@
 <%@ Page Language="VB" MasterPageFile="~/myRecords/iRecord.master" AutoEventWireup="false"
-    CodeFile="Emergency.aspx.vb" Inherits="AddStudent_Emergency" Title="myRecords: Add Student Emergency" %>
+    CodeBehind="Emergency.aspx.vb" Inherits="AddStudent_Emergency" Title="myRecords: Add Student Emergency" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="mainContent" runat="Server">
     <asp:HiddenField ID="hdnStudentID" runat="server" />

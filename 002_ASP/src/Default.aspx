@@ -1,9 +1,0 @@
-<%@ Page Title="" Language="VB" MasterPageFile="~/myLibrary/Lib.master" AutoEventWireup="true" CodeFile="Default.aspx.vb" Inherits="myLibrary_Default" %>
-<asp:Content ID="Content1" ContentPlaceHolderID="headContent" runat="Server">
-    
-</asp:Content>
-
-
-<asp:Content ID="Content2" ContentPlaceHolderID="mainContent" runat="Server">
-    
-</asp:Content>
