@@ -1,6 +1,5 @@
 using VelveRia.Classes.Data.School;
 using VelveRia.Classes.Utilities;
-using VelveRia.Classes.Data.Logic.iPoint;
 
 namespace VelveRia.Classes.Logic
 {

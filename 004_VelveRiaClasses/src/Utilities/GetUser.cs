@@ -61,7 +61,7 @@ namespace VelveRia.Classes.Utilities
         public string SchoolID
         {
             // Calls Users.Get for GetCurrent on every read. The value is not cached between reads.
-            get { Users UserDetails = Users.Get(GetCurrent);    _schoolID = UserDetails.SchoolID;    return _schoolID; }    
+            get { Data.School.Users UserDetails = Data.School.Users.Get(GetCurrent);    _schoolID = UserDetails.SchoolID;    return _schoolID; }    
         }
         /// <summary>
         /// The getter always asks SysUsers for the full name of GetCurrent.

@@ -89,7 +89,7 @@ namespace VelveRia.Classes.Utilities
         {
             // Returns the first school the search gives back, or an empty string when there are
             // none.
-            Classes.Data.School.School[] school = VelveRia.Classes.Data.School.School.Search();
+            VelveRia.Classes.Data.School.School[] school = VelveRia.Classes.Data.School.School.Search();
             if (school.Length > 0)
                 return school[0].SchoolID;
             else
