@@ -12,6 +12,7 @@ PROJECTS=(
   stubs/EnterpriseLibraryData/EnterpriseLibraryData.csproj
   001_AuthCheck/AuthCheck.csproj
   004_VelveRiaClasses/VelveRia.Classes.csproj
+  stubs/WebHost/WebHost.csproj
 )
 
 # Test projects.
