@@ -1,0 +1,47 @@
+Imports System.Text.RegularExpressions
+
+''' <summary>Behind the licence check, with the ticket the password page issues: every page of the site answers.</summary>
+<Collection("Site")>
+Public Class PageTests
+    ' What ASP.NET shows when it cannot serve a page at all: its markup, code, master, control, theme or resource is
+    ' missing or broken. A page whose own code fails on its data has served, and is left to that page.
+    Private Shared ReadOnly ServingFaults As String() = {
+        "Parser Error", "Compilation Error", "does not exist", "Could not load type", "Could not load file or assembly",
+        "Unable to load the string resources", "Session state can only be used", "The resource cannot be found"}
+
+    Private ReadOnly site As Site
+
+    Public Sub New(ByVal site As Site)
+        Me.site = site
+    End Sub
+
+    <Fact>
+    Public Sub EveryPageAnswersFromItsOwnCode()
+        Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+        Dim pages As String() = File.ReadAllLines(Path.Combine(Path.GetDirectoryName(GetType(PageTests).Assembly.Location), "Pages.txt"))
+        Dim faults As New List(Of String)
+        For Each url In pages.Where(Function(line) line.StartsWith("/"))
+            Dim answer As Answer = b.Get(url)
+            Dim fault As String = Nothing
+            If answer.Status = 404 Then
+                fault = "not found"
+            ElseIf answer.Status = 302 AndAlso answer.LocationPath.StartsWith("/Default.aspx?ReturnUrl=") Then
+                fault = "sent to sign in"
+            ElseIf answer.Status >= 500 Then
+                fault = ServingFaults.FirstOrDefault(Function(f) answer.Body.Contains(f))
+            End If
+            If fault IsNot Nothing Then
+                faults.Add(url & ": " & answer.Status & " " & fault & ": " & Regex.Match(answer.Body, "<title>([^<]*)</title>").Groups(1).Value)
+            End If
+        Next
+        Assert.Empty(faults)
+    End Sub
+
+    <Fact>
+    Public Sub PhotoHandlerSendsTheBlankPictureWhereNoPhotoIsStored()
+        Dim answer As Answer = site.SignedIn(site.AdminID, "Administrator").Get("/PhotoHandler.ashx?StudentID=NOBODY&Size=M")
+        Assert.Equal(200, answer.Status)
+        Assert.Equal("image/jpeg", answer.ContentType)
+        Assert.Equal(File.ReadAllBytes(Path.Combine(site.Repo, "002_ASP", "src", "images", "nophoto.jpg")), answer.Bytes)
+    End Sub
+End Class

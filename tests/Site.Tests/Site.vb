@@ -1,0 +1,206 @@
+Imports System.Diagnostics
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Text.RegularExpressions
+Imports System.Web.Hosting
+Imports System.Web.Security
+
+''' <summary>
+''' The school site as its start command runs it: the database (stubs/SqlServer/run-db.sh) with its SQL Server
+''' stand-in on a free port, the web root 002_ASP/src served by the web host on another, and a first
+''' administrator made by the start step AddAdmin. The web root is served through a folder of links to it whose
+''' web.config names this stand-in's port.
+''' </summary>
+Public Class Site
+    Implements IDisposable
+
+    Public ReadOnly Repo As String
+    Public ReadOnly Url As String
+    Public ReadOnly AdminID As String = "admin" & DateTime.Now.Ticks.ToString().Substring(10)
+    Public Const AdminPassword As String = "Start#2024"
+
+    Private ReadOnly root As String = Path.Combine(Path.GetTempPath(), "site-tests-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly sqlPort As Integer = FreePort()
+    Private ReadOnly postgresWasRunning As Boolean
+    Private ReadOnly host As Process
+
+    Public Sub New()
+        Repo = Path.GetDirectoryName(GetType(Site).Assembly.Location)
+        Do Until File.Exists(Path.Combine(Repo, "build.sh"))
+            Repo = Path.GetDirectoryName(Repo)
+        Loop
+        postgresWasRunning = Answers(CInt(If(Environment.GetEnvironmentVariable("PGPORT"), "55432")))
+        Run("bash", "stubs/SqlServer/run-db.sh")
+
+        Dim web As String = Path.Combine(Repo, "002_ASP", "src")
+        Directory.CreateDirectory(Path.Combine(root, "bin"))
+        For Each entry In Directory.GetFileSystemEntries(web)
+            Select Case Path.GetFileName(entry).ToLowerInvariant()
+                Case "bin"
+                    For Each built In Directory.GetFileSystemEntries(entry)
+                        Run("ln", "-s", built, Path.Combine(root, "bin"))
+                    Next
+                Case "web.config"
+                    File.WriteAllText(Path.Combine(root, "web.config"), File.ReadAllText(entry).Replace("127.0.0.1,1433", "127.0.0.1," & sqlPort))
+                Case Else
+                    Run("ln", "-s", entry, root)
+            End Select
+        Next
+        File.Copy(GetType(Site).Assembly.Location, Path.Combine(root, "bin", Path.GetFileName(GetType(Site).Assembly.Location)))
+
+        Run("mono", Path.Combine(Repo, "002_ASP", "AddAdmin", "bin", "Debug", "net48", "AddAdmin.exe"), root, AdminID, AdminPassword, "School Administrator")
+
+        Dim port As Integer = FreePort()
+        host = Start("mono", Path.Combine(Repo, "stubs", "WebHost", "bin", "Debug", "net48", "WebHost.exe"), root, port.ToString())
+        Url = "http://127.0.0.1:" & port
+        For i = 1 To 100
+            If Answers(port) Then Exit For
+            Threading.Thread.Sleep(200)
+        Next
+    End Sub
+
+    ''' <summary>The forms cookie that the password page issues on a sign-in that passes the licence check.</summary>
+    Public Function SignedIn(ByVal userID As String, ByVal role As String) As Browser
+        Dim maker As TicketMaker = CType(ApplicationHost.CreateApplicationHost(GetType(TicketMaker), "/", root), TicketMaker)
+        Dim b As New Browser(Url)
+        b.Cookies.Add(New Cookie(maker.CookieName(), maker.Ticket(userID, role), "/", "127.0.0.1"))
+        Return b
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not host.HasExited Then host.Kill()
+        If postgresWasRunning Then
+            Dim pid As String = Path.Combine(Repo, ".data", "sqlserver-" & sqlPort & ".pid")
+            If File.Exists(pid) Then Run("kill", File.ReadAllText(pid).Trim())
+        Else
+            Run("bash", "stubs/SqlServer/run-db.sh", "stop")
+        End If
+        Run("rm", "-rf", root)
+    End Sub
+
+    Private Function Start(ByVal program As String, ByVal ParamArray args As String()) As Process
+        Dim info As New ProcessStartInfo(program, String.Join(" ", args.Select(Function(a) """" & a & """"))) With {
+            .UseShellExecute = False, .WorkingDirectory = Repo}
+        info.EnvironmentVariables("SQLSERVER_PORT") = sqlPort.ToString()
+        info.EnvironmentVariables("MONO_IOMAP") = "all"
+        info.EnvironmentVariables("PATH") = Path.Combine(Repo, "stubs") & ":" & Environment.GetEnvironmentVariable("PATH")
+        Return Process.Start(info)
+    End Function
+
+    Private Sub Run(ByVal program As String, ByVal ParamArray args As String())
+        Dim p As Process = Start(program, args)
+        p.WaitForExit()
+        If p.ExitCode <> 0 Then Throw New InvalidOperationException(program & " " & String.Join(" ", args) & " exited with " & p.ExitCode)
+    End Sub
+
+    Private Shared Function FreePort() As Integer
+        Dim listener As New TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        Dim port As Integer = CType(listener.LocalEndpoint, IPEndPoint).Port
+        listener.Stop()
+        Return port
+    End Function
+
+    Private Shared Function Answers(ByVal port As Integer) As Boolean
+        Try
+            Using client As New TcpClient("127.0.0.1", port)
+                Return True
+            End Using
+        Catch ex As SocketException
+            Return False
+        End Try
+    End Function
+End Class
+
+<CollectionDefinition("Site")>
+Public Class SiteCollection
+    Implements ICollectionFixture(Of Site)
+End Class
+
+''' <summary>Issues the sign-in ticket inside the site's application domain, with its machine key, as iLogin does.</summary>
+Public Class TicketMaker
+    Inherits MarshalByRefObject
+
+    Public Function CookieName() As String
+        Return FormsAuthentication.FormsCookieName
+    End Function
+
+    Public Function Ticket(ByVal userID As String, ByVal role As String) As String
+        Return FormsAuthentication.Encrypt(New FormsAuthenticationTicket(1, userID, DateTime.Now, DateTime.Now.AddMinutes(60), False, role, FormsAuthentication.FormsCookiePath))
+    End Function
+End Class
+
+''' <summary>A visitor's browser: keeps its cookies, follows no redirect by itself, and posts a page's form back.</summary>
+Public Class Browser
+    Public ReadOnly Cookies As New CookieContainer()
+    Private ReadOnly site As String
+
+    Public Sub New(ByVal url As String)
+        site = url
+    End Sub
+
+    Public Function [Get](ByVal path As String) As Answer
+        Return Send(New Uri(New Uri(site), path), Nothing)
+    End Function
+
+    ''' <summary>Posts the answer's form with its hidden fields and the given fields (name ends with the control's ID).</summary>
+    Public Function Post(ByVal page As Answer, ByVal fields As IDictionary(Of String, String)) As Answer
+        Dim form As New List(Of String)
+        For Each m As Match In Regex.Matches(page.Body, "<input type=""hidden"" name=""([^""]*)""[^>]*value=""([^""]*)""")
+            form.Add(m.Groups(1).Value & "=" & Uri.EscapeDataString(WebUtility.HtmlDecode(m.Groups(2).Value)))
+        Next
+        For Each field In fields
+            Dim name As String = Regex.Match(page.Body, "name=""([^""]*\$" & field.Key & ")""").Groups(1).Value
+            form.Add(Uri.EscapeDataString(name) & "=" & Uri.EscapeDataString(field.Value))
+        Next
+        Dim action As String = WebUtility.HtmlDecode(Regex.Match(page.Body, "<form [^>]*action=""([^""]*)""").Groups(1).Value)
+        Return Send(New Uri(page.Url, action), String.Join("&", form))
+    End Function
+
+    Private Function Send(ByVal url As Uri, ByVal form As String) As Answer
+        Dim request As HttpWebRequest = CType(WebRequest.Create(url), HttpWebRequest)
+        request.AllowAutoRedirect = False
+        request.CookieContainer = Cookies
+        request.Timeout = 300000
+        If form IsNot Nothing Then
+            request.Method = "POST"
+            request.ContentType = "application/x-www-form-urlencoded"
+            Dim bytes As Byte() = Text.Encoding.UTF8.GetBytes(form)
+            request.GetRequestStream().Write(bytes, 0, bytes.Length)
+        End If
+        Dim response As HttpWebResponse
+        Try
+            response = CType(request.GetResponse(), HttpWebResponse)
+        Catch ex As WebException When ex.Response IsNot Nothing
+            response = CType(ex.Response, HttpWebResponse)
+        End Try
+        Using response
+            Using body As New MemoryStream()
+                response.GetResponseStream().CopyTo(body)
+                Return New Answer With {.Url = url, .Status = CInt(response.StatusCode), .Location = response.Headers("Location"),
+                                        .ContentType = response.ContentType, .Bytes = body.ToArray()}
+            End Using
+        End Using
+    End Function
+End Class
+
+Public Class Answer
+    Public Url As Uri
+    Public Status As Integer
+    Public Location As String
+    Public ContentType As String
+    Public Bytes As Byte()
+
+    Public ReadOnly Property Body As String
+        Get
+            Return Text.Encoding.UTF8.GetString(Bytes)
+        End Get
+    End Property
+
+    ''' <summary>The path a redirect leads to.</summary>
+    Public ReadOnly Property LocationPath As String
+        Get
+            Return If(Location Is Nothing, Nothing, New Uri(Url, Location).PathAndQuery)
+        End Get
+    End Property
+End Class
