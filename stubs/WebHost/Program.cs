@@ -83,7 +83,8 @@ namespace WebHost
                 RemoteAddress = q.RemoteEndPoint.Address.ToString(),
                 Port = q.LocalEndPoint.Port
             };
-            if (request.Path.EndsWith("/")) request.Path += "Default.aspx"; // the default document
+            // The default document, where the folder has one (an MVC site routes the folder itself).
+            if (request.Path.EndsWith("/") && File.Exists(Path.Combine(root + request.Path, "Default.aspx"))) request.Path += "Default.aspx";
             foreach (string name in q.Headers.AllKeys)
                 request.Headers.Add(new KeyValuePair<string, string>(name, q.Headers[name]));
             using (var body = new MemoryStream())
