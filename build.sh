@@ -13,11 +13,15 @@ PROJECTS=(
   001_AuthCheck/AuthCheck.csproj
   004_VelveRiaClasses/VelveRia.Classes.csproj
   stubs/WebHost/WebHost.csproj
+  stubs/CCryptorEngine/CCryptorEngine.csproj
+  002_ASP/src/VelveRia/VelveRia.Web.csproj
+  stubs/ResidentialApi/ResidentialApi.csproj
 )
 
 # Test projects.
 TESTS=(
   tests/Classes.Tests/Classes.Tests.csproj
+  tests/Residential.Tests/Residential.Tests.csproj
 )
 
 XUNIT_CONSOLE="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
