@@ -12,7 +12,15 @@ sealed class Procedure
     public bool Void;
     public List<string> Inputs = new List<string>(), Types = new List<string>();
 
+    public List<string> Outputs = new List<string>();
+
     public bool ReturnsRows => Kind != 'p' && !Void;
+
+    /// <summary>
+    /// A function whose one output is rowcount reports it as the row count of the call, as SQL Server reports an
+    /// UPDATE inside a procedure (the Enterprise Library's UpdateDataSet fails a row whose update counts none).
+    /// </summary>
+    public bool CountsRows => Kind == 'f' && Outputs.Count == 1 && Outputs[0] == "rowcount";
 
     /// <summary>The PostgreSQL call, with named parameters mapped by name and unnamed ones by position.</summary>
     public (string, List<Param>) CallText(List<Param> ps)
@@ -85,6 +93,8 @@ limit 1";
         for (int i = 0; i < (modes.Length == 0 ? proc.Types.Count : modes.Length); i++)
             if (modes.Length == 0 || modes[i] is "i" or "b" or "v")
                 proc.Inputs.Add(i < names.Length ? names[i] : "");
+            else if (i < names.Length)
+                proc.Outputs.Add(names[i]);
         return proc;
     }
 

@@ -201,7 +201,15 @@ sealed class Session
         }
         var proc = Procedures.Find(pg, schema, procedure) ?? throw new SqlError(2812, $"Could not find stored procedure '{name}'.");
         var (sql, values) = proc.CallText(ps);
-        Run(sql, values.Select(p => Value(p.Value, p.IsText)).ToList(), DoneInProc, TdsWriter.DoneMore, proc.ReturnsRows);
+        var parameters = values.Select(p => Value(p.Value, p.IsText)).ToList();
+        if (!proc.CountsRows)
+        {
+            Run(sql, parameters, DoneInProc, TdsWriter.DoneMore, proc.ReturnsRows);
+            return;
+        }
+        using var command = new NpgsqlCommand(sql, pg);
+        command.Parameters.AddRange(parameters.ToArray());
+        w.Done(DoneInProc, TdsWriter.DoneMore | TdsWriter.DoneCount, TdsWriter.CmdUpdate, Convert.ToInt64(command.ExecuteScalar()));
     }
 
     /// <summary>sp_executesql: the statement, the declarations, then the values by name.</summary>

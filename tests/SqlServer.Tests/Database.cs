@@ -1,4 +1,5 @@
 using System;
+using System.Configuration;
 using System.Data;
 using System.Data.SqlClient;
 using System.Diagnostics;
@@ -28,7 +29,10 @@ create function sqlserver_tests.item_select(code varchar) returns setof sqlserve
 create function sqlserver_tests.item_search(name varchar default null, active boolean default null)
   returns setof sqlserver_tests.item language sql
   as $$ select * from sqlserver_tests.item i where (item_search.name is null or i.name = item_search.name)
-        and (item_search.active is null or i.active = item_search.active) order by i.code $$;";
+        and (item_search.active is null or i.active = item_search.active) order by i.code $$;
+create function sqlserver_tests.item_update(code varchar, name varchar, out rowcount int) language sql
+  as $$ with u as (update sqlserver_tests.item i set name = item_update.name where i.code = item_update.code returning 1)
+        select count(*)::int from u $$;";
 
         readonly bool started;
 
@@ -42,6 +46,8 @@ create function sqlserver_tests.item_search(name varchar default null, active bo
                 started = true;
             }
             Execute(Schema);
+            // The Enterprise Library block reads its connection string from App.config; Mono lets it be set here.
+            ConfigurationManager.ConnectionStrings["VelveRiaConn"].ConnectionString = ConnectionString;
         }
 
         public string ConnectionString { get; }
