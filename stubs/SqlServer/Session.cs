@@ -41,6 +41,7 @@ sealed class Session
             {
                 if ((status & 0x08) != 0) Reset();
                 var r = new TdsReader(data);
+                if (type is 0x01 or 0x03 or 0x0E) pg ??= source.OpenConnection();
                 if (Trace) Console.Error.WriteLine($"[sqlserver] message 0x{type:X2}, status {status}, {data.Length} bytes");
                 switch (type)
                 {
@@ -53,6 +54,9 @@ sealed class Session
                     default: throw new NotSupportedException($"message type 0x{type:X2}");
                 }
                 w.Send(stream, packetSize);
+                // Outside a transaction the PostgreSQL connection goes back to the pool between requests, so idle
+                // pooled client connections hold none.
+                if (transaction == 0 && pg != null) { pg.Dispose(); pg = null; }
             }
         }
         catch (Exception e) when (e is IOException or SocketException or ObjectDisposedException) { }
@@ -114,7 +118,7 @@ sealed class Session
         string database = r.Ucs2(length);
         try
         {
-            pg = source.OpenConnection();
+            pg ??= source.OpenConnection();
         }
         catch (Exception e)
         {
