@@ -247,12 +247,12 @@ sealed class Session
         }
         while (reader.Read()) { }
         reader.Close();
-        ushort command_ = sql.TrimStart().Split(' ')[0].ToLowerInvariant() switch
+        ushort statement = sql.TrimStart().Split(' ')[0].ToLowerInvariant() switch
         {
             "insert" => TdsWriter.CmdInsert, "update" => TdsWriter.CmdUpdate, "delete" => TdsWriter.CmdDelete, _ => TdsWriter.CmdExecute,
         };
         int affected = reader.RecordsAffected;
-        w.Done(doneToken, (ushort)(status | (affected >= 0 && rows ? TdsWriter.DoneCount : 0)), command_, Math.Max(affected, 0));
+        w.Done(doneToken, (ushort)(status | (affected >= 0 && rows ? TdsWriter.DoneCount : 0)), statement, Math.Max(affected, 0));
     }
 
     void TransactionRequest(TdsReader r)

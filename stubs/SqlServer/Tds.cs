@@ -139,14 +139,13 @@ sealed record Column(string Name, Kind Kind, byte Scale = 0, bool Max = false);
 /// <summary>Builds a response message from tokens and sends it in packets.</summary>
 sealed class TdsWriter
 {
-    public const ushort DoneMore = 0x01, DoneError = 0x02, DoneInXact = 0x04, DoneCount = 0x10, DoneAttn = 0x20;
+    public const ushort DoneMore = 0x01, DoneError = 0x02, DoneCount = 0x10, DoneAttn = 0x20;
     public const ushort CmdSelect = 0xC1, CmdInsert = 0xC3, CmdDelete = 0xC4, CmdUpdate = 0xC5, CmdExecute = 0xE0;
     // SQL_Latin1_General_CP1_CI_AS
     public static readonly byte[] Collation = { 0x09, 0x04, 0xD0, 0x00, 0x34 };
     static readonly DateTime Epoch1900 = new DateTime(1900, 1, 1);
     readonly MemoryStream ms = new MemoryStream();
 
-    public bool Empty => ms.Length == 0;
     public void Byte(byte v) => ms.WriteByte(v);
     public void UShort(int v) { Span<byte> s = stackalloc byte[2]; BinaryPrimitives.WriteUInt16LittleEndian(s, (ushort)v); ms.Write(s); }
     public void Int(int v) { Span<byte> s = stackalloc byte[4]; BinaryPrimitives.WriteInt32LittleEndian(s, v); ms.Write(s); }
