@@ -32,7 +32,7 @@ psql_() { psql -X -q -v ON_ERROR_STOP=1 -h 127.0.0.1 -p "$PGPORT" -U postgres "$
 if [ ! -f "$PGDATA/PG_VERSION" ]; then
   mkdir -p "$PGDATA"
   [ "$(id -u)" = 0 ] && chown postgres "$PGDATA"
-  (cd / && as_pg initdb -D "$PGDATA" -U postgres -A trust -E UTF8 --no-locale >/dev/null)
+  (cd / && as_pg initdb -D "$PGDATA" -U postgres -A trust -E UTF8 --locale=C.UTF-8 >/dev/null)
 fi
 if ! (cd / && as_pg pg_ctl -D "$PGDATA" status >/dev/null 2>&1); then
   (cd / && as_pg pg_ctl -D "$PGDATA" -w -l "$PGDATA/server.log" \
