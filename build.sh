@@ -16,12 +16,14 @@ PROJECTS=(
   stubs/CCryptorEngine/CCryptorEngine.csproj
   002_ASP/src/VelveRia/VelveRia.Web.csproj
   stubs/ResidentialApi/ResidentialApi.csproj
+  stubs/SqlServer/SqlServer.csproj
 )
 
 # Test projects.
 TESTS=(
   tests/Classes.Tests/Classes.Tests.csproj
   tests/Residential.Tests/Residential.Tests.csproj
+  tests/SqlServer.Tests/SqlServer.Tests.csproj
 )
 
 XUNIT_CONSOLE="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
@@ -33,6 +35,12 @@ build() {
 
 for project in "${PROJECTS[@]}"; do build "$project"; done
 [ "${1:-}" = test ] || exit 0
+
+# The tests that reach the school database need PostgreSQL and the SQL Server stand-in in front of it.
+if ! (exec 3<>"/dev/tcp/127.0.0.1/${SQLSERVER_PORT:-1433}") 2>/dev/null; then
+  stubs/SqlServer/run-db.sh
+  trap 'stubs/SqlServer/run-db.sh stop >/dev/null 2>&1' EXIT
+fi
 
 net48=()
 for project in "${TESTS[@]}"; do
