@@ -1,3 +1,4 @@
+Imports System.Net
 Imports System.Text.RegularExpressions
 
 ''' <summary>Behind the licence check, with the ticket the password page issues: every page of the site answers.</summary>
@@ -17,11 +18,10 @@ Public Class PageTests
 
     <Fact>
     Public Sub EveryPageAnswersFromItsOwnCode()
-        Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
-        Dim pages As String() = File.ReadAllLines(Path.Combine(Path.GetDirectoryName(GetType(PageTests).Assembly.Location), "Pages.txt"))
+        Dim pages As String() = File.ReadAllLines(Path.Combine(Path.GetDirectoryName(Site.Here), "Pages.txt"))
         Dim faults As New List(Of String)
         For Each url In pages.Where(Function(line) line.StartsWith("/"))
-            Dim answer As Answer = b.Get(url)
+            Dim answer As Answer = site.SignedIn(site.AdminID, "Administrator").Get(url)
             Dim fault As String = Nothing
             If answer.Status = 404 Then
                 fault = "not found"
@@ -31,10 +31,10 @@ Public Class PageTests
                 fault = ServingFaults.FirstOrDefault(Function(f) answer.Body.Contains(f))
             End If
             If fault IsNot Nothing Then
-                faults.Add(url & ": " & answer.Status & " " & fault & ": " & Regex.Match(answer.Body, "<title>([^<]*)</title>").Groups(1).Value)
+                faults.Add(url & ": " & answer.Status & " " & fault & ": " & WebUtility.HtmlDecode(Regex.Match(answer.Body, "exceptionMessage"">([^<]*)<").Groups(1).Value))
             End If
         Next
-        Assert.Empty(faults)
+        Assert.True(faults.Count = 0, faults.Count & " pages did not answer:" & vbLf & String.Join(vbLf, faults))
     End Sub
 
     <Fact>

@@ -26,7 +26,9 @@ Public Class SignInTests
 
         Dim passwordPage As Answer = b.Get(toPassword.LocationPath)
         Assert.Equal(200, passwordPage.Status)
-        Assert.Matches("<input[^>]*name=""[^""]*\$UserName""[^>]*value=""kofi""[^>]*disabled", passwordPage.Body)
+        Dim userName As String = Text.RegularExpressions.Regex.Match(passwordPage.Body, "<input[^>]*\$UserName""[^>]*>").Value
+        Assert.Contains("value=""kofi""", userName)
+        Assert.Contains("disabled", userName)
     End Sub
 
     <Fact>

@@ -15,23 +15,36 @@ Public Class Site
     Implements IDisposable
 
     Public ReadOnly Repo As String
-    Public ReadOnly Url As String
+    Public Url As String
     Public ReadOnly AdminID As String = "admin" & DateTime.Now.Ticks.ToString().Substring(10)
     Public Const AdminPassword As String = "Start#2024"
 
     Private ReadOnly root As String = Path.Combine(Path.GetTempPath(), "site-tests-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly sqlPort As Integer = FreePort()
     Private ReadOnly postgresWasRunning As Boolean
-    Private ReadOnly host As Process
+    Private host As Process
+    Private maker As TicketMaker
+
+    ''' <summary>This test assembly where it was built: the runner may load a copy of it from elsewhere.</summary>
+    Public Shared ReadOnly Here As String = New Uri(GetType(Site).Assembly.CodeBase).LocalPath
 
     Public Sub New()
-        Repo = Path.GetDirectoryName(GetType(Site).Assembly.Location)
+        Repo = Path.GetDirectoryName(Here)
         Do Until File.Exists(Path.Combine(Repo, "build.sh"))
             Repo = Path.GetDirectoryName(Repo)
         Loop
         postgresWasRunning = Answers(CInt(If(Environment.GetEnvironmentVariable("PGPORT"), "55432")))
         Run("bash", "stubs/SqlServer/run-db.sh")
+        Try
+            Serve()
+        Catch
+            Dispose()
+            Throw
+        End Try
+    End Sub
 
+    ''' <summary>Makes the web root of links, the first administrator, and starts the web host on it.</summary>
+    Private Sub Serve()
         Dim web As String = Path.Combine(Repo, "002_ASP", "src")
         Directory.CreateDirectory(Path.Combine(root, "bin"))
         For Each entry In Directory.GetFileSystemEntries(web)
@@ -41,12 +54,12 @@ Public Class Site
                         Run("ln", "-s", built, Path.Combine(root, "bin"))
                     Next
                 Case "web.config"
-                    File.WriteAllText(Path.Combine(root, "web.config"), File.ReadAllText(entry).Replace("127.0.0.1,1433", "127.0.0.1," & sqlPort))
+                    File.WriteAllText(Path.Combine(root, "web.config"), Regex.Replace(File.ReadAllText(entry), "127\.0\.0\.1,\d+", "127.0.0.1," & sqlPort))
                 Case Else
                     Run("ln", "-s", entry, root)
             End Select
         Next
-        File.Copy(GetType(Site).Assembly.Location, Path.Combine(root, "bin", Path.GetFileName(GetType(Site).Assembly.Location)))
+        File.Copy(Here, Path.Combine(root, "bin", Path.GetFileName(Here)))
 
         Run("mono", Path.Combine(Repo, "002_ASP", "AddAdmin", "bin", "Debug", "net48", "AddAdmin.exe"), root, AdminID, AdminPassword, "School Administrator")
 
@@ -61,14 +74,14 @@ Public Class Site
 
     ''' <summary>The forms cookie that the password page issues on a sign-in that passes the licence check.</summary>
     Public Function SignedIn(ByVal userID As String, ByVal role As String) As Browser
-        Dim maker As TicketMaker = CType(ApplicationHost.CreateApplicationHost(GetType(TicketMaker), "/", root), TicketMaker)
+        If maker Is Nothing Then maker = CType(ApplicationHost.CreateApplicationHost(GetType(TicketMaker), "/", root), TicketMaker)
         Dim b As New Browser(Url)
-        b.Cookies.Add(New Cookie(maker.CookieName(), maker.Ticket(userID, role), "/", "127.0.0.1"))
+        b.Cookies.Add(New Uri(Url), New Cookie(maker.CookieName(), maker.Ticket(userID, role)))
         Return b
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Not host.HasExited Then host.Kill()
+        If host IsNot Nothing AndAlso Not host.HasExited Then host.Kill()
         If postgresWasRunning Then
             Dim pid As String = Path.Combine(Repo, ".data", "sqlserver-" & sqlPort & ".pid")
             If File.Exists(pid) Then Run("kill", File.ReadAllText(pid).Trim())
@@ -120,6 +133,10 @@ End Class
 ''' <summary>Issues the sign-in ticket inside the site's application domain, with its machine key, as iLogin does.</summary>
 Public Class TicketMaker
     Inherits MarshalByRefObject
+
+    Public Overrides Function InitializeLifetimeService() As Object
+        Return Nothing
+    End Function
 
     Public Function CookieName() As String
         Return FormsAuthentication.FormsCookieName
