@@ -73,7 +73,7 @@ Public Class myFund_Students_Balance
         End If
         Try
             Dim sid As String = New GetUser().SchoolID
-            Dim st As School.Students = School.Students.Get(txtStudentID.Text, sid)
+            Dim st As VelveRia.Classes.Data.School.Students = VelveRia.Classes.Data.School.Students.Get(txtStudentID.Text, sid)
             pnlDisplay.Visible = True
             txtName.Text = st.Surname & ", " & st.FirstName & " " & st.OtherName
             Dim sql1 As String = "select isnull(sum(Amount),0) as Amount from myfinance.FundPayment where studentid='" & txtStudentID.Text.Replace("'", "''") & "'"

@@ -1,6 +1,6 @@
 Imports System.Web.UI.WebControls
 
-Partial Class myFinance_Students_BalFwd
+Partial Public Class myFinance_Students_BalFwd
     Inherits VelveRia.Classes.Utilities.BasePage
 
 #Region "Controls"

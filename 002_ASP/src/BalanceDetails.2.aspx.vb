@@ -105,7 +105,7 @@ Partial Class myFinance_Students_BalanceDetails
                     Dim SchoolID As String = New GetUser().SchoolID
                     ' The returned value is not used. Only whether the call throws matters, and
                     ' any exception is reported as "StudentID could not be found".
-                    School.Students.Get(txtStudentID.Text, SchoolID)
+                    VelveRia.Classes.Data.School.Students.Get(txtStudentID.Text, SchoolID)
 
                     pnlError.Visible = True
                     lblError.Text = "This is a new student who is not current. Please set him/her to current"

@@ -97,7 +97,7 @@ Partial Public Class myFinance_Students_BalanceDetails
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents stdPic As Global.ASP.controls_spasstable_ascx
+    Protected WithEvents stdPic As Global.Controls_sPassTable
 
     '''<summary>
     '''txtClass control.

@@ -118,7 +118,7 @@ Public Class myRecords_Students_ChangeStatus
         ss.Notes = txtNotes.Text
         ' The term is the school's current term at save time, not the term containing
         ' EffectiveFrom.
-        ss.TermID = New school(New GetUser().SchoolID).getCurrentTerm()
+        ss.TermID = New VelveRia.Classes.Utilities.school(New GetUser().SchoolID).getCurrentTerm()
         ss.Insert()
         Alert.Show("Saved Successfully")
         ' The page reloads after 1 second, which clears the form for the next entry.

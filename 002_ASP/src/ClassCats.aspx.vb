@@ -32,7 +32,7 @@ Partial Public Class myAdministrator_Setups_ClassCats
         Dim sc As New GetUser
         Dim sch As String = sc.SchoolID
 
-        Dim cls As School.ClassCategory = School.ClassCategory.Get(cID, sch)
+        Dim cls As VelveRia.Classes.Data.School.ClassCategory = VelveRia.Classes.Data.School.ClassCategory.Get(cID, sch)
         txtDescription.Text = cls.Description
         ' gID must match a group that loadCombo loaded. Otherwise setting SelectedValue throws,
         ' and the empty Catch in Page_Load swallows it.
@@ -52,7 +52,7 @@ Partial Public Class myAdministrator_Setups_ClassCats
     End Sub
 
     Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim cls As New School.ClassCategory
+        Dim cls As New VelveRia.Classes.Data.School.ClassCategory
         cls.Description = txtDescription.Text
         cls.SchoolID = New GetUser().SchoolID
         cls.GroupID = dopGroupID.SelectedValue
@@ -83,7 +83,7 @@ Partial Public Class myAdministrator_Setups_ClassCats
     End Sub
 
     Private Sub fillData(ByVal groupID As String)
-        Dim cls As New School.ClassCategory
+        Dim cls As New VelveRia.Classes.Data.School.ClassCategory
 
         ' ** Group ID
         cls.GroupID = groupID
@@ -92,7 +92,7 @@ Partial Public Class myAdministrator_Setups_ClassCats
         dopGroupID.SelectedValue = groupID
 
         ' ** Populate the grid
-        Dim out() As School.ClassCategory = School.ClassCategory.Search(cls)
+        Dim out() As VelveRia.Classes.Data.School.ClassCategory = VelveRia.Classes.Data.School.ClassCategory.Search(cls)
         grd.DataSource = out
         grd.DataBind()
     End Sub
@@ -103,7 +103,7 @@ Partial Public Class myAdministrator_Setups_ClassCats
         Dim sch As String = sc.SchoolID
         Dim id As String = grd.DataKeys(e.RowIndex).Values(0).ToString
         Try
-            Dim cls As School.ClassCategory = School.ClassCategory.Get(id, sch)
+            Dim cls As VelveRia.Classes.Data.School.ClassCategory = VelveRia.Classes.Data.School.ClassCategory.Get(id, sch)
             cls.Delete()
             ' Failures in Get or Delete are ignored. The grid is refreshed only when the delete
             ' succeeds.

@@ -1,6 +1,6 @@
 Imports VelveRia.Classes.Utilities
 
-Partial Class myAdministrator_Tools_Imports_Default
+Partial Public Class myAdministrator_Tools_Imports_Default
     Inherits BasePage
 
 

@@ -63,7 +63,7 @@ Partial Public Class myCashier_Payments_Default
     '''<summary>
     '''stdPic control.
     '''</summary>
-    Protected stdPic As Global.ASP.controls_spasstable_ascx
+    Protected stdPic As Global.Controls_sPassTable
 
     '''<summary>
     '''pnlPic control.

@@ -35,7 +35,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myLibrary/Users/Default.aspx"
             If Not pageInitialized Then
-                pageStringResource = MyBase.ReadStringResource()
+                pageStringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myLibrary/Users/Default.aspx"
                 dependencies(1) = "~/myLibrary/Lib.master"

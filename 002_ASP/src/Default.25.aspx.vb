@@ -18,7 +18,7 @@ Partial Class myTeacher_Attend_Default
     ''' </summary>
     Private Sub loadCombo()
         Dim SchoolID As String = New GetUser().SchoolID
-        Dim CurrentTerm As String = New school(SchoolID).getCurrentTerm()
+        Dim CurrentTerm As String = New VelveRia.Classes.Utilities.school(SchoolID).getCurrentTerm()
         ' Single quotes are doubled because each value sits inside a SQL string literal.
         Dim sqlDOP As String = " Select cl.ClassID,cl.ClassName from velveria.ClassesTeacherHistory ch " + _
                                " inner join velveria.classes cl on cl.ClassID=ch.ClassID where ch.SchoolID = '" & Replace(SchoolID, "'", "''") & "'" + _

@@ -202,7 +202,7 @@ Namespace ASP
         Public Sub New()
             Me.AppRelativeVirtualPath = "~/iAdmin/Licence/Default.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/iAdmin/Licence/Default.aspx"
                 dependencies(1) = "~/iAdmin/Admin.master"

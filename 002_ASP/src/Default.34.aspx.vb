@@ -30,7 +30,7 @@ Partial Class myRecords_Classes_Default
 
             For i As Integer = 0 To optCompSetups.Length - 1
 
-                Dim compSetup As OptComponents = OptComponents.Get(optCompSetups(i).CompID)
+                Dim compSetup As OptComponents = VelveRia.Classes.Data.School.OptComponents.Get(optCompSetups(i).CompID)
 
                 If compSetup.Component.Contains("General Exams") Then
                     If optCompSetups(i).Enabled.Value Then

@@ -1,6 +1,6 @@
 Imports Microsoft.VisualBasic
 
-Partial Class myAdministrator_Users_Default
+Partial Public Class myAdministrator_Users_Default
     Inherits VelveRia.Classes.Utilities.BasePage
     ''' <summary>
     ''' Empty handler: the page has only BasePage behaviour and its markup.

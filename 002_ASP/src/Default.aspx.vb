@@ -3,7 +3,7 @@ Imports VelveRia.Classes.Utilities
 Imports VelveRia.Classes.Logic
 Imports System.Web.UI.WebControls
 
-Partial Class myLibrary_Default
+Partial Public Class myLibrary_Default
     Inherits BasePage
 
     ''' <summary>

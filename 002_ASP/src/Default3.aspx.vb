@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports VelveRia.Classes.Utilities
 
-Partial Class myRecords_Classes_Default3
+Partial Public Class myRecords_Classes_Default3
     Inherits BasePage
     Implements System.Web.SessionState.IRequiresSessionState
 

@@ -209,7 +209,7 @@ Partial Class myRecords_Reports_Default
     End Sub
     Private Sub setCurrentAccYear()
         Try
-            dopAccYear.SelectedValue = New school(New GetUser().SchoolID).getCurrentAccYear()
+            dopAccYear.SelectedValue = New VelveRia.Classes.Utilities.school(New GetUser().SchoolID).getCurrentAccYear()
         Catch
         End Try
     End Sub

@@ -7,7 +7,7 @@ Imports System.Web.UI.HtmlControls
 Imports VelveRia.Classes
 
 
-Partial Class myRecords_Students_Edit
+Partial Public Class myRecords_Students_Edit
     Inherits VelveRia.Classes.Utilities.BasePage
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs)

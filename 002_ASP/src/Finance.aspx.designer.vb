@@ -63,7 +63,7 @@ Partial Public Class myFund_Students_Pay
     '''<summary>
     '''stdPic control.
     '''</summary>
-    Protected stdPic As Global.ASP.controls_spasstable_ascx
+    Protected stdPic As Global.Controls_sPassTable
 
     '''<summary>
     '''pnlPic control.

@@ -20,7 +20,7 @@ Partial Class myRecords_Setups_GenExam
     Private Sub getDetails(ByVal id As String)
         Dim SchoolID As String = New Utilities.GetUser().SchoolID
         Try
-            Dim gen As School.GenExamSetup = School.GenExamSetup.Get(SchoolID, id)
+            Dim gen As VelveRia.Classes.Data.School.GenExamSetup = VelveRia.Classes.Data.School.GenExamSetup.Get(SchoolID, id)
             hdnTermID.Value = gen.TermID
             hdnID.Value = id
             txtExamName.Text = gen.ExamName
@@ -31,12 +31,12 @@ Partial Class myRecords_Setups_GenExam
         End Try
     End Sub
     Private Sub fillData(ByVal term As String)
-        Dim gen As New School.GenExamSetup
+        Dim gen As New VelveRia.Classes.Data.School.GenExamSetup
         If term.Length > 0 Then
             gen.TermID = term
         End If
-        Dim ge() As School.GenExamSetup
-        ge = School.GenExamSetup.Search(gen)
+        Dim ge() As VelveRia.Classes.Data.School.GenExamSetup
+        ge = VelveRia.Classes.Data.School.GenExamSetup.Search(gen)
         grd.DataSource = ge
         grd.DataBind()
 
@@ -61,7 +61,7 @@ Partial Class myRecords_Setups_GenExam
     End Sub
 
     Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim ge As New School.GenExamSetup
+        Dim ge As New VelveRia.Classes.Data.School.GenExamSetup
         If hdnID.Value.Length > 0 Then
             ge.ExamID = hdnID.Value
         Else
@@ -115,7 +115,7 @@ Partial Class myRecords_Setups_GenExam
     Protected Sub grd_Delete(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewDeleteEventArgs)
         Dim SchoolID As String = New Utilities.GetUser().SchoolID
         Dim ExamID As String = grd.DataKeys(e.RowIndex).Values(0).ToString
-        Dim ge As School.GenExamSetup = School.GenExamSetup.Get(SchoolID, ExamID)
+        Dim ge As VelveRia.Classes.Data.School.GenExamSetup = VelveRia.Classes.Data.School.GenExamSetup.Get(SchoolID, ExamID)
         Try
             ge.Delete()
             fillData(drpCurrentTerm.SelectedValue)

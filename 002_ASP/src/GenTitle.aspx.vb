@@ -10,7 +10,7 @@ Partial Class myRecords_Setups_GenTitle
         End If
     End Sub
     Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim schGen As New School.GenExamTitle
+        Dim schGen As New VelveRia.Classes.Data.School.GenExamTitle
         schGen.SchoolID = New Utilities.GetUser().SchoolID
         schGen.ReportTitle = txtRepTitle.Text
         Try
@@ -22,7 +22,7 @@ Partial Class myRecords_Setups_GenTitle
     End Sub
     Private Sub getTitle()
         Try
-            Dim schGen As School.GenExamTitle = School.GenExamTitle.Get(New Utilities.GetUser().SchoolID)
+            Dim schGen As VelveRia.Classes.Data.School.GenExamTitle = VelveRia.Classes.Data.School.GenExamTitle.Get(New Utilities.GetUser().SchoolID)
             txtRepTitle.Text = schGen.ReportTitle
         Catch
         End Try

@@ -2,7 +2,7 @@ Imports System.Web.UI.WebControls
 Imports VelveRia.Classes
 Imports VelveRia.Classes.Utilities
 
-Partial Class myFinance_Students_GroupAdditionalBill
+Partial Public Class myFinance_Students_GroupAdditionalBill
     Inherits BasePage
 
 #Region "Controls"
@@ -42,7 +42,7 @@ Partial Class myFinance_Students_GroupAdditionalBill
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs)
         If Not IsPostBack Then
             Utilities.FeesSetupManager.FeesSetupManager.setFeesItemColumns()
-            Utilities.FeesSetupManager.FeesSetupManager.Mode = Utilities.FeesSetupManager.FeesSetupManager.SaveMode.Insert
+            Utilities.FeesSetupManager.FeesSetupManager.Mode = Utilities.FeesSetupManager.FeesSetupManager.SaveMode.Add
             loadSchoolYear()
         End If
     End Sub

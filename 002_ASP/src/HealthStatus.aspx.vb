@@ -4,7 +4,7 @@ Imports System.Web.UI.WebControls
 Imports VelveRia.Classes
 
 
-Partial Class myRecords_Students_HealthStatus
+Partial Public Class myRecords_Students_HealthStatus
     Inherits VelveRia.Classes.Utilities.BasePage
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs)

@@ -114,7 +114,7 @@ Partial Class myAdministrator_Setups_IDFormStd
         Try
             ' Get throws when the school has no format row yet; the Catch then inserts one with
             ' the same values.
-            Dim obj As School.StdIDFormat = School.StdIDFormat.Get(schoolID)
+            Dim obj As VelveRia.Classes.Data.School.StdIDFormat = VelveRia.Classes.Data.School.StdIDFormat.Get(schoolID)
             obj.GenID = chkGen.Checked
             obj.IDLength = Me.getIDLength
             obj.IDFormat = hdnformula.Value
@@ -123,7 +123,7 @@ Partial Class myAdministrator_Setups_IDFormStd
             Alert.Show("Info Saved Successfully")
 
         Catch
-            Dim obj As New School.StdIDFormat
+            Dim obj As New VelveRia.Classes.Data.School.StdIDFormat
             obj.SchoolID = schoolID
             obj.GenID = chkGen.Checked
             obj.IDLength = Me.getIDLength
@@ -139,7 +139,7 @@ Partial Class myAdministrator_Setups_IDFormStd
         Dim ng As New GetUser
         Dim schoolID As String = ng.SchoolID
         Try
-            Dim obj As School.StdIDFormat = School.StdIDFormat.Get(schoolID)
+            Dim obj As VelveRia.Classes.Data.School.StdIDFormat = VelveRia.Classes.Data.School.StdIDFormat.Get(schoolID)
             txtIDlength.Text = obj.IDLength.ToString
             chkGen.Checked = obj.GenID
             hdnformula.Value = obj.IDFormat

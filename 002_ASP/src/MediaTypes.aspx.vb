@@ -1,4 +1,4 @@
-Partial Class myLibrary_Setups_MediaType
+Partial Public Class myLibrary_Setups_MediaType
     Inherits VelveRia.Classes.Utilities.BasePage
 
     ''' <summary>

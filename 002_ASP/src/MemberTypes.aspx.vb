@@ -1,4 +1,4 @@
-Partial Class myLibrary_Setups_MemberTypes
+Partial Public Class myLibrary_Setups_MemberTypes
     Inherits VelveRia.Classes.Utilities.BasePage
 
 #Region "Page Events"

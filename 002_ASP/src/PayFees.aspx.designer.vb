@@ -119,7 +119,7 @@ Partial Public Class myFinance_Students_PayFees
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected stdPic As Global.ASP.controls_spasstable_ascx
+    Protected stdPic As Global.Controls_sPassTable
 
     '''<summary>
     '''pnlPic control.

@@ -24,7 +24,7 @@ Partial Class myFinance_Setups_PaymentSettings
             radAllowBackward.SelectedValue = item.AllowBackDate.ToString.ToLower
             radAllowFuture.SelectedValue = item.AllowFutureDate.ToString.ToLower
             radItemazed.SelectedValue = item.Itemized.ToString.ToLower
-            Dim sch As School = School.Get(schoolID)
+            Dim sch As VelveRia.Classes.Data.School.School = VelveRia.Classes.Data.School.School.Get(schoolID)
             drpFees.SelectedValue = sch.FeesReceiptTempID
             drpOtherPmt.SelectedValue = sch.OtherPmtReceiptTempID
         Catch
@@ -46,7 +46,7 @@ Partial Class myFinance_Setups_PaymentSettings
 
     End Sub
     Private Sub saveRecieptTemplates()
-        Dim sch As School = School.Get((New GetUser).SchoolID)
+        Dim sch As VelveRia.Classes.Data.School.School = VelveRia.Classes.Data.School.School.Get((New GetUser).SchoolID)
         sch.FeesReceiptTempID = drpFees.SelectedValue
         sch.OtherPmtReceiptTempID = drpOtherPmt.SelectedValue
         sch.Update()

@@ -13,9 +13,9 @@ Partial Class myLibrary_Users_Permission
     End Sub
 
     Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
-        Dim schUser As School.Users, _
+        Dim schUser As VelveRia.Classes.Data.School.Users, _
             libUser As Library.LibUsers
-        schUser = School.Users.Get(hdnUserID.Value)
+        schUser = VelveRia.Classes.Data.School.Users.Get(hdnUserID.Value)
         libUser = New Library.LibUsers
         libUser.UserID = hdnUserID.Value
         libUser.AdminAuth = chkAdmin.Checked
@@ -38,8 +38,8 @@ Partial Class myLibrary_Users_Permission
     Private Sub getUser()
         hdnUserID.Value = Request.QueryString("UserID")
 
-        Dim schUser As School.Users
-        schUser = School.Users.Get(hdnUserID.Value)
+        Dim schUser As VelveRia.Classes.Data.School.Users
+        schUser = VelveRia.Classes.Data.School.Users.Get(hdnUserID.Value)
         lblUserName.Text = schUser.UserName
 
         Try

@@ -21,14 +21,14 @@ Partial Class myUsers_Prefer
 
     Protected Sub btnPrefer_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim sUser As String
-        Dim res As School.UserPrefer
-        Dim insert As School.UserPrefer
+        Dim res As VelveRia.Classes.Data.School.UserPrefer
+        Dim insert As VelveRia.Classes.Data.School.UserPrefer
 
         sUser = (New GetUser).GetCurrent
         Try
             ' Any exception from Get, the setters or Update sends control to the Catch, which
             ' inserts a fresh row for this user.
-            res = School.UserPrefer.Get(sUser)
+            res = VelveRia.Classes.Data.School.UserPrefer.Get(sUser)
             res.ReportIn = Me.dopReport.SelectedValue
             res.OrderNames = Me.radOrderNames.SelectedValue
             res.OrderCourses = Me.radCourseOrd.SelectedValue
@@ -36,7 +36,7 @@ Partial Class myUsers_Prefer
             res.Update()
             Alert.Show("Report Format Preference Saved")
         Catch
-            insert = New School.UserPrefer
+            insert = New VelveRia.Classes.Data.School.UserPrefer
             insert.UserID = sUser
             insert.ReportIn = Me.dopReport.SelectedValue
             insert.OrderNames = Me.radOrderNames.SelectedValue
@@ -73,9 +73,9 @@ Partial Class myUsers_Prefer
         ' the failure stay selected.
         Try
             Dim sUser As String
-            Dim dt As School.UserPrefer
+            Dim dt As VelveRia.Classes.Data.School.UserPrefer
             sUser = (New GetUser).GetCurrent
-            dt = School.UserPrefer.Get(sUser)
+            dt = VelveRia.Classes.Data.School.UserPrefer.Get(sUser)
             Me.dopReport.SelectedValue = dt.ReportIn
             Me.radOrderNames.SelectedValue = dt.OrderNames
             Me.radLectOrd.SelectedValue = dt.OrderLecturers

@@ -25,7 +25,7 @@ Partial Class iAdmin_Receipts_Default
 
     End Sub
     Private Sub fillData()
-        Dim objs As School.RecieptTemplates() = School.RecieptTemplates.Search()
+        Dim objs As VelveRia.Classes.Data.School.RecieptTemplates() = VelveRia.Classes.Data.School.RecieptTemplates.Search()
         grdTemplates.DataSource = objs
         grdTemplates.DataBind()
     End Sub
@@ -60,7 +60,7 @@ Partial Class iAdmin_Receipts_Default
 
     End Sub
     Private Sub getDetail(ByVal ID As String)
-        Dim objs As School.RecieptTemplates = School.RecieptTemplates.Get(ID)
+        Dim objs As VelveRia.Classes.Data.School.RecieptTemplates = VelveRia.Classes.Data.School.RecieptTemplates.Get(ID)
 
         txtName.Text = objs.Name
 
@@ -105,7 +105,7 @@ Partial Class iAdmin_Receipts_Default
     Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
 
 
-        Dim objs As New School.RecieptTemplates
+        Dim objs As New VelveRia.Classes.Data.School.RecieptTemplates
 
         ' An empty hidden ID means a new template, so a fresh key is generated first.
         If hdnID.Value.Length > 0 Then
@@ -190,9 +190,9 @@ Partial Class iAdmin_Receipts_Default
             ' The first data key of the row is the template ID; delete errors are ignored, and the
             ' grid is always refreshed.
             Dim ID As String = grdTemplates.DataKeys(e.RowIndex).Values(0).ToString
-            Dim objs As School.RecieptTemplates
+            Dim objs As VelveRia.Classes.Data.School.RecieptTemplates
 
-            objs = School.RecieptTemplates.Get(ID)
+            objs = VelveRia.Classes.Data.School.RecieptTemplates.Get(ID)
 
             objs.Delete()
         Catch ex As Exception

@@ -5,7 +5,7 @@ Imports VelveRia.Classes.Data.School
 Imports VelveRia.Classes.Utilities.Services
 Imports VelveRia.Classes.Utilities
 
-Partial Class myFinance_Expenses_RevExp
+Partial Public Class myFinance_Expenses_RevExp
     Inherits Utilities.BasePage
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -16,12 +16,12 @@ Partial Class myFinance_Expenses_RevExp
     End Sub
 
     Private Sub fillData()
-        Dim ex As New School.Expenses
+        Dim ex As New VelveRia.Classes.Data.School.Expenses
         ex.SchoolID = New GetUser().SchoolID
         ' Only the current term's expenses are listed.
         ex.TermID = New DataUtil().currentTermID
         ex.ExpenseTypeID = hdnID.Value
-        Dim exs As School.Expenses() = Expenses.Search(ex)
+        Dim exs As VelveRia.Classes.Data.School.Expenses() = Expenses.Search(ex)
         grd.EmptyDataText = "No Record found"
         grd.DataSource = exs
         grd.DataBind()
@@ -58,11 +58,11 @@ Partial Class myFinance_Expenses_RevExp
         Dim TermID As String = grd.DataKeys(e.RowIndex).Values(1).ToString()
         Dim SchoolID As String = New GetUser().SchoolID
         Try
-            Dim del As School.Expenses = School.Expenses.Get(ID, SchoolID, TermID)
+            Dim del As VelveRia.Classes.Data.School.Expenses = VelveRia.Classes.Data.School.Expenses.Get(ID, SchoolID, TermID)
 
             ' The audit row is inserted before the delete, so if building or inserting it throws,
             ' the outer handler is reached and the expense stays.
-            Dim aud As New School.GenAudit
+            Dim aud As New VelveRia.Classes.Data.School.GenAudit
             With aud
                 .Action = "Deleted"
                 .EffectedDate = Date.Now

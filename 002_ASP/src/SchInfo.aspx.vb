@@ -24,7 +24,7 @@ Partial Class myAdministrator_School_SchInfo
     Private Sub fillThem()
         Try
             Dim schID As String = (New GetUser).SchoolID
-            Dim sch As School.School = School.School.Get(schID)
+            Dim sch As VelveRia.Classes.Data.School.School = VelveRia.Classes.Data.School.School.Get(schID)
             'School Details Section
             Me.txtSch.Text = sch.Name
             Me.txtAddress.Text = sch.Address
@@ -71,7 +71,7 @@ Partial Class myAdministrator_School_SchInfo
     Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim setTheme As Boolean = False
         Dim schID As String = (New GetUser).SchoolID
-        Dim sch As School.School = School.School.Get(schID)
+        Dim sch As VelveRia.Classes.Data.School.School = VelveRia.Classes.Data.School.School.Get(schID)
         Dim ss As New StringFunctions
         sch.SchoolID = schID
         sch.Name = ss.Title(Me.txtSch.Text)

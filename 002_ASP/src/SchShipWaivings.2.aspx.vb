@@ -71,7 +71,7 @@ Partial Class myAdministrator_Setups_SchShipWaivings
                             & " inner join velveria.Scholarships s on s.ScholarshipID=w.ScholarshipID " _
                             & "inner  join velveria.FeesItems f on f.FeesItemID=w.FeesItemID where w.ScholarshipID='" & ScholarshipID.Replace("'", "''") & "' and w.SchoolID='" & New Utilities.GetUser().SchoolID & "'"
         Dim util As New Utilities.Services.DataUtil
-        Dim sdr As SqlDataReader = util.fetchData(sql, True)
+        Dim sdr As DataTable = util.fetchData(sql, True)
         grdExamTypes.DataSource = sdr
         grdExamTypes.DataBind()
     End Sub

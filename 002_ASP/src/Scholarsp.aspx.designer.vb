@@ -53,7 +53,7 @@ Partial Public Class myFinance_Students_Scholarsp
     '''<summary>
     '''stdPic control.
     '''</summary>
-    Protected stdPic As Global.ASP.controls_spasstable_ascx
+    Protected stdPic As Global.Controls_sPassTable
 
     '''<summary>
     '''dopScho control.

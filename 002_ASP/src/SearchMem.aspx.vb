@@ -53,7 +53,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myLibrary/Circulation/SearchMem.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myLibrary/Circulation/SearchMem.aspx"
                 dependencies(1) = "~/myLibrary/Lib.master"

@@ -21,7 +21,7 @@ Partial Public Class myFinance_Setups_SetFees
                 If Not String.IsNullOrEmpty(mode) Then
                     ' CompareTo is case-sensitive, so only "Edit" switches to Update mode.
                     If mode.CompareTo("Edit") = 0 Then
-                        FeesSetupManager.Mode = FeesSetupManager.SaveMode.Update
+                        FeesSetupManager.Mode = FeesSetupManager.SaveMode.Edit
                         Dim boarding As String = Request.QueryString("Boarding")
                         Dim fManager As New FeesSetupManager
                         ' Boarding must be "True" or "False" in any case, or Boolean.Parse throws
@@ -157,7 +157,7 @@ Partial Public Class myFinance_Setups_SetFees
             FeesSetupManager.clearClassItem()
             fillclassItems()
             ' The two-second delay leaves the alert visible before returning to Fees.aspx.
-            If FeesSetupManager.Mode = FeesSetupManager.SaveMode.Update Then Response.AddHeader("REFRESH", "2, url='Fees.aspx'")
+            If FeesSetupManager.Mode = FeesSetupManager.SaveMode.Edit Then Response.AddHeader("REFRESH", "2, url='Fees.aspx'")
         Else
             Alert.Show("Saved Error!Make sure fees for the class(s) has not already been set")
         End If

@@ -4,7 +4,7 @@ Imports VelveRia.Classes.Data
 Imports VelveRia.Classes.Utilities
 
 
-Partial Class myAdministrator_Users_ManAccounts_Staff
+Partial Public Class myAdministrator_Users_ManAccounts_Staff
     Inherits BasePage
 
 
@@ -14,10 +14,10 @@ Partial Class myAdministrator_Users_ManAccounts_Staff
         End If
     End Sub
     Private Sub FillData()
-        Dim __staff As New School.Users
+        Dim __staff As New VelveRia.Classes.Data.School.Users
         __staff.ProfileID = "Teacher"
-        Dim __staffs() As School.Users
-        __staffs = School.Users.Search(__staff)
+        Dim __staffs() As VelveRia.Classes.Data.School.Users
+        __staffs = VelveRia.Classes.Data.School.Users.Search(__staff)
         grdView.DataSource = __staffs
         grdView.DataBind()
     End Sub
@@ -25,11 +25,11 @@ Partial Class myAdministrator_Users_ManAccounts_Staff
         ' RowIndex counts rows on the current page only, and DataKeys holds one UserId per row.
         Dim __userid As String = grdView.DataKeys(e.RowIndex).Values(0).ToString
         Try
-            Dim __user As School.Users = School.Users.Get(__userid)
+            Dim __user As VelveRia.Classes.Data.School.Users = VelveRia.Classes.Data.School.Users.Get(__userid)
             ' Failure to load or delete the preferences is ignored, so the account itself is still
             ' deleted.
             Try
-                Dim __prefer As School.UserPrefer = School.UserPrefer.Get(__userid)
+                Dim __prefer As VelveRia.Classes.Data.School.UserPrefer = VelveRia.Classes.Data.School.UserPrefer.Get(__userid)
                 __prefer.Delete()
             Catch
             End Try

@@ -107,7 +107,7 @@ Partial Public Class myFund_Students_BalFwd
         End If
         balFwd.ClassID = dopClass.SelectedValue
         ' Each save stamps the school's current term.
-        balFwd.TermID = (New school(schoolID)).getCurrentTerm()
+        balFwd.TermID = (New VelveRia.Classes.Utilities.school(schoolID)).getCurrentTerm()
 
         ' Update is tried first, and any failure falls back to Insert, so the first save for a
         ' student inserts.

@@ -2,7 +2,7 @@ Imports System.Web.UI.WebControls
 Imports VelveRia.Classes
 Imports VelveRia.Classes.Utilities
 
-Partial Class myFinance_Students_StudentBills
+Partial Public Class myFinance_Students_StudentBills
     Inherits BasePage
 #Region "Controls"
     Protected hdnID As HiddenField
@@ -49,7 +49,7 @@ Partial Class myFinance_Students_StudentBills
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs)
         If Not IsPostBack Then
             Utilities.FeesSetupManager.FeesSetupManager.setFeesItemColumns()
-            Utilities.FeesSetupManager.FeesSetupManager.Mode = Utilities.FeesSetupManager.FeesSetupManager.SaveMode.Insert
+            Utilities.FeesSetupManager.FeesSetupManager.Mode = Utilities.FeesSetupManager.FeesSetupManager.SaveMode.Add
             loadSchoolYear()
         End If
     End Sub
@@ -117,8 +117,8 @@ Partial Class myFinance_Students_StudentBills
         grd_list.DataBind()
         txtTotalAmount.Text = Utilities.FeesSetupManager.FeesSetupManager.TotalAmount.ToString
         If dt.Rows.Count > 0 Then
-            Utilities.FeesSetupManager.FeesSetupManager.Mode = Utilities.FeesSetupManager.FeesSetupManager.SaveMode.Update
-        Else : Utilities.FeesSetupManager.FeesSetupManager.Mode = Utilities.FeesSetupManager.FeesSetupManager.SaveMode.Insert
+            Utilities.FeesSetupManager.FeesSetupManager.Mode = Utilities.FeesSetupManager.FeesSetupManager.SaveMode.Edit
+        Else : Utilities.FeesSetupManager.FeesSetupManager.Mode = Utilities.FeesSetupManager.FeesSetupManager.SaveMode.Add
         End If
     End Sub
 #End Region
@@ -176,7 +176,7 @@ Partial Class myFinance_Students_StudentBills
         Utilities.FeesSetupManager.FeesSetupManager.StudentID = txtStudentID.Text
 
         If Utilities.FeesSetupManager.FeesSetupManager.saveAdditionalFees Then
-            Utilities.FeesSetupManager.FeesSetupManager.Mode = Utilities.FeesSetupManager.FeesSetupManager.SaveMode.Update
+            Utilities.FeesSetupManager.FeesSetupManager.Mode = Utilities.FeesSetupManager.FeesSetupManager.SaveMode.Edit
             Utilities.Alert.Show("Additional Fees Applied Successfully")
         End If
     End Sub

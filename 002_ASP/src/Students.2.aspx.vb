@@ -2,7 +2,7 @@ Imports VelveRia.Classes.Data
 Imports VelveRia.Classes.Utilities
 
 
-Partial Class myAdministrator_Users_ManAccounts_Students
+Partial Public Class myAdministrator_Users_ManAccounts_Students
     Inherits BasePage
 
 

@@ -46,7 +46,7 @@ Partial Class myAdministrator_Setups_Terms
         Dim utl As New Utils
         Dim str As String = nt.SchoolID
 
-        Dim obj As School.Term = School.Term.Get(termID, str, yearID)
+        Dim obj As VelveRia.Classes.Data.School.Term = VelveRia.Classes.Data.School.Term.Get(termID, str, yearID)
         dopSchYear.SelectedValue = obj.YearID
         ' .Value throws when the stored date is empty; Page_Load's empty Catch then leaves the
         ' remaining fields unfilled.
@@ -60,7 +60,7 @@ Partial Class myAdministrator_Setups_Terms
     End Sub
 
     Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim obj As New School.Term
+        Dim obj As New VelveRia.Classes.Data.School.Term
         Dim utl As New Utils
         Dim sf As New StringFunctions
 
@@ -119,14 +119,14 @@ Partial Class myAdministrator_Setups_Terms
 
     Private Sub SavePrevTerm(ByVal SchoolID As String)
         Dim TermID As String = ""
-        Dim oTerm As New School.Term
+        Dim oTerm As New VelveRia.Classes.Data.School.Term
         oTerm.SchoolID = SchoolID
         oTerm.IsCurrent = True
-        Dim dblTerm() As School.Term = School.Term.Search(oTerm)
+        Dim dblTerm() As VelveRia.Classes.Data.School.Term = VelveRia.Classes.Data.School.Term.Search(oTerm)
         If dblTerm.Length > 0 Then
             TermID = dblTerm(0).TermID
         End If
-        Dim obj As New School.PrevTerm
+        Dim obj As New VelveRia.Classes.Data.School.PrevTerm
         obj.SchoolID = SchoolID
         obj.TermID = TermID
         Try
@@ -149,10 +149,10 @@ Partial Class myAdministrator_Setups_Terms
     End Sub
     Private Sub fillData(ByVal yearID As String)
         Dim nt As New GetUser
-        Dim obj As New School.Term
+        Dim obj As New VelveRia.Classes.Data.School.Term
         obj.SchoolID = nt.SchoolID
         obj.YearID = yearID
-        Dim dbl() As School.Term = School.Term.Search(obj)
+        Dim dbl() As VelveRia.Classes.Data.School.Term = VelveRia.Classes.Data.School.Term.Search(obj)
         grd.DataSource = dbl
         grd.DataBind()
     End Sub
@@ -168,7 +168,7 @@ Partial Class myAdministrator_Setups_Terms
         Dim str As String = nt.SchoolID
         ' Values(0) is the first field named in the grid's DataKeyNames.
         Dim TermID As String = grd.DataKeys(e.RowIndex).Values(0).ToString()
-        Dim obj As School.Term = School.Term.Get(TermID, str, dopSchYear.SelectedValue)
+        Dim obj As VelveRia.Classes.Data.School.Term = VelveRia.Classes.Data.School.Term.Get(TermID, str, dopSchYear.SelectedValue)
         Try
             obj.Delete()
             Call fillData(dopSchYear.SelectedValue)

@@ -35,7 +35,7 @@ Public Class iAdmin_Users_View
 
     Protected Sub grd_Delete(sender As Object, e As GridViewDeleteEventArgs)
         Dim key As String = grd.DataKeys(e.RowIndex).Values(0).ToString()
-        Dim user As Users = Users.[Get](key)
+        Dim user As VelveRia.Classes.Data.School.Users = VelveRia.Classes.Data.School.Users.[Get](key)
         ' Any failure in Delete is swallowed, and the grid is still rebuilt below, so an account
         ' that could not be deleted simply stays in the list.
         Try
@@ -47,10 +47,10 @@ Public Class iAdmin_Users_View
     End Sub
 
     Private Sub fillData()
-        Dim filter As New Users()
+        Dim filter As New VelveRia.Classes.Data.School.Users()
         ' Only accounts whose ProfileID is Administrator are listed.
         filter.ProfileID = "Administrator"
-        Dim items As Users() = Users.Search(filter)
+        Dim items As VelveRia.Classes.Data.School.Users() = VelveRia.Classes.Data.School.Users.Search(filter)
         grd.DataSource = items
         grd.DataBind()
     End Sub

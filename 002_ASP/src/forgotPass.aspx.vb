@@ -4,7 +4,7 @@ Imports System.Web.UI.WebControls
 Imports VelveRia.Classes.Security
 Imports VelveRia.Classes.Utilities
 
-Partial Class iUserLog_iUsers_forgotPass
+Partial Public Class iUserLog_iUsers_forgotPass
     Inherits VelveRia.Classes.Utilities.BasePage
     Implements IRequiresSessionState
 

@@ -30,7 +30,7 @@ Public Class myCashier_iCash
         ' Resolves the signed-in user's id, then loads that record for the displayed name.
         Dim us As New GetUser()
         Dim UserId As String = us.GetCurrent
-        Dim u As School.Users = School.Users.Get(UserId)
+        Dim u As VelveRia.Classes.Data.School.Users = VelveRia.Classes.Data.School.Users.Get(UserId)
         '..current user
         lblUser.Text = u.UserName
     End Sub

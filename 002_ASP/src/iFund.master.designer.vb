@@ -73,7 +73,7 @@ Namespace ASP
         Public Sub New()
             Me.AppRelativeVirtualPath = "~/myFund/iFund.master"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 __initialized = True
             End If
             ContentPlaceHolders.Add("headcontent")

@@ -43,7 +43,7 @@ Public Class myParent_iParent
         Dim CurrentUser = New GetUser
         Dim UserName As String = CurrentUser.GetCurrent
         ' Shows the name as stored by School.Users, not the raw value from GetCurrent.
-        lblUser.Text = School.Users.Get(UserName).UserName
+        lblUser.Text = VelveRia.Classes.Data.School.Users.Get(UserName).UserName
     End Sub
 
     Public Sub New()

@@ -72,10 +72,8 @@ Public Class myRecords_iRecord
         ' Display of Current User
         Dim getCurrent As New VelveRia.Classes.Utilities.GetUser
         Dim userID As String = getCurrent.GetCurrent
-        Dim oUser As New VelveRia.Classes.SchoolTableAdapters.UsersTableAdapter
-        ' Uses the first row returned for the current user ID. At least one Users row must exist
-        ' for that ID, or the indexer throws.
-        Dim user As VelveRia.Classes.School.UsersRow = oUser.GetData(userID)(0)
+        ' A Users row must exist for the current user ID, or Get throws.
+        Dim user As VelveRia.Classes.Data.School.Users = VelveRia.Classes.Data.School.Users.Get(userID)
         lblUser.Text = user.UserName
     End Sub
 End Class

@@ -1,6 +1,6 @@
 Imports VelveRia.Classes
 
-Partial Class iUserLog_iUsers_logOut
+Partial Public Class iUserLog_iUsers_logOut
     Inherits System.Web.UI.Page
     Implements System.Web.SessionState.IRequiresSessionState
 

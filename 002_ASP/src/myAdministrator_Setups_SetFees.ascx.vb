@@ -11,7 +11,7 @@ Partial Public Class myAdministrator_Setups_SetFees
         If Not IsPostBack Then
             setFeesItemColumns()
             setclassItemColumns()
-            FeesSetupManager.Mode = FeesSetupManager.SaveMode.Create
+            FeesSetupManager.Mode = FeesSetupManager.SaveMode.Add
             loadCombo()
             Try
                 Dim mode As String = Request.QueryString("Mode")

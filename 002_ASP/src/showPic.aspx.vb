@@ -15,7 +15,7 @@ Public Class myCashier_showPic
             Dim schoolID As String = gU.SchoolID
 
             ' Scoped to the signed-in user's school as well as the ID from the query string.
-            Dim STD As School.Students = School.Students.Get(ID, schoolID)
+            Dim STD As VelveRia.Classes.Data.School.Students = VelveRia.Classes.Data.School.Students.Get(ID, schoolID)
 
             ' Sends the stored bytes with the record's own content type.
             Response.ContentType = STD.ContentType

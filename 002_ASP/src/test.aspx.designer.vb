@@ -3,5 +3,5 @@ Partial Public Class Controls_test
     '''<summary>
     '''p control.
     '''</summary>
-    Protected p As Global.ASP.controls_stdpass_ascx
+    Protected p As Global.Controls_StdPass
 End Class

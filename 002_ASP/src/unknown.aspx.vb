@@ -1,6 +1,6 @@
 Imports System.Web.SessionState
 
-Partial Class iUserLog_iUsers_unknown
+Partial Public Class iUserLog_iUsers_unknown
     Inherits VelveRia.Classes.Utilities.BasePage
     Implements IRequiresSessionState
 

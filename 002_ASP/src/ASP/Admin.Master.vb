@@ -24,7 +24,7 @@ Namespace ASP
         Public Sub New()
             Me.AppRelativeVirtualPath = "~/myParent/iParent.master"
             If Not initialized Then
-                stringResource = Me.ReadStringResource()
+                stringResource = Nothing
                 initialized = True
             End If
             ' Names are registered in lower case, while content pages refer to them as headContent

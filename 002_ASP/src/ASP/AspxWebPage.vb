@@ -20,7 +20,7 @@ Namespace ASP
             ' The string resource and dependency list are shared by all instances of this page
             ' type. They are filled on the first construction and reused after that.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' New String(3) has upper bound 3, giving four elements, indexes 0 to 3.
                 Dim dependencies As String() = New String(3) {}
                 dependencies(0) = "~/myFund/Students/Search.aspx"
@@ -377,7 +377,7 @@ Namespace ASP
             ' Shared resource and dependency data are filled once, on first construction of this
             ' page type.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' Four elements, indexes 0 to 3. A change to any listed file marks this page out
                 ' of date.
                 Dim dependencies As String() = New String(3) {}

@@ -18,7 +18,7 @@ Namespace ASP
             ' Shared fields are filled only by the first instance. Later requests reuse the same
             ' string resource and dependency list.
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 ' A change to any of these four files invalidates the page.
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myRecords/Classes/AssesHist.aspx"

@@ -20,7 +20,7 @@ Namespace ASP
             ' Runs once per type. Later instances reuse the shared string resource and dependency
             ' list.
             If Not myteacher_classes_assessment_aspx.__initialized Then
-                myteacher_classes_assessment_aspx.__stringResource = Me.ReadStringResource()
+                myteacher_classes_assessment_aspx.__stringResource = Nothing
                 ' Upper bound 3 gives four slots, indexes 0 to 3.
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myTeacher/Classes/Assessment.aspx"

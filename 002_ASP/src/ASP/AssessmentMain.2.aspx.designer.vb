@@ -15,7 +15,7 @@ Public Class myrecords_classes_assessmentmain_aspx
     Public Sub New()
         MyBase.AppRelativeVirtualPath = "~/myRecords/Classes/AssessmentMain.aspx"
         If Not __initialized Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             Dim e(3) As String
             e(0) = "~/myRecords/Classes/AssessmentMain.aspx"
             e(1) = "~/myRecords/iRecord.master"

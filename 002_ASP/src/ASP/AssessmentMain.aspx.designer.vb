@@ -14,7 +14,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myTeacher/Classes/AssessmentMain.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies As String() = New String(3) {}
                 dependencies(0) = "~/myTeacher/Classes/AssessmentMain.aspx"
                 dependencies(1) = "~/myTeacher/iTeacher.master"

@@ -18,7 +18,7 @@ Namespace ASP
             ' These shared fields are filled once per application domain by the first instance.
             ' Later instances reuse the same resource pointer and dependency list.
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 ' Dim x(3) declares upper bound 3, so this array holds the four paths below.
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myRecords/Students/Attendance.aspx"

@@ -21,7 +21,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myRecords/Classes/AutoAssignClass.aspx"
             If Not initialized Then
-                stringResource = MyBase.ReadStringResource()
+                stringResource = Nothing
                 ' A VB array bound of 3 gives four slots, 0 to 3.
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myRecords/Classes/AutoAssignClass.aspx"

@@ -16,7 +16,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myTeacher/Classes/AutoMain.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myTeacher/Classes/AutoMain.aspx"
                 dependencies(1) = "~/myTeacher/iTeacher.master"

@@ -15,7 +15,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myFinance/Setups/BalFWD.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myFinance/Setups/BalFWD.aspx"
                 dependencies(1) = "~/myFinance/Finance.master"

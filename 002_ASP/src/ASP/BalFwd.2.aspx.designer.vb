@@ -16,7 +16,7 @@ Public Class myfund_students_balfwd_aspx
     Public Sub New()
         MyBase.AppRelativeVirtualPath = "~/myFund/Students/BalFwd.aspx"
         If Not __initialized Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies As String() = New String(3) {}
             dependencies(0) = "~/myFund/Students/BalFwd.aspx"
             dependencies(1) = "~/myFund/iFund.master"

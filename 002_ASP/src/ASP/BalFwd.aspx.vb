@@ -26,7 +26,7 @@ Namespace ASP
             ' property.
             MyBase.AppRelativeVirtualPath = "~/myFinance/Students/BalFwd.aspx"
             If Not initialized Then
-                stringResource = MyBase.ReadStringResource()
+                stringResource = Nothing
                 ' New String(3) makes four slots, indexes 0 to 3.
                 Dim dependencies As String() = New String(3) {}
                 dependencies(0) = "~/myFinance/Students/BalFwd.aspx"

@@ -19,7 +19,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myCashier/BalanceDetails.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myCashier/BalanceDetails.aspx"
                 dependencies(1) = "~/myCashier/iCash.master"

@@ -22,7 +22,7 @@ Public Class mylibrary_cataloging_bibliocopy_edit_aspx
         MyBase.AppRelativeVirtualPath = "~/myLibrary/Cataloging/Bibliocopy_edit.aspx"
         ' Later instances reuse the resource and dependency list read here.
         If Not __initialized Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             ' A VB upper bound of 3 gives four slots.
             Dim dependencies(3) As String
             dependencies(0) = "~/myLibrary/Cataloging/Bibliocopy_edit.aspx"

@@ -21,7 +21,7 @@ Public Class myrecords_students_changestatus_aspx
         MyBase.New()
         MyBase.AppRelativeVirtualPath = "~/myRecords/Students/ChangeStatus.aspx"
         If Not myrecords_students_changestatus_aspx.__initialized Then
-            myrecords_students_changestatus_aspx.__stringResource = Me.ReadStringResource()
+            myrecords_students_changestatus_aspx.__stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myRecords/Students/ChangeStatus.aspx"
             dependencies(1) = "~/myRecords/iRecord.master"

@@ -21,7 +21,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myCashier/CheckBalance.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' In VB the bound 3 is the upper index, so the array holds four entries (0 to 3).
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myCashier/CheckBalance.aspx"

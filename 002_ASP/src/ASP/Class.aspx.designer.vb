@@ -13,7 +13,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myAdministrator/Tools/Imports/Class.aspx"
             If Not initialized Then
-                stringResource = MyBase.ReadStringResource()
+                stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myAdministrator/Tools/Imports/Class.aspx"
                 dependencies(1) = "~/myAdministrator/iAdmin.master"

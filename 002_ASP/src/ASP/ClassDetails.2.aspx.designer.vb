@@ -14,7 +14,7 @@ Public Class myrecords_classes_classdetails_aspx
     Public Sub New()
         AppRelativeVirtualPath = "~/myRecords/Classes/ClassDetails.aspx"
         If Not __initialized Then
-            __stringResource = ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myRecords/Classes/ClassDetails.aspx"
             dependencies(1) = "~/myRecords/iRecord.master"

@@ -17,7 +17,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myTeacher/Classes/ClassDetails.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myTeacher/Classes/ClassDetails.aspx"
                 dependencies(1) = "~/myTeacher/iTeacher.master"

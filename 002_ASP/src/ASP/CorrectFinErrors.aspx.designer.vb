@@ -18,7 +18,7 @@ Public Class myfinance_setups_correctfinerrors_aspx
     Public Sub New()
         MyBase.AppRelativeVirtualPath = "~/myFinance/Setups/CorrectFinErrors.aspx"
         If Not __initialized Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myFinance/Setups/CorrectFinErrors.aspx"
             dependencies(1) = "~/myFinance/Finance.master"

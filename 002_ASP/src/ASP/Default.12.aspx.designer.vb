@@ -11,7 +11,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myTeacher/Default.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myTeacher/Default.aspx"
                 dependencies(1) = "~/myTeacher/iTeacher.master"

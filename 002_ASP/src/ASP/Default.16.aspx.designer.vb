@@ -13,7 +13,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myAdministrator/Default.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myAdministrator/Default.aspx"
                 dependencies(1) = "~/myAdministrator/iAdmin.master"

@@ -18,7 +18,7 @@ Namespace ASP
             ' The first page constructed in the application domain reads the resource and
             ' dependencies once, and later instances reuse them.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies As String() = New String(3) {}
                 dependencies(0) = "~/myAdministrator/Users/Default.aspx"
                 dependencies(1) = "~/myAdministrator/iAdmin.master"

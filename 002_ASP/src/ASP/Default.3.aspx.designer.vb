@@ -21,7 +21,7 @@ Public Class myfinance_reports_default_aspx
         MyBase.New()
         Me.AppRelativeVirtualPath = "~/myFinance/Reports/Default.aspx"
         If (myfinance_reports_default_aspx.__initialized = False) Then
-            myfinance_reports_default_aspx.__stringResource = Me.ReadStringResource()
+            myfinance_reports_default_aspx.__stringResource = Nothing
             Dim dependencies() As String
             ReDim dependencies(3)
             dependencies(0) = "~/myFinance/Reports/Default.aspx"

@@ -15,7 +15,7 @@ Public Class myparent_default_aspx
         MyBase.New()
         Me.AppRelativeVirtualPath = "~/myParent/Default.aspx"
         If Not (__initialized) Then
-            __stringResource = Me.ReadStringResource()
+            __stringResource = Nothing
             __fileDependencies = Me.GetWrappedFileDependencies(New String() {"~/myParent/Default.aspx", "~/myParent/iParent.master", "~/myParent/iParent.master.cs", "~/myParent/Default.aspx.cs"})
             __initialized = True
         End If

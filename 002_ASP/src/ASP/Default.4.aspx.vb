@@ -15,7 +15,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/iAdmin/Comp/Default.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/iAdmin/Comp/Default.aspx"
                 dependencies(1) = "~/iAdmin/Admin.master"

@@ -17,7 +17,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myRecords/Default.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myRecords/Default.aspx"
                 dependencies(1) = "~/myRecords/iRecord.master"

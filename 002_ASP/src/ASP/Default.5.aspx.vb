@@ -18,7 +18,7 @@ Public Class mycashier_reports_default_aspx
         ' every later request reuses them. The resource text and the dependency list are the same
         ' for every request, so one read is enough.
         If Not __initialized Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             ' In VB the bound is the last index, not the count, so (3) gives four slots, 0 through
             ' 3. Adding a fifth dependency means raising the bound to 4.
             Dim dependencies(3) As String

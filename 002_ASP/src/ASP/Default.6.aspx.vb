@@ -190,8 +190,8 @@ Namespace ASP
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
-        Private Function __BuildControlstdPic() As controls_spasstable_ascx
-            Dim ctrl As New controls_spasstable_ascx()
+        Private Function __BuildControlstdPic() As Global.Controls_sPassTable
+            Dim ctrl As Global.Controls_sPassTable = CType(LoadControl("~/Controls/sPassTable.ascx"), Global.Controls_sPassTable)
             stdPic = ctrl
             ' The user control is tied to the page before it gets its ID and is added, so its own
             ' child controls are built in time.
@@ -208,7 +208,7 @@ Namespace ASP
             ctrl.ID = "pnlPic"
             Dim parser As System.Web.UI.IParserAccessor = ctrl
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                    "))
-            Dim picture As controls_spasstable_ascx = __BuildControlstdPic()
+            Dim picture As Global.Controls_sPassTable = __BuildControlstdPic()
             parser.AddParsedSubObject(picture)
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                "))
             Return ctrl

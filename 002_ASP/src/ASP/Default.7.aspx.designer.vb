@@ -14,7 +14,7 @@ Public Class myfund_students_default_aspx
     Public Sub New()
         MyBase.AppRelativeVirtualPath = "~/myFund/Students/Default.aspx"
         If Not initialized Then
-            stringResource = MyBase.ReadStringResource()
+            stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myFund/Students/Default.aspx"
             dependencies(1) = "~/myFund/iFund.master"

@@ -16,7 +16,7 @@ Namespace ASP
             MyBase.AppRelativeVirtualPath = "~/myRecords/Setups/Default.aspx"
             ' Shared values are filled once, and the flag is set last, after both assignments.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myRecords/Setups/Default.aspx"
                 dependencies(1) = "~/myRecords/iRecord.master"

@@ -16,7 +16,7 @@ Public Class myrecords_classes_default3_aspx
     Public Sub New()
         MyBase.AppRelativeVirtualPath = "~/myRecords/Classes/Default3.aspx"
         If Not __initialized Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             Dim e(3) As String
             e(0) = "~/myRecords/Classes/Default3.aspx"
             e(1) = "~/myRecords/iRecord.master"

@@ -21,7 +21,7 @@ Namespace ASP
             ' The flag is set only after both shared values are assigned, so an instance that sees
             ' True finds both ready.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' VB bounds are inclusive, so (3) gives four slots, one per file listed below.
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myRecords/Setups/Deno.aspx"

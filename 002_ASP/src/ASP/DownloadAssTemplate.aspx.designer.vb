@@ -16,7 +16,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myTeacher/Classes/DownloadAssTemplate.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies As String() = New String(3) {}
                 dependencies(0) = "~/myTeacher/Classes/DownloadAssTemplate.aspx"
                 dependencies(1) = "~/myTeacher/iTeacher.master"

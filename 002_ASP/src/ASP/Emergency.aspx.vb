@@ -20,7 +20,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myRecords/Students/Emergency.aspx"
             If Not myrecords_students_emergency_aspx.__initialized Then
-                myrecords_students_emergency_aspx.__stringResource = Me.ReadStringResource()
+                myrecords_students_emergency_aspx.__stringResource = Nothing
                 ' Dim with an upper bound of 3 gives four slots, indices 0 to 3, one per file
                 ' listed below.
                 Dim dependencies(3) As String

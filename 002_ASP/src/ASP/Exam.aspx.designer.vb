@@ -19,7 +19,7 @@ Public Class myadministrator_setups_exam_aspx
     Public Sub New()
         Me.AppRelativeVirtualPath = "~/myAdministrator/Setups/Exam.aspx"
         If Not __initialized Then
-            __stringResource = Me.ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myAdministrator/Setups/Exam.aspx"
             dependencies(1) = "~/myAdministrator/iAdmin.master"

@@ -21,7 +21,7 @@ Public Class myfinance_setups_expfeesmap_aspx
     Public Sub New()
         MyBase.AppRelativeVirtualPath = "~/myFinance/Setups/ExpFeesMap.aspx"
         If Not __initialized Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myFinance/Setups/ExpFeesMap.aspx"
             dependencies(1) = "~/myFinance/Finance.master"

@@ -17,7 +17,7 @@ Namespace ASP
             If Not __initialized Then
                 ' The resource and the dependency list are loaded only by the first instance and
                 ' kept in the shared fields, so every later request for this page reuses them.
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' VB array bounds are inclusive, so dependencies(3) holds four paths, index 0 to
                 ' 3; adding a file means raising the bound as well.
                 Dim dependencies(3) As String

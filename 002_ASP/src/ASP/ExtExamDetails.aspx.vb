@@ -26,7 +26,7 @@ Namespace ASP
             MyBase.AppRelativeVirtualPath = "~/myRecords/Students/ExtExamDetails.aspx"
             ' Only the first construction fills the shared fields. Later instances reuse them.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' VB array bounds give the upper index, so New String(3) holds four entries, 0
                 ' through 3.
                 Dim dependencies As String() = New String(3) {}

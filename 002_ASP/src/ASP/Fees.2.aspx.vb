@@ -24,7 +24,7 @@ Namespace ASP
         Public Sub New()
             Me.AppRelativeVirtualPath = "~/myAdministrator/Setups/Fees.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 ' A VB upper bound of 3 gives four entries. If one of these files changes, the
                 ' page is rebuilt.
                 Dim dependencies(3) As String

@@ -17,7 +17,7 @@ Public Class myfinance_setups_fees_aspx
         ' Shared state is filled on the first construction and reused by every later instance in
         ' the same application domain.
         If Not __initialized Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             ' New String(3) holds four paths. A change to any of these files invalidates the
             ' compiled page.
             Dim dependencies As String() = New String(3) {}

@@ -13,7 +13,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myFinance/Finance.master"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 __initialized = True
             End If
             Me.ContentPlaceHolders.Add("headcontent")

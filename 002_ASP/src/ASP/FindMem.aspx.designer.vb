@@ -12,7 +12,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myLibrary/Circulation/FindMem.aspx"
             If Not initialized Then
-                stringResource = MyBase.ReadStringResource()
+                stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myLibrary/Circulation/FindMem.aspx"
                 dependencies(1) = "~/myLibrary/Lib.master"

@@ -21,7 +21,7 @@ Public Class myfinance_students_groupadditionalbill_aspx
         MyBase.New()
         Me.AppRelativeVirtualPath = "~/myFinance/Students/GroupAdditionalBill.aspx"
         If Not __initialized Then
-            __stringResource = Me.ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myFinance/Students/GroupAdditionalBill.aspx"
             dependencies(1) = "~/myFinance/Finance.master"

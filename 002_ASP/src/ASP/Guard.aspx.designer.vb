@@ -18,7 +18,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myAdministrator/Tools/Imports/Guard.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myAdministrator/Tools/Imports/Guard.aspx"
                 dependencies(1) = "~/myAdministrator/iAdmin.master"

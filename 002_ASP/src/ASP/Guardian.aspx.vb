@@ -18,7 +18,7 @@ Public Class myrecords_students_guardian_aspx
         ' The shared fields are filled once, by the first instance, and reused by every later
         ' request for this page.
         If Not __initialized Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             ' VB array bounds are inclusive, so dependencies(3) holds four paths, indexes 0 to 3.
             Dim dependencies(3) As String
             dependencies(0) = "~/myRecords/Students/Guardian.aspx"

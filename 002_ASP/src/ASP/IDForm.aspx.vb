@@ -17,7 +17,7 @@ Namespace ASP
             ' The string resource and file dependency list are loaded only for the first instance.
             ' Every later request reuses these shared copies.
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 ' Dim dependencies(3) gives four slots, indexes 0 to 3. An edit to any of these
                 ' files invalidates the compiled page.
                 Dim dependencies(3) As String

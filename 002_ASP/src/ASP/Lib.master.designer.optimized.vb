@@ -27,7 +27,7 @@ Namespace ASP
             ' The string resource is read by the first instance only and kept in the shared field
             ' for all later requests.
             If Not Global.ASP.mylibrary_lib_master.__initialized Then
-                Global.ASP.mylibrary_lib_master.__stringResource = Me.ReadStringResource
+                Global.ASP.mylibrary_lib_master.__stringResource = Nothing
                 Global.ASP.mylibrary_lib_master.__initialized = True
             End If
             ' Content pages can fill only the placeholders registered here; the names are stored

@@ -22,7 +22,7 @@ Namespace ASP
             ' The shared fields are filled only by the first instance. Later requests reuse the
             ' same string resource and dependency list.
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(1) As String
                 dependencies(0) = "~/myLibrary/Circulation/MemPrint.aspx"
                 dependencies(1) = "~/myLibrary/Circulation/MemPrint.aspx.cs"

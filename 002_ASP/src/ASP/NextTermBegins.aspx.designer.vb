@@ -17,7 +17,7 @@ Public Class myrecords_setups_nexttermbegins_aspx
     Public Sub New()
         MyBase.AppRelativeVirtualPath = "~/myRecords/Setups/NextTermBegins.aspx"
         If Not __initialized Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myRecords/Setups/NextTermBegins.aspx"
             dependencies(1) = "~/myRecords/iRecord.master"

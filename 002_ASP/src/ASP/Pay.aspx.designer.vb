@@ -18,7 +18,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myFund/Students/Pay.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(5) As String
                 dependencies(0) = "~/myFund/Students/Pay.aspx"
                 dependencies(1) = "~/myFund/iFund.master"
@@ -167,8 +167,8 @@ Namespace ASP
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCode()>
-        Private Function __BuildControlstdPic() As Global.ASP.controls_spasstable_ascx
-            Dim ctrl As Global.ASP.controls_spasstable_ascx = New Global.ASP.controls_spasstable_ascx()
+        Private Function __BuildControlstdPic() As Global.Controls_sPassTable
+            Dim ctrl As Global.Controls_sPassTable = CType(LoadControl("~/Controls/sPassTable.ascx"), Global.Controls_sPassTable)
             stdPic = ctrl
             ctrl.InitializeAsUserControl(Me.Page)
             ctrl.ID = "stdPic"
@@ -183,7 +183,7 @@ Namespace ASP
             ctrl.ID = "pnlPic"
             Dim parser As Global.System.Web.UI.IParserAccessor = ctrl
             parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                    "))
-            Dim picControl As Global.ASP.controls_spasstable_ascx = __BuildControlstdPic()
+            Dim picControl As Global.Controls_sPassTable = __BuildControlstdPic()
             parser.AddParsedSubObject(picControl)
             parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                "))
             Return ctrl

@@ -18,7 +18,7 @@ Public Class myfinance_students_payfees_aspx
         MyBase.New()
         Me.AppRelativeVirtualPath = "~/myFinance/Students/PayFees.aspx"
         If Not __initialized Then
-            __stringResource = Me.ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(5) As String
             dependencies(0) = "~/myFinance/Students/PayFees.aspx"
             dependencies(1) = "~/myFinance/Finance.master"
@@ -167,8 +167,8 @@ Public Class myfinance_students_payfees_aspx
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Private Function __BuildControlstdPic() As Global.ASP.controls_spasstable_ascx
-        Dim ctrl As New Global.ASP.controls_spasstable_ascx()
+    Private Function __BuildControlstdPic() As Global.Controls_sPassTable
+        Dim ctrl As Global.Controls_sPassTable = CType(LoadControl("~/Controls/sPassTable.ascx"), Global.Controls_sPassTable)
         Me.stdPic = ctrl
         ctrl.InitializeAsUserControl(Me.Page)
         ctrl.ID = "stdPic"
@@ -183,7 +183,7 @@ Public Class myfinance_students_payfees_aspx
         ctrl.ID = "pnlPic"
         Dim parser As Global.System.Web.UI.IParserAccessor = ctrl
         parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                    "))
-        Dim ctrl1 As Global.ASP.controls_spasstable_ascx = Me.__BuildControlstdPic()
+        Dim ctrl1 As Global.Controls_sPassTable = Me.__BuildControlstdPic()
         parser.AddParsedSubObject(ctrl1)
         parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                "))
         Return ctrl

@@ -12,7 +12,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myFinance/PayFees.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myFinance/PayFees.aspx"
                 dependencies(1) = "~/myFinance/Finance.master"

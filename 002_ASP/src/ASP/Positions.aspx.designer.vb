@@ -18,7 +18,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myRecords/Setups/Positions.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myRecords/Setups/Positions.aspx"
                 dependencies(1) = "~/myRecords/iRecord.master"

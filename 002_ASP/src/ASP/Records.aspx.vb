@@ -27,7 +27,7 @@ Namespace ASP
                 ' Holds the text that CreateResourceBasedLiteralControl slices in
                 ' BuildMainContent. FrameworkInitialize hands it to the base class before the tree
                 ' is built.
-                stringResource = MyBase.ReadStringResource()
+                stringResource = Nothing
                 ' An upper bound of 3 gives four entries. Adding a file means raising the bound as
                 ' well as adding a line.
                 Dim dependencies(3) As String

@@ -14,7 +14,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myRecords/Teacher/RemStaff.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myRecords/Teacher/RemStaff.aspx"
                 dependencies(1) = "~/myRecords/iRecord.master"

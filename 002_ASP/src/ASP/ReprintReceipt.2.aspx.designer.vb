@@ -20,7 +20,7 @@ Public Class myfinance_students_reprintreceipt_aspx
     Public Sub New()
         MyBase.AppRelativeVirtualPath = "~/myFinance/Students/ReprintReceipt.aspx"
         If Not __initialized Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myFinance/Students/ReprintReceipt.aspx"
             dependencies(1) = "~/myFinance/Finance.master"

@@ -16,7 +16,7 @@ Public Class mycashier_reprintreceipt_aspx
     Public Sub New()
         MyBase.AppRelativeVirtualPath = "~/myCashier/ReprintReceipt.aspx"
         If Not __initialized Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myCashier/ReprintReceipt.aspx"
             dependencies(1) = "~/myCashier/iCash.master"

@@ -16,7 +16,7 @@ Public Class myfinance_students_reversepmt_aspx
         MyBase.New()
         Me.AppRelativeVirtualPath = "~/myFinance/Students/ReversePmt.aspx"
         If Not __initialized Then
-            __stringResource = Me.ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myFinance/Students/ReversePmt.aspx"
             dependencies(1) = "~/myFinance/Finance.master"

@@ -19,7 +19,7 @@ Namespace ASP
             ' This shared state is filled once by the first instance in the AppDomain. Later
             ' instances reuse the same string resource and dependency list.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myAdministrator/Setups/SchShipWaivings.aspx"
                 dependencies(1) = "~/myAdministrator/iAdmin.master"

@@ -163,8 +163,8 @@ Namespace ASP
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
-        Private Function __BuildControlstdPic() As controls_spasstable_ascx
-            Dim userControl As New controls_spasstable_ascx()
+        Private Function __BuildControlstdPic() As Global.Controls_sPassTable
+            Dim userControl As Global.Controls_sPassTable = CType(LoadControl("~/Controls/sPassTable.ascx"), Global.Controls_sPassTable)
             stdPic = userControl
             ' The user control is tied to this page before its ID is set, so its own markup and
             ' events run as part of this page.
@@ -239,7 +239,7 @@ Namespace ASP
             Dim nameBox As System.Web.UI.WebControls.TextBox = __BuildControltxtName()
             parser.AddParsedSubObject(nameBox)
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl("</td>" & vbCrLf & "                    <td rowspan=""3"">" & vbCrLf & vbTab & "                    "))
-            Dim picture As controls_spasstable_ascx = __BuildControlstdPic()
+            Dim picture As Global.Controls_sPassTable = __BuildControlstdPic()
             parser.AddParsedSubObject(picture)
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & vbTab & "                </td>" & vbCrLf & "             </tr>" & vbCrLf & "             <tr>" & vbCrLf & "                <td> Scholarship</td>" & vbCrLf & "                <td colspan=""2"">" & vbCrLf & "                    "))
             Dim scholarshipList As System.Web.UI.WebControls.DropDownList = __BuildControldopScho()

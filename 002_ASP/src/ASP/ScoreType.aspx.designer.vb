@@ -19,7 +19,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myAdministrator/Setups/ScoreType.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myAdministrator/Setups/ScoreType.aspx"
                 dependencies(1) = "~/myAdministrator/iAdmin.master"

@@ -16,7 +16,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myTeacher/Classes/Search.aspx"
             If Not initialized Then
-                stringResource = MyBase.ReadStringResource()
+                stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myTeacher/Classes/Search.aspx"
                 dependencies(1) = "~/myTeacher/iTeacher.master"

@@ -21,7 +21,7 @@ Public Class myadministrator_setups_signatures_aspx
         MyBase.New()
         Me.AppRelativeVirtualPath = "~/myAdministrator/Setups/Signatures.aspx"
         If Not __initialized Then
-            __stringResource = Me.ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myAdministrator/Setups/Signatures.aspx"
             dependencies(1) = "~/myAdministrator/iAdmin.master"

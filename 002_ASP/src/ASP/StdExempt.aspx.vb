@@ -21,7 +21,7 @@ Namespace ASP
             ' The shared fields are filled by the first instance in the application domain. Every
             ' later instance reuses the same resource and dependency set.
             If Not initialized Then
-                stringResource = MyBase.ReadStringResource()
+                stringResource = Nothing
                 ' The upper bound is 3, so this array holds four paths. A change to any of these
                 ' files makes the page be rebuilt.
                 Dim dependencies(3) As String

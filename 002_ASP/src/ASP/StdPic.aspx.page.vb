@@ -14,7 +14,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myRecords/Teacher/StdPic.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myRecords/Teacher/StdPic.aspx"
                 dependencies(1) = "~/myRecords/iRecord.master"

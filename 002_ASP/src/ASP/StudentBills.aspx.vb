@@ -22,7 +22,7 @@ Namespace ASP
             ' The shared fields are filled only by the first instance and reused by every later
             ' request. Anything read at this point must be the same for all users and requests.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' In VB the bound is the upper index, so this array has four slots, 0 to 3. Adding
                 ' a dependency means raising the bound as well as adding a line.
                 Dim dependencies(3) As String

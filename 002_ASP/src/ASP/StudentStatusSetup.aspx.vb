@@ -27,7 +27,7 @@ Public Class myadministrator_setups_studentstatussetup_aspx
         ' This check and the set at the end are not locked, so concurrent first requests may each
         ' run the block.
         If Not __initialized Then
-            __stringResource = Me.ReadStringResource()
+            __stringResource = Nothing
             ' The bound is 3, which gives four slots (0 to 3). Adding a dependency means raising
             ' the bound.
             Dim dependencies(3) As String

@@ -18,7 +18,7 @@ Public Class myadministrator_setups_subcat_aspx
     Public Sub New()
         MyBase.AppRelativeVirtualPath = "~/myAdministrator/Setups/SubCat.aspx"
         If Not __initialized Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myAdministrator/Setups/SubCat.aspx"
             dependencies(1) = "~/myAdministrator/iAdmin.master"

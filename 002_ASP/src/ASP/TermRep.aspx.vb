@@ -16,7 +16,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myAdministrator/Setups/TermRep.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myAdministrator/Setups/TermRep.aspx"
                 dependencies(1) = "~/myAdministrator/iAdmin.master"

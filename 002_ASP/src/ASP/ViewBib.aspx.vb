@@ -24,7 +24,7 @@ Public Class mylibrary_cataloging_viewbib_aspx
         MyBase.AppRelativeVirtualPath = "~/myLibrary/Cataloging/ViewBib.aspx"
         ' Later instances skip reading the resource and dependencies and reuse these values.
         If Not __initialized Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             ' A VB upper bound of 3 gives four slots.
             Dim dependencies(3) As String
             dependencies(0) = "~/myLibrary/Cataloging/ViewBib.aspx"

@@ -18,7 +18,7 @@ Namespace ASP
         Public Sub New()
             Me.AppRelativeVirtualPath = "~/About/gen.master"
             If Not initialized Then
-                stringResource = Me.ReadStringResource()
+                stringResource = Nothing
                 initialized = True
             End If
             ' Only these placeholder names can be targeted by a content page's Content controls.

@@ -11,7 +11,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myTeacher/Remarks/chRemark.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myTeacher/Remarks/chRemark.aspx"
                 dependencies(1) = "~/myTeacher/iTeacher.master"

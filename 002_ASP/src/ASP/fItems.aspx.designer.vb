@@ -13,7 +13,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myFund/Setups/fItems.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myFund/Setups/fItems.aspx"
                 dependencies(1) = "~/myFund/iFund.master"

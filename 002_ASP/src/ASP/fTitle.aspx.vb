@@ -23,7 +23,7 @@ Public Class myfund_setups_ftitle_aspx
         ' The string resource and dependency list are loaded by the first instance only and shared
         ' by all later ones.
         If Not __initialized Then
-            __stringResource = Me.ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myFund/Setups/fTitle.aspx"
             dependencies(1) = "~/myFund/iFund.master"

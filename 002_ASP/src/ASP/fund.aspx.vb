@@ -22,7 +22,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myFund/Setups/fund.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' The page is marked stale when any of these four files changes.
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myFund/Setups/fund.aspx"

@@ -17,7 +17,7 @@ Namespace ASP
         Public Sub New()
             Me.AppRelativeVirtualPath = "~/myCashier/iCash.master"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 __initialized = True
             End If
             ContentPlaceHolders.Add("headcontent")

@@ -15,7 +15,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myRecords/iRecord.master"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 __initialized = True
             End If
             Me.ContentPlaceHolders.Add("headcontent")

@@ -21,7 +21,7 @@ Namespace ASP
             ' The first instance reads the string resource and registers the files whose change
             ' invalidates this page.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' The upper bound is 3, so the array holds four paths.
                 Dim dependencies(3) As String
                 dependencies(0) = "~/iAdmin/Data/Default.aspx"

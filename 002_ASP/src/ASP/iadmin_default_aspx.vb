@@ -20,7 +20,7 @@ Namespace ASP
             ' The flags are shared, so this block runs for the first instance only and every later
             ' request reuses the results.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/iAdmin/Default.aspx"
                 dependencies(1) = "~/iAdmin/Admin.master"

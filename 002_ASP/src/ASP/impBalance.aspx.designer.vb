@@ -18,7 +18,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myFinance/Students/impBalance.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myFinance/Students/impBalance.aspx"
                 dependencies(1) = "~/myFinance/Finance.master"

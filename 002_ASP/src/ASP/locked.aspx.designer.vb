@@ -19,7 +19,7 @@ Public Class myadministrator_users_locked_aspx
         MyBase.New()
         Me.AppRelativeVirtualPath = "~/myAdministrator/Users/locked.aspx"
         If Not __initialized Then
-            __stringResource = Me.ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myAdministrator/Users/locked.aspx"
             dependencies(1) = "~/myAdministrator/iAdmin.master"

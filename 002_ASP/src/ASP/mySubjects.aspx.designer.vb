@@ -17,7 +17,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myTeacher/Classes/mySubjects.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies As String() = New String(3) {}
                 dependencies(0) = "~/myTeacher/Classes/mySubjects.aspx"
                 dependencies(1) = "~/myTeacher/iTeacher.master"

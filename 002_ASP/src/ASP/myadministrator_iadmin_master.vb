@@ -21,7 +21,7 @@ Namespace ASP
             Me.AppRelativeVirtualPath = "~/myAdministrator/iAdmin.master"
             ' The string resource is read once per type and shared by every later instance.
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 __initialized = True
             End If
             ' Content pages are checked against these lower-cased names. Content for any other

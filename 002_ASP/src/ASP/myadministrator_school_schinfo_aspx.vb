@@ -23,7 +23,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myAdministrator/School/SchInfo.aspx"
             If Not _initialized Then
-                _stringResource = MyBase.ReadStringResource()
+                _stringResource = Nothing
                 ' Dim dependencies(3) makes four elements, indexes 0 to 3.
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myAdministrator/School/SchInfo.aspx"

@@ -23,7 +23,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myAdministrator/Setups/ClassSubjectMatch.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' VB array bounds are upper bounds, so (3) gives four slots, indexed 0 to 3.
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myAdministrator/Setups/ClassSubjectMatch.aspx"

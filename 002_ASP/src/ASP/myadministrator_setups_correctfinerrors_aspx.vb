@@ -23,7 +23,7 @@ Namespace ASP
             ' Only the first instance reads the string resource and wraps the dependency list.
             ' Later instances reuse both.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' The array has four slots, 0 through 3, one per listed file. A change to any of
                 ' these files makes the page out of date.
                 Dim dependencies(3) As String

@@ -20,7 +20,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myAdministrator/Setups/IDFormStd.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' Upper bound 3 gives four slots, one for each path below.
                 Dim dependencies As String() = New String(3) {}
                 ' A change to any of these files marks the page out of date, so it is rebuilt on

@@ -19,7 +19,7 @@ Namespace ASP
             ' Runs once per application domain. Later instances reuse the shared resource and
             ' dependency list.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' The bound is the last index, so this array holds four paths. Adding a file means
                 ' raising the bound.
                 Dim dependencies As String() = New String(3) {}

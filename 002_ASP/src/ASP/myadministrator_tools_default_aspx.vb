@@ -16,7 +16,7 @@ Public Class myadministrator_tools_default_aspx
         ' This setup is shared. The resource read and dependency list are built once per
         ' application domain and then reused by every later instance.
         If Not (__initialized) Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myAdministrator/Tools/Default.aspx"
             dependencies(1) = "~/myAdministrator/iAdmin.master"

@@ -14,7 +14,7 @@ Namespace ASP
             ' The shared fields are filled on the first construction only, and later instances
             ' reuse them.
             If Not initialized Then
-                stringResource = MyBase.ReadStringResource()
+                stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myFinance/OtherPayments/Default.aspx"
                 dependencies(1) = "~/myFinance/Finance.master"

@@ -24,7 +24,7 @@ Namespace ASP
             ' This check is unlocked, so two first requests may both fill these fields, each with
             ' the same values.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' Four entries, indexes 0 to 3. A change to any listed file invalidates the page.
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myFinance/Setups/Banks.aspx"

@@ -21,7 +21,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myFinance/Setups/FeesItems.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' A VB bound of 3 gives four slots; a change to any of these four files
                 ' invalidates this page.
                 Dim dependencies(3) As String

@@ -21,7 +21,7 @@ Namespace ASP
             ' The first instance fills the shared resource and dependency fields once for all
             ' later requests.
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 ' Two entries, indexes 0 and 1. A change to either file invalidates the page.
                 Dim dependencies(1) As String
                 dependencies(0) = "~/myFinance/Setups/showSignPreview.aspx"

@@ -14,7 +14,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myFinance/Students/CheckBalance.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myFinance/Students/CheckBalance.aspx"
                 dependencies(1) = "~/myFinance/Finance.master"

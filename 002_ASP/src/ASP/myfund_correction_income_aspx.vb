@@ -23,7 +23,7 @@ Namespace ASP
             ' URLs and the master path resolve against it.
             MyBase.AppRelativeVirtualPath = "~/myFund/Correction/Income.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' VB array bounds give the upper index, so New String(3) holds four paths, at
                 ' indices 0 to 3.
                 Dim dependencies As String() = New String(3) {}

@@ -24,7 +24,7 @@ Namespace ASP
             ' Only the first instance fills the shared fields; later instances reuse the same
             ' string resource and dependency list.
             If Not pageInitialized Then
-                pageStringResource = MyBase.ReadStringResource()
+                pageStringResource = Nothing
                 ' Upper bound 3 gives four entries. A change to any of these files invalidates the
                 ' built page.
                 Dim dependencies(3) As String

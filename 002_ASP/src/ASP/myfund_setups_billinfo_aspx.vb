@@ -23,7 +23,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myFund/Setups/BillInfo.aspx"
             If Not initialized Then
-                stringResource = MyBase.ReadStringResource()
+                stringResource = Nothing
                 ' dependencies(3) gives four slots, indexes 0 to 3.
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myFund/Setups/BillInfo.aspx"

@@ -20,7 +20,7 @@ Namespace ASP
             ' Only the first construction reads the string resource and wraps the file
             ' dependencies; later instances skip this work.
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 ' New String(1) gives two slots, indices 0 and 1, one for each path below.
                 Dim dependencies As String() = New String(1) {}
                 dependencies(0) = "~/myFund/Setups/shSign.aspx"

@@ -17,7 +17,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myHead/iHead.master"
             If Not mInitialized Then
-                mStringResource = Me.ReadStringResource()
+                mStringResource = Nothing
                 mInitialized = True
             End If
             ContentPlaceHolders.Add("headcontent")

@@ -18,7 +18,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myLibrary/Cataloging/Biblio_Copy.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' An upper bound of 3 gives four entries. A change to any of them invalidates the
                 ' cached page.
                 Dim dependencies(3) As String

@@ -19,7 +19,7 @@ Namespace ASP
             ' Runs once per type. A change to any of the four listed files invalidates the cached
             ' page.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myLibrary/Cataloging/Default.aspx"
                 dependencies(1) = "~/myLibrary/Lib.master"

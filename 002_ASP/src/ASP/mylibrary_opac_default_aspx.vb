@@ -21,7 +21,7 @@ Namespace ASP
         Public Sub New()
             Me.AppRelativeVirtualPath = "~/myLibrary/Opac/Default.aspx"
             If Not initialized Then
-                stringResource = Me.ReadStringResource()
+                stringResource = Nothing
                 ' Declared with upper bound 3, which gives four slots, 0 to 3: the page, the
                 ' master, and both code files. The page's build is tied to these four files.
                 Dim dependencies(3) As String

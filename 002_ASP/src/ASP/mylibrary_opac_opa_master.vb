@@ -19,7 +19,7 @@ Namespace ASP
         Public Sub New()
             Me.AppRelativeVirtualPath = "~/myLibrary/Opac/opa.master"
             If Not initialized Then
-                stringResource = Me.ReadStringResource()
+                stringResource = Nothing
                 initialized = True
             End If
             ' Registered in lower case. A page's content areas must name one of these two

@@ -18,7 +18,7 @@ Namespace ASP
         Public Sub New()
             Me.AppRelativeVirtualPath = "~/myLibrary/Opac/ViewBib.aspx"
             If Not initialized Then
-                stringResource = Me.ReadStringResource()
+                stringResource = Nothing
                 ' Four slots, 0 to 3: the page, the master, and both code files.
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myLibrary/Opac/ViewBib.aspx"

@@ -16,7 +16,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myLibrary/Setups/CheckoutEdit.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' VB array bounds are inclusive, so this holds four paths, indexes 0 to 3.
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myLibrary/Setups/CheckoutEdit.aspx"

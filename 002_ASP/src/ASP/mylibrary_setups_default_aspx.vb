@@ -17,7 +17,7 @@ Namespace ASP
             ' Only the first instance reads the string resource and wraps the dependency list.
             ' Later instances skip this block and reuse the shared values.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' New String(3) gives an upper bound of 3, which means four slots for the four
                 ' paths below.
                 Dim dependencies As String() = New String(3) {}

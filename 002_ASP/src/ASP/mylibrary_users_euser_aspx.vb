@@ -11,7 +11,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myLibrary/Users/eUser.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myLibrary/Users/eUser.aspx"
                 dependencies(1) = "~/myLibrary/Lib.master"

@@ -15,7 +15,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myRecords/Classes/AutoAssessment.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies As String() = New String(3) {}
                 dependencies(0) = "~/myRecords/Classes/AutoAssessment.aspx"
                 dependencies(1) = "~/myRecords/iRecord.master"

@@ -26,7 +26,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myRecords/Students/ChangeRemark.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' New String(3) has an upper bound of 3, so the array holds four paths.
                 Dim dependencies As String() = New String(3) {}
                 dependencies(0) = "~/myRecords/Students/ChangeRemark.aspx"

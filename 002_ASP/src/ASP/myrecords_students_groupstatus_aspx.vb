@@ -14,7 +14,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myRecords/Students/groupStatus.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myRecords/Students/groupStatus.aspx"
                 dependencies(1) = "~/myRecords/iRecord.master"

@@ -18,7 +18,7 @@ Namespace ASP
             ' The shared fields are filled once per application domain and reused by every later
             ' request.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' A change to any of these four files invalidates the built page.
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myRecords/Teacher/Default.aspx"

@@ -23,7 +23,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myRecords/Teacher/Positions.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' If any of these four files changes, the cached page is invalidated.
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myRecords/Teacher/Positions.aspx"

@@ -17,7 +17,7 @@ Namespace ASP
             MyBase.AppRelativeVirtualPath = "~/myRecords/Teacher/Search.aspx"
             ' Shared state is built once per application domain. Later instances only reuse it.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' A change to any of these four files invalidates the built page.
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myRecords/Teacher/Search.aspx"

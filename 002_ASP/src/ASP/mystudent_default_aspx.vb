@@ -28,7 +28,7 @@ Namespace ASP
             If Not __initialized Then
                 ' This must be read before FrameworkInitialize, which hands the resource to
                 ' SetStringResourcePointer for the resource-based literals.
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' An upper bound of 3 gives four entries; a change to any of these files
                 ' invalidates the page.
                 Dim dependencies(3) As String

@@ -23,7 +23,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myTeacher/Classes/ClassList.aspx"
             If Not pageInitialized Then
-                pageStringResource = MyBase.ReadStringResource()
+                pageStringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myTeacher/Classes/ClassList.aspx"
                 dependencies(1) = "~/myTeacher/iTeacher.master"

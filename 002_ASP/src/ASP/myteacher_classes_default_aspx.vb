@@ -19,7 +19,7 @@ Namespace ASP
             ' The string resource and dependencies are read once and shared by all later
             ' instances.
             If Not pageInitialized Then
-                pageStringResource = MyBase.ReadStringResource()
+                pageStringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myTeacher/Classes/Default.aspx"
                 dependencies(1) = "~/myTeacher/iTeacher.master"

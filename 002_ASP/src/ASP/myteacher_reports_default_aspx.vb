@@ -23,7 +23,7 @@ Namespace ASP
             ' The flag and the fields it guards are Shared. The string resource and dependency
             ' list are loaded by the first instance and reused by every later request.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' In VB the bound is the upper index, so (3) gives four slots, 0 to 3. Adding a
                 ' dependency means raising the bound too.
                 Dim dependencies(3) As String

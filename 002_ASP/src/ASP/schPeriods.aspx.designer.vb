@@ -18,7 +18,7 @@ Public Class myadministrator_setups_schperiods_aspx
     Public Sub New()
         MyBase.AppRelativeVirtualPath = "~/myAdministrator/Setups/schPeriods.aspx"
         If Not __initialized Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myAdministrator/Setups/schPeriods.aspx"
             dependencies(1) = "~/myAdministrator/iAdmin.master"

@@ -17,7 +17,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myAdministrator/School/showLogo.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(1) As String
                 dependencies(0) = "~/myAdministrator/School/showLogo.aspx"
                 dependencies(1) = "~/myAdministrator/School/showLogo.aspx.vb"

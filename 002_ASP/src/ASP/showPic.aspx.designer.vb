@@ -18,7 +18,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myFinance/Students/showPic.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(1) As String
                 dependencies(0) = "~/myFinance/Students/showPic.aspx"
                 dependencies(1) = "~/myFinance/Students/showPic.aspx.vb"

@@ -25,7 +25,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myRecords/GenExams/upload.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' The upper bound is 3, so the array holds four entries: the page, the master
                 ' page, its code file and the page's code file. A change to any of them marks the
                 ' compiled page as out of date.
