@@ -83,6 +83,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myfinance_setups_paymenttypes_aspx
         Inherits Global.myFinance_Setups_PaymentTypes
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object

@@ -20,6 +20,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class iadmin_receipts_showtemplatepreview_aspx
         Inherits Global.iAdmin_Receipts_showTemplatePreview
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __fileDependencies As Object

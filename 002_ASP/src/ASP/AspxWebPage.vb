@@ -8,7 +8,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myfund_students_search_aspx
         Inherits myFund_Students_Search
-        Implements IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, IHttpHandler
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -365,7 +365,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myfund_students_balance_aspx
         Inherits myFund_Students_Balance
-        Implements IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, IHttpHandler
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object

@@ -5,7 +5,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myrecords_classes_asseshist_aspx
         Inherits Global.myRecords_Classes_AssesHist
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object

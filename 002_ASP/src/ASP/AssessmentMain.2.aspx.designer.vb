@@ -5,7 +5,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()> _
 Public Class myrecords_classes_assessmentmain_aspx
     Inherits myRecords_Classes_AssessmentMain
-    Implements System.Web.IHttpHandler
+    Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
     Private Shared __initialized As Boolean
     Private Shared __stringResource As Object

@@ -5,6 +5,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()>
 Public Class myfund_students_balfwd_aspx
     Inherits myFund_Students_BalFwd
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
 

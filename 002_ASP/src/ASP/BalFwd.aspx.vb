@@ -11,6 +11,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myfinance_students_balfwd_aspx
         Inherits myFinance_Students_BalFwd
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' These shared fields are filled on the first construction and then reused by every later

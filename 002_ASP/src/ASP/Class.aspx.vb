@@ -8,6 +8,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()>
 Public Class myadministrator_setups_class_aspx
     Inherits myAdministrator_Setups_Class
+    Implements System.Web.SessionState.IRequiresSessionState
 
     ''' <summary>
     ''' Shared across all requests in the application domain, so the dependency list below is built

@@ -5,6 +5,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()> _
 Public Class myrecords_classes_classdetails_aspx
     Inherits Global.myRecords_Classes_ClassDetails
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
     Private Shared __stringResource As Object

@@ -8,7 +8,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()>
 Public Class myfinance_reports_default_aspx
     Inherits Global.myFinance_Reports_Default
-    Implements System.Web.IHttpHandler
+    Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
     Private Shared __initialized As Boolean
 

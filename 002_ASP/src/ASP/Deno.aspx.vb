@@ -6,6 +6,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myrecords_setups_deno_aspx
         Inherits myRecords_Setups_Deno
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' Shared state is filled by the first instance and reused by every later request for this

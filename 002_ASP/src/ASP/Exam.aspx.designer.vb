@@ -9,7 +9,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope>
 Public Class myadministrator_setups_exam_aspx
     Inherits myAdministrator_Setups_Exam
-    Implements System.Web.IHttpHandler
+    Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
     Private Shared __initialized As Boolean
     Private Shared __stringResource As Object

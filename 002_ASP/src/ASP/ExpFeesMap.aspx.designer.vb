@@ -9,7 +9,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()>
 Public Class myfinance_setups_expfeesmap_aspx
     Inherits myFinance_Setups_ExpFeesMap
-    Implements IHttpHandler
+    Implements System.Web.SessionState.IRequiresSessionState, IHttpHandler
 
     Private Shared __initialized As Boolean
 

@@ -12,6 +12,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope>
     Public Class myrecords_students_extexamdetails_aspx
         Inherits Global.myRecords_Students_ExtExamDetails
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' Shared across every instance of the page, so the string resource and dependency list are

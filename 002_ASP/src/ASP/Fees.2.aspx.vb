@@ -11,6 +11,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myadministrator_setups_fees_aspx
         Inherits myAdministrator_Setups_Fees
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' These shared fields serve every instance. Only the first constructed page fills them,

@@ -12,7 +12,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myrecords_setups_genexam_aspx
         Inherits Global.myRecords_Setups_GenExam
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         ''' <summary>
         ''' Shared fields: the string resource and file dependencies are read once, by the first

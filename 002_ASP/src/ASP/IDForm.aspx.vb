@@ -2,7 +2,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myadministrator_setups_idform_aspx
         Inherits myAdministrator_Setups_IDForm
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         Private Shared __initialized As Boolean
 

@@ -6,7 +6,7 @@ Namespace ASP
     <Global.System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myfund_students_pay_aspx
         Inherits Global.myFund_Students_Pay
-        Implements Global.System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, Global.System.Web.IHttpHandler
 
         Private Shared __initialized As Boolean
 

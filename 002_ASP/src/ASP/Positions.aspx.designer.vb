@@ -7,7 +7,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myrecords_setups_positions_aspx
         Inherits Global.myRecords_Setups_Positions
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object

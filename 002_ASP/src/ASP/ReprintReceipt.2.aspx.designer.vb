@@ -10,7 +10,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope>
 Public Class myfinance_students_reprintreceipt_aspx
     Inherits Global.myFinance_Students_ReprintReceipt
-    Implements System.Web.IHttpHandler
+    Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
     Private Shared __initialized As Boolean
     Private Shared __stringResource As Object

@@ -9,7 +9,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope>
     Public Class myrecords_classes_stdexempt_aspx
         Inherits myRecords_Classes_StdExempt
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         Private Shared initialized As Boolean
         Private Shared stringResource As Object

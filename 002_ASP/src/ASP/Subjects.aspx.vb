@@ -11,7 +11,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()>
 Public Class myadministrator_setups_subjects_aspx
     Inherits myAdministrator_Setups_Subjects
-    Implements System.Web.IHttpHandler
+    Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
     ''' <summary>
     ''' Shared by every instance, so the dependency list is built on the first construction only and

@@ -5,7 +5,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()> _
     Public Class myrecords_setups_externalext_aspx
         Inherits myRecords_Setups_ExternalExt
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         Private Shared initialized As Boolean
         Private Shared fileDependencies As Object

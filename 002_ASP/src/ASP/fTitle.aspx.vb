@@ -8,7 +8,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()> _
 Public Class myfund_setups_ftitle_aspx
     Inherits myFund_Setups_fTitle
-    Implements System.Web.IHttpHandler
+    Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
     Private Shared __initialized As Boolean
 

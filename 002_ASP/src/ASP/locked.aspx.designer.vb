@@ -6,7 +6,7 @@ Namespace ASP
 <Global.System.Runtime.CompilerServices.CompilerGlobalScope()>
 Public Class myadministrator_users_locked_aspx
     Inherits Global.myAdministrator_Users_locked
-    Implements Global.System.Web.IHttpHandler
+    Implements System.Web.SessionState.IRequiresSessionState, Global.System.Web.IHttpHandler
 
     Private Shared __initialized As Boolean
 

@@ -10,6 +10,7 @@ Namespace ASP
     <CompilerGlobalScope()>
     Public Class myadministrator_school_schinfo_aspx
         Inherits myAdministrator_School_SchInfo
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' These are shared by every request and filled once by the first instance. The check has

@@ -10,6 +10,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myadministrator_setups_classsubjectmatch_aspx
         Inherits Global.myAdministrator_Setups_ClassSubjectMatch
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' These Shared fields are filled by the first instance and then reused by every later

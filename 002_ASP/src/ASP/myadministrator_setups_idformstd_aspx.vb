@@ -6,7 +6,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myadministrator_setups_idformstd_aspx
         Inherits myAdministrator_Setups_IDFormStd
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         ''' <summary>
         ''' Shared by every instance of this page in the application domain. The first constructor

@@ -4,6 +4,7 @@ Namespace ASP
 
     Public Class myfinance_otherpayments_default_aspx
         Inherits myFinance_OtherPayments_Default
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared initialized As Boolean
         Private Shared stringResource As Object

@@ -7,7 +7,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myfinance_setups_feesitems_aspx
         Inherits myFinance_Setups_FeesItems
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         ''' <summary>
         ''' These are shared by every instance; only the first constructor fills them, and later

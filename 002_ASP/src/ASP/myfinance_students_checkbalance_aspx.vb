@@ -5,6 +5,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myfinance_students_checkbalance_aspx
         Inherits Global.myFinance_Students_CheckBalance
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object

@@ -12,7 +12,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myfund_reports_default_aspx
         Inherits Global.myFund_Reports_Default
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         Private Shared pageInitialized As Boolean
         Private Shared pageStringResource As Object

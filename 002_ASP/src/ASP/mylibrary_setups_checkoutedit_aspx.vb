@@ -2,7 +2,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class mylibrary_setups_checkoutedit_aspx
         Inherits myLibrary_Setups_CheckoutEdit
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         ''' <summary>
         ''' These fields are shared across all instances. The first constructor fills them, and

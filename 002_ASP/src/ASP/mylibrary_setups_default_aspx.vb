@@ -2,6 +2,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class mylibrary_setups_default_aspx
         Inherits myLibrary_Setups_Default
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' Shared across every instance of this page type. The first instance fills them and later

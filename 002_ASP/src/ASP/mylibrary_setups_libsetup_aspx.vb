@@ -2,6 +2,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class mylibrary_setups_libsetup_aspx
         Inherits myLibrary_Setups_LibSetup
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' Shared across every instance. The first instance fills them and later requests reuse

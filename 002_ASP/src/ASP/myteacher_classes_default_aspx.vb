@@ -8,6 +8,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myteacher_classes_default_aspx
         Inherits myTeacher_Classes_Default
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared pageInitialized As Boolean
         Private Shared pageStringResource As Object

@@ -11,7 +11,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myrecords_genexams_upload_aspx
         Inherits Global.myRecords_GenExams_upload
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         ''' <summary>
         ''' These fields are Shared, so the first instance fills them and every later request reuses
