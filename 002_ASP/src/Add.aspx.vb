@@ -4,7 +4,7 @@ Imports System.Web.UI.WebControls
 Imports VelveRia.Classes.Security
 Imports VelveRia.Classes.Utilities
 
-Partial Class [myAdministrator_Users_Add]
+Partial Public Class [myAdministrator_Users_Add]
     Inherits BasePage
     Implements System.Web.SessionState.IRequiresSessionState
 
