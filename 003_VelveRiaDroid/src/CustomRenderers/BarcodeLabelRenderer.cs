@@ -1,11 +1,11 @@
 using Android.Content;
 using Android.Graphics;
 using VelveRia.Droid.CustomRenderers;
-using VelveRia.Renderers;
+using VelveRia;
 using Xamarin.Forms;
 using Xamarin.Forms.Platform.Android;
 
-
+[assembly: ExportRenderer(typeof(BarcodeLabel), typeof(BarcodeLabelRenderer))]
 namespace VelveRia.Droid.CustomRenderers
 
 {
