@@ -29,7 +29,7 @@ namespace VelveRia.Data
                         return Xamarin.Forms.ImageSource.FromUri(new System.Uri(hero));
                 }
                 else
-                    return Xamarin.Forms.ImageSource.FromResource("VelveRia.Resources.drawable.ms_circle.png", null);
+                    return Xamarin.Forms.ImageSource.FromResource("VelveRia.Resources.drawable.ms_circle.png", (System.Reflection.Assembly)null);
             }
         }
     }

@@ -58,7 +58,7 @@ namespace VelveRia.Services
 
         public static async Task<JSONAuthenticationToken> AuthenticateUser(string username, string password)
         {
-            var client = new RESTClient(isAuthenticating: true);
+            var client = new RESTClient(hasAuthHeader: false);
 
             LoginCredentials credentials = new LoginCredentials()
             {

@@ -69,6 +69,11 @@ namespace VelveRia.Services
             // and refills it.
             return await Task.FromResult(items);
         }
+
+        public Task<bool> AddItemAsync(TimelineItem item) => throw new NotSupportedException();
+        public Task<bool> UpdateItemAsync(TimelineItem item) => throw new NotSupportedException();
+        public Task<bool> DeleteItemAsync(string id) => throw new NotSupportedException();
+        public Task<TimelineItem> GetItemAsync(string id) => throw new NotSupportedException();
     }
 
     public class TimelineItem : VelveRia.ViewModels.ObservableObject

@@ -74,7 +74,7 @@ namespace VelveRia.Views
                         // The number is sent in the same stripped form that passed the pattern,
                         // not as typed.
                         data.swipe_identifier = cardNumber.Replace(" ", "").Replace("-", "");
-                        string result = await supporterDataSource.AddAccountAsync(data);
+                        var result = await supporterDataSource.AddAccountAsync(data);
 
                         // Only a non-null result counts as success and triggers a refresh.
                         if (result != null)
