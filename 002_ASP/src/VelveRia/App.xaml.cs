@@ -22,7 +22,8 @@ namespace VelveRia
         {
             InitializeComponent();
 
-            // The pages pushed by route; the tabs and start pages are the shells' own items.
+            // The pages pushed by route; the tabs and start pages are the shells' own items. The Cards tab
+            // is also pushed by route (from ScanCardPage).
             Routing.RegisterRoute(nameof(LoginPage), typeof(LoginPage));
             Routing.RegisterRoute(nameof(SignupPage), typeof(SignupPage));
             Routing.RegisterRoute(nameof(OtpPage), typeof(OtpPage));
@@ -45,6 +46,7 @@ namespace VelveRia
             Routing.RegisterRoute(nameof(GenericWebPage), typeof(GenericWebPage));
             Routing.RegisterRoute(nameof(PartnersPage), typeof(PartnersPage));
             Routing.RegisterRoute(nameof(CardPage), typeof(CardPage));
+            Routing.RegisterRoute(nameof(ManageCardsPage), typeof(ManageCardsPage));
             Routing.RegisterRoute(nameof(AboutPage), typeof(AboutPage));
 
             if (Preferences.Get("IsCardPeekEnabled", false))

@@ -74,7 +74,8 @@ namespace VelveRia.Data
     /// </summary>
     public class RESTClient
     {
-        const string APIHost = "https://api.supporters.example/";
+        // The API's base address (lower case, ending in '/'); the platform head sets the one it talks to.
+        public static string APIHost = "https://api.supporters.example/";
 
         HttpClient client { get; set; }
 

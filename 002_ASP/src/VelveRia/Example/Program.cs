@@ -1,0 +1,36 @@
+// The supporter-card app run as a device runs it, on the headless platform stand-in: the app starts
+// against the supporters API, and a new user goes from the start page to the logged-out shell and the
+// login; each screen is printed. With a card number and password it also logs in and shows the timeline.
+//   dotnet run --project 002_ASP/src/VelveRia/Example -- [API address] [card number] [password]
+using System;
+using VelveRia;
+using VelveRia.Data;
+using VelveRia.Views;
+using Xamarin.Forms;
+using Xamarin.Forms.Platform.Headless;
+
+HeadlessPlatform.Init();
+RESTClient.APIHost = args.Length > 0 ? args[0] : "http://127.0.0.1:8083/";
+HeadlessPlatform.Run(new App());
+
+var walkthrough = HeadlessPlatform.WaitForPage<WalkthroughPage>();
+Print(walkthrough);
+HeadlessPlatform.Tap(HeadlessPlatform.Find<Button>(walkthrough, "Login"));
+
+var login = HeadlessPlatform.WaitForPage<LoginPage>();
+Print(login);
+if (args.Length >= 3)
+{
+    HeadlessPlatform.Find<Entry>(login, "txtUsername").Text = args[1];
+    HeadlessPlatform.Find<Entry>(login, "txtPassword").Text = args[2];
+    HeadlessPlatform.Tap(HeadlessPlatform.Find<Button>(login, "btnSubmit"));
+
+    var home = HeadlessPlatform.WaitForPage<HomePage>();
+    var timeline = (VelveRia.ViewModels.HomePageViewModel)home.BindingContext;
+    HeadlessPlatform.WaitFor(() => home.Title?.StartsWith("Hi ") == true && !timeline.IsBusy && timeline.NewsListItems.Count > 0, 10);
+    Print(home);
+}
+while (HeadlessPlatform.Shown.TryDequeue(out string alert))
+    Console.WriteLine("alert: " + alert);
+
+static void Print(Page page) => Console.WriteLine($"{page.GetType().Name}: {HeadlessPlatform.Describe(page)}");
