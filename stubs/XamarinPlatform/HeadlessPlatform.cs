@@ -28,7 +28,7 @@ namespace Xamarin.Forms.Platform.Headless
 
         /// <summary>
         /// The user's next answers to alerts with two buttons (true: the accept button); with none
-        /// queued the user accepts.
+        /// queued the user accepts. An alert with one button is simply closed.
         /// </summary>
         public static ConcurrentQueue<bool> AlertAnswers { get; } = new ConcurrentQueue<bool>();
 
@@ -50,7 +50,7 @@ namespace Xamarin.Forms.Platform.Headless
             MessagingCenter.Subscribe<Page, AlertArguments>(typeof(HeadlessPlatform), Page.AlertSignalName, (page, alert) =>
             {
                 Shown.Enqueue($"{alert.Title}: {alert.Message}");
-                alert.SetResult(alert.Cancel == null || !AlertAnswers.TryDequeue(out bool accept) || accept);
+                alert.SetResult(alert.Accept != null && (!AlertAnswers.TryDequeue(out bool accept) || accept));
             });
             MessagingCenter.Subscribe<Page, PromptArguments>(typeof(HeadlessPlatform), Page.PromptSignalName, (page, prompt) =>
             {
@@ -183,8 +183,6 @@ namespace Xamarin.Forms.Platform.Headless
                 var tap = (e as View)?.GestureRecognizers.OfType<TapGestureRecognizer>().FirstOrDefault();
                 if (tap != null)
                 {
-                    if (tap.Command != null)
-                        tap.Command.Execute(tap.CommandParameter);
                     tap.SendTapped((View)e);
                     return;
                 }
@@ -284,7 +282,8 @@ namespace Xamarin.Forms.Platform.Headless
                 try
                 {
                     if (root is ListView list)
-                        children = list.TemplatedItems.Cast<Cell>().Select(c => c is ViewCell vc ? (Element)vc.View : c).ToList();
+                        children = new[] { list.HeaderElement }.Concat(list.TemplatedItems.Cast<Cell>().Select(c => c is ViewCell vc ? (Element)vc.View : c))
+                            .Concat(new[] { list.FooterElement }).ToList();
                     else
                         children = ((IElementController)root).LogicalChildren.ToList();
                 }
