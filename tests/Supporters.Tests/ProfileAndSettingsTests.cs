@@ -86,6 +86,27 @@ namespace Supporters.Tests
         }
 
         [Fact]
+        public async Task PartnerStoresAndTheFrequentlyAskedQuestions()
+        {
+            await SignedIn(await api.NewSupporter());
+            await GoTo("//MorePage");
+            Tap(Find<Label>(WaitForPage<MorePage>(), "Find partner stores near you"));
+            var partners = WaitForPage<PartnersPage>();
+            WaitFor(() => Describe(partners).Contains("Woolworths Rosebank"), "the partner stores");
+
+            var search = Find<SearchBar>(partners, "sbPartner");
+            search.Text = "no such store";
+            ((ISearchBarController)search).OnSearchButtonPressed();
+            WaitFor(() => !Describe(partners).Contains("Woolworths Rosebank"), "the search");
+
+            await GoTo("//HomePage/SettingsPage");
+            Tap(Find<Label>(WaitForPage<SettingsPage>(), "Frequently Asked Questions"));
+            var faq = WaitForPage<GenericWebPage>();
+            Assert.Equal("Frequently Asked Questions", faq.Title);
+            Assert.Contains("Quick Scan", ((HtmlWebViewSource)Find<WebView>(faq, "wvContent").Source).Html);
+        }
+
+        [Fact]
         public async Task DeleteTheAccount()
         {
             var s = await api.NewSupporter();

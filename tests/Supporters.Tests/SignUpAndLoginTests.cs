@@ -108,6 +108,30 @@ namespace Supporters.Tests
         }
 
         [Fact]
+        public async Task AForgottenPasswordIsResetWithAOneTimeCode()
+        {
+            var s = await api.NewSupporter("Ann");
+            StartApp();
+            Tap(Find<Button>(WaitForPage<WalkthroughPage>(), "Login"));
+            Tap(Find<Label>(WaitForPage<LoginPage>(), "messageLabel"));
+
+            var forgot = WaitForPage<ForgotPasswordPage>();
+            Find<Entry>(forgot, "txtCardNumber").Text = s.CardNumber;
+            Find<Entry>(forgot, "txtEmailOrCellNumber").Text = s.Email.ToLower();
+            Tap(Find<Button>(forgot, "btnSubmit"));
+
+            var reset = WaitForPage<ForgotPasswordOtpPage>();
+            Find<Entry>(reset, "txtOtp").Text = await api.CodeSentTo(s.Email.ToLower());
+            Find<Entry>(reset, "txtPassword").Text = "new secret 1";
+            Find<Entry>(reset, "txtConfirmPassword").Text = "new secret 1";
+            Tap(Find<Button>(reset, "btnSubmit"));
+
+            var home = WaitForPage<HomePage>();
+            WaitFor(() => home.Title == "Hi Ann", "the greeting");
+            Assert.Equal(System.Net.HttpStatusCode.OK, await api.Login(s.CardNumber, "new secret 1"));
+        }
+
+        [Fact]
         public async Task AWrongPasswordStaysOnTheLoginPage()
         {
             var s = await api.NewSupporter();
