@@ -23,14 +23,19 @@ if (args.Length >= 3)
 {
     HeadlessPlatform.Find<Entry>(login, "txtUsername").Text = args[1];
     HeadlessPlatform.Find<Entry>(login, "txtPassword").Text = args[2];
-    HeadlessPlatform.Tap(HeadlessPlatform.Find<Button>(login, "btnSubmit"));
+    var submit = HeadlessPlatform.Find<Button>(login, "btnSubmit");
+    HeadlessPlatform.Tap(submit);
 
-    var home = HeadlessPlatform.WaitForPage<HomePage>();
-    var timeline = (VelveRia.ViewModels.HomePageViewModel)home.BindingContext;
-    HeadlessPlatform.WaitFor(() => home.Title?.StartsWith("Hi ") == true && !timeline.IsBusy && timeline.NewsListItems.Count > 0, 10);
-    Print(home);
+    // The timeline, or the login page again when the card number and password were refused.
+    HeadlessPlatform.WaitFor(() => HeadlessPlatform.CurrentPage is HomePage || submit.IsEnabled);
+    if (HeadlessPlatform.CurrentPage is HomePage home)
+    {
+        var timeline = (VelveRia.ViewModels.HomePageViewModel)home.BindingContext;
+        HeadlessPlatform.WaitFor(() => home.Title?.StartsWith("Hi ") == true && !timeline.IsBusy && timeline.NewsListItems.Count > 0, 10);
+    }
+    Print(HeadlessPlatform.CurrentPage);
 }
 while (HeadlessPlatform.Shown.TryDequeue(out string alert))
     Console.WriteLine("alert: " + alert);
 
-static void Print(Page page) => Console.WriteLine($"{page.GetType().Name}: {HeadlessPlatform.Describe(page)}");
+static void Print(Page page) => Console.WriteLine($"{Application.Current.MainPage.GetType().Name} > {page.GetType().Name}: {HeadlessPlatform.Describe(page)}");
