@@ -27,12 +27,6 @@ namespace Xamarin.Forms.Platform.Headless
         public static ConcurrentQueue<string> Shown { get; } = new ConcurrentQueue<string>();
 
         /// <summary>
-        /// The user's next answers to alerts with two buttons (true: the accept button); with none
-        /// queued the user accepts. An alert with one button is simply closed.
-        /// </summary>
-        public static ConcurrentQueue<bool> AlertAnswers { get; } = new ConcurrentQueue<bool>();
-
-        /// <summary>
         /// The user's next answers to prompts (null: cancel); with none queued the user cancels.
         /// </summary>
         public static ConcurrentQueue<string> PromptAnswers { get; } = new ConcurrentQueue<string>();
@@ -50,7 +44,8 @@ namespace Xamarin.Forms.Platform.Headless
             MessagingCenter.Subscribe<Page, AlertArguments>(typeof(HeadlessPlatform), Page.AlertSignalName, (page, alert) =>
             {
                 Shown.Enqueue($"{alert.Title}: {alert.Message}");
-                alert.SetResult(alert.Accept != null && (!AlertAnswers.TryDequeue(out bool accept) || accept));
+                // The user takes the accept button where there is one (an alert with one button is closed).
+                alert.SetResult(alert.Accept != null);
             });
             MessagingCenter.Subscribe<Page, PromptArguments>(typeof(HeadlessPlatform), Page.PromptSignalName, (page, prompt) =>
             {
@@ -213,7 +208,7 @@ namespace Xamarin.Forms.Platform.Headless
         /// </summary>
         public static T Find<T>(Element root, string nameOrText) where T : Element
         {
-            var named = (root as Element)?.FindByName<T>(nameOrText);
+            var named = root.FindByName<T>(nameOrText);
             if (named != null)
                 return named;
             return Elements(root).OfType<T>().FirstOrDefault(e => TextOf(e) == nameOrText)
