@@ -17,6 +17,10 @@ PROJECTS=(
   002_ASP/src/VelveRia/VelveRia.Web.csproj
   stubs/ResidentialApi/ResidentialApi.csproj
   stubs/SqlServer/SqlServer.csproj
+  002_ASP/src/VelveRia/VelveRia.App.csproj
+  002_ASP/src/VelveRia/Example/Example.csproj
+  stubs/SupportersApi/SupportersApi.csproj
+  003_VelveRiaDroid/VelveRia.Droid.csproj
 )
 
 # Test projects.
@@ -24,6 +28,7 @@ TESTS=(
   tests/Classes.Tests/Classes.Tests.csproj
   tests/Residential.Tests/Residential.Tests.csproj
   tests/SqlServer.Tests/SqlServer.Tests.csproj
+  tests/Supporters.Tests/Supporters.Tests.csproj
 )
 
 XUNIT_CONSOLE="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
