@@ -13,6 +13,7 @@ PROJECTS=(
   001_AuthCheck/AuthCheck.csproj
   004_VelveRiaClasses/VelveRia.Classes.csproj
   stubs/WebHost/WebHost.csproj
+  002_ASP/src/App.vbproj
   stubs/CCryptorEngine/CCryptorEngine.csproj
   002_ASP/src/VelveRia/VelveRia.Web.csproj
   stubs/ResidentialApi/ResidentialApi.csproj
@@ -29,6 +30,7 @@ TESTS=(
   tests/Residential.Tests/Residential.Tests.csproj
   tests/SqlServer.Tests/SqlServer.Tests.csproj
   tests/Supporters.Tests/Supporters.Tests.csproj
+  tests/Site.Tests/Site.Tests.vbproj
 )
 
 XUNIT_CONSOLE="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
@@ -51,7 +53,7 @@ net48=()
 for project in "${TESTS[@]}"; do
   build "$project"
   if grep -q '<TargetFramework>net48</TargetFramework>' "$project"; then
-    net48+=("$(dirname "$project")/bin/Debug/net48/$(basename "$project" .csproj).dll")
+    net48+=("$(dirname "$project")/bin/Debug/net48/$(basename "${project%.*}").dll")
   else
     dotnet test "$project" --no-build -nologo
   fi
