@@ -1,0 +1,176 @@
+using System;
+using System.Configuration;
+using System.Data;
+using System.Data.SqlClient;
+using System.Linq;
+using Microsoft.Practices.EnterpriseLibrary.Data;
+using VelveRia.Classes.Data.Library;
+using Xunit;
+using School = VelveRia.Classes.Data.School;
+
+namespace Classes.Tests
+{
+    /// <summary>
+    /// The school database (004_VelveRiaClasses/Database) behind the SQL Server stand-in, as build.sh test starts
+    /// them (port SQLSERVER_PORT, 1433), reached through the 004 data classes. The rows the tests write have IDs
+    /// starting with ZT and are removed before and after.
+    /// </summary>
+    public sealed class SchoolDatabase : IDisposable
+    {
+        const string Cleanup = @"
+delete from myfinance.feespayment where paymentid like 'ZT%';
+delete from velveria.studentclasses where studentid like 'ZT%';
+delete from velveria.feessetup where feesid like 'ZT%';
+delete from velveria.classes where classid like 'ZT%';
+delete from pupil.students where studentid like 'ZT%';
+delete from myfinance.banks where bankid like 'ZT%';
+delete from ilibrary.members where memberid like 'ZT%';
+delete from myaccount.academichistory where personid like 'ZT%';
+delete from velveria.religion where religion like 'ZT%'";
+
+        public SchoolDatabase()
+        {
+            string port = Environment.GetEnvironmentVariable("SQLSERVER_PORT") ?? "1433";
+            ConfigurationManager.ConnectionStrings["VelveRiaConn"].ConnectionString =
+                "Data Source=127.0.0.1," + port + ";Initial Catalog=velveria;User ID=sa;Password=sa";
+            Execute(Cleanup);
+        }
+
+        public void Execute(string sql)
+        {
+            using (var connection = new SqlConnection(ConfigurationManager.ConnectionStrings["VelveRiaConn"].ConnectionString))
+            {
+                connection.Open();
+                new SqlCommand(sql, connection).ExecuteNonQuery();
+            }
+        }
+
+        public void Dispose()
+        {
+            Execute(Cleanup);
+            SqlConnection.ClearAllPools();
+        }
+    }
+
+    public class SchemaTests : IClassFixture<SchoolDatabase>
+    {
+        public SchemaTests(SchoolDatabase db)
+        {
+        }
+
+        [Fact]
+        public void InsertOfAnIdentityTableGivesTheNewID()
+        {
+            var first = new School.Religion { ReligionProperty = "ZT one", SortOrder = 8 };
+            first.Insert();
+            var second = new School.Religion { ReligionProperty = "ZT two", SortOrder = 9 };
+            second.Insert();
+
+            Assert.Equal(first.Id + 1, second.Id);
+            Assert.Equal("ZT two", School.Religion.Get(second.Id.Value).ReligionProperty);
+        }
+
+        [Fact]
+        public void RowsOfEachSchemaAreWrittenReadUpdatedAndDeleted()
+        {
+            // pupil
+            new School.Students { StudentID = "ZT100", SchoolID = "SCH01", Surname = "Mensah", FirstName = "Ama",
+                Gender = "Female", Dob = new DateTime(2010, 3, 4), Graduated = false }.Insert();
+            var student = School.Students.Get("zt100", "sch01");
+            Assert.Equal(new DateTime(2010, 3, 4), student.Dob);
+            student.OtherName = "Adjoa";
+            student.Update();
+            Assert.Equal("Adjoa", School.Students.Get("ZT100", "SCH01").OtherName);
+
+            // myfinance
+            new School.Banks { BankID = "ZTB1", SchoolID = "SCH01", BankName = "First Bank", Tel = "0302" }.Insert();
+            var bank = School.Banks.Get("ZTB1", "SCH01");
+            bank.BankName = "Second Bank";
+            bank.Update();
+            Assert.Equal("Second Bank", School.Banks.Get("ZTB1", "SCH01").BankName);
+
+            // ilibrary
+            new Members { MemberID = "ZTM1", MemberType = "Students", FirstName = "Kofi", LastName = "Owusu", IsApproved = true }.Insert();
+            var member = Members.Get("ZTM1");
+            member.IsApproved = false;
+            member.Update();
+            Assert.False(Members.Get("ZTM1").IsApproved);
+
+            // myaccount
+            new School.AcademicHistory { SchoolID = "SCH01", PersonID = "ZTP1", GPA = 3.5, Timestamp = new DateTime(2024, 5, 6) }.Insert();
+            Assert.Equal(3.5, School.AcademicHistory.Get("SCH01", "ZTP1").GPA);
+
+            School.Banks.Delete("ZTB1", "SCH01");
+            Assert.Throws<ApplicationException>(() => School.Banks.Get("ZTB1", "SCH01"));
+        }
+
+        /// <summary>The pages update first and insert when the update throws: an update must count its rows.</summary>
+        [Fact]
+        public void UpdateOfAMissingRowThrows()
+        {
+            var bank = new School.Banks { BankID = "ZTB9", SchoolID = "SCH01", BankName = "Nowhere" };
+            Assert.Throws<DBConcurrencyException>(() => bank.Update());
+            bank.Insert();
+            bank.Update();
+        }
+
+        [Fact]
+        public void SearchIgnoresNullCriteriaAndMatchesTextWithoutCase()
+        {
+            new School.Students { StudentID = "ZT201", SchoolID = "SCH01", Surname = "Boateng", FirstName = "Esi", Gender = "Female" }.Insert();
+            new School.Students { StudentID = "ZT202", SchoolID = "SCH01", Surname = "Boateng", FirstName = "Yaw", Gender = "Male" }.Insert();
+
+            var both = School.Students.Search(new School.Students { SchoolID = "SCH01", Surname = "boateng" });
+            var male = School.Students.Search(new School.Students { SchoolID = "SCH01", Surname = "BOATENG", Gender = "Male" });
+
+            Assert.Equal(new[] { "ZT201", "ZT202" }, both.Select(s => s.StudentID).OrderBy(s => s));
+            Assert.Equal("ZT202", Assert.Single(male).StudentID);
+            Assert.Contains(School.Students.Search(), s => s.StudentID == "ZT201");
+        }
+
+        /// <summary>
+        /// A current balance: the class's day fees for the current term less what the student paid, in the
+        /// columns of the Reports DataSet's rptCurrentBalance table, with the school's header. The reports are
+        /// called as eReports calls them (named parameters; eReports itself needs a signed-in request).
+        /// </summary>
+        [Fact]
+        public void CurrentBalanceReportComputesWhatTheStudentOwes()
+        {
+            var term = School.Term.Search(new School.Term { SchoolID = "SCH01", IsCurrent = true }).Single();
+            new School.Classes { ClassID = "ZTC1", SchoolID = "SCH01", ClassName = "Form ZT" }.Insert();
+            new School.FeesSetup { FeesID = "ZTF1", SchoolID = "SCH01", FeesItemID = "FI1", TermID = term.TermID, ClassID = "ZTC1",
+                Boarding = false, Amount = 400 }.Insert();
+            new School.FeesSetup { FeesID = "ZTF2", SchoolID = "SCH01", FeesItemID = "FI2", TermID = term.TermID, ClassID = "ZTC1",
+                Boarding = true, Amount = 900 }.Insert();
+            new School.Students { StudentID = "ZT300", SchoolID = "SCH01", Surname = "Asante", FirstName = "Kwame", Gender = "Male" }.Insert();
+            new School.StudentClasses { StudentID = "ZT300", SchoolID = "SCH01", ClassID = "ZTC1", TermID = term.TermID,
+                DateAssigned = DateTime.Today }.Insert();
+            new School.FeesPayment { PaymentID = "ZTP1", StudentID = "ZT300", SchoolID = "SCH01", TermID = term.TermID, Amount = 150,
+                PaymentDate = DateTime.Now, ReceiptNo = "ZTR1", Credit = true }.Insert();
+
+            var data = DatabaseFactory.CreateDatabase();
+            var report = new DataSet();
+            var schoolInfo = data.GetStoredProcCommand("[velveRia].[rptSchoolInfo]");
+            data.AddInParameter(schoolInfo, "SchoolID", DbType.String, "SCH01");
+            data.LoadDataSet(schoolInfo, report, "rptSchoolInfo");
+            var balance = data.GetStoredProcCommand("[velveRia].[rptCurrentBalance]");
+            data.AddInParameter(balance, "SchoolID", DbType.String, "SCH01");
+            data.AddInParameter(balance, "ClassID", DbType.String, null);
+            data.AddInParameter(balance, "StudentID", DbType.String, "ZT300");
+            data.AddInParameter(balance, "Boarding", DbType.String, null);
+            data.LoadDataSet(balance, report, "rptCurrentBalance");
+
+            Assert.Equal("Sample Secondary School", report.Tables["rptSchoolInfo"].Rows[0]["Name"]);
+            DataRow row = Assert.Single(report.Tables["rptCurrentBalance"].Rows.Cast<DataRow>());
+            foreach (string column in new[] { "StudentID", "SchoolID", "StudentName", "ClassID", "ClassName", "TermName", "BalBF",
+                "ADDFees", "TermFees", "ScholarshipAmount", "TotalPmmts", "TermFeesLessSch", "TotalTermFees", "CurrentBalance",
+                "DayBoarding", "AcademicYear" })
+                Assert.True(report.Tables["rptCurrentBalance"].Columns.Contains(column), column);
+            Assert.Equal("Asante, Kwame", row["StudentName"]);
+            Assert.Equal("Day", row["DayBoarding"]);
+            Assert.Equal(400.0, Convert.ToDouble(row["TermFees"]));
+            Assert.Equal(150.0, Convert.ToDouble(row["TotalPmmts"]));
+            Assert.Equal(250.0, Convert.ToDouble(row["CurrentBalance"]));
+        }
+    }
+}
