@@ -13,10 +13,10 @@ VALUES ('SCH01', 'Sample Secondary School', 'GH', 'Theme5', false, 'SSS');
 
 -- The current school year and term.
 INSERT INTO velveria.schoolyear (schoolid, yearid, academicyear, abbrev, iscurrent)
-VALUES ('SCH01', 'ACY001', '2025/2026', '25/26', true);
+VALUES ('SCH01', 'ACY001', '2026/2027', '26/27', true);
 
 INSERT INTO velveria.term (termid, schoolid, yearid, termname, beginningdate, endingdate, iscurrent, sortindex)
-VALUES ('TE001', 'SCH01', 'ACY001', 'First Term', '2025-09-08', '2025-12-19', true, 1);
+VALUES ('TE001', 'SCH01', 'ACY001', 'First Term', '2026-09-07', '2026-12-18', true, 1);
 
 -- A profile is a role: each user's ProfileID names one, and sign-in lands on its LinkPath.
 INSERT INTO velveria.profiles (profileid, desiredname, linkpath, seenbyadmin) VALUES
