@@ -54,10 +54,6 @@ delete from velveria.religion where religion like 'ZT%'";
 
     public class SchemaTests : IClassFixture<SchoolDatabase>
     {
-        public SchemaTests(SchoolDatabase db)
-        {
-        }
-
         [Fact]
         public void InsertOfAnIdentityTableGivesTheNewID()
         {
