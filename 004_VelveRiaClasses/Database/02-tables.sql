@@ -1333,6 +1333,27 @@ CREATE TABLE velveria.subjects (
     PRIMARY KEY (subjectid, schoolid)
 );
 
+CREATE TABLE velveria.sysemailfrom (
+    recid citext,
+    email citext,
+    password citext,
+    host citext,
+    displayname citext,
+    port citext,
+    enssl boolean,
+    defacc boolean,
+    PRIMARY KEY (recid)
+);
+
+CREATE TABLE velveria.sysemailto (
+    recid citext,
+    email citext,
+    instemail citext,
+    description citext,
+    defaccount boolean,
+    PRIMARY KEY (recid)
+);
+
 CREATE TABLE velveria.term (
     termid citext,
     schoolid citext,

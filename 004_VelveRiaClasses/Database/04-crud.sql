@@ -1,7 +1,7 @@
 -- The generated-style procedures of the data classes, one set per table:
 --   X_SELECT(key)        the row with that key;
 --   X_SEARCH(columns)    the rows matching every argument given (text by LIKE, the rest by =);
---                        a NULL argument is ignored;
+--                        a NULL argument is ignored, and so is 0 for an int the class cannot pass as NULL;
 --   X_INSERT(columns)    adds a row; where the class reads the result, the new IDENTITY value;
 --   X_UPDATE(@columns)   sets the other columns of the row with that key;
 --   X_DELETE(key)        removes the row with that key.
@@ -649,7 +649,7 @@ RETURNS SETOF myaccount.academicobjectives LANGUAGE sql STABLE AS $$
     SELECT * FROM myaccount.academicobjectives
     WHERE ($1 IS NULL OR schoolid LIKE $1::citext)
       AND ($2 IS NULL OR personid LIKE $2::citext)
-      AND ($3 IS NULL OR termid = $3)
+      AND ($3 IS NULL OR $3 = 0 OR termid = $3)
       AND ($4 IS NULL OR courseid LIKE $4::citext)
       AND ($5 IS NULL OR objectiveid LIKE $5::citext)
       AND ($6 IS NULL OR attainmentid LIKE $6::citext)
@@ -683,7 +683,7 @@ RETURNS SETOF myaccount.academicobjectivestrail LANGUAGE sql STABLE AS $$
       AND ($2 IS NULL OR traildate = $2)
       AND ($3 IS NULL OR schoolid LIKE $3::citext)
       AND ($4 IS NULL OR personid LIKE $4::citext)
-      AND ($5 IS NULL OR termid = $5)
+      AND ($5 IS NULL OR $5 = 0 OR termid = $5)
       AND ($6 IS NULL OR courseid LIKE $6::citext)
       AND ($7 IS NULL OR objectiveid LIKE $7::citext)
       AND ($8 IS NULL OR attainmentid LIKE $8::citext)
@@ -4624,6 +4624,44 @@ CREATE FUNCTION velveria.subjects_delete(subjectid text DEFAULT NULL, schoolid t
 RETURNS TABLE (rowcount integer) LANGUAGE sql AS $$
     WITH d AS (DELETE FROM velveria.subjects WHERE subjectid = $1::citext AND schoolid = $2::citext RETURNING 1)
     SELECT count(*)::integer FROM d
+$$;
+
+CREATE FUNCTION velveria.sysemailfrom_select(recid text DEFAULT NULL)
+RETURNS SETOF velveria.sysemailfrom LANGUAGE sql STABLE AS $$
+    SELECT * FROM velveria.sysemailfrom
+    WHERE recid = $1::citext
+$$;
+
+CREATE FUNCTION velveria.sysemailfrom_insert(recid text DEFAULT NULL, email text DEFAULT NULL, password text DEFAULT NULL, host text DEFAULT NULL, displayname text DEFAULT NULL, port text DEFAULT NULL, enssl boolean DEFAULT NULL, defacc boolean DEFAULT NULL)
+RETURNS TABLE (rowcount integer) LANGUAGE sql AS $$
+    WITH i AS (INSERT INTO velveria.sysemailfrom (recid, email, password, host, displayname, port, enssl, defacc) VALUES ($1, $2, $3, $4, $5, $6, $7, $8) RETURNING 1)
+    SELECT count(*)::integer FROM i
+$$;
+
+CREATE FUNCTION velveria.sysemailfrom_update(recid text DEFAULT NULL, email text DEFAULT NULL, password text DEFAULT NULL, host text DEFAULT NULL, displayname text DEFAULT NULL, port text DEFAULT NULL, enssl boolean DEFAULT NULL, defacc boolean DEFAULT NULL)
+RETURNS TABLE (rowcount integer) LANGUAGE sql AS $$
+    WITH u AS (UPDATE velveria.sysemailfrom SET email = $2, password = $3, host = $4, displayname = $5, port = $6, enssl = $7, defacc = $8
+        WHERE recid = $1::citext RETURNING 1)
+    SELECT count(*)::integer FROM u
+$$;
+
+CREATE FUNCTION velveria.sysemailto_select(recid text DEFAULT NULL)
+RETURNS SETOF velveria.sysemailto LANGUAGE sql STABLE AS $$
+    SELECT * FROM velveria.sysemailto
+    WHERE recid = $1::citext
+$$;
+
+CREATE FUNCTION velveria.sysemailto_insert(recid text DEFAULT NULL, email text DEFAULT NULL, instemail text DEFAULT NULL, description text DEFAULT NULL, defaccount boolean DEFAULT NULL)
+RETURNS TABLE (rowcount integer) LANGUAGE sql AS $$
+    WITH i AS (INSERT INTO velveria.sysemailto (recid, email, instemail, description, defaccount) VALUES ($1, $2, $3, $4, $5) RETURNING 1)
+    SELECT count(*)::integer FROM i
+$$;
+
+CREATE FUNCTION velveria.sysemailto_update(recid text DEFAULT NULL, email text DEFAULT NULL, instemail text DEFAULT NULL, description text DEFAULT NULL, defaccount boolean DEFAULT NULL)
+RETURNS TABLE (rowcount integer) LANGUAGE sql AS $$
+    WITH u AS (UPDATE velveria.sysemailto SET email = $2, instemail = $3, description = $4, defaccount = $5
+        WHERE recid = $1::citext RETURNING 1)
+    SELECT count(*)::integer FROM u
 $$;
 
 CREATE FUNCTION velveria.term_select(termid text DEFAULT NULL, schoolid text DEFAULT NULL, yearid text DEFAULT NULL)
