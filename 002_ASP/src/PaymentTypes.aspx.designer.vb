@@ -83,6 +83,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myfinance_setups_paymenttypes_aspx
         Inherits Global.myFinance_Setups_PaymentTypes
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -92,7 +93,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myFinance/Setups/PaymentTypes.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myFinance/Setups/PaymentTypes.aspx"
                 dependencies(1) = "~/myFinance/Finance.master"

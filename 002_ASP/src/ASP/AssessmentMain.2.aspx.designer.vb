@@ -5,7 +5,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()> _
 Public Class myrecords_classes_assessmentmain_aspx
     Inherits myRecords_Classes_AssessmentMain
-    Implements System.Web.IHttpHandler
+    Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
     Private Shared __initialized As Boolean
     Private Shared __stringResource As Object
@@ -15,7 +15,7 @@ Public Class myrecords_classes_assessmentmain_aspx
     Public Sub New()
         MyBase.AppRelativeVirtualPath = "~/myRecords/Classes/AssessmentMain.aspx"
         If Not __initialized Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             Dim e(3) As String
             e(0) = "~/myRecords/Classes/AssessmentMain.aspx"
             e(1) = "~/myRecords/iRecord.master"

@@ -6,6 +6,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myfinance_setups_balfwd_aspx
         Inherits myFinance_Setups_BalFWD
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -15,7 +16,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myFinance/Setups/BalFWD.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myFinance/Setups/BalFWD.aspx"
                 dependencies(1) = "~/myFinance/Finance.master"

@@ -5,6 +5,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()> _
 Public Class myrecords_classes_classdetails_aspx
     Inherits Global.myRecords_Classes_ClassDetails
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
     Private Shared __stringResource As Object
@@ -14,7 +15,7 @@ Public Class myrecords_classes_classdetails_aspx
     Public Sub New()
         AppRelativeVirtualPath = "~/myRecords/Classes/ClassDetails.aspx"
         If Not __initialized Then
-            __stringResource = ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myRecords/Classes/ClassDetails.aspx"
             dependencies(1) = "~/myRecords/iRecord.master"

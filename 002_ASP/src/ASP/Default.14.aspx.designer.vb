@@ -6,7 +6,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()> _
 Public Class myrecords_classes_default_aspx
     Inherits myRecords_Classes_Default
-    Implements System.Web.IHttpHandler
+    Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
     Private Shared __initialized As Boolean
     Private Shared __stringResource As Object
@@ -16,7 +16,7 @@ Public Class myrecords_classes_default_aspx
     Public Sub New()
         MyBase.AppRelativeVirtualPath = "~/myRecords/Classes/Default.aspx"
         If Not __initialized Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             Dim e(3) As String
             e(0) = "~/myRecords/Classes/Default.aspx"
             e(1) = "~/myRecords/iRecord.master"

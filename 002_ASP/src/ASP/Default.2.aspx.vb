@@ -6,7 +6,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope>
     Public Class myadministrator_users_default_aspx
         Inherits Global.myAdministrator_Users_Default
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -18,7 +18,7 @@ Namespace ASP
             ' The first page constructed in the application domain reads the resource and
             ' dependencies once, and later instances reuse them.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies As String() = New String(3) {}
                 dependencies(0) = "~/myAdministrator/Users/Default.aspx"
                 dependencies(1) = "~/myAdministrator/iAdmin.master"

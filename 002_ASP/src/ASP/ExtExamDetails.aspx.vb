@@ -12,6 +12,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope>
     Public Class myrecords_students_extexamdetails_aspx
         Inherits Global.myRecords_Students_ExtExamDetails
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' Shared across every instance of the page, so the string resource and dependency list are
@@ -26,7 +27,7 @@ Namespace ASP
             MyBase.AppRelativeVirtualPath = "~/myRecords/Students/ExtExamDetails.aspx"
             ' Only the first construction fills the shared fields. Later instances reuse them.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' VB array bounds give the upper index, so New String(3) holds four entries, 0
                 ' through 3.
                 Dim dependencies As String() = New String(3) {}

@@ -7,6 +7,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope>
 Public Class myfinance_setups_fees_aspx
     Inherits Global.myFinance_Setups_Fees
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
     Private Shared __stringResource As Object
@@ -17,7 +18,7 @@ Public Class myfinance_setups_fees_aspx
         ' Shared state is filled on the first construction and reused by every later instance in
         ' the same application domain.
         If Not __initialized Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             ' New String(3) holds four paths. A change to any of these files invalidates the
             ' compiled page.
             Dim dependencies As String() = New String(3) {}

@@ -8,6 +8,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myadministrator_tools_imports_guard_aspx
         Inherits Global.myAdministrator_Tools_Imports_Guard
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -18,7 +19,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myAdministrator/Tools/Imports/Guard.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myAdministrator/Tools/Imports/Guard.aspx"
                 dependencies(1) = "~/myAdministrator/iAdmin.master"

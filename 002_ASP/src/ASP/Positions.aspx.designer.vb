@@ -7,7 +7,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myrecords_setups_positions_aspx
         Inherits Global.myRecords_Setups_Positions
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -18,7 +18,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myRecords/Setups/Positions.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myRecords/Setups/Positions.aspx"
                 dependencies(1) = "~/myRecords/iRecord.master"

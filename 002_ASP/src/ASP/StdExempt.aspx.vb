@@ -9,7 +9,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope>
     Public Class myrecords_classes_stdexempt_aspx
         Inherits myRecords_Classes_StdExempt
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         Private Shared initialized As Boolean
         Private Shared stringResource As Object
@@ -21,7 +21,7 @@ Namespace ASP
             ' The shared fields are filled by the first instance in the application domain. Every
             ' later instance reuses the same resource and dependency set.
             If Not initialized Then
-                stringResource = MyBase.ReadStringResource()
+                stringResource = Nothing
                 ' The upper bound is 3, so this array holds four paths. A change to any of these
                 ' files makes the page be rebuilt.
                 Dim dependencies(3) As String

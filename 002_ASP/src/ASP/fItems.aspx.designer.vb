@@ -2,7 +2,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myfund_setups_fitems_aspx
         Inherits myFund_Setups_fItems
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -13,7 +13,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myFund/Setups/fItems.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myFund/Setups/fItems.aspx"
                 dependencies(1) = "~/myFund/iFund.master"

@@ -6,7 +6,7 @@ Namespace ASP
 <Global.System.Runtime.CompilerServices.CompilerGlobalScope()>
 Public Class myadministrator_users_locked_aspx
     Inherits Global.myAdministrator_Users_locked
-    Implements Global.System.Web.IHttpHandler
+    Implements System.Web.SessionState.IRequiresSessionState, Global.System.Web.IHttpHandler
 
     Private Shared __initialized As Boolean
 
@@ -19,7 +19,7 @@ Public Class myadministrator_users_locked_aspx
         MyBase.New()
         Me.AppRelativeVirtualPath = "~/myAdministrator/Users/locked.aspx"
         If Not __initialized Then
-            __stringResource = Me.ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myAdministrator/Users/locked.aspx"
             dependencies(1) = "~/myAdministrator/iAdmin.master"

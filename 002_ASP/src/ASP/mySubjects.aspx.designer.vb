@@ -8,6 +8,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myteacher_classes_mysubjects_aspx
         Inherits Global.myTeacher_Classes_mySubjects
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -17,7 +18,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myTeacher/Classes/mySubjects.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies As String() = New String(3) {}
                 dependencies(0) = "~/myTeacher/Classes/mySubjects.aspx"
                 dependencies(1) = "~/myTeacher/iTeacher.master"

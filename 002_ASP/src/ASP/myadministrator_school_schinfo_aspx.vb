@@ -10,6 +10,7 @@ Namespace ASP
     <CompilerGlobalScope()>
     Public Class myadministrator_school_schinfo_aspx
         Inherits myAdministrator_School_SchInfo
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' These are shared by every request and filled once by the first instance. The check has
@@ -23,7 +24,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myAdministrator/School/SchInfo.aspx"
             If Not _initialized Then
-                _stringResource = MyBase.ReadStringResource()
+                _stringResource = Nothing
                 ' Dim dependencies(3) makes four elements, indexes 0 to 3.
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myAdministrator/School/SchInfo.aspx"

@@ -10,6 +10,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myadministrator_setups_classsubjectmatch_aspx
         Inherits Global.myAdministrator_Setups_ClassSubjectMatch
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' These Shared fields are filled by the first instance and then reused by every later
@@ -23,7 +24,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myAdministrator/Setups/ClassSubjectMatch.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' VB array bounds are upper bounds, so (3) gives four slots, indexed 0 to 3.
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myAdministrator/Setups/ClassSubjectMatch.aspx"

@@ -7,7 +7,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myfinance_setups_feesitems_aspx
         Inherits myFinance_Setups_FeesItems
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         ''' <summary>
         ''' These are shared by every instance; only the first constructor fills them, and later
@@ -21,7 +21,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myFinance/Setups/FeesItems.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' A VB bound of 3 gives four slots; a change to any of these four files
                 ' invalidates this page.
                 Dim dependencies(3) As String

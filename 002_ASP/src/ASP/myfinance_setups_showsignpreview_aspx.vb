@@ -9,7 +9,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myfinance_setups_showsignpreview_aspx
         Inherits Global.myFinance_Setups_showTemplatePreview
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -21,7 +21,7 @@ Namespace ASP
             ' The first instance fills the shared resource and dependency fields once for all
             ' later requests.
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 ' Two entries, indexes 0 and 1. A change to either file invalidates the page.
                 Dim dependencies(1) As String
                 dependencies(0) = "~/myFinance/Setups/showSignPreview.aspx"

@@ -12,7 +12,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myfund_reports_default_aspx
         Inherits Global.myFund_Reports_Default
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         Private Shared pageInitialized As Boolean
         Private Shared pageStringResource As Object
@@ -24,7 +24,7 @@ Namespace ASP
             ' Only the first instance fills the shared fields; later instances reuse the same
             ' string resource and dependency list.
             If Not pageInitialized Then
-                pageStringResource = MyBase.ReadStringResource()
+                pageStringResource = Nothing
                 ' Upper bound 3 gives four entries. A change to any of these files invalidates the
                 ' built page.
                 Dim dependencies(3) As String

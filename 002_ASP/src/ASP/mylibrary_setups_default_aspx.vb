@@ -2,6 +2,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class mylibrary_setups_default_aspx
         Inherits myLibrary_Setups_Default
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' Shared across every instance of this page type. The first instance fills them and later
@@ -17,7 +18,7 @@ Namespace ASP
             ' Only the first instance reads the string resource and wraps the dependency list.
             ' Later instances skip this block and reuse the shared values.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' New String(3) gives an upper bound of 3, which means four slots for the four
                 ' paths below.
                 Dim dependencies As String() = New String(3) {}

@@ -6,7 +6,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myadministrator_school_showlogo_aspx
         Inherits Global.myAdministrator_School_showLogo
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -17,7 +17,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myAdministrator/School/showLogo.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(1) As String
                 dependencies(0) = "~/myAdministrator/School/showLogo.aspx"
                 dependencies(1) = "~/myAdministrator/School/showLogo.aspx.vb"
