@@ -39,6 +39,14 @@ if ! (cd / && as_pg pg_ctl -D "$PGDATA" status >/dev/null 2>&1); then
     -o "-p $PGPORT -c listen_addresses=127.0.0.1 -c unix_socket_directories=''" start >/dev/null)
 fi
 
+# The database is (re)loaded when it is new or the schema files changed since it was loaded.
+SUM="$(cat "$ROOT"/004_VelveRiaClasses/Database/*.sql 2>/dev/null | sha1sum | cut -d' ' -f1)"
+LOADED="$DATA/schema-$PGPORT-$DB.sha1"
+if [ -n "$(psql_ -d postgres -tAc "select 1 from pg_database where datname = '$DB'")" ] \
+   && [ "$(cat "$LOADED" 2>/dev/null)" != "$SUM" ]; then
+  if [ -f "$PID" ]; then kill "$(cat "$PID")" 2>/dev/null || true; rm -f "$PID"; fi
+  psql_ -d postgres -c "drop database \"$DB\""
+fi
 if [ -z "$(psql_ -d postgres -tAc "select 1 from pg_database where datname = '$DB'")" ]; then
   psql_ -d postgres -c "create database \"$DB\""
   for f in "$ROOT"/004_VelveRiaClasses/Database/*.sql; do
@@ -50,6 +58,7 @@ if [ -z "$(psql_ -d postgres -tAc "select 1 from pg_database where datname = '$D
       exit 1
     fi
   done
+  echo "$SUM" >"$LOADED"
 fi
 
 if [ -f "$PID" ] && kill -0 "$(cat "$PID")" 2>/dev/null; then exit 0; fi
