@@ -11,6 +11,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myfinance_students_balfwd_aspx
         Inherits myFinance_Students_BalFwd
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' These shared fields are filled on the first construction and then reused by every later
@@ -26,7 +27,7 @@ Namespace ASP
             ' property.
             MyBase.AppRelativeVirtualPath = "~/myFinance/Students/BalFwd.aspx"
             If Not initialized Then
-                stringResource = MyBase.ReadStringResource()
+                stringResource = Nothing
                 ' New String(3) makes four slots, indexes 0 to 3.
                 Dim dependencies As String() = New String(3) {}
                 dependencies(0) = "~/myFinance/Students/BalFwd.aspx"

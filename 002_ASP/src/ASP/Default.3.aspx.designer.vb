@@ -8,7 +8,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()>
 Public Class myfinance_reports_default_aspx
     Inherits Global.myFinance_Reports_Default
-    Implements System.Web.IHttpHandler
+    Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
     Private Shared __initialized As Boolean
 
@@ -21,7 +21,7 @@ Public Class myfinance_reports_default_aspx
         MyBase.New()
         Me.AppRelativeVirtualPath = "~/myFinance/Reports/Default.aspx"
         If (myfinance_reports_default_aspx.__initialized = False) Then
-            myfinance_reports_default_aspx.__stringResource = Me.ReadStringResource()
+            myfinance_reports_default_aspx.__stringResource = Nothing
             Dim dependencies() As String
             ReDim dependencies(3)
             dependencies(0) = "~/myFinance/Reports/Default.aspx"

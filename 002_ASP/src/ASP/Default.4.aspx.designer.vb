@@ -2,7 +2,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()> _
 Public Class myparent_default_aspx
     Inherits myParent_Default
-    Implements System.Web.IHttpHandler
+    Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
     Private Shared __initialized As Boolean
 
@@ -15,7 +15,7 @@ Public Class myparent_default_aspx
         MyBase.New()
         Me.AppRelativeVirtualPath = "~/myParent/Default.aspx"
         If Not (__initialized) Then
-            __stringResource = Me.ReadStringResource()
+            __stringResource = Nothing
             __fileDependencies = Me.GetWrappedFileDependencies(New String() {"~/myParent/Default.aspx", "~/myParent/iParent.master", "~/myParent/iParent.master.cs", "~/myParent/Default.aspx.cs"})
             __initialized = True
         End If

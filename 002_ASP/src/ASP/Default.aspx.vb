@@ -6,6 +6,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myrecords_setups_default_aspx
         Inherits myRecords_Setups_Default
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -16,7 +17,7 @@ Namespace ASP
             MyBase.AppRelativeVirtualPath = "~/myRecords/Setups/Default.aspx"
             ' Shared values are filled once, and the flag is set last, after both assignments.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myRecords/Setups/Default.aspx"
                 dependencies(1) = "~/myRecords/iRecord.master"

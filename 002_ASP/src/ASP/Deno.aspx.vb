@@ -6,6 +6,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myrecords_setups_deno_aspx
         Inherits myRecords_Setups_Deno
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' Shared state is filled by the first instance and reused by every later request for this
@@ -21,7 +22,7 @@ Namespace ASP
             ' The flag is set only after both shared values are assigned, so an instance that sees
             ' True finds both ready.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' VB bounds are inclusive, so (3) gives four slots, one per file listed below.
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myRecords/Setups/Deno.aspx"

@@ -9,7 +9,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()>
 Public Class myfinance_setups_expfeesmap_aspx
     Inherits myFinance_Setups_ExpFeesMap
-    Implements IHttpHandler
+    Implements System.Web.SessionState.IRequiresSessionState, IHttpHandler
 
     Private Shared __initialized As Boolean
 
@@ -21,7 +21,7 @@ Public Class myfinance_setups_expfeesmap_aspx
     Public Sub New()
         MyBase.AppRelativeVirtualPath = "~/myFinance/Setups/ExpFeesMap.aspx"
         If Not __initialized Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myFinance/Setups/ExpFeesMap.aspx"
             dependencies(1) = "~/myFinance/Finance.master"

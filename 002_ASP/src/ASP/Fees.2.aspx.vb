@@ -11,6 +11,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myadministrator_setups_fees_aspx
         Inherits myAdministrator_Setups_Fees
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' These shared fields serve every instance. Only the first constructed page fills them,
@@ -24,7 +25,7 @@ Namespace ASP
         Public Sub New()
             Me.AppRelativeVirtualPath = "~/myAdministrator/Setups/Fees.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 ' A VB upper bound of 3 gives four entries. If one of these files changes, the
                 ' page is rebuilt.
                 Dim dependencies(3) As String

@@ -3,6 +3,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class mylibrary_circulation_findmem_aspx
         Inherits Global.myLibrary_Circulation_FindMem
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared initialized As Boolean
         Private Shared stringResource As Object
@@ -12,7 +13,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myLibrary/Circulation/FindMem.aspx"
             If Not initialized Then
-                stringResource = MyBase.ReadStringResource()
+                stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myLibrary/Circulation/FindMem.aspx"
                 dependencies(1) = "~/myLibrary/Lib.master"

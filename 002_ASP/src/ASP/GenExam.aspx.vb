@@ -12,7 +12,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myrecords_setups_genexam_aspx
         Inherits Global.myRecords_Setups_GenExam
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         ''' <summary>
         ''' Shared fields: the string resource and file dependencies are read once, by the first
@@ -26,7 +26,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myRecords/Setups/GenExam.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myRecords/Setups/GenExam.aspx"
                 dependencies(1) = "~/myRecords/iRecord.master"

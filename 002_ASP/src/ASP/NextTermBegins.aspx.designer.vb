@@ -6,6 +6,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()>
 Public Class myrecords_setups_nexttermbegins_aspx
     Inherits myRecords_Setups_NextTermBegins
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
 
@@ -17,7 +18,7 @@ Public Class myrecords_setups_nexttermbegins_aspx
     Public Sub New()
         MyBase.AppRelativeVirtualPath = "~/myRecords/Setups/NextTermBegins.aspx"
         If Not __initialized Then
-            __stringResource = MyBase.ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myRecords/Setups/NextTermBegins.aspx"
             dependencies(1) = "~/myRecords/iRecord.master"

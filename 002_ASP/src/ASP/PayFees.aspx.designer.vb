@@ -2,6 +2,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myfinance_payfees_aspx
         Inherits myFinance_PayFees
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -12,7 +13,7 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/myFinance/PayFees.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myFinance/PayFees.aspx"
                 dependencies(1) = "~/myFinance/Finance.master"

@@ -5,7 +5,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()>
 Public Class myfinance_students_reversepmt_aspx
     Inherits myFinance_Students_ReversePmt
-    Implements System.Web.IHttpHandler
+    Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
     Private Shared __initialized As Boolean
     Private Shared __stringResource As Object
@@ -16,7 +16,7 @@ Public Class myfinance_students_reversepmt_aspx
         MyBase.New()
         Me.AppRelativeVirtualPath = "~/myFinance/Students/ReversePmt.aspx"
         If Not __initialized Then
-            __stringResource = Me.ReadStringResource()
+            __stringResource = Nothing
             Dim dependencies(3) As String
             dependencies(0) = "~/myFinance/Students/ReversePmt.aspx"
             dependencies(1) = "~/myFinance/Finance.master"

@@ -7,7 +7,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myadministrator_setups_schshipwaivings_aspx
         Inherits Global.myAdministrator_Setups_SchShipWaivings
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -19,7 +19,7 @@ Namespace ASP
             ' This shared state is filled once by the first instance in the AppDomain. Later
             ' instances reuse the same string resource and dependency list.
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myAdministrator/Setups/SchShipWaivings.aspx"
                 dependencies(1) = "~/myAdministrator/iAdmin.master"

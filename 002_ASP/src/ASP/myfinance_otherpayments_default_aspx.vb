@@ -4,6 +4,7 @@ Namespace ASP
 
     Public Class myfinance_otherpayments_default_aspx
         Inherits myFinance_OtherPayments_Default
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared initialized As Boolean
         Private Shared stringResource As Object
@@ -14,7 +15,7 @@ Namespace ASP
             ' The shared fields are filled on the first construction only, and later instances
             ' reuse them.
             If Not initialized Then
-                stringResource = MyBase.ReadStringResource()
+                stringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myFinance/OtherPayments/Default.aspx"
                 dependencies(1) = "~/myFinance/Finance.master"

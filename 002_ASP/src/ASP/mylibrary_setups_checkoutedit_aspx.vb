@@ -2,7 +2,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class mylibrary_setups_checkoutedit_aspx
         Inherits myLibrary_Setups_CheckoutEdit
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         ''' <summary>
         ''' These fields are shared across all instances. The first constructor fills them, and
@@ -16,7 +16,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myLibrary/Setups/CheckoutEdit.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' VB array bounds are inclusive, so this holds four paths, indexes 0 to 3.
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myLibrary/Setups/CheckoutEdit.aspx"

@@ -8,6 +8,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myteacher_classes_default_aspx
         Inherits myTeacher_Classes_Default
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared pageInitialized As Boolean
         Private Shared pageStringResource As Object
@@ -19,7 +20,7 @@ Namespace ASP
             ' The string resource and dependencies are read once and shared by all later
             ' instances.
             If Not pageInitialized Then
-                pageStringResource = MyBase.ReadStringResource()
+                pageStringResource = Nothing
                 Dim dependencies(3) As String
                 dependencies(0) = "~/myTeacher/Classes/Default.aspx"
                 dependencies(1) = "~/myTeacher/iTeacher.master"

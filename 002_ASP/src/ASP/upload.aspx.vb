@@ -11,7 +11,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class myrecords_genexams_upload_aspx
         Inherits Global.myRecords_GenExams_upload
-        Implements System.Web.IHttpHandler
+        Implements System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler
 
         ''' <summary>
         ''' These fields are Shared, so the first instance fills them and every later request reuses
@@ -25,7 +25,7 @@ Namespace ASP
         Public Sub New()
             MyBase.AppRelativeVirtualPath = "~/myRecords/GenExams/upload.aspx"
             If Not __initialized Then
-                __stringResource = MyBase.ReadStringResource()
+                __stringResource = Nothing
                 ' The upper bound is 3, so the array holds four entries: the page, the master
                 ' page, its code file and the page's code file. A change to any of them marks the
                 ' compiled page as out of date.
