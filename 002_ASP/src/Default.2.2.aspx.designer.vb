@@ -57,6 +57,10 @@ Namespace ASP
         Private Sub BuildMainContent(ByVal container As Control)
             Dim parser As IParserAccessor = container
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(33218, 879, True))
+            parser.AddParsedSubObject(New LiteralControl("<ul class=""actions"">" &
+                vbCrLf & "    <li><a href=""/myLibrary/Users/Add.aspx"">Add</a></li>" &
+                vbCrLf & "    <li><a href=""/myLibrary/Users/ViewUser.aspx"">View User</a></li>" &
+                vbCrLf & "</ul>"))
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>

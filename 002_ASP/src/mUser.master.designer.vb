@@ -204,6 +204,13 @@ Namespace ASP
             Dim currentTime As PlaceHolder = __BuildControlphdCurrentTime()
             parser.AddParsedSubObject(currentTime)
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(187285, 885, True))
+            parser.AddParsedSubObject(New LiteralControl("<ul class=""menu"">" &
+                vbCrLf & "    <li><a href=""/myUsers/Default.aspx"">Home</a></li>" &
+                vbCrLf & "    <li><a href=""/myUsers/ChPassword.aspx"">Ch Password</a></li>" &
+                vbCrLf & "    <li><a href=""/myUsers/Prefer.aspx"">Prefer</a></li>" &
+                vbCrLf & "    <li><a href=""/myUsers/ChPassword.aspx"">Change Password</a></li>" &
+                vbCrLf & "    <li><a href=""/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
+                vbCrLf & "</ul>"))
             Dim userLabel As Label = __BuildControllblUser()
             parser.AddParsedSubObject(userLabel)
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(188170, 1124, True))

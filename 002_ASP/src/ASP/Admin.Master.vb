@@ -169,6 +169,11 @@ Namespace ASP
             ' The numbers are an offset and a length into the string resource set in
             ' FrameworkInitialize, and must match that resource exactly.
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(47244, 804, True))
+            parser.AddParsedSubObject(New LiteralControl("<ul class=""menu"">" &
+                vbCrLf & "    <li><a href=""/myParent/Default.aspx"">Home</a></li>" &
+                vbCrLf & "    <li><a href=""/myUsers/ChPassword.aspx"">Change Password</a></li>" &
+                vbCrLf & "    <li><a href=""/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
+                vbCrLf & "</ul>"))
             Dim userLabel As Label = BuildLblUser()
             parser.AddParsedSubObject(userLabel)
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(48048, 1124, True))

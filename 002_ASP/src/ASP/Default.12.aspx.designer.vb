@@ -27,6 +27,14 @@ Namespace ASP
         Private Sub __BuildControlContent1(ByVal container As System.Web.UI.Control)
             Dim parser As System.Web.UI.IParserAccessor = container
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(101221, 1861, True))
+            parser.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""actions"">" &
+                vbCrLf & "    <li><a href=""/myTeacher/Attend/Default.aspx"">Attend</a></li>" &
+                vbCrLf & "    <li><a href=""/myTeacher/Classes/Default.aspx"">Classes</a></li>" &
+                vbCrLf & "    <li><a href=""/myTeacher/Remarks/Default.aspx"">Remarks</a></li>" &
+                vbCrLf & "    <li><a href=""/myTeacher/Reports/Default.aspx"">Reports</a></li>" &
+                vbCrLf & "    <li><a href=""/myTeacher/Schedule/Default.aspx"">Schedule</a></li>" &
+                vbCrLf & "    <li><a href=""/myTeacher/ToolBox/Default.aspx"">Tool Box</a></li>" &
+                vbCrLf & "</ul>"))
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>

@@ -29,6 +29,12 @@ Namespace ASP
         Private Sub __BuildControlContent1(ByVal __ctrl As System.Web.UI.Control)
             Dim parser As System.Web.UI.IParserAccessor = __ctrl
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(174893, 1504, True))
+            parser.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""actions"">" &
+                vbCrLf & "    <li><a href=""/myAdministrator/School/SchInfo.aspx"">School</a></li>" &
+                vbCrLf & "    <li><a href=""/myAdministrator/Setups/Default.aspx"">Setups</a></li>" &
+                vbCrLf & "    <li><a href=""/myAdministrator/Tools/Default.aspx"">Tools</a></li>" &
+                vbCrLf & "    <li><a href=""/myAdministrator/Users/Default.aspx"">Users</a></li>" &
+                vbCrLf & "</ul>"))
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>

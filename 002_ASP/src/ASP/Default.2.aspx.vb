@@ -37,6 +37,16 @@ Namespace ASP
             ' The whole overview is one block cut from the string resource by offset and length,
             ' so these numbers must match that resource.
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(18368, 2516, True))
+            parser.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""actions"">" &
+                vbCrLf & "    <li><a href=""/myAdministrator/Users/Add.aspx"">Add</a></li>" &
+                vbCrLf & "    <li><a href=""/myAdministrator/Users/locked.aspx"">Locked</a></li>" &
+                vbCrLf & "    <li><a href=""/myAdministrator/Users/Search.aspx"">Search</a></li>" &
+                vbCrLf & "    <li><a href=""/myAdministrator/Users/UserPrints.aspx"">User Prints</a></li>" &
+                vbCrLf & "    <li><a href=""/myAdministrator/Users/View.aspx"">View</a></li>" &
+                vbCrLf & "    <li><a href=""/myAdministrator/Users/ViewParents.aspx"">View Parents</a></li>" &
+                vbCrLf & "    <li><a href=""/myAdministrator/Users/ManAccounts/Staff.aspx"">Staff</a></li>" &
+                vbCrLf & "    <li><a href=""/myAdministrator/Users/ManAccounts/Students.aspx"">Students</a></li>" &
+                vbCrLf & "</ul>"))
         End Sub
 
         <DebuggerNonUserCode>

@@ -34,6 +34,12 @@ Public Class myfund_students_default_aspx
     Private Sub BuildMainContent(ByVal container As Control)
         Dim parser As IParserAccessor = container
         parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(77374, 1812, True))
+        parser.AddParsedSubObject(New LiteralControl("<ul class=""actions"">" &
+            vbCrLf & "    <li><a href=""/myFund/Students/Pay.aspx"">Pay</a></li>" &
+            vbCrLf & "    <li><a href=""/myFund/Students/Reprint.aspx"">Reprint</a></li>" &
+            vbCrLf & "    <li><a href=""/myFund/Students/Reverse.aspx"">Reverse</a></li>" &
+            vbCrLf & "    <li><a href=""/myFund/Students/Search.aspx"">Search</a></li>" &
+            vbCrLf & "</ul>"))
     End Sub
 
     Private Sub BuildControlTree(ByVal page As myfund_students_default_aspx)

@@ -32,6 +32,11 @@ Namespace ASP
         Private Sub __BuildControlContent1(ByVal __ctrl As Global.System.Web.UI.Control)
             Dim parser As Global.System.Web.UI.IParserAccessor = __ctrl
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(85033, 846, True))
+            parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl("<ul class=""actions"">" &
+                vbCrLf & "    <li><a href=""/myHead/Financial.aspx"">Financial</a></li>" &
+                vbCrLf & "    <li><a href=""/myHead/Records.aspx"">Records</a></li>" &
+                vbCrLf & "    <li><a href=""/myHead/Search.aspx"">Search</a></li>" &
+                vbCrLf & "</ul>"))
         End Sub
 
         <DebuggerNonUserCode()>

@@ -38,6 +38,11 @@ Public Class myadministrator_tools_default_aspx
     Private Sub __BuildControlContent2(ByVal __ctrl As System.Web.UI.Control)
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
         __parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(140105, 1201, True))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""actions"">" &
+            vbCrLf & "    <li><a href=""/myAdministrator/Tools/Imports/Class.aspx"">Class</a></li>" &
+            vbCrLf & "    <li><a href=""/myAdministrator/Tools/Imports/Guard.aspx"">Guard</a></li>" &
+            vbCrLf & "    <li><a href=""/myAdministrator/Tools/Imports/Students.aspx"">Students</a></li>" &
+            vbCrLf & "</ul>"))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _

@@ -32,6 +32,9 @@ Namespace ASP
         Private Sub BuildControlContent1(ByVal ctrl As Control)
             Dim parser As IParserAccessor = ctrl
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(36480, 856, True))
+            parser.AddParsedSubObject(New LiteralControl("<ul class=""actions"">" &
+                vbCrLf & "    <li><a href=""/myFinance/OtherPayments/OtherPayments.aspx"">Other Payments</a></li>" &
+                vbCrLf & "</ul>"))
         End Sub
 
         Private Sub BuildControlTree(ByVal ctrl As myfinance_otherpayments_default_aspx)

@@ -38,6 +38,14 @@ Namespace ASP
             ' The content is read from the string resource by offset and length. The resource
             ' pointer must be set first.
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(57473, 1547, True))
+            parser.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""actions"">" &
+                vbCrLf & "    <li><a href=""/myRecords/Teacher/Add.aspx"">Add</a></li>" &
+                vbCrLf & "    <li><a href=""/myRecords/Teacher/Edit.aspx"">Edit</a></li>" &
+                vbCrLf & "    <li><a href=""/myRecords/Teacher/Positions.aspx"">Positions</a></li>" &
+                vbCrLf & "    <li><a href=""/myRecords/Teacher/RemStaff.aspx"">Rem Staff</a></li>" &
+                vbCrLf & "    <li><a href=""/myRecords/Teacher/Search.aspx"">Search</a></li>" &
+                vbCrLf & "    <li><a href=""/myRecords/Teacher/TeacherAttendance.aspx"">Teacher Attendance</a></li>" &
+                vbCrLf & "</ul>"))
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>

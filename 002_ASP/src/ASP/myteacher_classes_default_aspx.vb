@@ -39,6 +39,18 @@ Namespace ASP
             ' The arguments pick a slice of the string resource, so the resource pointer must
             ' already be set.
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(23680, 1440, True))
+            parser.AddParsedSubObject(New LiteralControl("<ul class=""actions"">" &
+                vbCrLf & "    <li><a href=""/myTeacher/Classes/Assessment.aspx"">Assessment</a></li>" &
+                vbCrLf & "    <li><a href=""/myTeacher/Classes/AssessmentMain.aspx"">Assessment Main</a></li>" &
+                vbCrLf & "    <li><a href=""/myTeacher/Classes/AutoAssessment.aspx"">Auto Assessment</a></li>" &
+                vbCrLf & "    <li><a href=""/myTeacher/Classes/AutoMain.aspx"">Auto Main</a></li>" &
+                vbCrLf & "    <li><a href=""/myTeacher/Classes/ClassDetails.aspx"">Class Details</a></li>" &
+                vbCrLf & "    <li><a href=""/myTeacher/Classes/ClassList.aspx"">Class List</a></li>" &
+                vbCrLf & "    <li><a href=""/myTeacher/Classes/ConfirmedAssessments.aspx"">Confirmed Assessments</a></li>" &
+                vbCrLf & "    <li><a href=""/myTeacher/Classes/DownloadAssTemplate.aspx"">Download Ass Template</a></li>" &
+                vbCrLf & "    <li><a href=""/myTeacher/Classes/mySubjects.aspx"">My Subjects</a></li>" &
+                vbCrLf & "    <li><a href=""/myTeacher/Classes/Search.aspx"">Search</a></li>" &
+                vbCrLf & "</ul>"))
         End Sub
 
         <DebuggerNonUserCode()>
