@@ -1,5 +1,4 @@
-<%@ Page Language="VB" MasterPageFile="~/myFinance/Finance.master" CodeBehind="Default.aspx.vb" Inherits="myFinance_Default" title="Untitled Page" meta:resourcekey="PageResource1" %>
-<%@ Import Namespace="VelveRia.Web" %>
+<%@ Page Language="VB" MasterPageFile="~/myFinance/Finance.master" CodeBehind="Default.aspx.vb" Inherits="myFinance_Default" title="Untitled Page" %>
 <asp:Content ID="Content1" ContentPlaceHolderID="mainContent" Runat="Server">
        <p style="text-align: center; font-weight: bold; font-variant: small-caps; color: #800080;
         font-size: medium;"><%= "WELCOME TO " + HttpContext.Current.Profile.GetPropertyValue(CType(HttpContext.Current.Profile("SchoolDomain"), String) + "_" + "CurrentSession") + " ACADEMIC SESSION==>" + _

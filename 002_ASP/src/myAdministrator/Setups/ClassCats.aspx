@@ -1,5 +1,5 @@
 <%@ Page Title="Untitled Page" Language="VB" MasterPageFile="~/myAdministrator/iAdmin.master" 
-AutoEventWireup="false" 
+AutoEventWireup="true" 
 Inherits="myAdministrator_Setups_ClassCats" maintainScrollPositionOnPostback="true" CodeBehind="ClassCats.aspx.vb" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="headContent" runat="server">

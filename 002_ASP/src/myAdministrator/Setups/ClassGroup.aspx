@@ -1,4 +1,4 @@
-<%@ Page Language="VB" EnableEventValidation="true" MasterPageFile="~/myAdministrator/iAdmin.master" AutoEventWireup="false" CodeBehind="ClassGroup.aspx.vb" Inherits="myAdministrator_Setups_ClassGroup" Title="Untitled Page" %>
+<%@ Page Language="VB" EnableEventValidation="true" MasterPageFile="~/myAdministrator/iAdmin.master" AutoEventWireup="true" CodeBehind="ClassGroup.aspx.vb" Inherits="myAdministrator_Setups_ClassGroup" Title="Untitled Page" %>
 <asp:Content ID="CntHead" ContentPlaceHolderID="headContent" Runat="Server">
     <asp:hiddenfield ID="hdnID" runat="server" />
 </asp:Content>

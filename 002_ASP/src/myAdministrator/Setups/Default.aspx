@@ -1,4 +1,4 @@
-<%@ Page Language="vb" CodeBehind="Default.aspx.vb" Inherits="myAdministrator_Setups_Default" %>
+<%@ Page Language="vb" MasterPageFile="~/myAdministrator/iAdmin.master" Title="Administrator: Setups" CodeBehind="Default.aspx.vb" Inherits="myAdministrator_Setups_Default" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="mainContent" runat="server">
     <table class="adminlist">

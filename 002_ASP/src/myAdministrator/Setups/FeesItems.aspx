@@ -1,4 +1,4 @@
-<%@ Page Language="VB" MasterPageFile="~/myAdministrator/iAdmin.master" AutoEventWireup="false"
+<%@ Page Language="VB" MasterPageFile="~/myAdministrator/iAdmin.master" AutoEventWireup="true"
     CodeBehind="FeesItems.aspx.vb" Inherits="myAdministrator_Setups_FeesItems" Title="Untitled Page" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="headContent" runat="server">

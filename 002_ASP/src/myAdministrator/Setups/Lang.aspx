@@ -3,16 +3,16 @@
     <asp:HiddenField ID="hdnLangID" runat="server" />
     <table class="adminlist">
         <thead>
-            <tr><th colspan="2"><asp:Label ID="lbTable" runat="server" Text="Spoken Languages Setup" meta:resourcekey="lbTableResource1"></asp:Label></th></tr>
+            <tr><th colspan="2"><asp:Label ID="lbTable" runat="server" Text="Spoken Languages Setup"></asp:Label></th></tr>
             <tr><td colspan="2"><asp:Label ID="lblinform" runat="server" Text="Columns marked (*) are Required" 
-                    meta:resourcekey="lblinformResource1"></asp:Label></td></tr>
+></asp:Label></td></tr>
         </thead>
         <tbody>
             <tr>
                 <td><asp:Label ID="lbTitle" runat="server" Text="Language" 
-                        meta:resourcekey="lbTitleResource1"></asp:Label></td>
+></asp:Label></td>
                 <td>
-                    <asp:TextBox ID="txtLanguage" runat="server" meta:resourcekey="txtLanguageResource1"></asp:TextBox>
+                    <asp:TextBox ID="txtLanguage" runat="server"></asp:TextBox>
                 </td>
             </tr>
             <tr>
@@ -23,7 +23,7 @@
             <tr>
                 <td colspan="2">
                     <asp:Button ID="btnSave" CssClass="button" runat="server" Text="Save" 
-                        onclick="btnSave_Click" meta:resourcekey="btnSaveResource1" />
+                        onclick="btnSave_Click" />
                     <input type="button" value="Cancel" onclick="self.location='default.aspx'" class="button" />
                 </td>
             </tr>
@@ -33,22 +33,22 @@
     <p>&nbsp;</p>
     <asp:GridView ID="grdLanguages" runat="server" AutoGenerateColumns="False" 
         DataKeyNames="LanguageID" onrowdeleting="grdLanguages_RowDeleting" 
-        onrowcreated="grd_OnRow" meta:resourcekey="grdLanguagesResource1">
+        onrowcreated="grd_OnRow">
         <Columns>
             <asp:BoundField HeaderText="Language" DataField="LanguageProperty" 
-                meta:resourcekey="BoundFieldResource1" />
-            <asp:TemplateField HeaderText="Edit" meta:resourcekey="TemplateFieldResource1">
+ />
+            <asp:TemplateField HeaderText="Edit">
                 <ItemTemplate>
                     <a href="Lang.aspx?LangID=<%# Convert.ToString(Eval("LanguageID")) %>">
                        <img src="/velveRia/images/pencil-icon.gif" alt="Edit" />
                     </a>
                 </ItemTemplate>
             </asp:TemplateField>
-            <asp:TemplateField HeaderText="Delete" meta:resourcekey="TemplateFieldResource2">
+            <asp:TemplateField HeaderText="Delete">
                 <ItemTemplate>
                     <asp:LinkButton ID="lbtnDelete" runat="server" 
                         OnClientClick="return confirm('Sure you want to delete this Language?')" 
-                        CommandName="Delete" meta:resourcekey="lbtnDeleteResource1">
+                        CommandName="Delete">
                      <img src="/velveRia/images/delete-icon.gif" alt="Delete" />
                     </asp:LinkButton>
                 </ItemTemplate>

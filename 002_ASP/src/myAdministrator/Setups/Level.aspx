@@ -1,4 +1,4 @@
-<%@ Page Language="VB" EnableEventValidation="true" MasterPageFile="~/myAdministrator/iAdmin.master" AutoEventWireup="false" CodeBehind="Level.aspx.vb" Inherits="myAdministrator_Setups_Level" Title="Administrator: Levels" %>
+<%@ Page Language="VB" EnableEventValidation="true" MasterPageFile="~/myAdministrator/iAdmin.master" AutoEventWireup="true" CodeBehind="Level.aspx.vb" Inherits="myAdministrator_Setups_Level" Title="Administrator: Levels" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="mainContent" Runat="Server">
 <asp:hiddenfield id="hdnLevelID" runat="server" />

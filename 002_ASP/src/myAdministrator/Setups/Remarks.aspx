@@ -1,4 +1,4 @@
-<%@ Page Language="VB" MasterPageFile="~/myAdministrator/iAdmin.master" AutoEventWireup="false"
+<%@ Page Language="VB" MasterPageFile="~/myAdministrator/iAdmin.master" AutoEventWireup="true"
     CodeBehind="Remarks.aspx.vb" Inherits="myAdministrator_Setups_Remarks" Title="Untitled Page" %>
 <asp:Content ContentPlaceHolderID="headContent" runat="server">
     <asp:ScriptManager ID="ScriptManager1" runat="server" />

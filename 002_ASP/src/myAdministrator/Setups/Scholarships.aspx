@@ -61,7 +61,7 @@
     </table>
     <p>&nbsp;</p>
     <asp:GridView ID="grd" runat="server" AutoGenerateColumns="False" 
-        DataKeyNames="ScholarshipID" onprerender="skinGrid_PreRender" 
+        DataKeyNames="ScholarshipID" 
         SkinID="gridview" Width="90%" AllowPaging="True" PageSize="25">
         <Columns>
             <asp:BoundField DataField="Name" HeaderText="Name" />

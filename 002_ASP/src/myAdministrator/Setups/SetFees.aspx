@@ -1,4 +1,4 @@
-<%@ Page Language="VB" MasterPageFile="~/myAdministrator/iAdmin.master" AutoEventWireup="false" CodeBehind="SetFees.aspx.vb" Inherits="myAdministrator_Setups_SetFees" title="Untitled Page" %>
+<%@ Page Language="VB" MasterPageFile="~/myAdministrator/iAdmin.master" AutoEventWireup="true" CodeBehind="SetFees.aspx.vb" Inherits="myAdministrator_Setups_SetFees" title="Untitled Page" %>
 <asp:Content ID="Content1" ContentPlaceHolderID="mainContent" runat="Server">
 <asp:HiddenField ID="hdnID" runat="server" />
  <table class="adminlist">

@@ -1,4 +1,4 @@
-<%@ Page Language="VB" AutoEventWireup="false" CodeBehind="ShowSignature.aspx.vb" Inherits="myAdministrator_Setups_ShowSignature" %>
+<%@ Page Language="VB" AutoEventWireup="true" CodeBehind="ShowSignature.aspx.vb" Inherits="myAdministrator_Setups_ShowSignature" %>
 
 <!DOCTYPE html PUBLIC "-//W3C//DTD XHTML 1.0 Transitional//EN" "http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd">
 

@@ -1,4 +1,4 @@
-<%@ Page Title="Untitled Page" Language="VB" MasterPageFile="~/myCashier/iCash.master" AutoEventWireup="false"
+<%@ Page Title="Untitled Page" Language="VB" MasterPageFile="~/myCashier/iCash.master" AutoEventWireup="true"
     CodeBehind="Default.aspx.vb" Inherits="myCashier_Expenses_Default" %>
 
 <%@ Register Assembly="BasicFrame.WebControls.BasicDatePicker" Namespace="BasicFrame.WebControls"

@@ -1,4 +1,4 @@
-<%@ Page Title="Untitled Page" Language="VB" MasterPageFile="~/myCashier/iCash.master" AutoEventWireup="false" CodeBehind="OthPayment.aspx.vb" Inherits="myCashier_Payments_OthPayment" MaintainScrollPositionOnPostBack="true" %>
+<%@ Page Title="Untitled Page" Language="VB" MasterPageFile="~/myCashier/iCash.master" AutoEventWireup="true" CodeBehind="OthPayment.aspx.vb" Inherits="myCashier_Payments_OthPayment" MaintainScrollPositionOnPostBack="true" %>
 <%@ Register TagPrefix="BDP" Namespace="BasicFrame.WebControls" Assembly="BasicFrame.WebControls.BasicDatePicker"%>
 <asp:Content ID="Content1" ContentPlaceHolderID="headContent" Runat="Server">
     <asp:HiddenField ID="hdnID" runat="server" />

@@ -1,6 +1,6 @@
-<%@ Page Title="Untitled Page" Language="VB" MasterPageFile="~/myFinance/Finance.master" AutoEventWireup="false"
+<%@ Page Title="Untitled Page" Language="VB" MasterPageFile="~/myFinance/Finance.master" AutoEventWireup="true"
     CodeBehind="Default.aspx.vb" Inherits="myFinance_Expenses_Default" Culture="auto"
-    meta:resourcekey="Page" UICulture="auto" %>
+ UICulture="auto" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="mainContent" runat="Server">
     <p>

@@ -1,4 +1,4 @@
-<%@ Page  Language="vb" MasterPageFile="~/myFinance/Finance.master" AutoEventWireup="false" CodeBehind="Scholarships.aspx.vb" Inherits="myFinance_Setups_Scholarships" Title="Untitled Page" %>
+<%@ Page  Language="vb" MasterPageFile="~/myFinance/Finance.master" AutoEventWireup="true" CodeBehind="Scholarships.aspx.vb" Inherits="myFinance_Setups_Scholarships" Title="Untitled Page" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="headContent" runat="Server">
     <asp:ScriptManager ID="ScriptManager1" runat="server">

@@ -1,4 +1,4 @@
-<%@ Page Language="VB" MasterPageFile="~/myFinance/Finance.master" AutoEventWireup="false" CodeBehind="SetFees.aspx.vb" Inherits="myFinance_Setups_SetFees" title="Untitled Page" MaintainScrollPositionOnPostBack="true"%>
+<%@ Page Language="VB" MasterPageFile="~/myFinance/Finance.master" AutoEventWireup="true" CodeBehind="SetFees.aspx.vb" Inherits="myFinance_Setups_SetFees" title="Untitled Page" MaintainScrollPositionOnPostBack="true"%>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="mainContent" Runat="Server">
 <asp:HiddenField ID="hdnID" runat="server" />

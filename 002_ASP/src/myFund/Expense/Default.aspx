@@ -1,5 +1,4 @@
-<%@ Page Language="VB" MasterPageFile="~/myFund/iFund.master" CodeBehind="Default.aspx.vb" Inherits="myFund_Expense_Default" title="Untitled Page" meta:resourcekey="PageResource1" %>
-<%@ Import Namespace="VelveRia.Web" %>
+<%@ Page Language="VB" MasterPageFile="~/myFund/iFund.master" CodeBehind="Default.aspx.vb" Inherits="myFund_Expense_Default" title="Untitled Page" %>
 <asp:Content ID="Content2" ContentPlaceHolderID="headContent" Runat="Server">
     <asp:HiddenField ID="hdnID" runat="server" />
     <asp:HiddenField ID="hdnTermID" runat="server" />
@@ -8,16 +7,16 @@
     <table class="adminlist">
         <thead>
             <tr><th colspan="2"><asp:Label ID="lbTable" runat="server" Text="Record New Expense" 
-                    meta:resourcekey="lbTableResource1"></asp:Label></th></tr>
+></asp:Label></th></tr>
             <tr><td colspan="2"><asp:Label ID="lblinform" runat="server" 
-                    Text="Columns marked (*) are Required" meta:resourcekey="lblinformResource1"></asp:Label></td></tr>
+                    Text="Columns marked (*) are Required"></asp:Label></td></tr>
         </thead>
           <tbody>
               <tr>
                 <td> Amount:</td>
                 <td>
                     <asp:TextBox ID="txtPmtAmount" runat="server" Width="100px" 
-                        meta:resourcekey="txtPmtAmountResource1"></asp:TextBox>
+></asp:TextBox>
                     <asp:RangeValidator ID="RangeValidator1" runat="server" 
                         ErrorMessage="RangeValidator" ControlToValidate="txtPmtAmount" 
                         MaximumValue="100000000" MinimumValue="0" Type="Double" 
@@ -33,8 +32,8 @@
                      <asp:DropDownList ID="dopExpenseType" runat="server" 
                          AppendDataBoundItems="True" DataTextField="ExpenseType" 
                          DataValueField="ExpenseTypeID" 
-                         meta:resourcekey="dopExpenseTypeResource1">
-                         <asp:ListItem Value="" meta:resourcekey="ListItemResource1">-Choose-</asp:ListItem>
+>
+                         <asp:ListItem Value="">-Choose-</asp:ListItem>
                      </asp:DropDownList>
                       <asp:RequiredFieldValidator ID="RequiredFieldValidator4" runat="server" 
                          ControlToValidate="dopExpenseType" ErrorMessage="Required" 
@@ -44,17 +43,17 @@
                  <td>Description:</td>
                  <td>
                      <asp:TextBox ID="txtPaymentAs" runat="server" Text="" Width="250px" 
-                         meta:resourcekey="txtPaymentAsResource1"></asp:TextBox> 
+></asp:TextBox> 
                  </tr>       
                  <tr>
                  <td>Invoice No:</td>
                  <td>
                      <asp:TextBox ID="txtInvoiceNo" runat="server" Text="" Width="100px" 
-                         meta:resourcekey="txtInvoiceNoResource1"></asp:TextBox> 
+></asp:TextBox> 
                  </tr>  
                  <tr>
                     <td><asp:Label ID="lblBeginDate" runat="server" Text="Payment Date:" 
-                            meta:resourcekey="lblBeginDateResource1"></asp:Label></td>
+></asp:Label></td>
                     <td>
                         <BasicFrame:BasicDatePicker ID="dbpPaymentDate" runat="server" 
                             DateFormat="ddd, d. MMMM (yyyy)" DisplayType="DropDownList" />
@@ -68,7 +67,7 @@
             <tr>
                 <td colspan="2">
                     <asp:Button ID="btnSave" runat="server" Text="Submit" CssClass="button" 
-                        ValidationGroup="Validator" meta:resourcekey="btnSaveResource1" 
+                        ValidationGroup="Validator" 
                         OnClick="btnSave_Click" />
                     <input type="button" value="Cancel" onclick="self.location='../default.aspx'" class="button" />
                 </td>
@@ -79,7 +78,7 @@
     <asp:GridView ID="grd" runat="server" AutoGenerateColumns="False" 
         DataKeyNames="ExpenseID,TermID" AllowPaging="True" PageSize="20" 
         OnPageIndexChanging="grd_PageIndexChanging" 
-        meta:resourcekey="grdResource1">
+>
         <Columns>
             <asp:BoundField DataField="ExpenseDate" HeaderText="Expense Date" 
                 DataFormatString="{0: ddd, d. MMMM (yyyy)}" />

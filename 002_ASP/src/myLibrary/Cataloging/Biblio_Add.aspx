@@ -1,4 +1,4 @@
-<%@ Page Language="VB" MasterPageFile="~/myLibrary/Lib.master" AutoEventWireup="false" Inherits="myLibrary_Cataloging_Biblio_Add" Title="Untitled Page" Codebehind="Biblio_Add.aspx.vb" %>
+<%@ Page Language="VB" MasterPageFile="~/myLibrary/Lib.master" AutoEventWireup="true" Inherits="myLibrary_Cataloging_Biblio_Add" Title="Untitled Page" Codebehind="Biblio_Add.aspx.vb" %>
 <asp:Content ID="Content1" ContentPlaceHolderID="headContent" Runat="Server">
 </asp:Content>
 <asp:Content ID="Content2" ContentPlaceHolderID="mainContent" Runat="Server">

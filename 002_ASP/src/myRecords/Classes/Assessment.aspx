@@ -1,4 +1,4 @@
-<%@ Page Language="VB" MasterPageFile="~/myRecords/iRecord.master" AutoEventWireup="false"
+<%@ Page Language="VB" MasterPageFile="~/myRecords/iRecord.master" AutoEventWireup="true"
     CodeBehind="Assessment.aspx.vb" Inherits="myRecords_Classes_Assessment" EnableSessionState="True" maintainScrollPositionOnPostback="true" Title="Untitled Page" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="mainContent" runat="server">

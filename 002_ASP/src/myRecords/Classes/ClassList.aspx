@@ -1,4 +1,4 @@
-<%@ Page Language="VB" AutoEventWireup="false" MasterPageFile="~/myRecords/iRecord.master"
+<%@ Page Language="VB" AutoEventWireup="true" MasterPageFile="~/myRecords/iRecord.master"
     CodeBehind="ClassList.aspx.vb" Inherits="myRecords_Classes_ClassList" Title="Untitled Page"
     StylesheetTheme="DefaultGrid" %>
 

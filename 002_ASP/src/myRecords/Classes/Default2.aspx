@@ -1,4 +1,4 @@
-<%@ Page Language="VB" MasterPageFile="~/myRecords/iRecord.master" AutoEventWireup="false" CodeBehind="Default2.aspx.vb" Inherits="myRecords_Classes_Default2" maintainScrollPositionOnPostback="true" title="Records: Class management" %>
+<%@ Page Language="VB" MasterPageFile="~/myRecords/iRecord.master" AutoEventWireup="true" CodeBehind="Default2.aspx.vb" Inherits="myRecords_Classes_Default2" maintainScrollPositionOnPostback="true" title="Records: Class management" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="mainContent" Runat="Server">
 <script src="../../Scripts/Scripts.js" type="text/javascript"></script>

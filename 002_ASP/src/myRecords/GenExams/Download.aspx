@@ -22,30 +22,30 @@
     <table class="adminform">
     <tr>
         <td class="padded">
-            <asp:Label ID="Label2" runat="server" meta:resourcekey="Label1Resource1" 
+            <asp:Label ID="Label2" runat="server" 
                 Text="Class:"></asp:Label>            
             <asp:DropDownList ID="dopClass" runat="server" 
-                AutoPostBack="True" meta:resourcekey="dopGoToClassResource1" 
+                AutoPostBack="True" 
                 onselectedindexchanged="dopClass_SelectedIndexChanged" ></asp:DropDownList>  
-            <asp:RequiredFieldValidator ID="RequiredFieldValidator2" runat="server" meta:resourcekey="RequiredFieldValidator2Resource1"  ControlToValidate="dopClass" ErrorMessage="*" ValidationGroup="Validator"></asp:RequiredFieldValidator><br />              
-            <asp:Label ID="Label6" runat="server" meta:resourcekey="Label1Resource1" 
+            <asp:RequiredFieldValidator ID="RequiredFieldValidator2" runat="server"  ControlToValidate="dopClass" ErrorMessage="*" ValidationGroup="Validator"></asp:RequiredFieldValidator><br />              
+            <asp:Label ID="Label6" runat="server" 
                 Text="Academic Year:"></asp:Label>
             &nbsp;<asp:DropDownList ID="drpCurrentAcademicYear" runat="server" Width="200px" 
-                meta:resourcekey="drpCurrentAcademicYearResource1" AutoPostBack="True" 
+ AutoPostBack="True" 
                 onselectedindexchanged="drpCurrentAcademicYear_SelectedIndexChanged">
             </asp:DropDownList>&nbsp;
             <span class="auto-style1">Term:</span> <asp:DropDownList ID="drpCurrentTerm" runat="server" Width="140px" 
-                meta:resourcekey="drpCurrentTermResource1" AutoPostBack="True" 
+ AutoPostBack="True" 
                 onselectedindexchanged="drpCurrentTerm_SelectedIndexChanged">
             </asp:DropDownList><br />              
             <asp:Label ID="Label1" runat="server"  
-                Text="General Exam:" meta:resourcekey="Label1Resource1"></asp:Label>
+                Text="General Exam:"></asp:Label>
                 <asp:DropDownList 
-                ID="dopGenExam" runat="server" meta:resourcekey="dopGenExamResource1">                
+                ID="dopGenExam" runat="server">                
 
             </asp:DropDownList>
             <asp:Button ID="btnContinue" runat="server" CssClass="button" 
-                meta:resourcekey="btnContinueResource1" Text="Download" 
+ Text="Download" 
                 ValidationGroup="Validator" onclick="btnContinue_Click" />
         </td>                       
     </tr>

@@ -1,4 +1,4 @@
-<%@ Page Title="Untitled Page" Language="VB" MasterPageFile="~/myRecords/iRecord.master" AutoEventWireup="false" CodeBehind="Religions.aspx.vb" Inherits="myRecords_Setups_Religions" %>
+<%@ Page Title="Untitled Page" Language="VB" MasterPageFile="~/myRecords/iRecord.master" AutoEventWireup="true" CodeBehind="Religions.aspx.vb" Inherits="myRecords_Setups_Religions" %>
 <asp:Content ID="Content1" ContentPlaceHolderID="headContent" runat="Server">
 </asp:Content>
 

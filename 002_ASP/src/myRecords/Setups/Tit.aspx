@@ -1,4 +1,4 @@
-<%@ Page Title="Untitled Page" Language="VB" MasterPageFile="~/myRecords/iRecord.master" AutoEventWireup="false"
+<%@ Page Title="Untitled Page" Language="VB" MasterPageFile="~/myRecords/iRecord.master" AutoEventWireup="true"
     CodeBehind="Tit.aspx.vb" Inherits="myRecords_Setups_Tit" %>
 <asp:Content ID="Content1" ContentPlaceHolderID="headContent" runat="Server">
 </asp:Content>

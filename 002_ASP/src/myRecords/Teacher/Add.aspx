@@ -1,4 +1,4 @@
-<%@ Page Language="VB" MasterPageFile="~/myRecords/iRecord.master" AutoEventWireup="false" CodeBehind="Add.aspx.vb" Inherits="myRecords_Teacher_Add" Title="Records: Teacher Details" %><%@ Register Assembly="BasicFrame.WebControls.BasicDatePicker" Namespace="BasicFrame.WebControls" TagPrefix="cc1" %>
+<%@ Page Language="VB" MasterPageFile="~/myRecords/iRecord.master" AutoEventWireup="true" CodeBehind="Add.aspx.vb" Inherits="myRecords_Teacher_Add" Title="Records: Teacher Details" %><%@ Register Assembly="BasicFrame.WebControls.BasicDatePicker" Namespace="BasicFrame.WebControls" TagPrefix="cc1" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="mainContent" Runat="Server">
 <asp:HiddenField ID="hdnTeacherID" runat="server" />

@@ -1,6 +1,5 @@
 <%@ Page Title="Untitled Page" Language="VB" MasterPageFile="~/myAdministrator/iAdmin.master" AutoEventWireup="false"
-    CodeBehind="Default.aspx.vb" Inherits="myAdministrator_Tools_Imports_Default"
-    CodeBehind="Default.aspx.vb" %>
+    CodeBehind="Default.aspx.vb" Inherits="myAdministrator_Tools_Imports_Default" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="headContent" runat="Server">
 </asp:Content>
