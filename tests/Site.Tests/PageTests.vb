@@ -8,7 +8,8 @@ Public Class PageTests
     ' missing or broken. A page whose own code fails on its data has served, and is left to that page.
     Private Shared ReadOnly ServingFaults As String() = {
         "Parser Error", "Compilation Error", "does not exist", "Could not load type", "Could not load file or assembly",
-        "Unable to load the string resources", "Session state can only be used", "The resource cannot be found"}
+        "Unable to load the string resources", "Session state can only be used", "The resource cannot be found",
+        "A resource object was not found"}
 
     Private ReadOnly site As Site
 
@@ -29,6 +30,7 @@ Public Class PageTests
                 fault = "sent to sign in"
             ElseIf answer.Status >= 500 Then
                 fault = ServingFaults.FirstOrDefault(Function(f) answer.Body.Contains(f))
+                If fault Is Nothing AndAlso Not OwnCodeRan(answer.Body) Then fault = "failed before its code ran"
             End If
             If fault IsNot Nothing Then
                 faults.Add(url & ": " & answer.Status & " " & fault & ": " & WebUtility.HtmlDecode(Regex.Match(answer.Body, "exceptionMessage"">([^<]*)<").Groups(1).Value))
@@ -36,6 +38,14 @@ Public Class PageTests
         Next
         Assert.True(faults.Count = 0, faults.Count & " pages did not answer:" & vbLf & String.Join(vbLf, faults))
     End Sub
+
+    ''' <summary>Whether the error page's stack trace passes through the site's own code, not only the framework's.</summary>
+    Private Shared Function OwnCodeRan(ByVal body As String) As Boolean
+        For Each frame As Match In Regex.Matches(WebUtility.HtmlDecode(body), "^\s*at ([^\s(]\S*)", RegexOptions.Multiline)
+            If Not Regex.IsMatch(frame.Groups(1).Value, "^(System|Mono|Microsoft|ASP)\.") Then Return True
+        Next
+        Return False
+    End Function
 
     <Fact>
     Public Sub PhotoHandlerSendsTheBlankPictureWhereNoPhotoIsStored()

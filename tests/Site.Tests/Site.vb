@@ -61,7 +61,7 @@ Public Class Site
         Next
         File.Copy(Here, Path.Combine(root, "bin", Path.GetFileName(Here)))
 
-        Run("mono", Path.Combine(Repo, "002_ASP", "AddAdmin", "bin", "Debug", "net48", "AddAdmin.exe"), root, AdminID, AdminPassword, "School Administrator")
+        Run("mono", Path.Combine(Path.GetDirectoryName(Here), "AddAdmin.exe"), root, AdminID, AdminPassword, "School Administrator")
 
         Dim port As Integer = FreePort()
         host = Start("mono", Path.Combine(Repo, "stubs", "WebHost", "bin", "Debug", "net48", "WebHost.exe"), root, port.ToString())
