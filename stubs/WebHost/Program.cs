@@ -103,7 +103,9 @@ namespace WebHost
                 r.StatusDescription = response.StatusText;
                 foreach (var h in response.Headers)
                 {
-                    if (h.Key.Equals("Content-Length", StringComparison.OrdinalIgnoreCase)) continue;
+                    // The whole body goes out at once with its length, so the page's own framing is dropped.
+                    if (h.Key.Equals("Content-Length", StringComparison.OrdinalIgnoreCase)
+                        || h.Key.Equals("Transfer-Encoding", StringComparison.OrdinalIgnoreCase)) continue;
                     if (h.Key.Equals("Content-Type", StringComparison.OrdinalIgnoreCase)) r.ContentType = h.Value;
                     else if (h.Key.Equals("Location", StringComparison.OrdinalIgnoreCase)) r.RedirectLocation = h.Value;
                     else r.Headers.Add(h.Key, h.Value);

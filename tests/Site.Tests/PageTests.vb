@@ -22,7 +22,13 @@ Public Class PageTests
         Dim pages As String() = File.ReadAllLines(Path.Combine(Path.GetDirectoryName(Site.Here), "Pages.txt"))
         Dim faults As New List(Of String)
         For Each url In pages.Where(Function(line) line.StartsWith("/"))
-            Dim answer As Answer = site.SignedIn(site.AdminID, "Administrator").Get(url)
+            Dim answer As Answer
+            Try
+                answer = site.SignedIn(site.AdminID, "Administrator").Get(url)
+            Catch ex As WebException
+                faults.Add(url & ": no answer: " & ex.Message)
+                Continue For
+            End Try
             Dim fault As String = Nothing
             If answer.Status = 404 Then
                 fault = "not found"
@@ -39,10 +45,11 @@ Public Class PageTests
         Assert.True(faults.Count = 0, faults.Count & " pages did not answer:" & vbLf & String.Join(vbLf, faults))
     End Sub
 
-    ''' <summary>Whether the error page's stack trace passes through the site's own code, not only the framework's.</summary>
+    ''' <summary>Whether the error page's stack trace passes through the site's own code (its classes, or its markup's code blocks), not only the framework's.</summary>
     Private Shared Function OwnCodeRan(ByVal body As String) As Boolean
         For Each frame As Match In Regex.Matches(WebUtility.HtmlDecode(body), "^\s*at ([^\s(]\S*)", RegexOptions.Multiline)
-            If Not Regex.IsMatch(frame.Groups(1).Value, "^(System|Mono|Microsoft|ASP)\.") Then Return True
+            ' The markup's own code blocks and binding expressions run inside the class compiled from it.
+            If Not Regex.IsMatch(frame.Groups(1).Value, "^(System|Mono|Microsoft)\.|^ASP\.\w+\.(?!__Render|__DataBind)") Then Return True
         Next
         Return False
     End Function

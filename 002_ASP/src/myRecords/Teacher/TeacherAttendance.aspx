@@ -40,7 +40,7 @@
                     <asp:Label ID="lblBeginDate" runat="server" Text="Begin Date"></asp:Label></td>
                 <td width="25%">
                     <BDP:BasicDatePicker ID="bdpDate" runat="server" />
-                    <asp:RequiredFieldValidator ID="RequiredFieldValidator1" runat="server" ControlToValidate="bdpDate$App_txt"
+                    <asp:RequiredFieldValidator ID="RequiredFieldValidator1" runat="server" ControlToValidate="bdpDate"
                         ErrorMessage="*"></asp:RequiredFieldValidator></td>
                 <td style="width: 25%; text-align: left" width="25">
                     &nbsp;</td>
