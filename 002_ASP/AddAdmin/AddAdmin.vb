@@ -22,6 +22,9 @@ Module AddAdmin
         Dim self As String = GetType(AdminMaker).Assembly.Location
         File.Copy(self, Path.Combine(root, "bin", Path.GetFileName(self)), True)
 
+        ' A compilation folder of its own: Mono clears the folder of each application domain it starts on a web
+        ' root, and a site already running on this one compiles its pages there.
+        Environment.SetEnvironmentVariable("__MONO_DOMAIN_ID_SUFFIX", "AddAdmin")
         Dim maker As AdminMaker = CType(ApplicationHost.CreateApplicationHost(GetType(AdminMaker), "/", root), AdminMaker)
         Dim status As MembershipCreateStatus = maker.Create(args(1), args(2), Arg(args, 3, args(1)), Arg(args, 4, ""), Arg(args, 5, ""), Arg(args, 6, ""))
         Console.WriteLine(args(1) & ": " & status.ToString())

@@ -74,7 +74,11 @@ Public Class Site
 
     ''' <summary>The forms cookie that the password page issues on a sign-in that passes the licence check.</summary>
     Public Function SignedIn(ByVal userID As String, ByVal role As String) As Browser
-        If maker Is Nothing Then maker = CType(ApplicationHost.CreateApplicationHost(GetType(TicketMaker), "/", root), TicketMaker)
+        If maker Is Nothing Then
+            ' Its own compilation folder, as AddAdmin does, so that the running site keeps its compiled pages.
+            Environment.SetEnvironmentVariable("__MONO_DOMAIN_ID_SUFFIX", "TicketMaker")
+            maker = CType(ApplicationHost.CreateApplicationHost(GetType(TicketMaker), "/", root), TicketMaker)
+        End If
         Dim b As New Browser(Url)
         b.Cookies.Add(New Uri(Url), New Cookie(maker.CookieName(), maker.Ticket(userID, role)))
         Return b
