@@ -55,6 +55,14 @@ Public Class PageTests
     End Function
 
     <Fact>
+    Public Sub ModuleMenuLeadsToTheModulesPagesAndOut()
+        Dim home As Answer = site.SignedIn(site.AdminID, "Administrator").Get("/myAdministrator/Default.aspx")
+        Assert.Equal(200, home.Status)
+        Assert.Contains("<a href=""/myAdministrator/Users/Add.aspx"">", home.Body)
+        Assert.Contains("<a href=""/iUserLog/iUsers/logOut.aspx"">", home.Body)
+    End Sub
+
+    <Fact>
     Public Sub PhotoHandlerSendsTheBlankPictureWhereNoPhotoIsStored()
         Dim answer As Answer = site.SignedIn(site.AdminID, "Administrator").Get("/PhotoHandler.ashx?StudentID=NOBODY&Size=M")
         Assert.Equal(200, answer.Status)

@@ -54,6 +54,18 @@ Public Class SignInTests
     End Sub
 
     <Fact>
+    Public Sub FirstAdministratorAddsAUserWhoCanSignIn()
+        Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+        Dim userID As String = "clerk" & site.AdminID.Substring(5)
+        Dim created As Answer = b.Post(b.Get("/myAdministrator/Users/Add.aspx"), New Dictionary(Of String, String) From {
+            {"UserName", userID}, {"FullName", "Finance Clerk"}, {"Password", "Clerk#2024"}, {"ConfirmPassword", "Clerk#2024"},
+            {"Email", userID & "@school.example"}, {"drpProfile", "Bursary"}, {"Question", "Colour?"}, {"Answer", "Blue"},
+            {"btnCreate", "Create"}})
+        Assert.Contains("User Account Successfully Created.", created.Body)
+        Assert.Equal("/About/Trial.aspx", SignIn(New Browser(site.Url), userID, "Clerk#2024").LocationPath)
+    End Sub
+
+    <Fact>
     Public Sub WrongPasswordStaysOnThePasswordPage()
         Dim answer As Answer = SignIn(New Browser(site.Url), site.AdminID, "not the password")
         Assert.Equal(200, answer.Status)
