@@ -14,6 +14,7 @@ PROJECTS=(
   004_VelveRiaClasses/VelveRia.Classes.csproj
   stubs/WebHost/WebHost.csproj
   002_ASP/src/App.vbproj
+  002_ASP/AddAdmin/AddAdmin.vbproj
   stubs/CCryptorEngine/CCryptorEngine.csproj
   002_ASP/src/VelveRia/VelveRia.Web.csproj
   stubs/ResidentialApi/ResidentialApi.csproj

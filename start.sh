@@ -1,5 +1,7 @@
 #!/usr/bin/env bash
 # Builds, then starts one program in the foreground (Ctrl-C stops it and what it started):
+#   ./start.sh school        the school site on http://127.0.0.1:8080/ (PORT), with its database: PostgreSQL and
+#                            the SQL Server stand-in on 127.0.0.1:1433
 #   ./start.sh residential   the residential-access site on http://127.0.0.1:8081/ (its API stand-in on 8082)
 #   ./start.sh supporters [card number] [password]
 #                            the supporter-card app's example program on the headless platform, against its
@@ -11,6 +13,10 @@ pids=()
 trap 'kill ${pids[@]+"${pids[@]}"} 2>/dev/null || true' EXIT
 
 case "${1:-}" in
+  school)
+    trap 'stubs/SqlServer/run-db.sh stop >/dev/null 2>&1 || true' EXIT
+    002_ASP/start-site.sh
+    ;;
   residential)
     dotnet stubs/ResidentialApi/bin/Debug/net10.0/ResidentialApi.dll --urls http://127.0.0.1:8082 & pids+=($!)
     mono stubs/WebHost/bin/Debug/net48/WebHost.exe 002_ASP/src/VelveRia 8081
@@ -22,5 +28,5 @@ case "${1:-}" in
     wait
     ;;
   *)
-    sed -n '2,7p' "$0"; exit 2 ;;
+    sed -n '2,9p' "$0"; exit 2 ;;
 esac
