@@ -20,7 +20,7 @@ Partial Class iUserLog_Default
             Catch ex As Exception
                 If ex.Message.Contains("Could not get Profile") Then
                     ' A missing profile is detected by the message text.
-                    Response.Redirect("unknown.aspx?PID=" & userObj.ProfileID)
+                    Response.Redirect("iUsers/unknown.aspx?PID=" & userObj.ProfileID)
                 Else
                     Response.Redirect(hdnPath.Value)
                 End If
