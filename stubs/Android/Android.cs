@@ -1,11 +1,26 @@
 // Stands in for Mono.Android, the Android device and its API, which can't be had here: only the members that
 // 003_VelveRiaDroid calls. A plain stand-in: a view keeps what it is told to show (text, size, typeface) so that
-// a caller can see what the device would draw.
+// a caller can see what the device would draw, and an activity keeps whether it was asked to finish.
 namespace Android.Content
 {
     public class Context
     {
         public Res.AssetManager Assets { get; } = new Res.AssetManager();
+    }
+}
+
+namespace Android.App
+{
+    /// <summary>A screen of the app.</summary>
+    public class Activity : Content.Context
+    {
+        public bool IsFinishing { get; private set; }
+
+        /// <summary>Finishes this activity and those below it in its task that share its affinity.</summary>
+        public void FinishAffinity()
+        {
+            IsFinishing = true;
+        }
     }
 }
 

@@ -1,8 +1,10 @@
 // Stands in for Xamarin.Forms.Platform.Android, the Android part of Xamarin.Forms (built only against Mono.Android,
 // which can't be had here): what 003_VelveRiaDroid calls, and what that platform does to bring its renderers in.
-// Forms.Init gives Forms the device's services and registers every [assembly: ExportRenderer] of the app's
-// assemblies; Platform.CreateRendererWithContext makes the renderer registered for an element and hands the element
-// to it. The device's services are those Forms asks for when a view is set up; the others are not on this device.
+// Forms.Init keeps the activity that starts it (Forms.Context), gives Forms the device's services and registers every
+// [assembly: ExportRenderer] of the app's assemblies (Forms' registrar then registers their [assembly: Dependency]
+// services, the first time it runs); Platform.CreateRendererWithContext makes the renderer registered for an element
+// and hands the element to it. The device's services are those Forms asks for when a view is set up; the others are
+// not on this device.
 using System;
 using System.IO;
 using System.Linq;
@@ -30,8 +32,12 @@ namespace Xamarin.Forms
 
     public static class Forms
     {
+        /// <summary>The activity that started Forms.</summary>
+        public static Context Context { get; private set; }
+
         public static void Init(Context activity, Bundle bundle)
         {
+            Context = activity;
             Device.PlatformServices = new AndroidPlatformServices();
             Registrar.RegisterAll(new[] { typeof(ExportRendererAttribute) });
         }

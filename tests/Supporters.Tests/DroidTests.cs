@@ -1,8 +1,12 @@
 using System;
 using System.Runtime.CompilerServices;
+using System.Threading.Tasks;
+using Android.App;
 using Android.Content;
 using Android.Util;
 using VelveRia;
+using VelveRia.Services;
+using Xamarin.Essentials;
 using Xamarin.Forms;
 using Xamarin.Forms.Internals;
 using Xamarin.Forms.Platform.Android;
@@ -54,6 +58,38 @@ namespace Supporters.Tests
 
             Assert.Null(renderer.Element);
             Assert.Equal("code128.ttf", renderer.Control.Typeface.Source);
+        }
+    }
+
+    /// <summary>
+    /// The app as the Droid head runs it: the head's activity starts Forms, so the head's services are those the
+    /// app's code gets. The other tests' platform is put back afterwards.
+    /// </summary>
+    public class DroidAppTests : AppTest, IDisposable
+    {
+        readonly Activity activity = new Activity();
+        readonly IPlatformServices otherPlatform = Device.PlatformServices;
+
+        public DroidAppTests(SupportersApi api) : base(api)
+        {
+            Forms.Init(activity, null);
+        }
+
+        public void Dispose() => Device.PlatformServices = otherPlatform;
+
+        [Fact]
+        public async Task RefusedTokenSignsOutAndClosesTheApp()
+        {
+            var s = await api.NewSupporter();
+            Assert.True(await IdentityService.Login(s.CardNumber, s.Password));
+            // A change of password elsewhere ends the app's session.
+            await api.Post(s, "supporters/auth/password", new { password = "new secret", confirm = "new secret" });
+
+            await IdentityService.RefreshCurrentUser(true);
+
+            Assert.Equal(string.Empty, Preferences.Get("AuthenticationToken", "kept"));
+            Assert.Equal(string.Empty, Preferences.Get("CurrentSupporterId", "kept"));
+            Assert.True(activity.IsFinishing);
         }
     }
 }

@@ -6,6 +6,7 @@ using System.Net;
 using System.Net.Http;
 using System.Net.Http.Json;
 using System.Net.Sockets;
+using System.Runtime.CompilerServices;
 using System.Text.Json;
 using System.Text.RegularExpressions;
 using System.Threading;
@@ -59,6 +60,9 @@ namespace Supporters.Tests
             if (!HeadlessPlatform.WaitFor(() => http.GetAsync("standin/outbox").Result.IsSuccessStatusCode, 30))
                 throw new InvalidOperationException("The supporters API stand-in did not start");
 
+            // The Droid head is loaded before Forms first looks for services, as on a device, so that its
+            // [assembly: Dependency] services are among them.
+            RuntimeHelpers.RunClassConstructor(typeof(VelveRia.Droid.Resource).TypeHandle);
             HeadlessPlatform.Init();
             RESTClient.APIHost = http.BaseAddress.ToString();
         }
