@@ -529,3 +529,27 @@ LANGUAGE sql STABLE AS $$
     WHERE h.memberid = uiheldbibs.memberid::citext
     ORDER BY h.holdbegindate
 $$;
+
+-- ---------------------------------------------------------------- profiles
+
+-- ASP.NET's profile store, which SqlProfileProvider (web.config, profile) reads for the finance home page:
+-- the schema check it makes first, and each user's property names and values.
+CREATE FUNCTION public.aspnet_checkschemaversion(feature text DEFAULT NULL, compatibleschemaversion text DEFAULT NULL)
+RETURNS void LANGUAGE sql AS 'SELECT NULL';
+
+CREATE TABLE public.aspnet_profile (
+    applicationname citext NOT NULL,
+    username citext NOT NULL,
+    propertynames text NOT NULL,
+    propertyvaluesstring text NOT NULL,
+    propertyvaluesbinary bytea NOT NULL,
+    PRIMARY KEY (applicationname, username)
+);
+
+CREATE FUNCTION public.aspnet_profile_getproperties(applicationname text DEFAULT NULL, username text DEFAULT NULL,
+                                                    currenttimeutc timestamp DEFAULT NULL)
+RETURNS TABLE (propertynames text, propertyvaluesstring text, propertyvaluesbinary bytea) LANGUAGE sql STABLE AS $$
+    SELECT p.propertynames, p.propertyvaluesstring, p.propertyvaluesbinary FROM public.aspnet_profile p
+     WHERE p.applicationname = aspnet_profile_getproperties.applicationname::citext
+       AND p.username = aspnet_profile_getproperties.username::citext
+$$;

@@ -63,6 +63,13 @@ Public Class PageTests
     End Sub
 
     <Fact>
+    Public Sub FinanceHomeWelcomesWithTheProfilesSessionAndTerm()
+        Dim home As Answer = site.SignedIn(site.AdminID, "Administrator").Get("/myFinance/Default.aspx")
+        Assert.Equal(200, home.Status)
+        Assert.Contains("ACADEMIC SESSION==>Term:", home.Body)
+    End Sub
+
+    <Fact>
     Public Sub PhotoHandlerSendsTheBlankPictureWhereNoPhotoIsStored()
         Dim answer As Answer = site.SignedIn(site.AdminID, "Administrator").Get("/PhotoHandler.ashx?StudentID=NOBODY&Size=M")
         Assert.Equal(200, answer.Status)
