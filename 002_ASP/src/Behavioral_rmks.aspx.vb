@@ -90,7 +90,7 @@ Partial Class myAdministrator_School_Behavioral_rmks
     Private Sub clear()
         hdnID.Value = ""
         txtRemark.Text = ""
-        radDefault.SelectedValue = "no"
+        radDefault.SelectedValue = "false"
         txtRemark.Focus()
     End Sub
 
