@@ -61,7 +61,7 @@ Partial Class myTeacher_Attend_Default
     ''' </summary>
     Protected Sub btnContinue_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         If btnContinue.Text = "Add New" Then
-            Response.AddHeader("REFRESH", "0, url='Attendance.aspx'")
+            Response.AddHeader("REFRESH", "0, url='Default.aspx'")
             Exit Sub
         End If
         dopClass.Enabled = False
