@@ -116,7 +116,7 @@ Public Class myAdministrator_Setups_Remarks
         hdnID.Value = ""
         txtRemark.Text = ""
         txtDescr.Text = ""
-        radShow.SelectedValue = "no"
+        radShow.SelectedValue = "false"
     End Sub
 
     Protected Sub dopClassGroup_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
