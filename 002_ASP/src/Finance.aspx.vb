@@ -49,7 +49,7 @@ Partial Public Class myFund_Students_Pay
         Try
             Dim student As Students = Students.Get(txtStudentID.Text, schoolID)
             stdPic.StudentID = txtStudentID.Text.Trim
-            hdnStudentID.Value = txtStudentID.Text.ToUpper.Trim
+            hdnStudentID.Value = txtStudentID.Text.Trim
             ' A class lookup failure is ignored, leaving the class fields blank from clear().
             Try
                 Dim c As Classes = Classes.Get(student.FirstClassID, schoolID)
@@ -134,7 +134,6 @@ Partial Public Class myFund_Students_Pay
             Dim schoolID As String = New VelveRia.Classes.Utilities.GetUser().SchoolID
             Dim studentID As String = txtStudentID.Text.Trim
             ' Payment goes ahead only if the trimmed ID box equals the value the last Find stored.
-            ' That value was upper-cased, so the comparison is case-sensitive against it.
             If studentID = hdnStudentID.Value Then
                 Dim payment As New FundPayment
 
