@@ -98,6 +98,7 @@ Public Class myRecords_Students_Emergency
         contact.CountryID = Me.drpCountry.SelectedValue
         contact.Email = util.Lower(txtEmail.Text)
         contact.Phone = txtPhone.Text
+        contact.Notes = txtNotes.Text
         contact.SchoolID = schoolid
         Try
             contact.Insert()
