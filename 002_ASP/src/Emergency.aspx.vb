@@ -32,6 +32,7 @@ Partial Class myRecords_Teacher_Emergency
             ' Setting SelectedValue throws when the value is not in the list. A missing record or
             ' an unmatched title or country therefore skips every field after it.
             Dim p As Data.School.StaffEmergency = Data.School.StaffEmergency.Get(staffID, New Utilities.GetUser().SchoolID)
+            hdnContactID.Value = p.StaffID
             drpTitle.SelectedValue = p.Title
             drpCountry.SelectedValue = p.CountryID
             txtContactName.Text = p.ContactName
