@@ -62,13 +62,13 @@ Public Class myLibrary_Setups_Libraries
         Try
             If update = False Then
                 ' In insert mode an ID is generated only when both the object and txtLibraryID
-                ' have none.
+                ' have none. Otherwise the typed ID is used.
                 If Obj.LibraryID Is Nothing OrElse Obj.LibraryID = "" Then
                     If txtLibraryID.Text = "" Then
                         Obj.LibraryID = (New VelveRia.Classes.Utilities.GenerateID).GenID("LIB", "Libraries", "LibraryID")
+                    Else
+                        Obj.LibraryID = txtLibraryID.Text
                     End If
-                Else
-                    Obj.LibraryID = txtLibraryID.Text
                 End If
             Else
                 Obj.LibraryID = hdnLib.Value
