@@ -135,8 +135,8 @@ Public Class myCashier_Expenses_Default
             m.Insert()
 
             Alert.Show("Expense Submited Successfully!")
-            ' The browser loads NewExpense.aspx one second after this response.
-            Me.Response.AddHeader("REFRESH", "1, url='NewExpense.aspx'")
+            ' The browser reloads this page one second after this response.
+            Me.Response.AddHeader("REFRESH", "1, url='Default.aspx'")
         Catch
 
         End Try

@@ -183,8 +183,8 @@ Partial Public Class myCashier_Payments_Default
             End With
             ' Find runs again so the screen shows the balance as it stands after the insert.
             find()
-            ' Reloads PayFees.aspx after one second.
-            Response.AddHeader("REFRESH", "1, url='PayFees.aspx'")
+            ' Reloads this page after one second.
+            Response.AddHeader("REFRESH", "1, url='Default.aspx'")
         Catch
             pnlError.Visible = True
             lblError.Text = "Payment Error! Please chack and try again"

@@ -117,7 +117,7 @@ Partial Public Class myCashier_Payments_OthPayment
 
             printReceipt(RecNo)
             Alert.Show("Payment Submited Successfully!")
-            Response.AddHeader("REFRESH", "1, url='OthPayments.aspx'")
+            Response.AddHeader("REFRESH", "1, url='OthPayment.aspx'")
         Catch
         End Try
 
