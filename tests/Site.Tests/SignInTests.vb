@@ -26,6 +26,7 @@ Public Class SignInTests
 
         Dim passwordPage As Answer = b.Get(toPassword.LocationPath)
         Assert.Equal(200, passwordPage.Status)
+        Assert.Contains("Sample Secondary School", passwordPage.Body)
         Dim userName As String = Text.RegularExpressions.Regex.Match(passwordPage.Body, "<input[^>]*\$UserName""[^>]*>").Value
         Assert.Contains("value=""kofi""", userName)
         Assert.Contains("disabled", userName)
