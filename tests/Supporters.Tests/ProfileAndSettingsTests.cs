@@ -62,6 +62,19 @@ namespace Supporters.Tests
         }
 
         [Fact]
+        public async Task TheWelcomePromptSetsMarketingOnEveryChannel()
+        {
+            var s = await api.NewSupporter();
+            var home = await SignedIn(s);
+            string[] Marketing() => (api.Get(s, "supporters/channel").Result).GetProperty("channels").EnumerateArray().Select(c => c.GetProperty("marketing").GetString()).ToArray();
+
+            Tap(Find<Button>(home, "NO"));
+            WaitFor(() => Marketing().All(m => m == "0"), "marketing off after NO");
+            Tap(Find<Button>(home, "YES"));
+            WaitFor(() => Marketing().All(m => m == "1"), "marketing on after YES");
+        }
+
+        [Fact]
         public async Task ChangeThePasswordAndLogOut()
         {
             var s = await api.NewSupporter();

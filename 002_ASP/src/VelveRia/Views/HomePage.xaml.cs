@@ -154,7 +154,7 @@ namespace VelveRia.Views
             // Every channel returned gets the same value.
             foreach (var channel in channels.channels)
             {
-                channel.marketing = "1";
+                channel.marketing = "0";
             }
             await ds.SetChannelsAsync(channels);
         }
@@ -168,7 +168,7 @@ namespace VelveRia.Views
 
             foreach (var channel in channels.channels)
             {
-                channel.marketing = "0";
+                channel.marketing = "1";
             }
 
             await ds.SetChannelsAsync(channels);
