@@ -89,6 +89,11 @@ namespace Supporters.Tests
             Assert.Contains(Shown(), a => a.Contains("Would you like to enable Quick Scan?"));
             Assert.True(Preferences.Get("IsCardPeekEnabled", false));
             await GoTo("..");
+            // Opening the default card again keeps it the default.
+            TapItem(Find<ListView>(view, "CardListView"), cards.CardListItems[0]);
+            WaitFor(() => Find<Switch>(WaitForPage<CardPage>(), "swDefaultCard").IsToggled, "the default card's switch");
+            Assert.Contains(s.CardNumber, Preferences.Get("DefaultCard", string.Empty));
+            await GoTo("..");
 
             StartApp();
             var peek = WaitForPage<CardPeekPage>();

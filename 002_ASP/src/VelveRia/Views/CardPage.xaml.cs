@@ -53,8 +53,8 @@ namespace VelveRia.Views
 
 		private async void swDefaultCard_Toggled(object sender, ToggledEventArgs e)
 		{
-			// A switch turned off clears the stored default at once; it also does so whenever it
-			// is toggled while alerts are suppressed, even to on.
+			// A switch turned off clears the stored default at once; turned on while the page
+			// loads, it neither prompts nor clears.
 			if (e.Value && !this.preventAlerts)
 			{
 				if (!Xamarin.Essentials.Preferences.Get("IsCardPeekEnabled", false))
@@ -64,7 +64,7 @@ namespace VelveRia.Views
                         Xamarin.Essentials.Preferences.Set("IsCardPeekEnabled", true);
                     }
                 }
-			} else
+			} else if (!e.Value)
 			{
 				Xamarin.Essentials.Preferences.Set("DefaultCard", string.Empty);
 			}
