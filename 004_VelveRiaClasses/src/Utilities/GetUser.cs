@@ -44,12 +44,13 @@ namespace VelveRia.Classes.Utilities
             return ar;
         }
 	    /// <summary>
-	    /// The value goes into GetCurrent, not into Parameter.
+	    /// The value goes into Parameter, which the member page binds.
 	    /// </summary>
 	    public static List<GetUser> GetParameter(string parameter)
         {
             List<GetUser> ar = new List<GetUser>();
             GetUser se = new GetUser(parameter);
+            se.Parameter = parameter;
             ar.Add(se);
             return ar;
         }
