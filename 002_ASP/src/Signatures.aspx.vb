@@ -109,7 +109,7 @@ Partial Public Class myAdministrator_Setups_Signatures
         hdnID.Value = ""
         txtTitle.Text = ""
         txtDesc.Text = ""
-        radTermReport.SelectedValue = "yes"
+        radTermReport.SelectedValue = "true"
         imgLogo.ImageUrl = "../../images/nologo.jpg"
         btnEdit.Text = "Set Logo"
         txtTitle.Focus()

@@ -143,7 +143,7 @@ Partial Class myAdministrator_Setups_Terms
         hdnID.Value = ""
         txtTerm.Text = ""
         txtSIndex.Text = ""
-        radCurrent.SelectedValue = "no"
+        radCurrent.SelectedValue = "false"
         bdpEndingDate.SelectedValue = ""
         bdpBeginningDate.SelectedValue = ""
     End Sub
