@@ -71,7 +71,7 @@ Partial Class myRecords_Students_StdPic
     Protected Sub checkFile(ByVal [source] As Object, ByVal args As ServerValidateEventArgs)
         Dim contentLength As Integer = upStdPic.PostedFile.ContentLength
 
-        If contentLength > 4096 Then
+        If contentLength > 4096 * 1024 Then
             args.IsValid = False
         Else
             args.IsValid = True
