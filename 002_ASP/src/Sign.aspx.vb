@@ -40,7 +40,7 @@ Public Class myFund_Setups_Sign
         ' A stored image locks uploading until Clear is pressed.
         If adm.Signature.Length > 0 Then
             fupmain.Visible = False
-            imgPreview.ImageUrl = "showSignPreview.aspx?type=db"
+            imgPreview.ImageUrl = "shSign.aspx?type=db"
             btnUpload.Enabled = False
         End If
 
