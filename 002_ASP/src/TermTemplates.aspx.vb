@@ -57,8 +57,8 @@ Partial Public Class iAdmin_Templates_TermTemplates
         If hdnID.Value.Length > 0 AndAlso fupmain.HasFile Then
             Dim template As Data.School.TermRepTemplates = Data.School.TermRepTemplates.Get(hdnID.Value)
             Dim logoUtil As New Utilities.Services.LogoUtil
-            template.PreviewPic = logoUtil.Thumbnail(Me.fupmain)
-            template.ContentType = fupmain.PostedFile.ContentType
+            Utilities.RecieptTemplate.PreviewPic = logoUtil.Thumbnail(Me.fupmain)
+            Utilities.RecieptTemplate.ContentType = fupmain.PostedFile.ContentType
             fupmain.Visible = False
             imgPreview.ImageUrl = "showTemplatePreview.aspx?source=notdb&type=Main"
             btnUpload.Enabled = False
