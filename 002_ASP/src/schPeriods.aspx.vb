@@ -11,6 +11,7 @@ Partial Class myAdministrator_Setups_schPeriods
         If Not Page.IsPostBack Then
             ' Lists every academic year of this school, whatever ID is requested.
             fillData()
+            txtYear.Text = getCurrentYear()
             Try
                 ' With no ID, the length check throws and the empty Catch skips getDetail.
                 Dim ID As String = Request.QueryString("ID")
@@ -19,9 +20,6 @@ Partial Class myAdministrator_Setups_schPeriods
                 End If
             Catch
             End Try
-            ' This runs after getDetail, so the year box shows the current year even when a record
-            ' was loaded.
-            txtYear.Text = getCurrentYear()
             txtAbbr.Focus()
         End If
     End Sub
