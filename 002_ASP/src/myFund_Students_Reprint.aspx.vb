@@ -110,7 +110,7 @@ Partial Class myFund_Students_Reprint
             End Try
 
 
-            Dim fees As DataTable = (New StudentFees).getItemizedRpt(ReceiptNo)
+            Dim fees As DataTable = (New StudentFees).getFundItemizedRpt(ReceiptNo)
 
             ' The itemised rows are assigned before the report is shown.
             StudentFees.toItemizedReceipt = fees
@@ -131,10 +131,10 @@ Partial Class myFund_Students_Reprint
         Dim gu As New GetUser()
         Dim schID As String = gu.SchoolID
         Try
-            Dim PyRpt As New FeesPayment()
+            Dim PyRpt As New FundPayment()
             PyRpt.SchoolID = schID
             PyRpt.ReceiptNo = txtReceiptNo.Text
-            Dim RptList() As FeesPayment = FeesPayment.Search(PyRpt)
+            Dim RptList() As FundPayment = FundPayment.Search(PyRpt)
             ' Only the first matching payment supplies the student and term.
             If RptList.Length > 0 Then
                 txtStudentID.Text = RptList(0).StudentID
