@@ -150,7 +150,7 @@ Namespace ASP
             RequiredFieldValidator1 = validator
             validator.ApplyStyleSheetSkin(Me)
             validator.ID = "RequiredFieldValidator1"
-            validator.ControlToValidate = "dopClass"
+            validator.ControlToValidate = "dopRemark"
             validator.ErrorMessage = "Required"
             validator.ValidationGroup = "Validator"
             Dim parser As IParserAccessor = CType(validator, IParserAccessor)
