@@ -684,7 +684,7 @@ Namespace ASP
             ' The search link uses an absolute path, so it only resolves when the application runs
             ' under /velveRia. It also calls the client function popSecondaryLarge, which is not
             ' defined in this class.
-            parser.AddParsedSubObject(New LiteralControl("<a href=""javascript:popSecondaryLarge('/velveRia/myTeacher/Students/Search.aspx?lookup=Y')"">Search</a>" & vbCrLf & "                </td>" & vbCrLf & "                        <td> "))
+            parser.AddParsedSubObject(New LiteralControl("<a href=""javascript:popSecondaryLarge('/velveRia/myTeacher/Classes/Search.aspx?lookup=Y')"">Search</a>" & vbCrLf & "                </td>" & vbCrLf & "                        <td> "))
             Dim studentTerminalButton As LinkButton = __BuildControllbtnstdTerminalRpt()
             parser.AddParsedSubObject(studentTerminalButton)
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(89835, 383, True))
