@@ -62,7 +62,9 @@
             OnPageIndexChanging="grd_PageIndexChanging" OnRowDeleting="grd_RowDeleting">
             <Columns>
                 <asp:BoundField DataField="StudentID" HeaderText="Student ID" />
-                <asp:BoundField DataField="StudentName" HeaderText="Student Name" />
+                <asp:TemplateField HeaderText="Student Name">
+                    <ItemTemplate><%# VelveRia.Classes.Utilities.FieldNames.StudentName(Eval("StudentID"))%></ItemTemplate>
+                </asp:TemplateField>
                 <asp:BoundField DataField="AssignedDate" HeaderText="Assigned Date" />
                 <asp:TemplateField>
                     <ItemTemplate>
