@@ -13,8 +13,8 @@
     </p>
     <ul class="actions">
         <li><a href="Students.aspx">Import Students Data</a></li>
-        <li><a href="Guarantor.aspx">Import Guardian Data</a></li>
-        <li><a href="ClassEnrollment.aspx">Import Class Enrollment Data</a></li>
+        <li><a href="Guard.aspx">Import Guardian Data</a></li>
+        <li><a href="Class.aspx">Import Class Enrollment Data</a></li>
         <li><a href="DormEnrollment.aspx">Import Dorm Enrollment Data</a></li>
     </ul>
 </asp:Content>
