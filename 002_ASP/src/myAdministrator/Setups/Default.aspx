@@ -5,7 +5,7 @@
         <thead>
             <tr>
                 <th colspan="6">Setups: &nbsp;&nbsp;
-                    <asp:LinkButton ID="LinkButton1" runat="server" PostBackUrl="~/myAdministrator/Setups/AssignTeachers.aspx" OnClientClick="return confirm('Are Yuo Sure To Overwrite The Subjects')" >Auto Assign Teacher Subjects</asp:LinkButton>
+                    <asp:LinkButton ID="LinkButton1" runat="server" PostBackUrl="~/myAdministrator/Setups/AutoAssignSubj.aspx" OnClientClick="return confirm('Are Yuo Sure To Overwrite The Subjects')" >Auto Assign Teacher Subjects</asp:LinkButton>
                 </th>
             </tr>
         </thead>
