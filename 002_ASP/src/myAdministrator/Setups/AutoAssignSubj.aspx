@@ -21,7 +21,7 @@
                     <asp:Label ID="lbClassCat" runat="server" Text="Current School Year"></asp:Label>
                 </td>
                 <td>
-                    <asp:DropDownList ID="dopFromSchoolYear" runat="server" OnClientClick="return confirm('Current Modifications will be lost')">
+                    <asp:DropDownList ID="dopFromSchoolYear" runat="server" DataTextField="AcademicYear" DataValueField="YearID" OnClientClick="return confirm('Current Modifications will be lost')">
                     </asp:DropDownList>
                     <asp:RequiredFieldValidator ID="RequiredFieldValidator2" runat="server" ControlToValidate="dopFromSchoolYear"
                         ErrorMessage="RequiredFieldValidator" ValidationGroup="Validator">*</asp:RequiredFieldValidator>
@@ -32,7 +32,7 @@
                     <asp:Label ID="Label1" runat="server" Text="Assign to this School Year"></asp:Label>
                 </td>
                 <td>
-                    <asp:DropDownList ID="dopToSchoolYear" runat="server">
+                    <asp:DropDownList ID="dopToSchoolYear" runat="server" DataTextField="AcademicYear" DataValueField="YearID">
                     </asp:DropDownList>
                     <asp:RequiredFieldValidator ID="RequiredFieldValidator1" runat="server" ControlToValidate="dopToSchoolYear"
                         ErrorMessage="RequiredFieldValidator" ValidationGroup="Validator">*</asp:RequiredFieldValidator>

@@ -8,7 +8,7 @@
     <tr><td colspan="2"><div style="border:1px" >Fill Form to Select Records</div></td></tr>
     <tr>
 <td style="width:60px" >Exp Type:</td><td> <asp:DropDownList ID="dopExpenseType" 
-        runat="server"></asp:DropDownList>
+        runat="server" DataTextField="ExpenseType" DataValueField="ExpenseTypeID"></asp:DropDownList>
     <asp:RequiredFieldValidator ID="reqExp" runat="server" Display="Dynamic" 
           ErrorMessage="Select Expense type" ControlToValidate="dopExpenseType" 
           ValidationGroup="valGroup">*</asp:RequiredFieldValidator>

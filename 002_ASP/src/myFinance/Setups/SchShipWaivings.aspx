@@ -21,7 +21,7 @@
                 <td>
                     <asp:Label ID="lbScholarship" runat="server" Text="Scholarship" Font-Bold="True"></asp:Label></td>
                 <td>
-                    <asp:DropDownList ID="dopScholarship" runat="server" Width="300px" 
+                    <asp:DropDownList ID="dopScholarship" runat="server" Width="300px" DataTextField="Name" DataValueField="ScholarshipID" 
                         AutoPostBack="True" 
                         onselectedindexchanged="dopScholarship_SelectedIndexChanged">
                     </asp:DropDownList>
@@ -37,7 +37,7 @@
                     
                     <asp:Label ID="Label1" runat="server" Text="Fee Item" Font-Bold="True"></asp:Label></td>
                 <td>
-                  <asp:DropDownList ID="dopFeesItem" runat="server" Width="300px">
+                  <asp:DropDownList ID="dopFeesItem" runat="server" Width="300px" DataTextField="ItemName" DataValueField="FeesItemID">
                 
                     </asp:DropDownList>
                 <asp:RequiredFieldValidator id="RequiredFieldValidator1"  

@@ -18,7 +18,7 @@
                     </td>
                 </tr>
                 <tr>
-                    <td>Category:</td><td><asp:DropDownList runat="server" ID="dopPaymentType" Width="80%" ToolTip="Payment Type" AutoPostBack="true" CssClass="combo_general" 
+                    <td>Category:</td><td><asp:DropDownList runat="server" ID="dopPaymentType" DataTextField="Type" DataValueField="TypeID" Width="80%" ToolTip="Payment Type" AutoPostBack="true" CssClass="combo_general" 
                                 OnSelectedIndexChanged="dopPaymentType_SelectedIndexChanged" /><asp:RequiredFieldValidator ID="RequiredFieldValidator4" ValidationGroup="save" runat="server" 
                                 ErrorMessage="Select payment type" ControlToValidate="dopPaymentType">*</asp:RequiredFieldValidator></td>
                 </tr>

@@ -25,13 +25,13 @@
                 <td width="25%" align="left">
                     Academic Year</td>
                 <td width="25%">
-                    <asp:DropDownList ID="drpCurrentAcademicYear" Enabled="False" runat="server" Width="95%">
+                    <asp:DropDownList ID="drpCurrentAcademicYear" Enabled="False" runat="server" Width="95%" DataTextField="AcademicYear" DataValueField="AcademicYear">
                     </asp:DropDownList>
                 </td>
                 <td width="25%" align="left">
                     Term</td>
                 <td width="25%">
-                    <asp:DropDownList ID="drpCurrentTerm" Enabled="False" runat="server" Width="95%">
+                    <asp:DropDownList ID="drpCurrentTerm" Enabled="False" runat="server" Width="95%" DataTextField="TermName" DataValueField="TermID">
                     </asp:DropDownList>
                 </td>
             </tr>
