@@ -39,7 +39,7 @@
                 </tr>
             </table>
         
-        <asp:GridView ID="grd" runat="server" DataKeyNames="PaymentID,ReceiptNo,PaidBy,PaymentTypeID,TermID,Approvedby,PaymentDate,Amount"
+        <asp:GridView ID="grd" runat="server" DataKeyNames="PaymentID,ReceiptNo,Descr,PaymentTypeID,TermID,CashierID,PaymentDate,Amount"
                                 AllowPaging="True" PageSize = "15" Width="100%" CellPadding="1" 
                                 AutoGenerateColumns="False"  
             EnableModelValidation="True" OnPageIndexChanging="grd_PageIndexChanging" 
@@ -57,11 +57,13 @@
                                     <asp:BoundField DataField="ReceiptNo" HeaderText="Receipt No." 
                                         SortExpression="ReceiptNo" ItemStyle-Width = "15%" />
                                     
-                                    <asp:BoundField DataField="PaidBy" HeaderText="Paid By/From" 
-                                        SortExpression="PaidBy"  ItemStyle-Width="30%" />
+                                    <asp:BoundField DataField="Descr" HeaderText="Paid By/From" 
+                                        SortExpression="Descr"  ItemStyle-Width="30%" />
                                                     
-                                    <asp:BoundField DataField="PaymentName" HeaderText="Pmt Type" 
-                                        SortExpression="PaymentTypeID" ItemStyle-Width = "15%" />
+                                    <asp:TemplateField HeaderText="Pmt Type" 
+                                        SortExpression="PaymentTypeID" ItemStyle-Width = "15%">
+                                        <ItemTemplate><%# VelveRia.Classes.Utilities.FieldNames.IncomeType(Eval("PaymentTypeID")) %></ItemTemplate>
+                                    </asp:TemplateField>
                                     
                                     <asp:BoundField DataField="Amount" HeaderText="Amount(GHS)" 
                                         SortExpression="Amount" DataFormatString="{0:#,##0.00}" ItemStyle-Width="13%" 
