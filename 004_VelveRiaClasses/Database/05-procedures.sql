@@ -514,13 +514,13 @@ LANGUAGE sql STABLE AS $$
     ORDER BY c.duebackdate
 $$;
 
--- Holds a member has placed.
+-- Holds a member has placed, with the held copy's due-back date.
 CREATE FUNCTION ilibrary.uiheldbibs(memberid text DEFAULT NULL)
 RETURNS TABLE (bibid citext, copyid integer, holdid integer, barcodenm citext, title citext, author citext,
-               material citext, placedhold timestamp, status citext)
+               material citext, placedhold timestamp, status citext, duedate timestamp)
 LANGUAGE sql STABLE AS $$
     SELECT h.bibid, h.copyid, h.holdid, c.barcodenm, b.title, b.author, m.description, h.holdbegindate,
-           s.description
+           s.description, c.duebackdate
     FROM ilibrary.bibliohold h
     JOIN ilibrary.biblio b ON b.bibid = h.bibid
     LEFT JOIN ilibrary.bibliocopy c ON c.bibid = h.bibid AND c.copyid = h.copyid
