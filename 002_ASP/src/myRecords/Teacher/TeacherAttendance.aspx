@@ -74,7 +74,7 @@
                         <center>Present</center>
                         </HeaderTemplate>
                         <ItemTemplate>
-                        <center><asp:CheckBox ID="chkPresent" runat="server" /></center>
+                        <center><asp:CheckBox ID="chkPresent" runat="server" Checked='<%# Eval("Present") %>' /></center>
                         </ItemTemplate>
                         </asp:TemplateField>
                     </Columns>
