@@ -60,7 +60,7 @@ Partial Public Class iAdmin_Templates_TermTemplates
             Utilities.RecieptTemplate.PreviewPic = logoUtil.Thumbnail(Me.fupmain)
             Utilities.RecieptTemplate.ContentType = fupmain.PostedFile.ContentType
             fupmain.Visible = False
-            imgPreview.ImageUrl = "showTemplatePreview.aspx?source=notdb&type=Main"
+            imgPreview.ImageUrl = "../Receipts/showTemplatePreview.aspx?source=notdb&type=Main"
             btnUpload.Enabled = False
         End If
     End Sub

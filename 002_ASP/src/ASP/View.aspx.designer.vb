@@ -209,7 +209,7 @@ Namespace ASP
             deleteButton.CommandName = "Delete"
             deleteButton.OnClientClick = "return confirm('Are you sure?')"
             Dim parser As IParserAccessor = deleteButton
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    <img src=""/iCampus/Images/delete-icon.gif"" alt=""Delete"" />" & vbCrLf & "                                "))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    <img src=""/velveRia/images/delete-icon.gif"" alt=""Delete"" />" & vbCrLf & "                                "))
             Return deleteButton
         End Function
 

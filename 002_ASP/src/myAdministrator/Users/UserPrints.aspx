@@ -57,7 +57,7 @@
                 <ItemTemplate>
                     <asp:LinkButton ID="lbtDel" runat="server" CommandName="Delete" 
                         CausesValidation="False" OnClientClick="return confirm('Are you sure?')">
-                        <img src="/iCampus/Images/delete-icon.gif" alt="Delete" />
+                        <img src="/velveRia/images/delete-icon.gif" alt="Delete" />
                     </asp:LinkButton>
                 </ItemTemplate>
             </asp:TemplateField>

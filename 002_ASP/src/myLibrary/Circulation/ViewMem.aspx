@@ -86,13 +86,13 @@
     <table class="libTable">
       <tr>
         <td class="libTable">
-            <asp:textbox id="txtCheckBarCode" runat="server" /><a href="javascript:popSecondaryLarge('/iCampus/iLibrary/Opac/Default.aspx?lookup=Y')">Search</a>
+            <asp:textbox id="txtCheckBarCode" runat="server" /><a href="javascript:popSecondaryLarge('/velveRia/myLibrary/Opac/Default.aspx?lookup=Y')">Search</a>
             <asp:Button ID="btnCheckout" runat="server" OnClick="btnCheckout_Click" Text="Check Out" />
         </td>
       </tr>
     </table>
     <p>&nbsp;</p>
-    <p>Bibliographies Currently Checked Out: <a href="javascript:popSecondary('/iCampus/iLibrary/iLibAdmin/Circulation/MemPrint.aspx?MbrID=<%=HttpUtility.UrlEncode(HttpUtility.JavaScriptStringEncode(HttpUtility.UrlEncode(hdnMemID.Value)))%>')">print checkouts</a></p>
+    <p>Bibliographies Currently Checked Out: <a href="javascript:popSecondary('/velveRia/myLibrary/Circulation/MemPrint.aspx?MbrID=<%=HttpUtility.UrlEncode(HttpUtility.JavaScriptStringEncode(HttpUtility.UrlEncode(hdnMemID.Value)))%>')">print checkouts</a></p>
     <asp:GridView  ID="grdCheckoutList" runat="server" SkinID="gvLibData" 
                        EmptyDataText="No Bibliographies currently Checked Out" 
                        DataKeyNames="BarcodeNm" AutoGenerateColumns="False" Width="100%" 
@@ -135,7 +135,7 @@
       <tr>
         <td class="libTable">
           Barcode Number: 
-            <asp:textbox id="txtHoldBarcode" runat="server" /><a href="javascript:popSecondaryLarge('/iCampus/iLibrary/Opac/Default.aspx?lookup=Y')">Search</a>
+            <asp:textbox id="txtHoldBarcode" runat="server" /><a href="javascript:popSecondaryLarge('/velveRia/myLibrary/Opac/Default.aspx?lookup=Y')">Search</a>
             <asp:Button ID="btnHold" runat="server" OnClick="btnHold_Click" Text="Hold" />
         </td>
       </tr>
