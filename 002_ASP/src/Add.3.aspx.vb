@@ -118,14 +118,14 @@ Partial Class myRecords_Students_Add
             dopScholarship.SelectedValue = objStd.ScholarshipID
             ' A successful load sets hdnUpdate to "true", which makes AssignStudent update this
             ' record instead of inserting a new one.
-            txtStudentID.Enabled = True
+            txtStudentID.Enabled = False
             hdnUpdate.Value = "true"
 
         Catch
             ' Any exception while loading leaves hdnUpdate empty, so Continue inserts a new record
             ' rather than updating.
             hdnUpdate.Value = ""
-            txtStudentID.Enabled = False
+            txtStudentID.Enabled = True
 
         End Try
 
