@@ -5,6 +5,7 @@ using System.Data.SqlClient;
 using System.Linq;
 using Microsoft.Practices.EnterpriseLibrary.Data;
 using VelveRia.Classes.Data.Library;
+using VelveRia.Classes.Data.Logic.iLibrary;
 using Xunit;
 using School = VelveRia.Classes.Data.School;
 
@@ -25,6 +26,9 @@ delete from velveria.classes where classid like 'ZT%';
 delete from pupil.students where studentid like 'ZT%';
 delete from myfinance.banks where bankid like 'ZT%';
 delete from ilibrary.members where memberid like 'ZT%';
+delete from ilibrary.bibliocopy where barcodenm like 'ZT%';
+delete from ilibrary.biblio where bibid like 'ZT%';
+delete from ilibrary.checkoutpriv where checkid like 'ZT%';
 delete from myaccount.academichistory where personid like 'ZT%';
 delete from velveria.religion where religion like 'ZT%'";
 
@@ -167,6 +171,26 @@ delete from velveria.religion where religion like 'ZT%'";
             Assert.Equal(400.0, Convert.ToDouble(row["TermFees"]));
             Assert.Equal(150.0, Convert.ToDouble(row["TotalPmmts"]));
             Assert.Equal(250.0, Convert.ToDouble(row["CurrentBalance"]));
+        }
+
+        /// <summary>
+        /// The library's checkout rule, as the member page asks it before a checkout. The limit is per member type
+        /// and material while the count takes every copy the member has out, so the count can pass the limit.
+        /// </summary>
+        [Fact]
+        public void CheckoutLimitIsReachedAtOrAboveTheMembersCheckouts()
+        {
+            new Members { MemberID = "ZTM5", MemberType = "ZTT", FirstName = "Abena", LastName = "Ofori", IsApproved = true }.Insert();
+            new Biblio { BibID = "ZTBIB5", MediaID = "ZTMD", Title = "Things Fall Apart" }.Insert();
+            new CheckoutPriv { CheckID = "ZTT", TypeID = "ZTMD", ChkLimit = 2, RenLimit = 1 }.Insert();
+            var shelving = new Shelving();
+
+            Assert.False(shelving.maxCheckoutReached("ZTM5", "ZTBIB5"));
+            for (int copy = 1; copy <= 3; copy++)
+            {
+                new BiblioCopy { BarcodeNm = "ZTC5" + copy, BibID = "ZTBIB5", CopyID = copy, StatusCode = "out", MemberID = "ZTM5" }.Insert();
+                Assert.Equal(copy >= 2, shelving.maxCheckoutReached("ZTM5", "ZTBIB5"));
+            }
         }
     }
 }

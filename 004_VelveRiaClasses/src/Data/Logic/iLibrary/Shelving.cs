@@ -223,8 +223,8 @@ namespace VelveRia.Classes.Data.Logic.iLibrary
 
         /// <summary>
         /// The member and record lookups sit outside the try, so their exceptions reach the caller.
-        /// If the privilege lookup fails, the result is false. The limit counts as reached only
-        /// when the member's checkout count equals ChkLimit. For example, a limit of 3 with 3
+        /// If the privilege lookup fails, the result is false. The limit counts as reached when
+        /// the member's checkout count is ChkLimit or more. For example, a limit of 3 with 3 or 4
         /// copies out gives true.
         /// </summary>
         public bool maxCheckoutReached(string memID, string bibID)
@@ -234,7 +234,7 @@ namespace VelveRia.Classes.Data.Logic.iLibrary
             try
             {
                 CheckoutPriv retChkPriv = CheckoutPriv.Get(retData.MemberType, retBib.MediaID);
-                if (retChkPriv.ChkLimit == getCheckouts(memID))
+                if (getCheckouts(memID) >= retChkPriv.ChkLimit)
                 {
                     //Checkout limit has been reached
                     return true;
