@@ -49,8 +49,9 @@ namespace Residential.Tests
 
             host = Iniciar("mono", "\"" + Path.Combine(Raiz, "stubs", "WebHost", "bin", "Debug", "net48", "WebHost.exe") + "\" \"" + WebRoot + "\" " + puertoWeb);
             host.BeginOutputReadLine();
-            Esperar(puertoApi);
-            Esperar(puertoWeb);
+            // A host that never answers is stopped with the other, so a failed start leaves nothing running.
+            try { Esperar(puertoApi); Esperar(puertoWeb); }
+            catch { Dispose(); throw; }
             cliente = new HttpClient(new HttpClientHandler { CookieContainer = new CookieContainer(), AllowAutoRedirect = false })
             {
                 BaseAddress = new Uri("http://127.0.0.1:" + puertoWeb),
@@ -110,7 +111,7 @@ namespace Residential.Tests
 
         public void Dispose()
         {
-            cliente.Dispose();
+            cliente?.Dispose();
             foreach (Process p in new[] { host, api })
             {
                 try { p.Kill(); p.WaitForExit(10000); } catch (InvalidOperationException) { }
