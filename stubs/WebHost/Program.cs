@@ -1,5 +1,6 @@
 // Stands in for the web server (IIS / xsp): serves an ASP.NET application folder on 127.0.0.1 under Mono's
-// System.Web, through System.Web.Hosting.ApplicationHost and an HttpListener. Usage: WebHost.exe <webroot> <port>
+// System.Web, through System.Web.Hosting.ApplicationHost and an HttpListener.
+// Usage: WebHost.exe <webroot> <port> [<application path>, default /]
 using System;
 using System.Collections.Generic;
 using System.IO;
@@ -30,7 +31,7 @@ namespace WebHost
 
     public static class Program
     {
-        static string root;
+        static string root, app;
         static AppHost host;
         static readonly object hostLock = new object();
 
@@ -38,10 +39,11 @@ namespace WebHost
         {
             if (args.Length < 2)
             {
-                Console.Error.WriteLine("usage: WebHost.exe <webroot> <port>");
+                Console.Error.WriteLine("usage: WebHost.exe <webroot> <port> [<application path>]");
                 return 2;
             }
             root = Path.GetFullPath(args[0]);
+            app = args.Length > 2 ? "/" + args[2].Trim('/') : "/";
             // The application domain loads this assembly from the site's bin folder.
             string bin = Path.Combine(root, "bin");
             Directory.CreateDirectory(bin);
@@ -53,7 +55,7 @@ namespace WebHost
             var listener = new HttpListener();
             listener.Prefixes.Add("http://127.0.0.1:" + args[1] + "/");
             listener.Start();
-            Console.WriteLine("Serving " + root + " on http://127.0.0.1:" + args[1] + "/");
+            Console.WriteLine("Serving " + root + " on http://127.0.0.1:" + args[1] + app.TrimEnd('/') + "/");
             while (true)
             {
                 HttpListenerContext context = listener.GetContext();
@@ -66,7 +68,7 @@ namespace WebHost
             lock (hostLock)
             {
                 if (host == null || renew)
-                    host = (AppHost)ApplicationHost.CreateApplicationHost(typeof(AppHost), "/", root);
+                    host = (AppHost)ApplicationHost.CreateApplicationHost(typeof(AppHost), app, root);
                 return host;
             }
         }
@@ -83,8 +85,18 @@ namespace WebHost
                 RemoteAddress = q.RemoteEndPoint.Address.ToString(),
                 Port = q.LocalEndPoint.Port
             };
+            HttpListenerResponse r = context.Response;
+            // Outside the application: the root and the bare application path lead to it; nothing else is served.
+            string inApp = app == "/" ? request.Path : request.Path.StartsWith(app + "/", StringComparison.Ordinal) ? request.Path.Substring(app.Length) : null;
+            if (inApp == null)
+            {
+                if (request.Path == "/" || request.Path == app) r.Redirect(app + "/");
+                else r.StatusCode = 404;
+                r.Close();
+                return;
+            }
             // The default document, where the folder has one (an MVC site routes the folder itself).
-            if (request.Path.EndsWith("/") && File.Exists(Path.Combine(root + request.Path, "Default.aspx"))) request.Path += "Default.aspx";
+            if (inApp.EndsWith("/") && File.Exists(Path.Combine(root + inApp, "Default.aspx"))) request.Path += "Default.aspx";
             foreach (string name in q.Headers.AllKeys)
                 request.Headers.Add(new KeyValuePair<string, string>(name, q.Headers[name]));
             using (var body = new MemoryStream())
@@ -93,7 +105,6 @@ namespace WebHost
                 request.Body = body.ToArray();
             }
 
-            HttpListenerResponse r = context.Response;
             try
             {
                 Response response;
@@ -148,7 +159,7 @@ namespace WebHost
         bool sent;
 
         public Worker(Request request)
-            : base(request.Path.TrimStart('/'), request.Query, null)
+            : base(request.Path.Substring(HttpRuntime.AppDomainAppVirtualPath.TrimEnd('/').Length).TrimStart('/'), request.Query, null)
         {
             this.request = request;
         }
