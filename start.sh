@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Builds, then starts one program in the foreground (Ctrl-C stops it and what it started):
-#   ./start.sh school        the school site on http://127.0.0.1:8080/ (PORT), with its database: PostgreSQL and
-#                            the SQL Server stand-in on 127.0.0.1:1433
+#   ./start.sh school        the school site on http://127.0.0.1:8080/velveRia/ (PORT), with its database:
+#                            PostgreSQL and the SQL Server stand-in on 127.0.0.1:1433
 #   ./start.sh residential   the residential-access site on http://127.0.0.1:8081/ (its API stand-in on 8082)
 #   ./start.sh supporters [card number] [password]
 #                            the supporter-card app's example program on the headless platform, against its
@@ -28,5 +28,5 @@ case "${1:-}" in
     wait
     ;;
   *)
-    sed -n '2,9p' "$0"; exit 2 ;;
+    sed -n '2,8p' "$0"; exit 2 ;;
 esac

@@ -58,8 +58,8 @@ Namespace ASP
             Dim parser As IParserAccessor = container
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(33218, 879, True))
             parser.AddParsedSubObject(New LiteralControl("<ul class=""actions"">" &
-                vbCrLf & "    <li><a href=""/myLibrary/Users/Add.aspx"">Add</a></li>" &
-                vbCrLf & "    <li><a href=""/myLibrary/Users/ViewUser.aspx"">View User</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Users/Add.aspx"">Add</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Users/ViewUser.aspx"">View User</a></li>" &
                 vbCrLf & "</ul>"))
         End Sub
 

@@ -65,11 +65,11 @@ Namespace ASP
             Dim parser As IParserAccessor = __ctrl
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(120173, 1600, True))
             parser.AddParsedSubObject(New LiteralControl("<ul class=""actions"">" &
-                vbCrLf & "    <li><a href=""/myLibrary/Circulation/CheckIn.aspx"">Check In</a></li>" &
-                vbCrLf & "    <li><a href=""/myLibrary/Circulation/FindMem.aspx"">Find Mem</a></li>" &
-                vbCrLf & "    <li><a href=""/myLibrary/Circulation/Member.aspx"">Member</a></li>" &
-                vbCrLf & "    <li><a href=""/myLibrary/Circulation/SearchMem.aspx"">Search Mem</a></li>" &
-                vbCrLf & "    <li><a href=""/myLibrary/Circulation/SyncMember.aspx"">Sync Member</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Circulation/CheckIn.aspx"">Check In</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Circulation/FindMem.aspx"">Find Mem</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Circulation/Member.aspx"">Member</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Circulation/SearchMem.aspx"">Search Mem</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Circulation/SyncMember.aspx"">Sync Member</a></li>" &
                 vbCrLf & "</ul>"))
         End Sub
 

@@ -205,38 +205,38 @@ Namespace ASP
             parser.AddParsedSubObject(timeHolder)
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(9158, 1207, True))
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""menu"">" &
-                vbCrLf & "    <li><a href=""/myFund/Default.aspx"">Home</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFund/Default.aspx"">Home</a></li>" &
                 vbCrLf & "    <li>Correction" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myFund/Correction/Expense.aspx"">Expense</a></li>" &
-                vbCrLf & "            <li><a href=""/myFund/Correction/Income.aspx"">Income</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFund/Correction/Expense.aspx"">Expense</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFund/Correction/Income.aspx"">Income</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myFund/Expense/Default.aspx"">Expense</a></li>" &
-                vbCrLf & "    <li><a href=""/myFund/OIncome/Default.aspx"">OIncome</a></li>" &
-                vbCrLf & "    <li><a href=""/myFund/Reports/Default.aspx"">Reports</a></li>" &
-                vbCrLf & "    <li><a href=""/myFund/Setups/Default.aspx"">Setups</a>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFund/Expense/Default.aspx"">Expense</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFund/OIncome/Default.aspx"">OIncome</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFund/Reports/Default.aspx"">Reports</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFund/Setups/Default.aspx"">Setups</a>" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myFund/Setups/BillInfo.aspx"">Bill Info</a></li>" &
-                vbCrLf & "            <li><a href=""/myFund/Setups/ExTypes.aspx"">Ex Types</a></li>" &
-                vbCrLf & "            <li><a href=""/myFund/Setups/fItems.aspx"">F Items</a></li>" &
-                vbCrLf & "            <li><a href=""/myFund/Setups/fTitle.aspx"">F Title</a></li>" &
-                vbCrLf & "            <li><a href=""/myFund/Setups/fund.aspx"">Fund</a></li>" &
-                vbCrLf & "            <li><a href=""/myFund/Setups/fundSetup.aspx"">Fund Setup</a></li>" &
-                vbCrLf & "            <li><a href=""/myFund/Setups/IncomeTypes.aspx"">Income Types</a></li>" &
-                vbCrLf & "            <li><a href=""/myFund/Setups/Sign.aspx"">Sign</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFund/Setups/BillInfo.aspx"">Bill Info</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFund/Setups/ExTypes.aspx"">Ex Types</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFund/Setups/fItems.aspx"">F Items</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFund/Setups/fTitle.aspx"">F Title</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFund/Setups/fund.aspx"">Fund</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFund/Setups/fundSetup.aspx"">Fund Setup</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFund/Setups/IncomeTypes.aspx"">Income Types</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFund/Setups/Sign.aspx"">Sign</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myFund/Students/Default.aspx"">Students</a>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFund/Students/Default.aspx"">Students</a>" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myFund/Students/Pay.aspx"">Pay</a></li>" &
-                vbCrLf & "            <li><a href=""/myFund/Students/Reprint.aspx"">Reprint</a></li>" &
-                vbCrLf & "            <li><a href=""/myFund/Students/Reverse.aspx"">Reverse</a></li>" &
-                vbCrLf & "            <li><a href=""/myFund/Students/Search.aspx"">Search</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFund/Students/Pay.aspx"">Pay</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFund/Students/Reprint.aspx"">Reprint</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFund/Students/Reverse.aspx"">Reverse</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFund/Students/Search.aspx"">Search</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myUsers/ChPassword.aspx"">Change Password</a></li>" &
-                vbCrLf & "    <li><a href=""/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myUsers/ChPassword.aspx"">Change Password</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
                 vbCrLf & "</ul>"))
             Dim userLabel As System.Web.UI.WebControls.Label = __BuildControllblUser()
             parser.AddParsedSubObject(userLabel)

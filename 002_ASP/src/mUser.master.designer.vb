@@ -205,11 +205,11 @@ Namespace ASP
             parser.AddParsedSubObject(currentTime)
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(187285, 885, True))
             parser.AddParsedSubObject(New LiteralControl("<ul class=""menu"">" &
-                vbCrLf & "    <li><a href=""/myUsers/Default.aspx"">Home</a></li>" &
-                vbCrLf & "    <li><a href=""/myUsers/ChPassword.aspx"">Ch Password</a></li>" &
-                vbCrLf & "    <li><a href=""/myUsers/Prefer.aspx"">Prefer</a></li>" &
-                vbCrLf & "    <li><a href=""/myUsers/ChPassword.aspx"">Change Password</a></li>" &
-                vbCrLf & "    <li><a href=""/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myUsers/Default.aspx"">Home</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myUsers/ChPassword.aspx"">Ch Password</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myUsers/Prefer.aspx"">Prefer</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myUsers/ChPassword.aspx"">Change Password</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
                 vbCrLf & "</ul>"))
             Dim userLabel As Label = __BuildControllblUser()
             parser.AddParsedSubObject(userLabel)

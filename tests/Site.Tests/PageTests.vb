@@ -58,8 +58,8 @@ Public Class PageTests
     Public Sub ModuleMenuLeadsToTheModulesPagesAndOut()
         Dim home As Answer = site.SignedIn(site.AdminID, "Administrator").Get("/myAdministrator/Default.aspx")
         Assert.Equal(200, home.Status)
-        Assert.Contains("<a href=""/myAdministrator/Users/Add.aspx"">", home.Body)
-        Assert.Contains("<a href=""/iUserLog/iUsers/logOut.aspx"">", home.Body)
+        Assert.Contains("<a href=""/velveRia/myAdministrator/Users/Add.aspx"">", home.Body)
+        Assert.Contains("<a href=""/velveRia/iUserLog/iUsers/logOut.aspx"">", home.Body)
     End Sub
 
     <Fact>

@@ -51,7 +51,7 @@ Public Class SignInTests
         Dim answer As Answer = SignIn(b, site.AdminID, Site.AdminPassword)
         Assert.Equal("/About/Trial.aspx", answer.LocationPath)
         Assert.Equal(200, b.Get(answer.LocationPath).Status)
-        Assert.Equal("/Default.aspx?ReturnUrl=%2fmyAdministrator%2fDefault.aspx", b.Get("/myAdministrator/Default.aspx").LocationPath)
+        Assert.Equal("/Default.aspx?ReturnUrl=%2fvelveRia%2fmyAdministrator%2fDefault.aspx", b.Get("/myAdministrator/Default.aspx").LocationPath)
     End Sub
 
     <Fact>
@@ -77,10 +77,10 @@ Public Class SignInTests
     Public Sub ThePageAVisitorWasSentFromGoesOnToThePasswordPage()
         Dim b As New Browser(site.Url)
         Dim toStart As Answer = b.Get("/myFinance/Default.aspx")
-        Assert.Equal("/Default.aspx?ReturnUrl=%2fmyFinance%2fDefault.aspx", toStart.LocationPath)
+        Assert.Equal("/Default.aspx?ReturnUrl=%2fvelveRia%2fmyFinance%2fDefault.aspx", toStart.LocationPath)
         Dim start As Answer = b.Get(toStart.LocationPath)
         Dim toPassword As Answer = b.Post(start, New Dictionary(Of String, String) From {{"UserName", site.AdminID}, {"btnNext", "Next"}})
-        Assert.Equal("/iUserLog/iLogin.aspx?ReturnUrl=%2fmyFinance%2fDefault.aspx", toPassword.LocationPath)
+        Assert.Equal("/iUserLog/iLogin.aspx?ReturnUrl=%2fvelveRia%2fmyFinance%2fDefault.aspx", toPassword.LocationPath)
     End Sub
 
     <Fact>

@@ -9,13 +9,15 @@ Imports System.Web.Security
 ''' The school site as its start command runs it: the database (stubs/SqlServer/run-db.sh) with its SQL Server
 ''' stand-in on a free port, the web root 002_ASP/src served by the web host on another, and a first
 ''' administrator made by the start step AddAdmin. The web root is served through a folder of links to it whose
-''' web.config names this stand-in's port.
+''' web.config names this stand-in's port, as the application /velveRia that the site's own links name.
 ''' </summary>
 Public Class Site
     Implements IDisposable
 
     Public ReadOnly Repo As String
+    ''' <summary>The site's address, with its application path: the tests' paths are relative to it.</summary>
     Public Url As String
+    Public Const AppPath As String = "/velveRia"
     Public ReadOnly AdminID As String = "admin" & DateTime.Now.Ticks.ToString().Substring(10)
     Public Const AdminPassword As String = "Start#2024"
 
@@ -64,8 +66,8 @@ Public Class Site
         Run("mono", Path.Combine(Path.GetDirectoryName(Here), "AddAdmin.exe"), root, AdminID, AdminPassword, "School Administrator")
 
         Dim port As Integer = FreePort()
-        host = Start("mono", Path.Combine(Repo, "stubs", "WebHost", "bin", "Debug", "net48", "WebHost.exe"), root, port.ToString())
-        Url = "http://127.0.0.1:" & port
+        host = Start("mono", Path.Combine(Repo, "stubs", "WebHost", "bin", "Debug", "net48", "WebHost.exe"), root, port.ToString(), AppPath)
+        Url = "http://127.0.0.1:" & port & AppPath
         For i = 1 To 100
             If Answers(port) Then Exit For
             Threading.Thread.Sleep(200)
@@ -80,7 +82,7 @@ Public Class Site
             maker = CType(ApplicationHost.CreateApplicationHost(GetType(TicketMaker), "/", root), TicketMaker)
         End If
         Dim b As New Browser(Url)
-        b.Cookies.Add(New Uri(Url), New Cookie(maker.CookieName(), maker.Ticket(userID, role)))
+        b.Cookies.Add(New Uri(Url), New Cookie(maker.CookieName(), maker.Ticket(userID, role), "/"))
         Return b
     End Function
 
@@ -161,7 +163,7 @@ Public Class Browser
     End Sub
 
     Public Function [Get](ByVal path As String) As Answer
-        Return Send(New Uri(New Uri(site), path), Nothing)
+        Return Send(New Uri(site & path), Nothing)
     End Function
 
     ''' <summary>Posts the answer's form with its hidden fields and the given fields (name ends with the control's ID).</summary>
@@ -218,10 +220,12 @@ Public Class Answer
         End Get
     End Property
 
-    ''' <summary>The path a redirect leads to.</summary>
+    ''' <summary>The path a redirect leads to, within the site's application path.</summary>
     Public ReadOnly Property LocationPath As String
         Get
-            Return If(Location Is Nothing, Nothing, New Uri(Url, Location).PathAndQuery)
+            If Location Is Nothing Then Return Nothing
+            Dim target As String = New Uri(Url, Location).PathAndQuery
+            Return If(target.StartsWith(Site.AppPath & "/"), target.Substring(Site.AppPath.Length), target)
         End Get
     End Property
 End Class

@@ -32,13 +32,13 @@ Namespace ASP
             Dim parser As IParserAccessor = __ctrl
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(93285, 2186, True))
             parser.AddParsedSubObject(New LiteralControl("<ul class=""actions"">" &
-                vbCrLf & "    <li><a href=""/myCashier/Expenses/Default.aspx"">Expenses</a></li>" &
-                vbCrLf & "    <li><a href=""/myCashier/Payments/Default.aspx"">Payments</a></li>" &
-                vbCrLf & "    <li><a href=""/myCashier/Reports/Default.aspx"">Reports</a></li>" &
-                vbCrLf & "    <li><a href=""/myCashier/BalanceDetails.aspx"">Balance Details</a></li>" &
-                vbCrLf & "    <li><a href=""/myCashier/CheckBalance.aspx"">Check Balance</a></li>" &
-                vbCrLf & "    <li><a href=""/myCashier/ReprintReceipt.aspx"">Reprint Receipt</a></li>" &
-                vbCrLf & "    <li><a href=""/myCashier/Search.aspx"">Search</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myCashier/Expenses/Default.aspx"">Expenses</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myCashier/Payments/Default.aspx"">Payments</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myCashier/Reports/Default.aspx"">Reports</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myCashier/BalanceDetails.aspx"">Balance Details</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myCashier/CheckBalance.aspx"">Check Balance</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myCashier/ReprintReceipt.aspx"">Reprint Receipt</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myCashier/Search.aspx"">Search</a></li>" &
                 vbCrLf & "</ul>"))
         End Sub
 

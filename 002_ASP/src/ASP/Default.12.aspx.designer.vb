@@ -28,12 +28,12 @@ Namespace ASP
             Dim parser As System.Web.UI.IParserAccessor = container
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(101221, 1861, True))
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""actions"">" &
-                vbCrLf & "    <li><a href=""/myTeacher/Attend/Default.aspx"">Attend</a></li>" &
-                vbCrLf & "    <li><a href=""/myTeacher/Classes/Default.aspx"">Classes</a></li>" &
-                vbCrLf & "    <li><a href=""/myTeacher/Remarks/Default.aspx"">Remarks</a></li>" &
-                vbCrLf & "    <li><a href=""/myTeacher/Reports/Default.aspx"">Reports</a></li>" &
-                vbCrLf & "    <li><a href=""/myTeacher/Schedule/Default.aspx"">Schedule</a></li>" &
-                vbCrLf & "    <li><a href=""/myTeacher/ToolBox/Default.aspx"">Tool Box</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Attend/Default.aspx"">Attend</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Classes/Default.aspx"">Classes</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Remarks/Default.aspx"">Remarks</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Reports/Default.aspx"">Reports</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Schedule/Default.aspx"">Schedule</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/ToolBox/Default.aspx"">Tool Box</a></li>" &
                 vbCrLf & "</ul>"))
         End Sub
 

@@ -47,21 +47,21 @@ Public Class myrecords_classes_default_aspx
         Dim e As System.Web.UI.IParserAccessor = __ctrl
         e.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(146931, 1518, True))
         e.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""actions"">" &
-            vbCrLf & "    <li><a href=""/myRecords/Classes/AssesHist.aspx"">Asses Hist</a></li>" &
-            vbCrLf & "    <li><a href=""/myRecords/Classes/Assessment.aspx"">Assessment</a></li>" &
-            vbCrLf & "    <li><a href=""/myRecords/Classes/AssessmentMain.aspx"">Assessment Main</a></li>" &
-            vbCrLf & "    <li><a href=""/myRecords/Classes/AutoAssessment.aspx"">Auto Assessment</a></li>" &
-            vbCrLf & "    <li><a href=""/myRecords/Classes/AutoAssignClass.aspx"">Auto Assign Class</a></li>" &
-            vbCrLf & "    <li><a href=""/myRecords/Classes/AutoMain.aspx"">Auto Main</a></li>" &
-            vbCrLf & "    <li><a href=""/myRecords/Classes/ClassDetails.aspx"">Class Details</a></li>" &
-            vbCrLf & "    <li><a href=""/myRecords/Classes/ClassList.aspx"">Class List</a></li>" &
-            vbCrLf & "    <li><a href=""/myRecords/Classes/ClassStructure.aspx"">Class Structure</a></li>" &
-            vbCrLf & "    <li><a href=""/myRecords/Classes/ConfirmedAssessments.aspx"">Confirmed Assessments</a></li>" &
-            vbCrLf & "    <li><a href=""/myRecords/Classes/Default2.aspx"">Default2</a></li>" &
-            vbCrLf & "    <li><a href=""/myRecords/Classes/Default3.aspx"">Default3</a></li>" &
-            vbCrLf & "    <li><a href=""/myRecords/Classes/DownloadAssTemplate.aspx"">Download Ass Template</a></li>" &
-            vbCrLf & "    <li><a href=""/myRecords/Classes/Search.aspx"">Search</a></li>" &
-            vbCrLf & "    <li><a href=""/myRecords/Classes/StdExempt.aspx"">Std Exempt</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myRecords/Classes/AssesHist.aspx"">Asses Hist</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myRecords/Classes/Assessment.aspx"">Assessment</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myRecords/Classes/AssessmentMain.aspx"">Assessment Main</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myRecords/Classes/AutoAssessment.aspx"">Auto Assessment</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myRecords/Classes/AutoAssignClass.aspx"">Auto Assign Class</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myRecords/Classes/AutoMain.aspx"">Auto Main</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myRecords/Classes/ClassDetails.aspx"">Class Details</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myRecords/Classes/ClassList.aspx"">Class List</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myRecords/Classes/ClassStructure.aspx"">Class Structure</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myRecords/Classes/ConfirmedAssessments.aspx"">Confirmed Assessments</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myRecords/Classes/Default2.aspx"">Default2</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myRecords/Classes/Default3.aspx"">Default3</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myRecords/Classes/DownloadAssTemplate.aspx"">Download Ass Template</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myRecords/Classes/Search.aspx"">Search</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myRecords/Classes/StdExempt.aspx"">Std Exempt</a></li>" &
             vbCrLf & "</ul>"))
         Dim p As System.Web.UI.WebControls.Panel = __BuildControlpnlGenExams()
         e.AddParsedSubObject(p)

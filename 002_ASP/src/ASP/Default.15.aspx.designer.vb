@@ -40,14 +40,14 @@ Namespace ASP
             Dim parser As IParserAccessor = __ctrl
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(171500, 2531, True))
             parser.AddParsedSubObject(New LiteralControl("<ul class=""actions"">" &
-                vbCrLf & "    <li><a href=""/myFund/Setups/BillInfo.aspx"">Bill Info</a></li>" &
-                vbCrLf & "    <li><a href=""/myFund/Setups/ExTypes.aspx"">Ex Types</a></li>" &
-                vbCrLf & "    <li><a href=""/myFund/Setups/fItems.aspx"">F Items</a></li>" &
-                vbCrLf & "    <li><a href=""/myFund/Setups/fTitle.aspx"">F Title</a></li>" &
-                vbCrLf & "    <li><a href=""/myFund/Setups/fund.aspx"">Fund</a></li>" &
-                vbCrLf & "    <li><a href=""/myFund/Setups/fundSetup.aspx"">Fund Setup</a></li>" &
-                vbCrLf & "    <li><a href=""/myFund/Setups/IncomeTypes.aspx"">Income Types</a></li>" &
-                vbCrLf & "    <li><a href=""/myFund/Setups/Sign.aspx"">Sign</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFund/Setups/BillInfo.aspx"">Bill Info</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFund/Setups/ExTypes.aspx"">Ex Types</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFund/Setups/fItems.aspx"">F Items</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFund/Setups/fTitle.aspx"">F Title</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFund/Setups/fund.aspx"">Fund</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFund/Setups/fundSetup.aspx"">Fund Setup</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFund/Setups/IncomeTypes.aspx"">Income Types</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFund/Setups/Sign.aspx"">Sign</a></li>" &
                 vbCrLf & "</ul>"))
         End Sub
 

@@ -30,10 +30,10 @@ Namespace ASP
             Dim parser As System.Web.UI.IParserAccessor = __ctrl
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(174893, 1504, True))
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""actions"">" &
-                vbCrLf & "    <li><a href=""/myAdministrator/School/SchInfo.aspx"">School</a></li>" &
-                vbCrLf & "    <li><a href=""/myAdministrator/Setups/Default.aspx"">Setups</a></li>" &
-                vbCrLf & "    <li><a href=""/myAdministrator/Tools/Default.aspx"">Tools</a></li>" &
-                vbCrLf & "    <li><a href=""/myAdministrator/Users/Default.aspx"">Users</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myAdministrator/School/SchInfo.aspx"">School</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myAdministrator/Setups/Default.aspx"">Setups</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myAdministrator/Tools/Default.aspx"">Tools</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myAdministrator/Users/Default.aspx"">Users</a></li>" &
                 vbCrLf & "</ul>"))
         End Sub
 

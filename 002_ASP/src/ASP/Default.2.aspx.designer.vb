@@ -39,12 +39,12 @@ Namespace ASP
             Dim parser As System.Web.UI.IParserAccessor = __ctrl
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(6976, 2182, True))
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""actions"">" &
-                vbCrLf & "    <li><a href=""/myFund/Correction/Expense.aspx"">Correction</a></li>" &
-                vbCrLf & "    <li><a href=""/myFund/Expense/Default.aspx"">Expense</a></li>" &
-                vbCrLf & "    <li><a href=""/myFund/OIncome/Default.aspx"">OIncome</a></li>" &
-                vbCrLf & "    <li><a href=""/myFund/Reports/Default.aspx"">Reports</a></li>" &
-                vbCrLf & "    <li><a href=""/myFund/Setups/Default.aspx"">Setups</a></li>" &
-                vbCrLf & "    <li><a href=""/myFund/Students/Default.aspx"">Students</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFund/Correction/Expense.aspx"">Correction</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFund/Expense/Default.aspx"">Expense</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFund/OIncome/Default.aspx"">OIncome</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFund/Reports/Default.aspx"">Reports</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFund/Setups/Default.aspx"">Setups</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFund/Students/Default.aspx"">Students</a></li>" &
                 vbCrLf & "</ul>"))
         End Sub
 

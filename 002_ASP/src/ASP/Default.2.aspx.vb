@@ -38,14 +38,14 @@ Namespace ASP
             ' so these numbers must match that resource.
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(18368, 2516, True))
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""actions"">" &
-                vbCrLf & "    <li><a href=""/myAdministrator/Users/Add.aspx"">Add</a></li>" &
-                vbCrLf & "    <li><a href=""/myAdministrator/Users/locked.aspx"">Locked</a></li>" &
-                vbCrLf & "    <li><a href=""/myAdministrator/Users/Search.aspx"">Search</a></li>" &
-                vbCrLf & "    <li><a href=""/myAdministrator/Users/UserPrints.aspx"">User Prints</a></li>" &
-                vbCrLf & "    <li><a href=""/myAdministrator/Users/View.aspx"">View</a></li>" &
-                vbCrLf & "    <li><a href=""/myAdministrator/Users/ViewParents.aspx"">View Parents</a></li>" &
-                vbCrLf & "    <li><a href=""/myAdministrator/Users/ManAccounts/Staff.aspx"">Staff</a></li>" &
-                vbCrLf & "    <li><a href=""/myAdministrator/Users/ManAccounts/Students.aspx"">Students</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myAdministrator/Users/Add.aspx"">Add</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myAdministrator/Users/locked.aspx"">Locked</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myAdministrator/Users/Search.aspx"">Search</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myAdministrator/Users/UserPrints.aspx"">User Prints</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myAdministrator/Users/View.aspx"">View</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myAdministrator/Users/ViewParents.aspx"">View Parents</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myAdministrator/Users/ManAccounts/Staff.aspx"">Staff</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myAdministrator/Users/ManAccounts/Students.aspx"">Students</a></li>" &
                 vbCrLf & "</ul>"))
         End Sub
 

@@ -34,12 +34,12 @@ Namespace ASP
             Dim parser As System.Web.UI.IParserAccessor = __ctrl
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(51933, 1929, True))
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""actions"">" &
-                vbCrLf & "    <li><a href=""/myRecords/Classes/Default.aspx"">Classes</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/GenExams/Default.aspx"">Gen Exams</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Reports/Default.aspx"">Reports</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Setups/Default.aspx"">Setups</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Students/Default.aspx"">Students</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Teacher/Default.aspx"">Teacher</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Classes/Default.aspx"">Classes</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/GenExams/Default.aspx"">Gen Exams</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Reports/Default.aspx"">Reports</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Setups/Default.aspx"">Setups</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Students/Default.aspx"">Students</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Teacher/Default.aspx"">Teacher</a></li>" &
                 vbCrLf & "</ul>"))
         End Sub
 

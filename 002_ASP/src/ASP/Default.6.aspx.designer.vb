@@ -32,22 +32,22 @@ Namespace ASP
             Dim parser As System.Web.UI.IParserAccessor = __ctrl
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(68607, 5003, True))
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""actions"">" &
-                vbCrLf & "    <li><a href=""/myFinance/Setups/BalFWD.aspx"">Bal FWD</a></li>" &
-                vbCrLf & "    <li><a href=""/myFinance/Setups/Banks.aspx"">Banks</a></li>" &
-                vbCrLf & "    <li><a href=""/myFinance/Setups/BillInfo.aspx"">Bill Info</a></li>" &
-                vbCrLf & "    <li><a href=""/myFinance/Setups/CorrectFinErrors.aspx"">Correct Fin Errors</a></li>" &
-                vbCrLf & "    <li><a href=""/myFinance/Setups/ExpenseTypes.aspx"">Expense Types</a></li>" &
-                vbCrLf & "    <li><a href=""/myFinance/Setups/ExpFeesMap.aspx"">Exp Fees Map</a></li>" &
-                vbCrLf & "    <li><a href=""/myFinance/Setups/Fees.aspx"">Fees</a></li>" &
-                vbCrLf & "    <li><a href=""/myFinance/Setups/FeesItems.aspx"">Fees Items</a></li>" &
-                vbCrLf & "    <li><a href=""/myFinance/Setups/FeSetup.aspx"">Fe Setup</a></li>" &
-                vbCrLf & "    <li><a href=""/myFinance/Setups/FinSignatures.aspx"">Fin Signatures</a></li>" &
-                vbCrLf & "    <li><a href=""/myFinance/Setups/PaymentSettings.aspx"">Payment Settings</a></li>" &
-                vbCrLf & "    <li><a href=""/myFinance/Setups/PaymentTypes.aspx"">Payment Types</a></li>" &
-                vbCrLf & "    <li><a href=""/myFinance/Setups/Permit.aspx"">Permit</a></li>" &
-                vbCrLf & "    <li><a href=""/myFinance/Setups/Scholarships.aspx"">Scholarships</a></li>" &
-                vbCrLf & "    <li><a href=""/myFinance/Setups/SchShipWaivings.aspx"">Sch Ship Waivings</a></li>" &
-                vbCrLf & "    <li><a href=""/myFinance/Setups/SetFees.aspx"">Set Fees</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Setups/BalFWD.aspx"">Bal FWD</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Setups/Banks.aspx"">Banks</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Setups/BillInfo.aspx"">Bill Info</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Setups/CorrectFinErrors.aspx"">Correct Fin Errors</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Setups/ExpenseTypes.aspx"">Expense Types</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Setups/ExpFeesMap.aspx"">Exp Fees Map</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Setups/Fees.aspx"">Fees</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Setups/FeesItems.aspx"">Fees Items</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Setups/FeSetup.aspx"">Fe Setup</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Setups/FinSignatures.aspx"">Fin Signatures</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Setups/PaymentSettings.aspx"">Payment Settings</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Setups/PaymentTypes.aspx"">Payment Types</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Setups/Permit.aspx"">Permit</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Setups/Scholarships.aspx"">Scholarships</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Setups/SchShipWaivings.aspx"">Sch Ship Waivings</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Setups/SetFees.aspx"">Set Fees</a></li>" &
                 vbCrLf & "</ul>"))
         End Sub
 

@@ -35,10 +35,10 @@ Public Class myfund_students_default_aspx
         Dim parser As IParserAccessor = container
         parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(77374, 1812, True))
         parser.AddParsedSubObject(New LiteralControl("<ul class=""actions"">" &
-            vbCrLf & "    <li><a href=""/myFund/Students/Pay.aspx"">Pay</a></li>" &
-            vbCrLf & "    <li><a href=""/myFund/Students/Reprint.aspx"">Reprint</a></li>" &
-            vbCrLf & "    <li><a href=""/myFund/Students/Reverse.aspx"">Reverse</a></li>" &
-            vbCrLf & "    <li><a href=""/myFund/Students/Search.aspx"">Search</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myFund/Students/Pay.aspx"">Pay</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myFund/Students/Reprint.aspx"">Reprint</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myFund/Students/Reverse.aspx"">Reverse</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myFund/Students/Search.aspx"">Search</a></li>" &
             vbCrLf & "</ul>"))
     End Sub
 

@@ -39,9 +39,9 @@ Namespace ASP
             Dim parser As System.Web.UI.IParserAccessor = __ctrl
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(5467, 1509, True))
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""actions"">" &
-                vbCrLf & "    <li><a href=""/myRecords/GenExams/Download.aspx"">Download</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/GenExams/GenReport.aspx"">Gen Report</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/GenExams/upload.aspx"">Upload</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/GenExams/Download.aspx"">Download</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/GenExams/GenReport.aspx"">Gen Report</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/GenExams/upload.aspx"">Upload</a></li>" &
                 vbCrLf & "</ul>"))
         End Sub
 

@@ -51,14 +51,14 @@ Namespace ASP
             Dim parser As System.Web.UI.IParserAccessor = __ctrl
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(13989, 2128, True))
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""actions"">" &
-                vbCrLf & "    <li><a href=""/myRecords/Setups/Deno.aspx"">Deno</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Setups/ExternalExt.aspx"">External Ext</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Setups/GenExam.aspx"">Gen Exam</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Setups/GenTitle.aspx"">Gen Title</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Setups/NextTermBegins.aspx"">Next Term Begins</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Setups/Positions.aspx"">Positions</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Setups/Religions.aspx"">Religions</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Setups/Tit.aspx"">Tit</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Setups/Deno.aspx"">Deno</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Setups/ExternalExt.aspx"">External Ext</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Setups/GenExam.aspx"">Gen Exam</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Setups/GenTitle.aspx"">Gen Title</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Setups/NextTermBegins.aspx"">Next Term Begins</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Setups/Positions.aspx"">Positions</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Setups/Religions.aspx"">Religions</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Setups/Tit.aspx"">Tit</a></li>" &
                 vbCrLf & "</ul>"))
             Dim examsPanel As System.Web.UI.WebControls.Panel = __BuildControlpnlGenExams()
             parser.AddParsedSubObject(examsPanel)

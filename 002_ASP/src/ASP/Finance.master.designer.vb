@@ -145,62 +145,62 @@ Namespace ASP
             parser.AddParsedSubObject(timeHolder)
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(62342, 1316, True))
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""menu"">" &
-                vbCrLf & "    <li><a href=""/myFinance/Default.aspx"">Home</a></li>" &
-                vbCrLf & "    <li><a href=""/myFinance/PayFees.aspx"">Pay Fees</a></li>" &
-                vbCrLf & "    <li><a href=""/myFinance/Expenses/Default.aspx"">Expenses</a>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Default.aspx"">Home</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/PayFees.aspx"">Pay Fees</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Expenses/Default.aspx"">Expenses</a>" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myFinance/Expenses/NewExpense.aspx"">New Expense</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Expenses/RevExp.aspx"">Rev Exp</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Expenses/NewExpense.aspx"">New Expense</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Expenses/RevExp.aspx"">Rev Exp</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myFinance/OtherPayments/Default.aspx"">Other Payments</a>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/OtherPayments/Default.aspx"">Other Payments</a>" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myFinance/OtherPayments/OtherPayments.aspx"">Other Payments</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/OtherPayments/OtherPayments.aspx"">Other Payments</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myFinance/Reports/Default.aspx"">Reports</a></li>" &
-                vbCrLf & "    <li><a href=""/myFinance/Setups/Default.aspx"">Setups</a>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Reports/Default.aspx"">Reports</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Setups/Default.aspx"">Setups</a>" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myFinance/Setups/BalFWD.aspx"">Bal FWD</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Setups/Banks.aspx"">Banks</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Setups/BillInfo.aspx"">Bill Info</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Setups/CorrectFinErrors.aspx"">Correct Fin Errors</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Setups/ExpenseTypes.aspx"">Expense Types</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Setups/ExpFeesMap.aspx"">Exp Fees Map</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Setups/Fees.aspx"">Fees</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Setups/FeesItems.aspx"">Fees Items</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Setups/FeSetup.aspx"">Fe Setup</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Setups/FinSignatures.aspx"">Fin Signatures</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Setups/PaymentSettings.aspx"">Payment Settings</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Setups/PaymentTypes.aspx"">Payment Types</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Setups/Permit.aspx"">Permit</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Setups/Scholarships.aspx"">Scholarships</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Setups/SchShipWaivings.aspx"">Sch Ship Waivings</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Setups/SetFees.aspx"">Set Fees</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Setups/BalFWD.aspx"">Bal FWD</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Setups/Banks.aspx"">Banks</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Setups/BillInfo.aspx"">Bill Info</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Setups/CorrectFinErrors.aspx"">Correct Fin Errors</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Setups/ExpenseTypes.aspx"">Expense Types</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Setups/ExpFeesMap.aspx"">Exp Fees Map</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Setups/Fees.aspx"">Fees</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Setups/FeesItems.aspx"">Fees Items</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Setups/FeSetup.aspx"">Fe Setup</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Setups/FinSignatures.aspx"">Fin Signatures</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Setups/PaymentSettings.aspx"">Payment Settings</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Setups/PaymentTypes.aspx"">Payment Types</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Setups/Permit.aspx"">Permit</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Setups/Scholarships.aspx"">Scholarships</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Setups/SchShipWaivings.aspx"">Sch Ship Waivings</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Setups/SetFees.aspx"">Set Fees</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myFinance/Students/Default.aspx"">Students</a>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/Students/Default.aspx"">Students</a>" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myFinance/Students/BalanceDetails.aspx"">Balance Details</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Students/CheckBalance.aspx"">Check Balance</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Students/GroupAdditionalBill.aspx"">Group Additional Bill</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Students/impBalance.aspx"">Imp Balance</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Students/PayFees.aspx"">Pay Fees</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Students/ReprintReceipt.aspx"">Reprint Receipt</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Students/ReversePmt.aspx"">Reverse Pmt</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Students/Scholarsp.aspx"">Scholarsp</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Students/Search.aspx"">Search</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Students/StudentBills.aspx"">Student Bills</a></li>" &
-                vbCrLf & "            <li><a href=""/myFinance/Students/ValidatePermit.aspx"">Validate Permit</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Students/BalanceDetails.aspx"">Balance Details</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Students/CheckBalance.aspx"">Check Balance</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Students/GroupAdditionalBill.aspx"">Group Additional Bill</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Students/impBalance.aspx"">Imp Balance</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Students/PayFees.aspx"">Pay Fees</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Students/ReprintReceipt.aspx"">Reprint Receipt</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Students/ReversePmt.aspx"">Reverse Pmt</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Students/Scholarsp.aspx"">Scholarsp</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Students/Search.aspx"">Search</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Students/StudentBills.aspx"">Student Bills</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Students/ValidatePermit.aspx"">Validate Permit</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
                 vbCrLf & "    <li>Users" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myFinance/Users/View.aspx"">View</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myFinance/Users/View.aspx"">View</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myUsers/ChPassword.aspx"">Change Password</a></li>" &
-                vbCrLf & "    <li><a href=""/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myUsers/ChPassword.aspx"">Change Password</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
                 vbCrLf & "</ul>"))
             Dim userLabel As System.Web.UI.WebControls.Label = __BuildControllblUser()
             parser.AddParsedSubObject(userLabel)

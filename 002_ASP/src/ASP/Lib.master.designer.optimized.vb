@@ -188,44 +188,44 @@ Namespace ASP
             ' lands.
             __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1628, 1207, True))
             __parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl("<ul class=""menu"">" &
-                vbCrLf & "    <li><a href=""/myLibrary/Default.aspx"">Home</a></li>" &
-                vbCrLf & "    <li><a href=""/myLibrary/Cataloging/Default.aspx"">Cataloging</a>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Default.aspx"">Home</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Cataloging/Default.aspx"">Cataloging</a>" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myLibrary/Cataloging/Biblio_Add.aspx"">Biblio Add</a></li>" &
-                vbCrLf & "            <li><a href=""/myLibrary/Cataloging/copSearch.aspx"">Cop Search</a></li>" &
-                vbCrLf & "            <li><a href=""/myLibrary/Cataloging/SearchBib.aspx"">Search Bib</a></li>" &
-                vbCrLf & "            <li><a href=""/myLibrary/Cataloging/ViewBib.aspx"">View Bib</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myLibrary/Cataloging/Biblio_Add.aspx"">Biblio Add</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myLibrary/Cataloging/copSearch.aspx"">Cop Search</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myLibrary/Cataloging/SearchBib.aspx"">Search Bib</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myLibrary/Cataloging/ViewBib.aspx"">View Bib</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myLibrary/Circulation/Default.aspx"">Circulation</a>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Circulation/Default.aspx"">Circulation</a>" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myLibrary/Circulation/CheckIn.aspx"">Check In</a></li>" &
-                vbCrLf & "            <li><a href=""/myLibrary/Circulation/FindMem.aspx"">Find Mem</a></li>" &
-                vbCrLf & "            <li><a href=""/myLibrary/Circulation/Member.aspx"">Member</a></li>" &
-                vbCrLf & "            <li><a href=""/myLibrary/Circulation/SearchMem.aspx"">Search Mem</a></li>" &
-                vbCrLf & "            <li><a href=""/myLibrary/Circulation/SyncMember.aspx"">Sync Member</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myLibrary/Circulation/CheckIn.aspx"">Check In</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myLibrary/Circulation/FindMem.aspx"">Find Mem</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myLibrary/Circulation/Member.aspx"">Member</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myLibrary/Circulation/SearchMem.aspx"">Search Mem</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myLibrary/Circulation/SyncMember.aspx"">Sync Member</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myLibrary/Reports/Default.aspx"">Reports</a></li>" &
-                vbCrLf & "    <li><a href=""/myLibrary/Setups/Default.aspx"">Setups</a>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Reports/Default.aspx"">Reports</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Setups/Default.aspx"">Setups</a>" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myLibrary/Setups/BLen.aspx"">BLen</a></li>" &
-                vbCrLf & "            <li><a href=""/myLibrary/Setups/CheckoutPriv_List.aspx"">Checkout Priv List</a></li>" &
-                vbCrLf & "            <li><a href=""/myLibrary/Setups/Collections.aspx"">Collections</a></li>" &
-                vbCrLf & "            <li><a href=""/myLibrary/Setups/Libraries.aspx"">Libraries</a></li>" &
-                vbCrLf & "            <li><a href=""/myLibrary/Setups/LibSetup.aspx"">Lib Setup</a></li>" &
-                vbCrLf & "            <li><a href=""/myLibrary/Setups/MediaType.aspx"">Media Type</a></li>" &
-                vbCrLf & "            <li><a href=""/myLibrary/Setups/MemberTypes.aspx"">Member Types</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myLibrary/Setups/BLen.aspx"">BLen</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myLibrary/Setups/CheckoutPriv_List.aspx"">Checkout Priv List</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myLibrary/Setups/Collections.aspx"">Collections</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myLibrary/Setups/Libraries.aspx"">Libraries</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myLibrary/Setups/LibSetup.aspx"">Lib Setup</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myLibrary/Setups/MediaType.aspx"">Media Type</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myLibrary/Setups/MemberTypes.aspx"">Member Types</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myLibrary/Users/Default.aspx"">Users</a>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Users/Default.aspx"">Users</a>" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myLibrary/Users/Add.aspx"">Add</a></li>" &
-                vbCrLf & "            <li><a href=""/myLibrary/Users/ViewUser.aspx"">View User</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myLibrary/Users/Add.aspx"">Add</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myLibrary/Users/ViewUser.aspx"">View User</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myUsers/ChPassword.aspx"">Change Password</a></li>" &
-                vbCrLf & "    <li><a href=""/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myUsers/ChPassword.aspx"">Change Password</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
                 vbCrLf & "</ul>"))
             Dim __ctrl3 As Global.System.Web.UI.WebControls.Label = Me.__BuildControllblUser
             __parser.AddParsedSubObject(__ctrl3)

@@ -147,7 +147,7 @@ Namespace ASP
             Dim mainHolder As ContentPlaceHolder = BuildMainContent()
             parser.AddParsedSubObject(mainHolder)
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(182280, 287, True))
-            parser.AddParsedSubObject(New LiteralControl("<p><a href=""/Default.aspx"">Home</a></p>"))
+            parser.AddParsedSubObject(New LiteralControl("<p><a href=""/velveRia/Default.aspx"">Home</a></p>"))
             Return form
         End Function
 

@@ -33,9 +33,9 @@ Namespace ASP
             Dim parser As Global.System.Web.UI.IParserAccessor = __ctrl
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(85033, 846, True))
             parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl("<ul class=""actions"">" &
-                vbCrLf & "    <li><a href=""/myHead/Financial.aspx"">Financial</a></li>" &
-                vbCrLf & "    <li><a href=""/myHead/Records.aspx"">Records</a></li>" &
-                vbCrLf & "    <li><a href=""/myHead/Search.aspx"">Search</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myHead/Financial.aspx"">Financial</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myHead/Records.aspx"">Records</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myHead/Search.aspx"">Search</a></li>" &
                 vbCrLf & "</ul>"))
         End Sub
 

@@ -149,20 +149,20 @@ Namespace ASP
             parser.AddParsedSubObject(timeHolder)
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(97327, 1218, True))
             parser.AddParsedSubObject(New LiteralControl("<ul class=""menu"">" &
-                vbCrLf & "    <li><a href=""/myCashier/Default.aspx"">Home</a></li>" &
-                vbCrLf & "    <li><a href=""/myCashier/BalanceDetails.aspx"">Balance Details</a></li>" &
-                vbCrLf & "    <li><a href=""/myCashier/CheckBalance.aspx"">Check Balance</a></li>" &
-                vbCrLf & "    <li><a href=""/myCashier/ReprintReceipt.aspx"">Reprint Receipt</a></li>" &
-                vbCrLf & "    <li><a href=""/myCashier/Search.aspx"">Search</a></li>" &
-                vbCrLf & "    <li><a href=""/myCashier/Expenses/Default.aspx"">Expenses</a></li>" &
-                vbCrLf & "    <li><a href=""/myCashier/Payments/Default.aspx"">Payments</a>" &
+                vbCrLf & "    <li><a href=""/velveRia/myCashier/Default.aspx"">Home</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myCashier/BalanceDetails.aspx"">Balance Details</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myCashier/CheckBalance.aspx"">Check Balance</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myCashier/ReprintReceipt.aspx"">Reprint Receipt</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myCashier/Search.aspx"">Search</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myCashier/Expenses/Default.aspx"">Expenses</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myCashier/Payments/Default.aspx"">Payments</a>" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myCashier/Payments/OthPayment.aspx"">Oth Payment</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myCashier/Payments/OthPayment.aspx"">Oth Payment</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myCashier/Reports/Default.aspx"">Reports</a></li>" &
-                vbCrLf & "    <li><a href=""/myUsers/ChPassword.aspx"">Change Password</a></li>" &
-                vbCrLf & "    <li><a href=""/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myCashier/Reports/Default.aspx"">Reports</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myUsers/ChPassword.aspx"">Change Password</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
                 vbCrLf & "</ul>"))
             Dim userLabel As Label = __BuildControllblUser()
             parser.AddParsedSubObject(userLabel)

@@ -147,69 +147,69 @@ Namespace ASP
             parser.AddParsedSubObject(currentTime)
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(53862, 1318, True))
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""menu"">" &
-                vbCrLf & "    <li><a href=""/myRecords/Default.aspx"">Home</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Classes/Default.aspx"">Classes</a>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Default.aspx"">Home</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Classes/Default.aspx"">Classes</a>" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myRecords/Classes/AssesHist.aspx"">Asses Hist</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Classes/Assessment.aspx"">Assessment</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Classes/AssessmentMain.aspx"">Assessment Main</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Classes/AutoAssessment.aspx"">Auto Assessment</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Classes/AutoAssignClass.aspx"">Auto Assign Class</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Classes/AutoMain.aspx"">Auto Main</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Classes/ClassDetails.aspx"">Class Details</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Classes/ClassList.aspx"">Class List</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Classes/ClassStructure.aspx"">Class Structure</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Classes/ConfirmedAssessments.aspx"">Confirmed Assessments</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Classes/Default2.aspx"">Default2</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Classes/Default3.aspx"">Default3</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Classes/DownloadAssTemplate.aspx"">Download Ass Template</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Classes/Search.aspx"">Search</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Classes/StdExempt.aspx"">Std Exempt</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Classes/AssesHist.aspx"">Asses Hist</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Classes/Assessment.aspx"">Assessment</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Classes/AssessmentMain.aspx"">Assessment Main</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Classes/AutoAssessment.aspx"">Auto Assessment</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Classes/AutoAssignClass.aspx"">Auto Assign Class</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Classes/AutoMain.aspx"">Auto Main</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Classes/ClassDetails.aspx"">Class Details</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Classes/ClassList.aspx"">Class List</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Classes/ClassStructure.aspx"">Class Structure</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Classes/ConfirmedAssessments.aspx"">Confirmed Assessments</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Classes/Default2.aspx"">Default2</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Classes/Default3.aspx"">Default3</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Classes/DownloadAssTemplate.aspx"">Download Ass Template</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Classes/Search.aspx"">Search</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Classes/StdExempt.aspx"">Std Exempt</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myRecords/GenExams/Default.aspx"">Gen Exams</a>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/GenExams/Default.aspx"">Gen Exams</a>" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myRecords/GenExams/Download.aspx"">Download</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/GenExams/GenReport.aspx"">Gen Report</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/GenExams/upload.aspx"">Upload</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/GenExams/Download.aspx"">Download</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/GenExams/GenReport.aspx"">Gen Report</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/GenExams/upload.aspx"">Upload</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Reports/Default.aspx"">Reports</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Setups/Default.aspx"">Setups</a>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Reports/Default.aspx"">Reports</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Setups/Default.aspx"">Setups</a>" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myRecords/Setups/Deno.aspx"">Deno</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Setups/ExternalExt.aspx"">External Ext</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Setups/GenExam.aspx"">Gen Exam</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Setups/GenTitle.aspx"">Gen Title</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Setups/NextTermBegins.aspx"">Next Term Begins</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Setups/Positions.aspx"">Positions</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Setups/Religions.aspx"">Religions</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Setups/Tit.aspx"">Tit</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Setups/Deno.aspx"">Deno</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Setups/ExternalExt.aspx"">External Ext</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Setups/GenExam.aspx"">Gen Exam</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Setups/GenTitle.aspx"">Gen Title</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Setups/NextTermBegins.aspx"">Next Term Begins</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Setups/Positions.aspx"">Positions</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Setups/Religions.aspx"">Religions</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Setups/Tit.aspx"">Tit</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Students/Default.aspx"">Students</a>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Students/Default.aspx"">Students</a>" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myRecords/Students/Add.aspx"">Add</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Students/Attendance.aspx"">Attendance</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Students/ChangeStatus.aspx"">Change Status</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Students/Del.aspx"">Del</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Students/Edit.aspx"">Edit</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Students/groupStatus.aspx"">Group Status</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Students/Search.aspx"">Search</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Students/Add.aspx"">Add</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Students/Attendance.aspx"">Attendance</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Students/ChangeStatus.aspx"">Change Status</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Students/Del.aspx"">Del</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Students/Edit.aspx"">Edit</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Students/groupStatus.aspx"">Group Status</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Students/Search.aspx"">Search</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Teacher/Default.aspx"">Teacher</a>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Teacher/Default.aspx"">Teacher</a>" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myRecords/Teacher/Add.aspx"">Add</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Teacher/Edit.aspx"">Edit</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Teacher/Positions.aspx"">Positions</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Teacher/RemStaff.aspx"">Rem Staff</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Teacher/Search.aspx"">Search</a></li>" &
-                vbCrLf & "            <li><a href=""/myRecords/Teacher/TeacherAttendance.aspx"">Teacher Attendance</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Teacher/Add.aspx"">Add</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Teacher/Edit.aspx"">Edit</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Teacher/Positions.aspx"">Positions</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Teacher/RemStaff.aspx"">Rem Staff</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Teacher/Search.aspx"">Search</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myRecords/Teacher/TeacherAttendance.aspx"">Teacher Attendance</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myUsers/ChPassword.aspx"">Change Password</a></li>" &
-                vbCrLf & "    <li><a href=""/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myUsers/ChPassword.aspx"">Change Password</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
                 vbCrLf & "</ul>"))
             Dim userLabel As System.Web.UI.WebControls.Label = Me.__BuildControllblUser()
             parser.AddParsedSubObject(userLabel)

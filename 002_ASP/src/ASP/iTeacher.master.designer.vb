@@ -144,28 +144,28 @@ Namespace ASP
             parser.AddParsedSubObject(currentTime)
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(103082, 1412, True))
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""menu"">" &
-                vbCrLf & "    <li><a href=""/myTeacher/Default.aspx"">Home</a></li>" &
-                vbCrLf & "    <li><a href=""/myTeacher/Attend/Default.aspx"">Attend</a></li>" &
-                vbCrLf & "    <li><a href=""/myTeacher/Classes/Default.aspx"">Classes</a>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Default.aspx"">Home</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Attend/Default.aspx"">Attend</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Classes/Default.aspx"">Classes</a>" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myTeacher/Classes/Assessment.aspx"">Assessment</a></li>" &
-                vbCrLf & "            <li><a href=""/myTeacher/Classes/AssessmentMain.aspx"">Assessment Main</a></li>" &
-                vbCrLf & "            <li><a href=""/myTeacher/Classes/AutoAssessment.aspx"">Auto Assessment</a></li>" &
-                vbCrLf & "            <li><a href=""/myTeacher/Classes/AutoMain.aspx"">Auto Main</a></li>" &
-                vbCrLf & "            <li><a href=""/myTeacher/Classes/ClassDetails.aspx"">Class Details</a></li>" &
-                vbCrLf & "            <li><a href=""/myTeacher/Classes/ClassList.aspx"">Class List</a></li>" &
-                vbCrLf & "            <li><a href=""/myTeacher/Classes/ConfirmedAssessments.aspx"">Confirmed Assessments</a></li>" &
-                vbCrLf & "            <li><a href=""/myTeacher/Classes/DownloadAssTemplate.aspx"">Download Ass Template</a></li>" &
-                vbCrLf & "            <li><a href=""/myTeacher/Classes/mySubjects.aspx"">My Subjects</a></li>" &
-                vbCrLf & "            <li><a href=""/myTeacher/Classes/Search.aspx"">Search</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myTeacher/Classes/Assessment.aspx"">Assessment</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myTeacher/Classes/AssessmentMain.aspx"">Assessment Main</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myTeacher/Classes/AutoAssessment.aspx"">Auto Assessment</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myTeacher/Classes/AutoMain.aspx"">Auto Main</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myTeacher/Classes/ClassDetails.aspx"">Class Details</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myTeacher/Classes/ClassList.aspx"">Class List</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myTeacher/Classes/ConfirmedAssessments.aspx"">Confirmed Assessments</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myTeacher/Classes/DownloadAssTemplate.aspx"">Download Ass Template</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myTeacher/Classes/mySubjects.aspx"">My Subjects</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myTeacher/Classes/Search.aspx"">Search</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myTeacher/Remarks/Default.aspx"">Remarks</a></li>" &
-                vbCrLf & "    <li><a href=""/myTeacher/Reports/Default.aspx"">Reports</a></li>" &
-                vbCrLf & "    <li><a href=""/myTeacher/Schedule/Default.aspx"">Schedule</a></li>" &
-                vbCrLf & "    <li><a href=""/myTeacher/ToolBox/Default.aspx"">Tool Box</a></li>" &
-                vbCrLf & "    <li><a href=""/myUsers/ChPassword.aspx"">Change Password</a></li>" &
-                vbCrLf & "    <li><a href=""/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Remarks/Default.aspx"">Remarks</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Reports/Default.aspx"">Reports</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Schedule/Default.aspx"">Schedule</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/ToolBox/Default.aspx"">Tool Box</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myUsers/ChPassword.aspx"">Change Password</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
                 vbCrLf & "</ul>"))
             Dim userLabel As System.Web.UI.WebControls.Label = __BuildControllblUser()
             parser.AddParsedSubObject(userLabel)

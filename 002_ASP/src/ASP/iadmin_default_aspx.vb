@@ -46,15 +46,15 @@ Namespace ASP
             ' rather than kept as a literal.
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(167474, 4026, True))
             parser.AddParsedSubObject(New LiteralControl("<ul class=""actions"">" &
-                vbCrLf & "    <li><a href=""/iAdmin/Comp/Default.aspx"">Comp</a></li>" &
-                vbCrLf & "    <li><a href=""/iAdmin/Data/Default.aspx"">Data</a></li>" &
-                vbCrLf & "    <li><a href=""/iAdmin/Emails/EmailTo.aspx"">Emails</a></li>" &
-                vbCrLf & "    <li><a href=""/iAdmin/Errors/Default.aspx"">Errors</a></li>" &
-                vbCrLf & "    <li><a href=""/iAdmin/Licence/Default.aspx"">Licence</a></li>" &
-                vbCrLf & "    <li><a href=""/iAdmin/Portals/Default.aspx"">Portals</a></li>" &
-                vbCrLf & "    <li><a href=""/iAdmin/Receipts/Default.aspx"">Receipts</a></li>" &
-                vbCrLf & "    <li><a href=""/iAdmin/Templates/TermTemplates.aspx"">Templates</a></li>" &
-                vbCrLf & "    <li><a href=""/iAdmin/Users/Recover.aspx"">Users</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/iAdmin/Comp/Default.aspx"">Comp</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/iAdmin/Data/Default.aspx"">Data</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/iAdmin/Emails/EmailTo.aspx"">Emails</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/iAdmin/Errors/Default.aspx"">Errors</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/iAdmin/Licence/Default.aspx"">Licence</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/iAdmin/Portals/Default.aspx"">Portals</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/iAdmin/Receipts/Default.aspx"">Receipts</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/iAdmin/Templates/TermTemplates.aspx"">Templates</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/iAdmin/Users/Recover.aspx"">Users</a></li>" &
                 vbCrLf & "</ul>"))
         End Sub
 

@@ -178,76 +178,76 @@ Namespace ASP
             ' pointer must already be set, which FrameworkInitialize does first.
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(176397, 1247, True))
             parser.AddParsedSubObject(New LiteralControl("<ul class=""menu"">" &
-                vbCrLf & "    <li><a href=""/myAdministrator/Default.aspx"">Home</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myAdministrator/Default.aspx"">Home</a></li>" &
                 vbCrLf & "    <li>School" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/School/SchInfo.aspx"">Sch Info</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/School/SchInfo.aspx"">Sch Info</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myAdministrator/Setups/Default.aspx"">Setups</a>" &
+                vbCrLf & "    <li><a href=""/velveRia/myAdministrator/Setups/Default.aspx"">Setups</a>" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/Academic_Remarks.aspx"">Academic Remarks</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/AssignHome.aspx"">Assign Home</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/AssignSubjects.aspx"">Assign Subjects</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/AutoAssignSubj.aspx"">Auto Assign Subj</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/Behavioral_rmks.aspx"">Behavioral rmks</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/Cities.aspx"">Cities</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/Class.aspx"">Class</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/ClassCats.aspx"">Class Cats</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/ClassGroup.aspx"">Class Group</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/Classrooms.aspx"">Classrooms</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/ClassSubjectMatch.aspx"">Class Subject Match</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/CorrectFinErrors.aspx"">Correct Fin Errors</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/Courses.aspx"">Courses</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/Dorm.aspx"">Dorm</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/Exam.aspx"">Exam</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/Fees.aspx"">Fees</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/FeesItems.aspx"">Fees Items</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/GradingSys.aspx"">Grading Sys</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/IDForm.aspx"">IDForm</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/IDFormStd.aspx"">IDForm Std</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/Lang.aspx"">Lang</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/Level.aspx"">Level</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/PaymentSettings.aspx"">Payment Settings</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/PaymentTypes.aspx"">Payment Types</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/Permit.aspx"">Permit</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/Program.aspx"">Program</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/Remarks.aspx"">Remarks</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/Scholarships.aspx"">Scholarships</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/schPeriods.aspx"">Sch Periods</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/SchShipWaivings.aspx"">Sch Ship Waivings</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/ScoreType.aspx"">Score Type</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/SetFees.aspx"">Set Fees</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/Signatures.aspx"">Signatures</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/StudentRptPic.aspx"">Student Rpt Pic</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/StudentStatusSetup.aspx"">Student Status Setup</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/SubCat.aspx"">Sub Cat</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/Subjects.aspx"">Subjects</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/TermRep.aspx"">Term Rep</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Setups/Terms.aspx"">Terms</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/Academic_Remarks.aspx"">Academic Remarks</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/AssignHome.aspx"">Assign Home</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/AssignSubjects.aspx"">Assign Subjects</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/AutoAssignSubj.aspx"">Auto Assign Subj</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/Behavioral_rmks.aspx"">Behavioral rmks</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/Cities.aspx"">Cities</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/Class.aspx"">Class</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/ClassCats.aspx"">Class Cats</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/ClassGroup.aspx"">Class Group</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/Classrooms.aspx"">Classrooms</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/ClassSubjectMatch.aspx"">Class Subject Match</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/CorrectFinErrors.aspx"">Correct Fin Errors</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/Courses.aspx"">Courses</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/Dorm.aspx"">Dorm</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/Exam.aspx"">Exam</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/Fees.aspx"">Fees</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/FeesItems.aspx"">Fees Items</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/GradingSys.aspx"">Grading Sys</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/IDForm.aspx"">IDForm</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/IDFormStd.aspx"">IDForm Std</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/Lang.aspx"">Lang</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/Level.aspx"">Level</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/PaymentSettings.aspx"">Payment Settings</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/PaymentTypes.aspx"">Payment Types</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/Permit.aspx"">Permit</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/Program.aspx"">Program</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/Remarks.aspx"">Remarks</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/Scholarships.aspx"">Scholarships</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/schPeriods.aspx"">Sch Periods</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/SchShipWaivings.aspx"">Sch Ship Waivings</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/ScoreType.aspx"">Score Type</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/SetFees.aspx"">Set Fees</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/Signatures.aspx"">Signatures</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/StudentRptPic.aspx"">Student Rpt Pic</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/StudentStatusSetup.aspx"">Student Status Setup</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/SubCat.aspx"">Sub Cat</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/Subjects.aspx"">Subjects</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/TermRep.aspx"">Term Rep</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Setups/Terms.aspx"">Terms</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myAdministrator/Tools/Default.aspx"">Tools</a>" &
+                vbCrLf & "    <li><a href=""/velveRia/myAdministrator/Tools/Default.aspx"">Tools</a>" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Tools/Imports/Class.aspx"">Class</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Tools/Imports/Guard.aspx"">Guard</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Tools/Imports/Students.aspx"">Students</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Tools/Imports/Class.aspx"">Class</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Tools/Imports/Guard.aspx"">Guard</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Tools/Imports/Students.aspx"">Students</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myAdministrator/Users/Default.aspx"">Users</a>" &
+                vbCrLf & "    <li><a href=""/velveRia/myAdministrator/Users/Default.aspx"">Users</a>" &
                 vbCrLf & "        <ul>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Users/Add.aspx"">Add</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Users/locked.aspx"">Locked</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Users/Search.aspx"">Search</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Users/UserPrints.aspx"">User Prints</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Users/View.aspx"">View</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Users/ViewParents.aspx"">View Parents</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Users/ManAccounts/Staff.aspx"">Staff</a></li>" &
-                vbCrLf & "            <li><a href=""/myAdministrator/Users/ManAccounts/Students.aspx"">Students</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Users/Add.aspx"">Add</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Users/locked.aspx"">Locked</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Users/Search.aspx"">Search</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Users/UserPrints.aspx"">User Prints</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Users/View.aspx"">View</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Users/ViewParents.aspx"">View Parents</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Users/ManAccounts/Staff.aspx"">Staff</a></li>" &
+                vbCrLf & "            <li><a href=""/velveRia/myAdministrator/Users/ManAccounts/Students.aspx"">Students</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/myUsers/ChPassword.aspx"">Change Password</a></li>" &
-                vbCrLf & "    <li><a href=""/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myUsers/ChPassword.aspx"">Change Password</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
                 vbCrLf & "</ul>"))
             Dim userLabel As Label = __BuildControllblUser()
             parser.AddParsedSubObject(userLabel)

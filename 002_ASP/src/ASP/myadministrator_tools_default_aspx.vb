@@ -39,9 +39,9 @@ Public Class myadministrator_tools_default_aspx
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
         __parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(140105, 1201, True))
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""actions"">" &
-            vbCrLf & "    <li><a href=""/myAdministrator/Tools/Imports/Class.aspx"">Class</a></li>" &
-            vbCrLf & "    <li><a href=""/myAdministrator/Tools/Imports/Guard.aspx"">Guard</a></li>" &
-            vbCrLf & "    <li><a href=""/myAdministrator/Tools/Imports/Students.aspx"">Students</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myAdministrator/Tools/Imports/Class.aspx"">Class</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myAdministrator/Tools/Imports/Guard.aspx"">Guard</a></li>" &
+            vbCrLf & "    <li><a href=""/velveRia/myAdministrator/Tools/Imports/Students.aspx"">Students</a></li>" &
             vbCrLf & "</ul>"))
     End Sub
 

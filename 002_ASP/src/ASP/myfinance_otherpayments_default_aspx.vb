@@ -33,7 +33,7 @@ Namespace ASP
             Dim parser As IParserAccessor = ctrl
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(36480, 856, True))
             parser.AddParsedSubObject(New LiteralControl("<ul class=""actions"">" &
-                vbCrLf & "    <li><a href=""/myFinance/OtherPayments/OtherPayments.aspx"">Other Payments</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myFinance/OtherPayments/OtherPayments.aspx"">Other Payments</a></li>" &
                 vbCrLf & "</ul>"))
         End Sub
 

@@ -162,12 +162,12 @@ Namespace ASP
             parser.AddParsedSubObject(timeHolder)
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(85879, 984, True))
             parser.AddParsedSubObject(New LiteralControl("<ul class=""menu"">" &
-                vbCrLf & "    <li><a href=""/myHead/Default.aspx"">Home</a></li>" &
-                vbCrLf & "    <li><a href=""/myHead/Financial.aspx"">Financial</a></li>" &
-                vbCrLf & "    <li><a href=""/myHead/Records.aspx"">Records</a></li>" &
-                vbCrLf & "    <li><a href=""/myHead/Search.aspx"">Search</a></li>" &
-                vbCrLf & "    <li><a href=""/myUsers/ChPassword.aspx"">Change Password</a></li>" &
-                vbCrLf & "    <li><a href=""/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myHead/Default.aspx"">Home</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myHead/Financial.aspx"">Financial</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myHead/Records.aspx"">Records</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myHead/Search.aspx"">Search</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myUsers/ChPassword.aspx"">Change Password</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
                 vbCrLf & "</ul>"))
             Dim userLabel As Label = BuildControlLblUser()
             parser.AddParsedSubObject(userLabel)

@@ -44,10 +44,10 @@ Namespace ASP
             Dim parser As IParserAccessor = __ctrl
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(179943, 1226, True))
             parser.AddParsedSubObject(New LiteralControl("<ul class=""actions"">" &
-                vbCrLf & "    <li><a href=""/myLibrary/Cataloging/Biblio_Add.aspx"">Biblio Add</a></li>" &
-                vbCrLf & "    <li><a href=""/myLibrary/Cataloging/copSearch.aspx"">Cop Search</a></li>" &
-                vbCrLf & "    <li><a href=""/myLibrary/Cataloging/SearchBib.aspx"">Search Bib</a></li>" &
-                vbCrLf & "    <li><a href=""/myLibrary/Cataloging/ViewBib.aspx"">View Bib</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Cataloging/Biblio_Add.aspx"">Biblio Add</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Cataloging/copSearch.aspx"">Cop Search</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Cataloging/SearchBib.aspx"">Search Bib</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Cataloging/ViewBib.aspx"">View Bib</a></li>" &
                 vbCrLf & "</ul>"))
         End Sub
 

@@ -46,13 +46,13 @@ Namespace ASP
             ' offset 162102. True marks that text as ASCII-only.
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(162102, 2514, True))
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""actions"">" &
-                vbCrLf & "    <li><a href=""/myLibrary/Setups/BLen.aspx"">BLen</a></li>" &
-                vbCrLf & "    <li><a href=""/myLibrary/Setups/CheckoutPriv_List.aspx"">Checkout Priv List</a></li>" &
-                vbCrLf & "    <li><a href=""/myLibrary/Setups/Collections.aspx"">Collections</a></li>" &
-                vbCrLf & "    <li><a href=""/myLibrary/Setups/Libraries.aspx"">Libraries</a></li>" &
-                vbCrLf & "    <li><a href=""/myLibrary/Setups/LibSetup.aspx"">Lib Setup</a></li>" &
-                vbCrLf & "    <li><a href=""/myLibrary/Setups/MediaType.aspx"">Media Type</a></li>" &
-                vbCrLf & "    <li><a href=""/myLibrary/Setups/MemberTypes.aspx"">Member Types</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Setups/BLen.aspx"">BLen</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Setups/CheckoutPriv_List.aspx"">Checkout Priv List</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Setups/Collections.aspx"">Collections</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Setups/Libraries.aspx"">Libraries</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Setups/LibSetup.aspx"">Lib Setup</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Setups/MediaType.aspx"">Media Type</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myLibrary/Setups/MemberTypes.aspx"">Member Types</a></li>" &
                 vbCrLf & "</ul>"))
         End Sub
 

@@ -39,12 +39,12 @@ Namespace ASP
             ' pointer must be set first.
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(57473, 1547, True))
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl("<ul class=""actions"">" &
-                vbCrLf & "    <li><a href=""/myRecords/Teacher/Add.aspx"">Add</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Teacher/Edit.aspx"">Edit</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Teacher/Positions.aspx"">Positions</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Teacher/RemStaff.aspx"">Rem Staff</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Teacher/Search.aspx"">Search</a></li>" &
-                vbCrLf & "    <li><a href=""/myRecords/Teacher/TeacherAttendance.aspx"">Teacher Attendance</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Teacher/Add.aspx"">Add</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Teacher/Edit.aspx"">Edit</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Teacher/Positions.aspx"">Positions</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Teacher/RemStaff.aspx"">Rem Staff</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Teacher/Search.aspx"">Search</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myRecords/Teacher/TeacherAttendance.aspx"">Teacher Attendance</a></li>" &
                 vbCrLf & "</ul>"))
         End Sub
 

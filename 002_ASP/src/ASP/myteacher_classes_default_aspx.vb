@@ -40,16 +40,16 @@ Namespace ASP
             ' already be set.
             parser.AddParsedSubObject(MyBase.CreateResourceBasedLiteralControl(23680, 1440, True))
             parser.AddParsedSubObject(New LiteralControl("<ul class=""actions"">" &
-                vbCrLf & "    <li><a href=""/myTeacher/Classes/Assessment.aspx"">Assessment</a></li>" &
-                vbCrLf & "    <li><a href=""/myTeacher/Classes/AssessmentMain.aspx"">Assessment Main</a></li>" &
-                vbCrLf & "    <li><a href=""/myTeacher/Classes/AutoAssessment.aspx"">Auto Assessment</a></li>" &
-                vbCrLf & "    <li><a href=""/myTeacher/Classes/AutoMain.aspx"">Auto Main</a></li>" &
-                vbCrLf & "    <li><a href=""/myTeacher/Classes/ClassDetails.aspx"">Class Details</a></li>" &
-                vbCrLf & "    <li><a href=""/myTeacher/Classes/ClassList.aspx"">Class List</a></li>" &
-                vbCrLf & "    <li><a href=""/myTeacher/Classes/ConfirmedAssessments.aspx"">Confirmed Assessments</a></li>" &
-                vbCrLf & "    <li><a href=""/myTeacher/Classes/DownloadAssTemplate.aspx"">Download Ass Template</a></li>" &
-                vbCrLf & "    <li><a href=""/myTeacher/Classes/mySubjects.aspx"">My Subjects</a></li>" &
-                vbCrLf & "    <li><a href=""/myTeacher/Classes/Search.aspx"">Search</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Classes/Assessment.aspx"">Assessment</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Classes/AssessmentMain.aspx"">Assessment Main</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Classes/AutoAssessment.aspx"">Auto Assessment</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Classes/AutoMain.aspx"">Auto Main</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Classes/ClassDetails.aspx"">Class Details</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Classes/ClassList.aspx"">Class List</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Classes/ConfirmedAssessments.aspx"">Confirmed Assessments</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Classes/DownloadAssTemplate.aspx"">Download Ass Template</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Classes/mySubjects.aspx"">My Subjects</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myTeacher/Classes/Search.aspx"">Search</a></li>" &
                 vbCrLf & "</ul>"))
         End Sub
 

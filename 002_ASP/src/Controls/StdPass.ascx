@@ -12,7 +12,7 @@
 						<tr>
 							<td class="midx--"></td>
 							<td><a href='#'>
-								<img src="/PhotoHandler.ashx?StudentID=<%#Eval("GetCurrent")%>&Size=M" style="border:4px solid white" alt='Photo of <%#Eval("GetCurrent")%>' /></a></td>
+								<img src="/velveRia/PhotoHandler.ashx?StudentID=<%#Eval("GetCurrent")%>&Size=M" style="border:4px solid white" alt='Photo of <%#Eval("GetCurrent")%>' /></a></td>
 							<td class="mid--x"></td>
 						</tr>
 						<tr>

@@ -6,7 +6,7 @@
 					<table border="0" cellpadding="0" cellspacing="0">
 						<tr>
 							<td><a href='#'>
-								<img src="/PhotoHandler.ashx?StudentID=<%#Eval("GetCurrent")%>&Size=M" style="border:4px solid white" alt='Photo of <%#Eval("GetCurrent")%>' /></a></td>
+								<img src="/velveRia/PhotoHandler.ashx?StudentID=<%#Eval("GetCurrent")%>&Size=M" style="border:4px solid white" alt='Photo of <%#Eval("GetCurrent")%>' /></a></td>
 						</tr>
 					</table>
 					<hr />

@@ -6,10 +6,10 @@
 
 <asp:Content ID="Content2" ContentPlaceHolderID="mainContent" runat="Server">
     <ul class="actions">
-        <li><a href="/myLibrary/Cataloging/Default.aspx">Cataloging</a></li>
-        <li><a href="/myLibrary/Circulation/Default.aspx">Circulation</a></li>
-        <li><a href="/myLibrary/Reports/Default.aspx">Reports</a></li>
-        <li><a href="/myLibrary/Setups/Default.aspx">Setups</a></li>
-        <li><a href="/myLibrary/Users/Default.aspx">Users</a></li>
+        <li><a href="/velveRia/myLibrary/Cataloging/Default.aspx">Cataloging</a></li>
+        <li><a href="/velveRia/myLibrary/Circulation/Default.aspx">Circulation</a></li>
+        <li><a href="/velveRia/myLibrary/Reports/Default.aspx">Reports</a></li>
+        <li><a href="/velveRia/myLibrary/Setups/Default.aspx">Setups</a></li>
+        <li><a href="/velveRia/myLibrary/Users/Default.aspx">Users</a></li>
     </ul>
 </asp:Content>

@@ -2,12 +2,12 @@
 
 <asp:Content ID="Content2" ContentPlaceHolderID="mainContent" Runat="Server">
     <ul class="actions">
-        <li><a href="/myRecords/Students/Add.aspx">Add</a></li>
-        <li><a href="/myRecords/Students/Attendance.aspx">Attendance</a></li>
-        <li><a href="/myRecords/Students/ChangeStatus.aspx">Change Status</a></li>
-        <li><a href="/myRecords/Students/Del.aspx">Del</a></li>
-        <li><a href="/myRecords/Students/Edit.aspx">Edit</a></li>
-        <li><a href="/myRecords/Students/groupStatus.aspx">Group Status</a></li>
-        <li><a href="/myRecords/Students/Search.aspx">Search</a></li>
+        <li><a href="/velveRia/myRecords/Students/Add.aspx">Add</a></li>
+        <li><a href="/velveRia/myRecords/Students/Attendance.aspx">Attendance</a></li>
+        <li><a href="/velveRia/myRecords/Students/ChangeStatus.aspx">Change Status</a></li>
+        <li><a href="/velveRia/myRecords/Students/Del.aspx">Del</a></li>
+        <li><a href="/velveRia/myRecords/Students/Edit.aspx">Edit</a></li>
+        <li><a href="/velveRia/myRecords/Students/groupStatus.aspx">Group Status</a></li>
+        <li><a href="/velveRia/myRecords/Students/Search.aspx">Search</a></li>
     </ul>
 </asp:Content>
