@@ -63,6 +63,17 @@ Public Class PageTests
     End Sub
 
     <Fact>
+    Public Sub StudentLookupLinkOpensTheSearchPageWithTheScriptThatOpensIt()
+        Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+        Dim page As Answer = b.Get("/myFinance/Students/BalanceDetails.aspx")
+        Dim lookup As String = Regex.Match(page.Body, "popSecondaryLarge\('([^']*)'\)").Groups(1).Value
+        Assert.StartsWith(Site.AppPath & "/", lookup)
+        Assert.Equal(200, b.Get(lookup.Substring(Site.AppPath.Length)).Status)
+        Dim script As String = New Uri(page.Url, Regex.Match(page.Body, "<script src=""([^""]*Scripts\.js)""").Groups(1).Value).AbsolutePath
+        Assert.Contains("function popSecondaryLarge(url)", b.Get(script.Substring(Site.AppPath.Length)).Body)
+    End Sub
+
+    <Fact>
     Public Sub FinanceHomeWelcomesWithTheProfilesSessionAndTerm()
         Dim home As Answer = site.SignedIn(site.AdminID, "Administrator").Get("/myFinance/Default.aspx")
         Assert.Equal(200, home.Status)
