@@ -58,8 +58,19 @@ Public Class PageTests
     Public Sub ModuleMenuLeadsToTheModulesPagesAndOut()
         Dim home As Answer = site.SignedIn(site.AdminID, "Administrator").Get("/myAdministrator/Default.aspx")
         Assert.Equal(200, home.Status)
-        Assert.Contains("<a href=""/myAdministrator/Users/Add.aspx"">", home.Body)
-        Assert.Contains("<a href=""/iUserLog/iUsers/logOut.aspx"">", home.Body)
+        Assert.Contains("<a href=""/velveRia/myAdministrator/Users/Add.aspx"">", home.Body)
+        Assert.Contains("<a href=""/velveRia/iUserLog/iUsers/logOut.aspx"">", home.Body)
+    End Sub
+
+    <Fact>
+    Public Sub StudentLookupLinkOpensTheSearchPageWithTheScriptThatOpensIt()
+        Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+        Dim page As Answer = b.Get("/myFinance/Students/BalanceDetails.aspx")
+        Dim lookup As String = Regex.Match(page.Body, "popSecondaryLarge\('([^']*)'\)").Groups(1).Value
+        Assert.StartsWith(Site.AppPath & "/", lookup)
+        Assert.Equal(200, b.Get(lookup.Substring(Site.AppPath.Length)).Status)
+        Dim script As String = New Uri(page.Url, Regex.Match(page.Body, "<script src=""([^""]*Scripts\.js)""").Groups(1).Value).AbsolutePath
+        Assert.Contains("function popSecondaryLarge(url)", b.Get(script.Substring(Site.AppPath.Length)).Body)
     End Sub
 
     <Fact>
