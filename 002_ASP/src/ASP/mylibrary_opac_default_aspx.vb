@@ -37,7 +37,7 @@ Namespace ASP
 
         Private Sub BuildHeadContent(ByVal ctrl As Control)
             Dim parser As IParserAccessor = ctrl
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "<script src=""../../Scripts/Scripts.js"" type=""text/javascript""></script>" & vbCrLf))
         End Sub
 
         ''' <summary>
