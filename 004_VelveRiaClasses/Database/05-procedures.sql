@@ -108,11 +108,11 @@ LANGUAGE sql STABLE AS $$
     LIMIT 1
 $$;
 
--- The classes and subjects the teacher takes this school year.
+-- The classes and subjects the teacher takes this school year (the page's grid is keyed by Teacher_ID).
 CREATE FUNCTION velveria.currentteachersubjects(schoolid text DEFAULT NULL, teacherid text DEFAULT NULL)
-RETURNS TABLE (classid citext, classname citext, subjectid citext, subjectname citext)
+RETURNS TABLE (teacher_id citext, classid citext, classname citext, subjectid citext, subjectname citext)
 LANGUAGE sql STABLE AS $$
-    SELECT t.class_id, c.classname, t.course_id, sub.subjectname
+    SELECT t.teacher_id, t.class_id, c.classname, t.course_id, sub.subjectname
     FROM velveria.currentteachers t
     LEFT JOIN velveria.classes c ON c.schoolid = t.school_id AND c.classid = t.class_id
     LEFT JOIN velveria.subjects sub ON sub.schoolid = t.school_id AND sub.subjectid = t.course_id
