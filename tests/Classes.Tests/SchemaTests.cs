@@ -35,8 +35,9 @@ delete from velveria.religion where religion like 'ZT%'";
         public SchoolDatabase()
         {
             string port = Environment.GetEnvironmentVariable("SQLSERVER_PORT") ?? "1433";
+            // No pooling: a pool's cleanup timer can hang Mono when the runner unloads the test domain.
             ConfigurationManager.ConnectionStrings["VelveRiaConn"].ConnectionString =
-                "Data Source=127.0.0.1," + port + ";Initial Catalog=velveria;User ID=sa;Password=sa";
+                "Data Source=127.0.0.1," + port + ";Initial Catalog=velveria;User ID=sa;Password=sa;Pooling=false";
             Execute(Cleanup);
         }
 
