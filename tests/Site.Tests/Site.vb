@@ -1,3 +1,4 @@
+Imports System.Data
 Imports System.Diagnostics
 Imports System.Net
 Imports System.Net.Sockets
@@ -84,6 +85,20 @@ Public Class Site
         Dim b As New Browser(Url)
         b.Cookies.Add(New Uri(Url), New Cookie(maker.CookieName(), maker.Ticket(userID, role), "/"))
         Return b
+    End Function
+
+    ''' <summary>Runs SQL on the site's database, its values as the parameters @p0, @p1, ...; answers its first result set.</summary>
+    Public Function Sql(ByVal query As String, ByVal ParamArray values As Object()) As DataTable
+        Using connection As New SqlClient.SqlConnection("Data Source=127.0.0.1," & sqlPort & ";Initial Catalog=velveria;User ID=sa;Password=sa;Pooling=false")
+            Dim command As New SqlClient.SqlCommand(query, connection)
+            For i = 0 To values.Length - 1
+                command.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            connection.Open()
+            Dim table As New DataTable()
+            table.Load(command.ExecuteReader())
+            Return table
+        End Using
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
