@@ -45,7 +45,7 @@ Public Class myTeacher_Classes_ConfirmedAssessments
         Dim da As New DataUtil
         Dim ds As DataTable
 
-        ds = da.fetchData(SQL)
+        ds = da.fetchData(SQL, True)
         grd.DataSource = ds
         grd.DataBind()
 
