@@ -45,7 +45,7 @@ Partial Public Class myFinance_Students_ValidatePermit
 
             End Try
 
-            txtPermitExpiry.Text = result(0).PermitDate.ToString
+            txtPermitExpiry.Text = result(0).Expiry.ToString
             txtPermitType.Text = result(0).Type.ToString
         Else
             pnlError.Visible = True
