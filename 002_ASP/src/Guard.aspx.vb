@@ -78,14 +78,14 @@ Partial Class myAdministrator_Tools_Imports_Guard
     End Function
 
     ''' <summary>
-    ''' Headers come from the ";"-separated column list of velveria.StudentClasses. The built
-    ''' workbook is cached in Application state under "Classes" and shared by every user until the
+    ''' Headers come from the ";"-separated column list of pupil.Guardian. The built
+    ''' workbook is cached in Application state under "Guardian" and shared by every user until the
     ''' application restarts.
     ''' </summary>
     Protected Sub ltbnDownload_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ltbnDownload.Click
-        Dim cols As String = New Utilities.dataImports().getColumns("velveria.StudentClasses")
+        Dim cols As String = New Utilities.dataImports().getColumns("pupil.Guardian")
         Dim ar() As String = cols.Split(";"c)
-        Dim fileDescription As String = "Classes"
+        Dim fileDescription As String = "Guardian"
         If Application(fileDescription) Is Nothing Then
             Dim pkg As ExcelPackage = New ExcelPackage
             pkg.Workbook.Properties.Author = "velveRia"
