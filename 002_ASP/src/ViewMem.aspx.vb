@@ -257,8 +257,6 @@ Partial Public Class myLibrary_Circulation_ViewMem
         lBiblioCopy = BiblioCopy.Get(strCopyID)
 
         lBiblioStatusHist = New BiblioStatusHist()
-        ' The new due date is set only on the in-memory copy, which is never saved here. It
-        ' reaches the database only through the history row.
         lBiblioCopy.DueBackDate = obShelve.dueDateBack(lBiblioCopy.BibID)
         lBiblioStatusHist.BibID = lBiblioCopy.BibID
         lBiblioStatusHist.CopyID = lBiblioCopy.CopyID
@@ -275,6 +273,7 @@ Partial Public Class myLibrary_Circulation_ViewMem
         Else
             Try
                 lBiblioStatusHist.Insert()
+                lBiblioCopy.Update()
                 FillCheckoutBibs(grdCheckoutList)
 
             Catch
