@@ -50,7 +50,7 @@
             </tr>
         </table>
         <asp:Panel ID="pnlClassDetails" runat="server" GroupingText="Take Attendance" Width="100%"
-            visible="false">
+            visible="true">
             <div align="center">                
                  <asp:Button ID="btnMarkAll" runat="server" Text="Mark All As Present" Width="200"
                     OnClick="btnMarkAll_Click" CssClass="button" Visible="false" />            
