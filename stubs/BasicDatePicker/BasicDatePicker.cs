@@ -133,7 +133,7 @@ namespace BasicFrame.WebControls
         public bool LoadPostData(string postDataKey, NameValueCollection postCollection)
         {
             string posted = postCollection[postDataKey];
-            if (posted == null || ReadOnly) return false;
+            if (posted == null) return false;
             object before = ViewState["SelectedDate"];
             DateTime date;
             posted = posted.Trim();
