@@ -63,7 +63,7 @@ namespace BasicFrame.WebControls
         public DateTime SelectedDate
         {
             get { object o = ViewState["SelectedDate"]; return o == null ? DateTime.MinValue : (DateTime)o; }
-            set { ViewState["SelectedDate"] = value; }
+            set { ViewState["SelectedDate"] = value.Date; }
         }
 
         /// <summary>The selected date as a DateTime, or "" when none is selected; "" or Nothing clears it.</summary>

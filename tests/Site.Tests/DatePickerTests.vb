@@ -1,3 +1,6 @@
+Imports System.Net
+Imports System.Text.RegularExpressions
+
 ''' <summary>The date pickers of the pages: the date a page is given is the date it stores.</summary>
 <Collection("Site")>
 Public Class DatePickerTests
@@ -27,6 +30,31 @@ Public Class DatePickerTests
         Finally
             site.Sql("delete from velveria.studentstatuses where studentid = @p0", id)
             site.Sql("delete from velveria.studentstatussetup where statusid = @p0", id)
+            site.Sql("delete from pupil.students where studentid = @p0", id)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FeePaymentMadeTodayIsStoredWithTodaysDate()
+        Dim id As String = NewStudent()
+        Dim template As Object = site.Sql("select feesreceipttempid from velveria.school where schoolid = 'SCH01'").Rows(0)(0)
+        site.Sql("insert into velveria.reciepttemplates (id, name, path, itemizedpath) values (@p0, @p0, 'Receipt', 'ItemizedReceipt')", id)
+        site.Sql("update velveria.school set feesreceipttempid = @p0 where schoolid = 'SCH01'", id)
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            Dim found As Answer = b.Post(b.Get("/myFinance/Students/PayFees.aspx"), New Dictionary(Of String, String) From {{"txtStudentID", id}, {"btnFind", "Find"}})
+            ' The date field posts back the date the page shows, as a browser does.
+            Dim shown As String = WebUtility.HtmlDecode(Regex.Match(found.Body, "\$dbpPaymentDate""[^>]*value=""([^""]*)""").Groups(1).Value)
+            Dim before As DateTime = DateTime.Now
+            b.Post(found, New Dictionary(Of String, String) From {
+                {"txtStudentID", id}, {"txtPmtAmount", "100"}, {"txtPaymentAs", "School fees"}, {"txtpayee", "Ama Mensah"}, {"dbpPaymentDate", shown}, {"btnPay", "[ Pay ]"}})
+            Assert.InRange(CDate(site.Sql("select paymentdate from myfinance.feespayment where studentid = @p0", id).Rows(0)(0)), before, DateTime.Now)
+        Finally
+            site.Sql("update velveria.school set feesreceipttempid = @p0 where schoolid = 'SCH01'", template)
+            site.Sql("delete from velveria.reciepttemplates where id = @p0", id)
+            site.Sql("delete from myfinance.feespayment where studentid = @p0", id)
+            site.Sql("delete from myfinance.itemizedfeespayments where studentid = @p0", id)
+            site.Sql("delete from myfinance.itemizedfeespaymentsrpt where studentid = @p0", id)
             site.Sql("delete from pupil.students where studentid = @p0", id)
         End Try
     End Sub
