@@ -1,6 +1,7 @@
 // Stand-in for BasicFrame.WebControls.BasicDatePicker, the date-picker server control that the school
 // site's pages use (the library is not served). Only the members the site calls: a text box that shows
-// the selected date in DateFormat (an HTML date field where the display type has no text format), reads
+// the selected date in DateFormat (an HTML date field where the display type has no text format, and where
+// the picker is read-only: the real one's calendar still fills that in, and the browser's is the calendar), reads
 // the posted date back, raises SelectionChanged when it changes and posts back when AutoPostBack is set.
 using System;
 using System.Collections.Specialized;
@@ -93,11 +94,12 @@ namespace BasicFrame.WebControls
             ViewState.Remove("SelectedDate");
         }
 
-        // The display types that name no text box get the browser's own date field.
+        // The display types that name no text box, and read-only pickers, get the browser's own date field.
         bool UsesDateField
         {
             get
             {
+                if (ReadOnly) return true;
                 switch (DisplayType)
                 {
                     case DatePickerDisplayType.Date:
@@ -124,7 +126,6 @@ namespace BasicFrame.WebControls
             writer.AddAttribute(HtmlTextWriterAttribute.Type, UsesDateField ? "date" : "text");
             writer.AddAttribute(HtmlTextWriterAttribute.Name, UniqueID);
             writer.AddAttribute(HtmlTextWriterAttribute.Value, Text);
-            if (ReadOnly) writer.AddAttribute(HtmlTextWriterAttribute.ReadOnly, "readonly");
             if (AutoPostBack && Page != null)
                 writer.AddAttribute(HtmlTextWriterAttribute.Onchange, Page.ClientScript.GetPostBackEventReference(this, ""));
             base.AddAttributesToRender(writer);
