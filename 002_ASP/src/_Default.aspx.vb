@@ -13,6 +13,8 @@ Partial Public Class _Default
     Protected btnNext As Button
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs)
+        'a visitor who already holds the ticket goes on to the page that sends each profile to its module
+        If User.Identity.IsAuthenticated Then Response.Redirect(System.Web.Security.FormsAuthentication.DefaultUrl)
         If Not MyBase.IsPostBack Then
             Try
                 Dim schoolObj As New Utilities.school(New Utilities.school().getSchoolID())

@@ -235,7 +235,7 @@ Namespace ASP
                 vbCrLf & "            <li><a href=""/velveRia/myFund/Students/Search.aspx"">Search</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/velveRia/myUsers/ChPassword.aspx"">Change Password</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myUsers/Default.aspx"">Change Password</a></li>" &
                 vbCrLf & "    <li><a href=""/velveRia/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
                 vbCrLf & "</ul>"))
             Dim userLabel As System.Web.UI.WebControls.Label = __BuildControllblUser()

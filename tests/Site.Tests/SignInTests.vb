@@ -1,3 +1,6 @@
+Imports System.Net
+Imports System.Text.RegularExpressions
+
 ''' <summary>Sign-in as a visitor goes through it: the start page, the password page, and where each ends.</summary>
 <Collection("Site")>
 Public Class SignInTests
@@ -52,6 +55,58 @@ Public Class SignInTests
         Assert.Equal("/About/Trial.aspx", answer.LocationPath)
         Assert.Equal(200, b.Get(answer.LocationPath).Status)
         Assert.Equal("/Default.aspx?ReturnUrl=%2fvelveRia%2fmyAdministrator%2fDefault.aspx", b.Get("/myAdministrator/Default.aspx").LocationPath)
+    End Sub
+
+    ''' <summary>The vendor saves a licence of the type on his licence page, its term ended a day ago.</summary>
+    Private Sub SaveExpiredLicence(ByVal licType As String)
+        Dim b As New Browser(site.Url)
+        SignIn(b, "velveRia", "velveRia@company.example")
+        ' The type is chosen on its own post first: choosing it presets the term, which the save would take.
+        Dim page As Answer = b.Post(b.Get("/iAdmin/Licence/Default.aspx"), New Dictionary(Of String, String) From {{"dopLicType", licType}})
+        page = b.Post(page, New Dictionary(Of String, String) From {
+            {"dopLicType", licType}, {"txtDays", "-1"}, {"radTimety", "days"}, {"btnSave", "Save"}})
+        Assert.Contains("Licence Info Saved Successfully", page.Body)
+    End Sub
+
+    <Fact>
+    Public Sub SignInWithAnExpiredTrialOrContractEndsOnItsPage()
+        Try
+            SaveExpiredLicence("trial")
+            Assert.Equal("/About/Trial.aspx", SignIn(New Browser(site.Url), site.AdminID, Site.AdminPassword).LocationPath)
+            SaveExpiredLicence("contract")
+            Assert.Equal("/About/SubOver.aspx", SignIn(New Browser(site.Url), site.AdminID, Site.AdminPassword).LocationPath)
+        Finally
+            site.Sql("DELETE FROM velveria.Lic WHERE ID = @p0", 1)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StartPageSendsAVisitorWithTheTicketToHisModule()
+        Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+        Dim toDefault As Answer = b.Get("/")
+        Assert.Equal("/iUserLog/Default.aspx", toDefault.LocationPath)
+        Assert.Equal("/myAdministrator/Default.aspx", b.Get(toDefault.LocationPath).LocationPath)
+    End Sub
+
+    ''' <summary>Follows the page's link of that text as a browser does, naming the page as referrer (Browser sends none).</summary>
+    Private Shared Function Follow(ByVal b As Browser, ByVal page As Answer, ByVal text As String) As Answer
+        Dim url As New Uri(page.Url, Regex.Match(page.Body, "<a href=""([^""]*)""[^>]*>" & text & "<").Groups(1).Value)
+        Dim request As HttpWebRequest = CType(WebRequest.Create(url), HttpWebRequest)
+        request.AllowAutoRedirect = False
+        request.CookieContainer = b.Cookies
+        request.Referer = page.Url.ToString()
+        Using response As WebResponse = request.GetResponse(), body As New MemoryStream()
+            response.GetResponseStream().CopyTo(body)
+            Return New Answer With {.Url = url, .Bytes = body.ToArray()}
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub ChangePasswordFromAModuleMenuCancelsBackToIt()
+        Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+        Dim menuPage As Answer = b.Get("/myAdministrator/Default.aspx")
+        Dim changePassword As Answer = Follow(b, Follow(b, menuPage, "Change Password"), "Change Password")
+        Assert.Equal("/myAdministrator/Default.aspx", b.Post(changePassword, New Dictionary(Of String, String) From {{"CancelPushButton", "Cancel"}}).LocationPath)
     End Sub
 
     <Fact>

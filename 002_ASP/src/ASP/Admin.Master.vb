@@ -171,7 +171,7 @@ Namespace ASP
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(47244, 804, True))
             parser.AddParsedSubObject(New LiteralControl("<ul class=""menu"">" &
                 vbCrLf & "    <li><a href=""/velveRia/myParent/Default.aspx"">Home</a></li>" &
-                vbCrLf & "    <li><a href=""/velveRia/myUsers/ChPassword.aspx"">Change Password</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myUsers/Default.aspx"">Change Password</a></li>" &
                 vbCrLf & "    <li><a href=""/velveRia/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
                 vbCrLf & "</ul>"))
             Dim userLabel As Label = BuildLblUser()

@@ -224,7 +224,7 @@ Namespace ASP
                 vbCrLf & "            <li><a href=""/velveRia/myLibrary/Users/ViewUser.aspx"">View User</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/velveRia/myUsers/ChPassword.aspx"">Change Password</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myUsers/Default.aspx"">Change Password</a></li>" &
                 vbCrLf & "    <li><a href=""/velveRia/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
                 vbCrLf & "</ul>"))
             Dim __ctrl3 As Global.System.Web.UI.WebControls.Label = Me.__BuildControllblUser

@@ -161,7 +161,7 @@ Namespace ASP
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
                 vbCrLf & "    <li><a href=""/velveRia/myCashier/Reports/Default.aspx"">Reports</a></li>" &
-                vbCrLf & "    <li><a href=""/velveRia/myUsers/ChPassword.aspx"">Change Password</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myUsers/Default.aspx"">Change Password</a></li>" &
                 vbCrLf & "    <li><a href=""/velveRia/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
                 vbCrLf & "</ul>"))
             Dim userLabel As Label = __BuildControllblUser()

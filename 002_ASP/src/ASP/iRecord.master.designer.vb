@@ -208,7 +208,7 @@ Namespace ASP
                 vbCrLf & "            <li><a href=""/velveRia/myRecords/Teacher/TeacherAttendance.aspx"">Teacher Attendance</a></li>" &
                 vbCrLf & "        </ul>" &
                 vbCrLf & "    </li>" &
-                vbCrLf & "    <li><a href=""/velveRia/myUsers/ChPassword.aspx"">Change Password</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myUsers/Default.aspx"">Change Password</a></li>" &
                 vbCrLf & "    <li><a href=""/velveRia/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
                 vbCrLf & "</ul>"))
             Dim userLabel As System.Web.UI.WebControls.Label = Me.__BuildControllblUser()

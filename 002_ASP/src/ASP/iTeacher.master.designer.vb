@@ -164,7 +164,7 @@ Namespace ASP
                 vbCrLf & "    <li><a href=""/velveRia/myTeacher/Reports/Default.aspx"">Reports</a></li>" &
                 vbCrLf & "    <li><a href=""/velveRia/myTeacher/Schedule/Default.aspx"">Schedule</a></li>" &
                 vbCrLf & "    <li><a href=""/velveRia/myTeacher/ToolBox/Default.aspx"">Tool Box</a></li>" &
-                vbCrLf & "    <li><a href=""/velveRia/myUsers/ChPassword.aspx"">Change Password</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myUsers/Default.aspx"">Change Password</a></li>" &
                 vbCrLf & "    <li><a href=""/velveRia/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
                 vbCrLf & "</ul>"))
             Dim userLabel As System.Web.UI.WebControls.Label = __BuildControllblUser()

@@ -166,7 +166,7 @@ Namespace ASP
                 vbCrLf & "    <li><a href=""/velveRia/myHead/Financial.aspx"">Financial</a></li>" &
                 vbCrLf & "    <li><a href=""/velveRia/myHead/Records.aspx"">Records</a></li>" &
                 vbCrLf & "    <li><a href=""/velveRia/myHead/Search.aspx"">Search</a></li>" &
-                vbCrLf & "    <li><a href=""/velveRia/myUsers/ChPassword.aspx"">Change Password</a></li>" &
+                vbCrLf & "    <li><a href=""/velveRia/myUsers/Default.aspx"">Change Password</a></li>" &
                 vbCrLf & "    <li><a href=""/velveRia/iUserLog/iUsers/logOut.aspx"">Log Out</a></li>" &
                 vbCrLf & "</ul>"))
             Dim userLabel As Label = BuildControlLblUser()

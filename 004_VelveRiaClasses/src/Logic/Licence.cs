@@ -30,8 +30,8 @@ namespace VelveRia.Classes.Logic
             {
                 VelveRia.Classes.Data.School.Lic lic = VelveRia.Classes.Data.School.Lic.Get(1);
                 SysUsers sysUser = new SysUsers();
-                string compareText = sysUser.encryptText("trial");
-                if (lic.LicType == compareText)
+                string compareText = "trial";
+                if (sysUser.decryptText(lic.LicType) == compareText)
                     return true;
                 
                 return false;
@@ -50,8 +50,8 @@ namespace VelveRia.Classes.Logic
             {
                 VelveRia.Classes.Data.School.Lic lic = VelveRia.Classes.Data.School.Lic.Get (1);
                 SysUsers sysUser = new SysUsers();
-                string compareText = sysUser.encryptText("contract");
-                if (lic.LicType == compareText)
+                string compareText = "contract";
+                if (sysUser.decryptText(lic.LicType) == compareText)
                     return true;
                 
                 return false;
@@ -69,8 +69,8 @@ namespace VelveRia.Classes.Logic
             {
                 VelveRia.Classes.Data.School.Lic lic = VelveRia.Classes.Data.School.Lic.Get(1);
                 SysUsers sysUser = new SysUsers();
-                string compareText = sysUser.encryptText("outright");
-                if (lic.LicType == compareText)
+                string compareText = "outright";
+                if (sysUser.decryptText(lic.LicType) == compareText)
                     return true;
 
                 return false;
