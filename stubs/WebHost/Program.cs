@@ -121,8 +121,9 @@ namespace WebHost
                     else if (h.Key.Equals("Location", StringComparison.OrdinalIgnoreCase)) r.RedirectLocation = h.Value;
                     else r.Headers.Add(h.Key, h.Value);
                 }
-                r.ContentLength64 = response.Body.Length;
-                r.OutputStream.Write(response.Body, 0, response.Body.Length);
+                byte[] content = response.Headers.Exists(h => h.Key.Equals("Transfer-Encoding", StringComparison.OrdinalIgnoreCase)) ? Unchunk(response.Body) : response.Body;
+                r.ContentLength64 = content.Length;
+                r.OutputStream.Write(content, 0, content.Length);
             }
             catch (Exception e)
             {
@@ -133,6 +134,20 @@ namespace WebHost
             {
                 try { r.Close(); } catch (Exception) { }
             }
+        }
+
+        // The body of a page that flushed early comes in chunks (a size line, then that many bytes): their data alone.
+        static byte[] Unchunk(byte[] body)
+        {
+            var data = new MemoryStream();
+            for (int at = 0, eol; at < body.Length && (eol = Array.IndexOf(body, (byte)'\n', at)) >= 0; )
+            {
+                string line = System.Text.Encoding.ASCII.GetString(body, at, eol - at).Split(';')[0].Trim();
+                int size = line.Length == 0 ? 0 : Convert.ToInt32(line, 16);
+                data.Write(body, eol + 1, Math.Min(size, body.Length - eol - 1));
+                at = eol + 1 + size;
+            }
+            return data.ToArray();
         }
     }
 
