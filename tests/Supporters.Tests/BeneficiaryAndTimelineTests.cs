@@ -1,3 +1,4 @@
+using System.Collections.Specialized;
 using System.Linq;
 using System.Threading.Tasks;
 using VelveRia.Services;
@@ -131,6 +132,48 @@ namespace Supporters.Tests
             var postPage = (BeneficiaryPostPageViewModel)WaitForPage<BeneficiaryPostPage>().BindingContext;
             WaitFor(() => postPage.Post.title == "Our new library is open" && postPage.Post.isLiked, "the post");
             Assert.Equal(1, postPage.Post.comments - held.GetProperty("comments").GetInt32());
+        }
+
+        [Fact]
+        public async Task TheTimelineShowsTheFeaturedBeneficiaries()
+        {
+            var home = await SignedIn(await api.NewSupporter());
+            var timeline = (HomePageViewModel)home.BindingContext;
+            var list = Find<ListView>(home, "NewsListView");
+            // The suggestions are kept from an earlier session of this process: the user pulls to refresh.
+            WaitFor(() => !timeline.IsBusy, "the timeline");
+            list.BeginRefresh();
+            WaitFor(() => !timeline.IsBusy && timeline.NewsListItems.OfType<BeneficiaryStripTimelineItem>().Any(), "the featured beneficiaries");
+            var strip = timeline.NewsListItems.OfType<BeneficiaryStripTimelineItem>().Single();
+            Assert.Equal(new[] { "101", "103", "105" }, strip.Beneficiaries.Select(b => b.BeneficiaryID));
+
+            TapItem(list, strip);
+            Tap(Elements(list).OfType<Label>().First(l => l.Text == "Riverside Children's Home"));
+            var profile = (BeneficiaryProfilePageViewModel)WaitForPage<BeneficiaryProfilePage>().BindingContext;
+            WaitFor(() => profile.IsReady, "the beneficiary's profile");
+            Assert.Equal("Riverside Children's Home", profile.BeneficiaryProfile.Name);
+        }
+
+        [Fact]
+        public async Task TheBeneficiariesTabLoadsOncePerVisit()
+        {
+            var s = await api.NewSupporter();
+            await api.Post(s, "supporters/beneficiary/add", new { beneficiary_id = "102" });
+            await SignedIn(s);
+            // The suggestions are kept from an earlier session of this process: the first visit reloads them.
+            VelveRia.Data.BeneficiaryDataSource.InvalidateCache();
+            await GoTo("//BeneficiariesPage");
+            var beneficiaries = (BeneficiaryPageViewModel)WaitForPage<BeneficiariesPage>().BindingContext;
+            WaitFor(() => !beneficiaries.IsBusy && beneficiaries.SuggestedBeneficiaries.Count > 0, "the beneficiaries");
+            await GoTo("//HomePage");
+            int loads = 0;
+            beneficiaries.SuggestedBeneficiaries.CollectionChanged += (o, e) => loads += e.Action == NotifyCollectionChangedAction.Reset ? 1 : 0;
+
+            await GoTo("//BeneficiariesPage");
+            WaitFor(() => loads > 0 && !beneficiaries.IsBusy, "the beneficiaries");
+            Assert.False(Xamarin.Forms.Platform.Headless.HeadlessPlatform.WaitFor(() => loads > 1, 2), "a second load");
+            Assert.Equal(new[] { "102" }, beneficiaries.SupportedBeneficiaries.Select(b => b.BeneficiaryID));
+            Assert.Equal(new[] { "101", "103", "105", "104", "106" }, beneficiaries.SuggestedBeneficiaries.Select(b => b.BeneficiaryID));
         }
 
         [Fact]

@@ -13,6 +13,7 @@ namespace VelveRia.ViewModels
     public class BeneficiaryPageViewModel : BaseViewModel
     {
         BeneficiaryItem _FeaturedBeneficiary;
+        bool isLoading;
 
         public ObservableCollection<BeneficiaryItem> SupportedBeneficiaries { get; } = new ObservableCollection<BeneficiaryItem>();
 
@@ -36,6 +37,11 @@ namespace VelveRia.ViewModels
 
         public async Task ExecuteRefreshPageCommand(bool forceRefresh)
         {
+            // Setting IsBusy makes the page's RefreshView run RefreshPageCommand: the load already
+            // running is the one it asks for.
+            if (isLoading)
+                return;
+            isLoading = true;
             IsBusy = true;
             try
             {
@@ -67,10 +73,11 @@ namespace VelveRia.ViewModels
             finally
             {
                 IsBusy = false;
+                isLoading = false;
             }
         }
 
-        static BeneficiaryItem ToItem(JSONBeneficiaryProfileProperties b, BeneficiaryDataSource dataStore)
+        internal static BeneficiaryItem ToItem(JSONBeneficiaryProfileProperties b, BeneficiaryDataSource dataStore)
         {
             int.TryParse(b.supporters, out int supporters);
             return new BeneficiaryItem

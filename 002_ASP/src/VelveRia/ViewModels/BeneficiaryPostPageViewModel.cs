@@ -11,6 +11,7 @@ namespace VelveRia.ViewModels
     public class BeneficiaryPostPageViewModel : BaseViewModel
     {
         string _id;
+        bool isLoading;
         BeneficiaryPostItem _post = new BeneficiaryPostItem();
 
         public string id
@@ -34,6 +35,11 @@ namespace VelveRia.ViewModels
 
         public async Task ExecuteRefreshPageCommand()
         {
+            // Setting IsBusy makes the page's RefreshView run RefreshPageCommand: the load already
+            // running is the one it asks for.
+            if (isLoading)
+                return;
+            isLoading = true;
             IsBusy = true;
             try
             {
@@ -42,6 +48,7 @@ namespace VelveRia.ViewModels
             finally
             {
                 IsBusy = false;
+                isLoading = false;
             }
         }
     }

@@ -1,13 +1,15 @@
 using System.Collections.ObjectModel;
+using System.Linq;
 using System.Threading.Tasks;
+using VelveRia.Data;
 using VelveRia.Services;
 using Xamarin.Forms;
 
 namespace VelveRia.ViewModels
 {
     /// <summary>
-    /// The timeline of HomePage: news articles and beneficiary posts, each wrapped in the type that
-    /// picks its template.
+    /// The timeline of HomePage: the featured beneficiaries' strip, news articles and beneficiary
+    /// posts, each wrapped in the type that picks its template.
     /// </summary>
     public class HomePageViewModel : BaseViewModel
     {
@@ -28,9 +30,18 @@ namespace VelveRia.ViewModels
             IsBusy = true;
             try
             {
+                // The featured beneficiaries' strip, found among the suggested ones as the beneficiaries
+                // tab finds its featured beneficiary.
+                var dataStore = new BeneficiaryDataSource();
+                var strip = new BeneficiaryStripTimelineItem();
+                foreach (var b in (await dataStore.GetSuggestedAsync(forceRefresh)).Where(b => b.is_featured == "1").ToList())
+                    strip.Beneficiaries.Add(BeneficiaryPageViewModel.ToItem(b, dataStore));
+
                 var items = await new TimelineDasource().GetItemsAsync(forceRefresh);
 
                 NewsListItems.Clear();
+                if (strip.Beneficiaries.Count > 0)
+                    NewsListItems.Add(strip);
                 foreach (var item in items)
                 {
                     if (item.IsBeneficiaryPost)

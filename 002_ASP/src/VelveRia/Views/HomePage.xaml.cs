@@ -42,7 +42,8 @@ namespace VelveRia.Views
         async void ListView_ItemTapped(object sender, ItemTappedEventArgs e)
         {
             var homePageItem = ((TimelineItem)e.Item);
-            if (homePageItem == null)return;
+            // The featured beneficiaries' strip opens only the beneficiary tapped in it.
+            if (homePageItem == null || homePageItem is BeneficiaryStripTimelineItem)return;
 
             if (homePageItem.IsNewsArticle)
             {
