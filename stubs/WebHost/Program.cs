@@ -159,7 +159,9 @@ namespace WebHost
         public Response Process(Request request)
         {
             var worker = new Worker(request);
-            HttpRuntime.ProcessRequest(worker);
+            // On a thread of its own: under Mono, an exception caught earlier higher up a reused thread's stack (as when
+            // it made the application's domain) keeps Response.End's abort from going on past a page's Catch.
+            new Thread(() => HttpRuntime.ProcessRequest(worker)).Start();
             worker.Done.WaitOne();
             return worker.Result;
         }
