@@ -31,13 +31,13 @@ namespace VelveRia.ViewModels
             try
             {
                 // The featured beneficiaries' strip, found among the suggested ones as the beneficiaries
-                // tab finds its featured beneficiary.
+                // tab finds its featured beneficiary; asked for alongside the timeline, with the same token.
                 var dataStore = new BeneficiaryDataSource();
-                var strip = new BeneficiaryStripTimelineItem();
-                foreach (var b in (await dataStore.GetSuggestedAsync(forceRefresh)).Where(b => b.is_featured == "1").ToList())
-                    strip.Beneficiaries.Add(BeneficiaryPageViewModel.ToItem(b, dataStore));
-
+                var suggested = dataStore.GetSuggestedAsync(forceRefresh);
                 var items = await new TimelineDasource().GetItemsAsync(forceRefresh);
+                var strip = new BeneficiaryStripTimelineItem();
+                foreach (var b in (await suggested).Where(b => b.is_featured == "1").ToList())
+                    strip.Beneficiaries.Add(BeneficiaryPageViewModel.ToItem(b, dataStore));
 
                 NewsListItems.Clear();
                 if (strip.Beneficiaries.Count > 0)
