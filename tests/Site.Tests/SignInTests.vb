@@ -1,6 +1,3 @@
-Imports System.Net
-Imports System.Text.RegularExpressions
-
 ''' <summary>Sign-in as a visitor goes through it: the start page, the password page, and where each ends.</summary>
 <Collection("Site")>
 Public Class SignInTests
@@ -88,24 +85,11 @@ Public Class SignInTests
         Assert.Equal("/myAdministrator/Default.aspx", b.Get(toDefault.LocationPath).LocationPath)
     End Sub
 
-    ''' <summary>Follows the page's link of that text as a browser does, naming the page as referrer (Browser sends none).</summary>
-    Private Shared Function Follow(ByVal b As Browser, ByVal page As Answer, ByVal text As String) As Answer
-        Dim url As New Uri(page.Url, Regex.Match(page.Body, "<a href=""([^""]*)""[^>]*>" & text & "<").Groups(1).Value)
-        Dim request As HttpWebRequest = CType(WebRequest.Create(url), HttpWebRequest)
-        request.AllowAutoRedirect = False
-        request.CookieContainer = b.Cookies
-        request.Referer = page.Url.ToString()
-        Using response As WebResponse = request.GetResponse(), body As New MemoryStream()
-            response.GetResponseStream().CopyTo(body)
-            Return New Answer With {.Url = url, .Bytes = body.ToArray()}
-        End Using
-    End Function
-
     <Fact>
     Public Sub ChangePasswordFromAModuleMenuCancelsBackToIt()
         Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
         Dim menuPage As Answer = b.Get("/myAdministrator/Default.aspx")
-        Dim changePassword As Answer = Follow(b, Follow(b, menuPage, "Change Password"), "Change Password")
+        Dim changePassword As Answer = b.Follow(b.Follow(menuPage, "Change Password"), "Change Password")
         Assert.Equal("/myAdministrator/Default.aspx", b.Post(changePassword, New Dictionary(Of String, String) From {{"CancelPushButton", "Cancel"}}).LocationPath)
     End Sub
 

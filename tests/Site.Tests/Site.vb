@@ -195,9 +195,15 @@ Public Class Browser
         Return Send(New Uri(page.Url, action), String.Join("&", form))
     End Function
 
-    Private Function Send(ByVal url As Uri, ByVal form As String) As Answer
+    ''' <summary>Follows the page's link of that text, naming the page as referrer, as a browser does.</summary>
+    Public Function Follow(ByVal page As Answer, ByVal text As String) As Answer
+        Return Send(New Uri(page.Url, Regex.Match(page.Body, "<a href=""([^""]*)""[^>]*>" & text & "<").Groups(1).Value), Nothing, page.Url)
+    End Function
+
+    Private Function Send(ByVal url As Uri, ByVal form As String, Optional ByVal referrer As Uri = Nothing) As Answer
         Dim request As HttpWebRequest = CType(WebRequest.Create(url), HttpWebRequest)
         request.AllowAutoRedirect = False
+        If referrer IsNot Nothing Then request.Referer = referrer.ToString()
         request.CookieContainer = Cookies
         request.Timeout = 300000
         If form IsNot Nothing Then
