@@ -14,7 +14,7 @@ namespace WebHost
     [Serializable]
     public class Request
     {
-        public string Verb, Path, Query, Protocol, RemoteAddress;
+        public string Verb, Path, Query, RemoteAddress;
         public int Port;
         public List<KeyValuePair<string, string>> Headers = new List<KeyValuePair<string, string>>();
         public byte[] Body;
@@ -81,7 +81,6 @@ namespace WebHost
                 Verb = q.HttpMethod,
                 Path = q.Url.AbsolutePath,
                 Query = q.Url.Query.TrimStart('?'),
-                Protocol = "HTTP/" + q.ProtocolVersion,
                 RemoteAddress = q.RemoteEndPoint.Address.ToString(),
                 Port = q.LocalEndPoint.Port
             };
@@ -121,9 +120,8 @@ namespace WebHost
                     else if (h.Key.Equals("Location", StringComparison.OrdinalIgnoreCase)) r.RedirectLocation = h.Value;
                     else r.Headers.Add(h.Key, h.Value);
                 }
-                byte[] content = response.Headers.Exists(h => h.Key.Equals("Transfer-Encoding", StringComparison.OrdinalIgnoreCase)) ? Unchunk(response.Body) : response.Body;
-                r.ContentLength64 = content.Length;
-                r.OutputStream.Write(content, 0, content.Length);
+                r.ContentLength64 = response.Body.Length;
+                r.OutputStream.Write(response.Body, 0, response.Body.Length);
             }
             catch (Exception e)
             {
@@ -134,20 +132,6 @@ namespace WebHost
             {
                 try { r.Close(); } catch (Exception) { }
             }
-        }
-
-        // The body of a page that flushed early comes in chunks (a size line, then that many bytes): their data alone.
-        static byte[] Unchunk(byte[] body)
-        {
-            var data = new MemoryStream();
-            for (int at = 0, eol; at < body.Length && (eol = Array.IndexOf(body, (byte)'\n', at)) >= 0; )
-            {
-                string line = System.Text.Encoding.ASCII.GetString(body, at, eol - at).Split(';')[0].Trim();
-                int size = line.Length == 0 ? 0 : Convert.ToInt32(line, 16);
-                data.Write(body, eol + 1, Math.Min(size, body.Length - eol - 1));
-                at = eol + 1 + size;
-            }
-            return data.ToArray();
         }
     }
 
@@ -182,7 +166,9 @@ namespace WebHost
         }
 
         public override string GetHttpVerbName() { return request.Verb; }
-        public override string GetHttpVersion() { return request.Protocol; }
+        // The host sends each answer on whole, with its length: the runtime is not to frame a page that flushes early in
+        // chunks, as it does for HTTP/1.1.
+        public override string GetHttpVersion() { return "HTTP/1.0"; }
         public override string GetUriPath() { return request.Path; }
         public override string GetFilePath() { return request.Path; }
         public override string GetPathInfo() { return ""; }
