@@ -229,7 +229,6 @@ namespace velveRia.Controllers
                 if (acceso.Bit_Usuario_Maestro)
                 {
                     acceso = dataAccess.Valida_Acceso_Maestro(login_usuario, clave_usuario);
-                    SessionHelper.DatosGlobales(acceso);
 
                     if (!acceso.Existe)
                     {
@@ -243,6 +242,7 @@ namespace velveRia.Controllers
                     {
                         return Json(new Response { IsSuccess = true, Message = Url.Content("~/Acceso"), Id = -1, responseText = "El usuario maestro ya realizo su proceso de 1er acceso, favor de usar el usuario y contraseña que generaron." }, JsonRequestBehavior.AllowGet);
                     }
+                    SessionHelper.DatosGlobales(acceso);
                     rutaSitio = Url.Content("~/Acceso/Primer_Ingreso");
                 }
                 else
@@ -383,6 +383,10 @@ namespace velveRia.Controllers
             {
                 msg = "Se ingreso la información";
             }
+            else
+            {
+                return Json(new Response { IsSuccess = false, Message = msg, Id = -1, responseText = msg }, JsonRequestBehavior.AllowGet);
+            }
             return Json(new Response { IsSuccess = true, Message = Url.Content("~/Acceso"), Id = -1, responseText = "Se crea el usuario, espere a que se autorice." }, JsonRequestBehavior.AllowGet);
         }
 
@@ -457,7 +461,6 @@ namespace velveRia.Controllers
                 if (acceso.Bit_Usuario_Maestro)
                 {
                     acceso = dataAccess.Valida_Acceso_Maestro(usuario, clave);
-                    SessionHelper.DatosGlobales(acceso);
 
                     if (!acceso.Existe)
                     {
@@ -472,6 +475,7 @@ namespace velveRia.Controllers
                         return Json(new Response { IsSuccess = true, Message = Url.Content("~/Acceso"), Id = -1, responseText = "El usuario maestro ya realizo su proceso de 1er acceso, favor de usar el usuario y contraseña que generaron." }, JsonRequestBehavior.AllowGet);
                     }
 
+                    SessionHelper.DatosGlobales(acceso);
                     rutaSitio = Url.Content("~/Acceso/Primer_Ingreso");
                 }
                 else
