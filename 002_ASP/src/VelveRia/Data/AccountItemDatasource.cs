@@ -59,6 +59,8 @@ namespace VelveRia.Data
                 await Task.Delay(10);
             }
             isBusy = true;
+            try
+            {
 
             // An empty cache always triggers a fetch, so an account with no items asks the server
             // on every call.
@@ -86,7 +88,11 @@ namespace VelveRia.Data
                 // call.
                 isDirty = false;
             }
-            isBusy = false;
+            }
+            finally
+            {
+                isBusy = false;
+            }
 
             return await Task.FromResult(items);
         }
