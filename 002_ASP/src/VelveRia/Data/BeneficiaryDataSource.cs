@@ -60,6 +60,8 @@ namespace VelveRia.Data
                 await Task.Delay(10);
             }
             isSupportedBusy = true;
+            try
+            {
 
             // Refetches when forced, when the list is empty, or after InvalidateCache; an empty
             // result is refetched on every call.
@@ -86,7 +88,11 @@ namespace VelveRia.Data
                 // Cleared whether or not the request succeeded.
                 isSupportedDirty = false;
             }
-            isSupportedBusy = false;
+            }
+            finally
+            {
+                isSupportedBusy = false;
+            }
 
             // The shared static list is returned itself; a later refresh clears and refills it
             // under any caller still enumerating it.
@@ -104,6 +110,8 @@ namespace VelveRia.Data
                 await Task.Delay(10);
             }
             isSuggestedBusy = true;
+            try
+            {
 
             if (forceRefresh == true || suggestedBeneficiaries.Count == 0)
             {
@@ -124,7 +132,11 @@ namespace VelveRia.Data
                     }
                 }
             }
-            isSuggestedBusy = false;
+            }
+            finally
+            {
+                isSuggestedBusy = false;
+            }
 
             return await Task.FromResult(suggestedBeneficiaries);
         }
