@@ -81,9 +81,10 @@ namespace VelveRia.Data
             {
                 await Task.Delay(10);
             }
-            // If the account fetch below throws, isBusy stays true and every later call waits
-            // forever.
+            // isBusy is reset in the finally block below even if the account fetch throws.
             isBusy = true;
+            try
+            {
 
             AccountItemDatasource ds = new AccountItemDatasource();
             IEnumerable<JSONAccountItem> accountList = (await ds.GetItemsAsync(forceRefresh));
@@ -112,7 +113,11 @@ namespace VelveRia.Data
                 }
 
             }
-            isBusy = false;
+            }
+            finally
+            {
+                isBusy = false;
+            }
 
             // items is already a list, so Task.FromResult only wraps it; the shared list itself is
             // returned, not a copy.
