@@ -26,6 +26,8 @@ namespace VelveRia.Data
             // A fresh list per call; a failed request returns it empty, just like a search with no
             // matches.
             List<JSONPartnerSearchResultItem> items = new List<JSONPartnerSearchResultItem>();
+            try
+            {
             RESTClient client = new RESTClient(true);
             client.HasAuthHeader = true;
             RESTResponse response = await client.PostAsync(filter, "/partners/partner/search", typeof(JSONPartnerSearchResult), true);
@@ -37,7 +39,11 @@ namespace VelveRia.Data
                     items.Add(item);
                 }
             }
-            isBusy = false;
+            }
+            finally
+            {
+                isBusy = false;
+            }
 
             return await Task.FromResult(items);
         }
