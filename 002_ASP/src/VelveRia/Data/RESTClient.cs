@@ -337,7 +337,10 @@ namespace VelveRia.Data
                     attempts++;
                 }
 
-                restResponse.RESTResultType = RESTResultTypes.Error;
+                if (restResponse.RESTResultType == RESTResultTypes.None)
+                {
+                    restResponse.RESTResultType = RESTResultTypes.Error;
+                }
             }
             else
             {
