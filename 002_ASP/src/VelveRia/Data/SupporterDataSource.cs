@@ -99,8 +99,16 @@ namespace VelveRia.Data
             else
             {
                 // ResponseData is null when no response arrived, for example when offline.
-                var responseDataError = response.ResponseData != null ? JsonConvert.DeserializeObject<JSONSupporterSignupResponseData>(response.ResponseData) : null;
-                if( responseDataError != null && responseDataError.errors.Count > 0 )
+                JSONSupporterSignupResponseData responseDataError = null;
+                try
+                {
+                    responseDataError = response.ResponseData != null ? JsonConvert.DeserializeObject<JSONSupporterSignupResponseData>(response.ResponseData) : null;
+                }
+                catch (JsonException)
+                {
+                    responseDataError = null;
+                }
+                if( responseDataError != null && responseDataError.errors != null && responseDataError.errors.Count > 0 )
                 {
                     // Known codes are checked in list order, and the first match decides the
                     // alert. Unknown codes fall through to the general message.
