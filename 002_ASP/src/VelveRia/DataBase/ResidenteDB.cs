@@ -164,7 +164,7 @@ namespace velveRia.DataBase
                         Bit_Renta = Convert.ToInt32(row["Bit_Renta"]),
                         Bit_Datos = Convert.ToInt32(row["Bit_Datos"]),
                         Login_Usuario = row["Login_Usuario"].ToString(),
-                        Clave_Usuario = oCrypto.Desencriptar(row["Clave_Usuario"].ToString())
+                        Clave_Usuario = string.Empty
                     };
 
                     lista.Add(resi);
@@ -351,7 +351,7 @@ namespace velveRia.DataBase
                         Bit_Renta = Convert.ToInt32(row["Bit_Renta"]),
                         Bit_Datos = Convert.ToInt32(row["Bit_Datos"]),
                         Login_Usuario = row["Login_Usuario"].ToString(),
-                        Clave_Usuario = oCrypto.Desencriptar(row["Clave_Usuario"].ToString())
+                        Clave_Usuario = string.Empty
                     };
 
                     lista.Add(resi);
@@ -379,6 +379,56 @@ namespace velveRia.DataBase
             }
             else
                 return 0;
+        }
+
+        private string GetClaveResidente(Acceso entrada, int pId)
+        {
+            Clases.RequestWebApi oRequestWA = new Clases.RequestWebApi();
+            Models.Request.EntradaRequest oEntradaRequest = new Models.Request.EntradaRequest();
+            Models.Request.ResidenteRequest oResidenteRequest = new Models.Request.ResidenteRequest();
+
+            var url = ConfigurationManager.AppSettings["Direccion_wa"].ToString();
+
+            oEntradaRequest.Id_Ambiente = 1;
+            oEntradaRequest.Usuario = entrada.Usuario;
+            oEntradaRequest.Clave = entrada.Clave;
+            oEntradaRequest.Aplicacion = 1;
+            oEntradaRequest.Equipo = "WEB";
+            oEntradaRequest.Sesion = entrada.Id_Num_cnxSesion;
+            oEntradaRequest.Pantalla = "ResidenteDB.Dato_Residente";
+
+            oResidenteRequest.oEntrada = oEntradaRequest;
+            oResidenteRequest.Id_Usuario = entrada.Id_Usuario;
+            oResidenteRequest.Cve_Operacion = "LP";
+            oResidenteRequest.Desc_Residencia = "";
+            oResidenteRequest.Codigo_Residencia = "";
+            oResidenteRequest.Id_Residencia = 0;
+            oResidenteRequest.Id_Residente = pId;
+            oResidenteRequest.Login_Usuario = "";
+            oResidenteRequest.Clave_Usuario = "";
+            oResidenteRequest.Nombre = "";
+            oResidenteRequest.Ap_Paterno = "";
+            oResidenteRequest.Ap_Materno = "";
+            oResidenteRequest.eMail = "";
+            oResidenteRequest.Telefono_Fijo = "";
+            oResidenteRequest.Telefono_Celular = "";
+            oResidenteRequest.Archivos_IMG = "";
+            oResidenteRequest.Bit_Renta = 0;
+            oResidenteRequest.Bit_Datos = 0;
+
+            Clases.Reply olReply = oRequestWA.Send<Models.Request.ResidenteRequest>(url + "api/Residente/Residente_pUP", oResidenteRequest, "POST");
+
+            if (olReply.result == 0)
+                throw new Exception(olReply.message);
+
+            var results = olReply.data.ToString();
+
+            if (results.Contains("ERROR"))
+                throw new Exception(results);
+
+            DataSet dtSet = JsonConvert.DeserializeObject<DataSet>(results);
+
+            return dtSet.Tables[0].Rows.Count > 0 ? dtSet.Tables[0].Rows[0]["Clave_Usuario"].ToString() : string.Empty;
         }
 
         public bool Registra_1er_Ingreso(Acceso entrada, Residente residente)
@@ -586,7 +636,7 @@ namespace velveRia.DataBase
                 oResidenteRequest.Id_Residencia = idResidencia;
                 oResidenteRequest.Id_Residente = residente.Id_Residente_mod;
                 oResidenteRequest.Login_Usuario = residente.Login_Usuario;
-                oResidenteRequest.Clave_Usuario = oCrypto.Encriptar(residente.Clave_Usuario);
+                oResidenteRequest.Clave_Usuario = string.IsNullOrEmpty(residente.Clave_Usuario) ? GetClaveResidente(entrada, residente.Id_Residente_mod) : oCrypto.Encriptar(residente.Clave_Usuario);
                 oResidenteRequest.Nombre = residente.Nombre;
                 oResidenteRequest.Ap_Paterno = residente.Ap_Paterno;
                 oResidenteRequest.Ap_Materno = residente.Ap_Materno;
