@@ -43,6 +43,8 @@ namespace VelveRia.Services
                 await Task.Delay(100);
             }
             isBusy = true;
+            try
+            {
 
             // An empty list always triggers a fetch, so an empty timeline or a failed request is
             // retried on the next call.
@@ -73,7 +75,11 @@ namespace VelveRia.Services
 
             }
 
-            isBusy = false;
+            }
+            finally
+            {
+                isBusy = false;
+            }
             // Returns the shared cached list itself.
             return await Task.FromResult(items);
         }
