@@ -41,6 +41,8 @@ namespace VelveRia.Services
             }
 
             isBusy = true;
+            try
+            {
             // The server is asked only when a refresh is forced or nothing is cached yet;
             // otherwise the cached list is returned without a request.
             if (forceRefresh || items.Count == 0)
@@ -61,9 +63,12 @@ namespace VelveRia.Services
                 }
             }
 
-            // Cleared on the normal path only; if the request throws, isBusy stays true and every
-            // later call keeps waiting.
-            isBusy = false;
+            }
+            finally
+            {
+                // Cleared whether or not the request throws, so later calls do not keep waiting.
+                isBusy = false;
+            }
 
             // Returns the shared list itself, so callers see it change when a later refresh clears
             // and refills it.
