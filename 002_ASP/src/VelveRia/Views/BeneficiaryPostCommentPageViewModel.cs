@@ -54,7 +54,7 @@ namespace VelveRia.Views
         public async Task ExecuteRefreshPageCommand()
         {
             // Empties the list first so the old comments are not shown while the new ones load.
-            Comments.Clear();
+            await Device.InvokeOnMainThreadAsync(() => Comments.Clear());
 
             IsBusy = true;
             var ds = new BeneficiaryPostDataSource();
@@ -63,20 +63,23 @@ namespace VelveRia.Views
                 Post = task.Result;
             });
             Post = await ds.GetItemAsync(id);
-            ds.GetCommentsByIdAsync(id).ContinueWith(task =>
+            try
             {
-                var p = task.Result;
+                var p = await ds.GetCommentsByIdAsync(id);
                 var comms = new ObservableCollection<BeneficiaryPostComment>();
                 foreach (var item in p.comments)
                 {
                     comms.Add(item);
                 }
                 // The whole collection is replaced rather than filled item by item, so the view
-                // gets one change notification. IsBusy is cleared only here, after the comments
-                // arrive.
+                // gets one change notification. IsBusy is cleared once the comments request
+                // ends.
                 Comments = comms;
+            }
+            finally
+            {
                 IsBusy = false;
-            });
+            }
         }
 
         public void ExecuteSendCommentCommand()
