@@ -101,6 +101,8 @@ namespace VelveRia.Views
 					// The cache is invalidated before going back so the previous page reloads
 					// without the removed card.
 					AccountItemDatasource.InvalidateCache();
+					swDefaultCard.Toggled -= swDefaultCard_Toggled;
+					swDefaultCard.IsToggled = false;
 					await Shell.Current.GoToAsync("..");
 				} else
 				{
