@@ -59,7 +59,12 @@ namespace VelveRia.Views {
         /// async void is the event-handler form; the bool result from Submit is discarded.
         /// </summary>
         async void btnSubmit_Clicked(object sender, System.EventArgs e) {
-            await _viewModel.Submit();
+            btnSubmit.IsEnabled = false;
+            try {
+                await _viewModel.Submit();
+            } finally {
+                btnSubmit.IsEnabled = (!_viewModel.HasErrors);
+            }
         }
 
         #endregion
