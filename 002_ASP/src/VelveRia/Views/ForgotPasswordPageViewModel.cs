@@ -64,7 +64,7 @@ namespace VelveRia.Views
             // Phase 1, check if matching account exists.
             SupporterDataSource supporterDataSource = new SupporterDataSource();
             var requestData = new JSONSupporterSearchRequestData();
-            requestData.card_number = CardNumber;
+            requestData.card_number = CardNumber.Replace(" ", "").Replace("-", "");
             // Expects EmailOrCellNumber to be set; a null value throws here. The email is sent
             // uppercased.
             if (regexEmail.IsMatch(_EmailOrCellNumberProperty.ToUpper()))
@@ -107,7 +107,7 @@ namespace VelveRia.Views
             var dataSource = new OtpApi();
             // Anything that is not a valid email is treated as a cell number.
             string handle_type = regexEmail.IsMatch(handle.ToUpper()) ? "email" : "cellno";
-            JSONOtpToken otpToken = await dataSource.CreateOtpAsync(EmailOrCellNumber, handle_type, firstname);
+            JSONOtpToken otpToken = await dataSource.CreateOtpAsync(handle_type == "cellno" ? handle.Replace(" ", "").Replace("-", "") : handle, handle_type, firstname);
             if (otpToken == null)
             {
                 return null;
