@@ -38,8 +38,9 @@ namespace VelveRia.Views
                 _viewModel.FirstPage(string.Empty);
             }
          
-            // This handler is added on every appearance, so after returning to the page several
-            // times each last-item appearance runs NextPage once per handler.
+            // This handler is added on the first appearance only, so each last-item appearance
+            // runs NextPage once.
+            if (appearances == 1)
             BeneficiarySearchListView.ItemAppearing += (sender, e) =>
             {
                 if (_viewModel.BeneficiarySearchListViewItems.Count > 0 && e.Item == _viewModel.BeneficiarySearchListViewItems[_viewModel.BeneficiarySearchListViewItems.Count - 1])
