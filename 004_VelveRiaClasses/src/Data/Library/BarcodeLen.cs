@@ -178,8 +178,8 @@ namespace VelveRia.Classes.Data.Library
 			// Parameters are looked up by name here, so a change in the procedure's parameter
 			// order does not matter, unlike the positional calls elsewhere.
 			db.DiscoverParameters(dbCommand);
-			dbCommand.Parameters["@id"].Value = id;
-			dbCommand.Parameters["@length"].Value = length;
+			dbCommand.Parameters["@id"].Value = (object)id ?? System.DBNull.Value;
+			dbCommand.Parameters["@length"].Value = (object)length ?? System.DBNull.Value;
 			if (transaction == null) {
 				db.ExecuteNonQuery(dbCommand);
 			} else {
