@@ -482,23 +482,23 @@ namespace VelveRia.Classes.Data.Library
 			string sql = "[iLibrary].Biblio_UPDATE";
 			System.Data.Common.DbCommand dbCommand = db.GetStoredProcCommand(sql);
 			db.DiscoverParameters(dbCommand);
-			// Assigning a null argument here leaves the parameter Value as null, which differs
-			// from the DBNull that the instance Update sends through MapTo.
-			dbCommand.Parameters["@bibID"].Value = bibID;
-			dbCommand.Parameters["@createDate"].Value = createDate;
-			dbCommand.Parameters["@lastChangeDate"].Value = lastChangeDate;
-			dbCommand.Parameters["@lastChangeUserid"].Value = lastChangeUserid;
-			dbCommand.Parameters["@mediaID"].Value = mediaID;
-			dbCommand.Parameters["@collectID"].Value = collectID;
-			dbCommand.Parameters["@callNmbr1"].Value = callNmbr1;
-			dbCommand.Parameters["@callNmbr2"].Value = callNmbr2;
-			dbCommand.Parameters["@callNmbr3"].Value = callNmbr3;
-			dbCommand.Parameters["@author"].Value = author;
-			dbCommand.Parameters["@title"].Value = title;
-			dbCommand.Parameters["@titleRemainder"].Value = titleRemainder;
-			dbCommand.Parameters["@resStmt"].Value = resStmt;
-			dbCommand.Parameters["@topic"].Value = topic;
-			dbCommand.Parameters["@opacFlg"].Value = opacFlg;
+			// A null argument is sent as DBNull, matching the DBNull that the instance Update
+			// sends through MapTo.
+			dbCommand.Parameters["@bibID"].Value = (object)bibID ?? System.DBNull.Value;
+			dbCommand.Parameters["@createDate"].Value = (object)createDate ?? System.DBNull.Value;
+			dbCommand.Parameters["@lastChangeDate"].Value = (object)lastChangeDate ?? System.DBNull.Value;
+			dbCommand.Parameters["@lastChangeUserid"].Value = (object)lastChangeUserid ?? System.DBNull.Value;
+			dbCommand.Parameters["@mediaID"].Value = (object)mediaID ?? System.DBNull.Value;
+			dbCommand.Parameters["@collectID"].Value = (object)collectID ?? System.DBNull.Value;
+			dbCommand.Parameters["@callNmbr1"].Value = (object)callNmbr1 ?? System.DBNull.Value;
+			dbCommand.Parameters["@callNmbr2"].Value = (object)callNmbr2 ?? System.DBNull.Value;
+			dbCommand.Parameters["@callNmbr3"].Value = (object)callNmbr3 ?? System.DBNull.Value;
+			dbCommand.Parameters["@author"].Value = (object)author ?? System.DBNull.Value;
+			dbCommand.Parameters["@title"].Value = (object)title ?? System.DBNull.Value;
+			dbCommand.Parameters["@titleRemainder"].Value = (object)titleRemainder ?? System.DBNull.Value;
+			dbCommand.Parameters["@resStmt"].Value = (object)resStmt ?? System.DBNull.Value;
+			dbCommand.Parameters["@topic"].Value = (object)topic ?? System.DBNull.Value;
+			dbCommand.Parameters["@opacFlg"].Value = (object)opacFlg ?? System.DBNull.Value;
 			if (transaction == null)
 				db.ExecuteNonQuery(dbCommand);
 			else
