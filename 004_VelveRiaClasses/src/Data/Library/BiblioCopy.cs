@@ -315,16 +315,16 @@ namespace VelveRia.Classes.Data.Library {
 			// The parameters are discovered and then set by name, so their order does not matter
 			// here, but each name must exist on the procedure or the indexer throws.
 			db.DiscoverParameters(dbCommand);
-			dbCommand.Parameters["@barcodeNm"].Value = barcodeNm;
-			dbCommand.Parameters["@bibID"].Value = bibID;
-			dbCommand.Parameters["@copyID"].Value = copyID;
-			dbCommand.Parameters["@createDate"].Value = createDate;
-			dbCommand.Parameters["@copyDesc"].Value = copyDesc;
-			dbCommand.Parameters["@statusCode"].Value = statusCode;
-			dbCommand.Parameters["@statusBeginDate"].Value = statusBeginDate;
-			dbCommand.Parameters["@dueBackDate"].Value = dueBackDate;
-			dbCommand.Parameters["@memberID"].Value = memberID;
-			dbCommand.Parameters["@renewalCount"].Value = renewalCount;
+			dbCommand.Parameters["@barcodeNm"].Value = (object)barcodeNm ?? DBNull.Value;
+			dbCommand.Parameters["@bibID"].Value = (object)bibID ?? DBNull.Value;
+			dbCommand.Parameters["@copyID"].Value = (object)copyID ?? DBNull.Value;
+			dbCommand.Parameters["@createDate"].Value = (object)createDate ?? DBNull.Value;
+			dbCommand.Parameters["@copyDesc"].Value = (object)copyDesc ?? DBNull.Value;
+			dbCommand.Parameters["@statusCode"].Value = (object)statusCode ?? DBNull.Value;
+			dbCommand.Parameters["@statusBeginDate"].Value = (object)statusBeginDate ?? DBNull.Value;
+			dbCommand.Parameters["@dueBackDate"].Value = (object)dueBackDate ?? DBNull.Value;
+			dbCommand.Parameters["@memberID"].Value = (object)memberID ?? DBNull.Value;
+			dbCommand.Parameters["@renewalCount"].Value = (object)renewalCount ?? DBNull.Value;
 			if(transaction == null) {
 				db.ExecuteNonQuery(dbCommand);
 			} else {
