@@ -322,11 +322,11 @@ namespace VelveRia.Classes.Data.Library
 
             dB.DiscoverParameters(dbCommand);
 
-            dbCommand.Parameters["@bibID"].Value = bibID;
-            dbCommand.Parameters["@tag"].Value = tag;
-            dbCommand.Parameters["@subField"].Value = subField;
-            dbCommand.Parameters["@fieldID"].Value = fieldID;
-            dbCommand.Parameters["@fieldData"].Value = fieldData;
+            dbCommand.Parameters["@bibID"].Value = (object)bibID ?? DBNull.Value;
+            dbCommand.Parameters["@tag"].Value = (object)tag ?? DBNull.Value;
+            dbCommand.Parameters["@subField"].Value = (object)subField ?? DBNull.Value;
+            dbCommand.Parameters["@fieldID"].Value = (object)fieldID ?? DBNull.Value;
+            dbCommand.Parameters["@fieldData"].Value = (object)fieldData ?? DBNull.Value;
 
                 // A null transaction runs the update on its own connection. Otherwise it runs
                 // inside the caller's transaction.
