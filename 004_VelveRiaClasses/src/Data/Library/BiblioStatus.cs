@@ -205,9 +205,9 @@ namespace VelveRia.Classes.Data.Library
             string sqlCommand = "" + '[' + "iLibrary" + ']' + "." + "BiblioStatus_UPDATE" + "";
             DbCommand dbCommand = db.GetStoredProcCommand(sqlCommand);
             db.DiscoverParameters(dbCommand);
-            dbCommand.Parameters["@code"].Value = code; 
-            dbCommand.Parameters["@description"].Value = description; 
-            dbCommand.Parameters["@defaultFlg"].Value = defaultFlg; 
+            dbCommand.Parameters["@code"].Value = (object)code ?? System.DBNull.Value; 
+            dbCommand.Parameters["@description"].Value = (object)description ?? System.DBNull.Value; 
+            dbCommand.Parameters["@defaultFlg"].Value = (object)defaultFlg ?? System.DBNull.Value; 
 		
             if (transaction == null) db.ExecuteNonQuery(dbCommand);
             else db.ExecuteNonQuery(dbCommand, transaction);						
