@@ -301,10 +301,10 @@ namespace VelveRia.Classes.Data.Library
             // throws.
             database.DiscoverParameters(dbCommand);
 
-            dbCommand.Parameters["@checkID"].Value = checkID;
-            dbCommand.Parameters["@typeID"].Value = typeID;
-            dbCommand.Parameters["@chkLimit"].Value = chkLimit;
-            dbCommand.Parameters["@renLimit"].Value = renLimit;
+            dbCommand.Parameters["@checkID"].Value = (object)checkID ?? DBNull.Value;
+            dbCommand.Parameters["@typeID"].Value = (object)typeID ?? DBNull.Value;
+            dbCommand.Parameters["@chkLimit"].Value = (object)chkLimit ?? DBNull.Value;
+            dbCommand.Parameters["@renLimit"].Value = (object)renLimit ?? DBNull.Value;
 
 
             // With a transaction, no commit or rollback happens here, and the caller owns both.
