@@ -234,11 +234,11 @@ namespace VelveRia.Classes.Data.Library
 		    DbCommand oCommand = db.GetStoredProcCommand(sProcName);
     		
 		    db.DiscoverParameters(oCommand);
-		    oCommand.Parameters["@collectID"].Value = collectID;
-		    oCommand.Parameters["@description"].Value = description;
-		    oCommand.Parameters["@defaultFlg"].Value = defaultFlg;
-		    oCommand.Parameters["@daysDue"].Value = daysDue;
-		    oCommand.Parameters["@dayFine"].Value = dayFine;
+		    oCommand.Parameters["@collectID"].Value = (object)collectID ?? DBNull.Value;
+		    oCommand.Parameters["@description"].Value = (object)description ?? DBNull.Value;
+		    oCommand.Parameters["@defaultFlg"].Value = (object)defaultFlg ?? DBNull.Value;
+		    oCommand.Parameters["@daysDue"].Value = (object)daysDue ?? DBNull.Value;
+		    oCommand.Parameters["@dayFine"].Value = (object)dayFine ?? DBNull.Value;
 
 		    if (transaction == null)
 			    db.ExecuteNonQuery(oCommand);
