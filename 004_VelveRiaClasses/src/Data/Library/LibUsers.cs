@@ -222,12 +222,12 @@ namespace VelveRia.Classes.Data.Library
 
       db.DiscoverParameters(dbCommand);
 
-      dbCommand.Parameters["@userID"].Value = userID;
-      dbCommand.Parameters["@circAuth"].Value = circAuth;
-      dbCommand.Parameters["@circMbrAuth"].Value = circMbrAuth;
-      dbCommand.Parameters["@catalogAuth"].Value = catalogAuth;
-      dbCommand.Parameters["@adminAuth"].Value = adminAuth;
-      dbCommand.Parameters["@reportsAuth"].Value = reportsAuth;
+      dbCommand.Parameters["@userID"].Value = (object)userID ?? DBNull.Value;
+      dbCommand.Parameters["@circAuth"].Value = (object)circAuth ?? DBNull.Value;
+      dbCommand.Parameters["@circMbrAuth"].Value = (object)circMbrAuth ?? DBNull.Value;
+      dbCommand.Parameters["@catalogAuth"].Value = (object)catalogAuth ?? DBNull.Value;
+      dbCommand.Parameters["@adminAuth"].Value = (object)adminAuth ?? DBNull.Value;
+      dbCommand.Parameters["@reportsAuth"].Value = (object)reportsAuth ?? DBNull.Value;
 
       if (transaction == null) db.ExecuteNonQuery(dbCommand);
       else db.ExecuteNonQuery(dbCommand, transaction);
