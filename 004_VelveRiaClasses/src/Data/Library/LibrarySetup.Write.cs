@@ -72,12 +72,12 @@ namespace VelveRia.Classes.Data.Library
 
 			// set the data binding
 			dbCommand.Parameters["@libraryID"].Value = libraryID;
-			dbCommand.Parameters["@libraryHours"].Value = libraryHours;
-			dbCommand.Parameters["@phone"].Value = phone;
-			// A null Nullable is assigned as-is. It is not converted to DBNull here.
-			dbCommand.Parameters["@holdMaxDays"].Value = holdMaxDays;
-			dbCommand.Parameters["@blockWhenDue"].Value = blockWhenDue;
-			dbCommand.Parameters["@purgeHistory"].Value = purgeHistory;
+			dbCommand.Parameters["@libraryHours"].Value = (object)libraryHours ?? DBNull.Value;
+			dbCommand.Parameters["@phone"].Value = (object)phone ?? DBNull.Value;
+			// A null Nullable is converted to DBNull here.
+			dbCommand.Parameters["@holdMaxDays"].Value = (object)holdMaxDays ?? DBNull.Value;
+			dbCommand.Parameters["@blockWhenDue"].Value = (object)blockWhenDue ?? DBNull.Value;
+			dbCommand.Parameters["@purgeHistory"].Value = (object)purgeHistory ?? DBNull.Value;
 
 			// execute the save
 			if (transaction == null)
