@@ -242,12 +242,12 @@ namespace VelveRia.Classes.Data.Library {
 			// name. The names below must match the procedure's parameter names.
 			database.DiscoverParameters(dbCommand);
 
-			// A null Nullable boxes to null, so a missing tag or flag reaches the parameter as
-			// null.
-			dbCommand.Parameters["@tag"].Value = tag;
-			dbCommand.Parameters["@subField"].Value = subField;
-			dbCommand.Parameters["@description"].Value = description;
-			dbCommand.Parameters["@repeatFlg"].Value = repeatFlg;
+			// A null Nullable boxes to null, so a missing value is sent to the parameter as
+			// DBNull.Value.
+			dbCommand.Parameters["@tag"].Value = (object)tag ?? DBNull.Value;
+			dbCommand.Parameters["@subField"].Value = (object)subField ?? DBNull.Value;
+			dbCommand.Parameters["@description"].Value = (object)description ?? DBNull.Value;
+			dbCommand.Parameters["@repeatFlg"].Value = (object)repeatFlg ?? DBNull.Value;
 
 			if (transaction == null)
 				database.ExecuteNonQuery(dbCommand);
