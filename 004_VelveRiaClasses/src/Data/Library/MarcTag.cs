@@ -184,9 +184,9 @@ namespace VelveRia.Classes.Data.Library
       // procedure's parameters.
       db.DiscoverParameters(dbCommand);
 
-      dbCommand.Parameters["@tag"].Value = tag;
-      dbCommand.Parameters["@description"].Value = description;
-      dbCommand.Parameters["@repeatFlg"].Value = repeatFlg;
+      dbCommand.Parameters["@tag"].Value = (object)tag ?? System.DBNull.Value;
+      dbCommand.Parameters["@description"].Value = (object)description ?? System.DBNull.Value;
+      dbCommand.Parameters["@repeatFlg"].Value = (object)repeatFlg ?? System.DBNull.Value;
 
       if (transaction == null)
         db.ExecuteNonQuery(dbCommand);
