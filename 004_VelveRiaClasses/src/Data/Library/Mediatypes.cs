@@ -209,9 +209,9 @@ namespace VelveRia.Classes.Data.Library
             string sqlCommand = "" + '[' + "iLibrary" + ']' + "." + "MediaTypes_UPDATE" + "";
             DbCommand dbCommand = db.GetStoredProcCommand(sqlCommand);
             db.DiscoverParameters(dbCommand);
-            dbCommand.Parameters["@mediaID"].Value = mediaID; 
-            dbCommand.Parameters["@description"].Value = description; 
-            dbCommand.Parameters["@defaultFlg"].Value = defaultFlg; 
+            dbCommand.Parameters["@mediaID"].Value = (object)mediaID ?? System.DBNull.Value; 
+            dbCommand.Parameters["@description"].Value = (object)description ?? System.DBNull.Value; 
+            dbCommand.Parameters["@defaultFlg"].Value = (object)defaultFlg ?? System.DBNull.Value; 
 		
             if (transaction == null) db.ExecuteNonQuery(dbCommand);
             else db.ExecuteNonQuery(dbCommand, transaction);						
