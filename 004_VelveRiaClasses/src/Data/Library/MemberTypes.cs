@@ -248,10 +248,10 @@ namespace VelveRia.Classes.Data.Library {
             // The procedure is asked for its parameters so they can be set by name. The names used
             // below must match the procedure's own names.
             database.DiscoverParameters(dbCommand);
-            dbCommand.Parameters["@typeID"].Value = typeID;
-            dbCommand.Parameters["@description"].Value = description;
-            dbCommand.Parameters["@maxFines"].Value = maxFines;
-            dbCommand.Parameters["@defaultFlg"].Value = defaultFlg;
+            dbCommand.Parameters["@typeID"].Value = (object)typeID ?? DBNull.Value;
+            dbCommand.Parameters["@description"].Value = (object)description ?? DBNull.Value;
+            dbCommand.Parameters["@maxFines"].Value = (object)maxFines ?? DBNull.Value;
+            dbCommand.Parameters["@defaultFlg"].Value = (object)defaultFlg ?? DBNull.Value;
 
 			// The same transaction rule applies as for Insert. A null transaction means the update
 			// runs on its own.
