@@ -284,15 +284,15 @@ namespace VelveRia.Classes.Data.Library
 			string sqlCommand = "[iLibrary].Members_UPDATE";
 			DbCommand dbCommand = database.GetStoredProcCommand(sqlCommand);
 			database.DiscoverParameters(dbCommand);
-			dbCommand.Parameters["@memberID"].Value = memberID;
-			dbCommand.Parameters["@memberType"].Value = memberType;
-			dbCommand.Parameters["@firstName"].Value = firstName;
-			dbCommand.Parameters["@lastName"].Value = lastName;
-			dbCommand.Parameters["@otherName"].Value = otherName;
-			dbCommand.Parameters["@email"].Value = email;
-			dbCommand.Parameters["@mailAddress"].Value = mailAddress;
-			dbCommand.Parameters["@phone"].Value = phone;
-			dbCommand.Parameters["@isApproved"].Value = isApproved;
+			dbCommand.Parameters["@memberID"].Value = (object) memberID ?? DBNull.Value;
+			dbCommand.Parameters["@memberType"].Value = (object) memberType ?? DBNull.Value;
+			dbCommand.Parameters["@firstName"].Value = (object) firstName ?? DBNull.Value;
+			dbCommand.Parameters["@lastName"].Value = (object) lastName ?? DBNull.Value;
+			dbCommand.Parameters["@otherName"].Value = (object) otherName ?? DBNull.Value;
+			dbCommand.Parameters["@email"].Value = (object) email ?? DBNull.Value;
+			dbCommand.Parameters["@mailAddress"].Value = (object) mailAddress ?? DBNull.Value;
+			dbCommand.Parameters["@phone"].Value = (object) phone ?? DBNull.Value;
+			dbCommand.Parameters["@isApproved"].Value = (object) isApproved ?? DBNull.Value;
 			if (transaction == null)
 				database.ExecuteNonQuery(dbCommand);
 			else
