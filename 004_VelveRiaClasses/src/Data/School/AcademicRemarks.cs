@@ -213,12 +213,12 @@ namespace VelveRia.Classes.Data.School
 			string sqlCommand = "[velveria].AcademicRemarks_UPDATE";
 			DbCommand dbCommand = db.GetStoredProcCommand(sqlCommand) ;
 			db.DiscoverParameters(dbCommand);
-			dbCommand.Parameters["@remarkID"].Value = remarkID;
-			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@aggregateFrom"].Value = aggregateFrom;
-			dbCommand.Parameters["@aggregateTo"].Value = aggregateTo;
-			dbCommand.Parameters["@remark"].Value = remark;
-			dbCommand.Parameters["@classGroupID"].Value = classGroupID;
+			dbCommand.Parameters["@remarkID"].Value = (object)remarkID ?? DBNull.Value;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+			dbCommand.Parameters["@aggregateFrom"].Value = (object)aggregateFrom ?? DBNull.Value;
+			dbCommand.Parameters["@aggregateTo"].Value = (object)aggregateTo ?? DBNull.Value;
+			dbCommand.Parameters["@remark"].Value = (object)remark ?? DBNull.Value;
+			dbCommand.Parameters["@classGroupID"].Value = (object)classGroupID ?? DBNull.Value;
 
             if (transaction == null) db.ExecuteNonQuery(dbCommand); else db.ExecuteNonQuery(dbCommand, transaction);			
 
