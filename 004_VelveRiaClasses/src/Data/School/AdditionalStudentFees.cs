@@ -309,9 +309,9 @@ namespace VelveRia.Classes.Data.School
 			dbCommand.Parameters["@studentID"].Value = studentID;
 			dbCommand.Parameters["@schoolID"].Value = schoolID;
 			dbCommand.Parameters["@termID"].Value = termID;
-			dbCommand.Parameters["@amount"].Value = amount;
-			dbCommand.Parameters["@itemName"].Value = itemName;
-			dbCommand.Parameters["@credit"].Value = credit;
+			dbCommand.Parameters["@amount"].Value = (object)amount ?? DBNull.Value;
+			dbCommand.Parameters["@itemName"].Value = (object)itemName ?? DBNull.Value;
+			dbCommand.Parameters["@credit"].Value = (object)credit ?? DBNull.Value;
 			if (transaction == null)
 				database.ExecuteNonQuery(dbCommand) ;
 			else
