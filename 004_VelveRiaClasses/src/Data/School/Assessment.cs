@@ -353,15 +353,15 @@ namespace VelveRia.Classes.Data.School
 
 			// Now fill in the parameters
 			// Preprocess Parameters
-			_sc.Parameters["@assessmentID"].Value = (assessmentID);
-			_sc.Parameters["@examID"].Value = (examID);
-			_sc.Parameters["@date"].Value = (date);
-			_sc.Parameters["@marks"].Value = (marks);
-			_sc.Parameters["@studentID"].Value = (studentID);
-			_sc.Parameters["@yearID"].Value = (yearID);
-			_sc.Parameters["@schoolID"].Value = (schoolID);
-			_sc.Parameters["@courseID"].Value = (courseID);
-			_sc.Parameters["@termID"].Value = (termID);
+			_sc.Parameters["@assessmentID"].Value = ((object)assessmentID ?? System.DBNull.Value);
+			_sc.Parameters["@examID"].Value = ((object)examID ?? System.DBNull.Value);
+			_sc.Parameters["@date"].Value = ((object)date ?? System.DBNull.Value);
+			_sc.Parameters["@marks"].Value = ((object)marks ?? System.DBNull.Value);
+			_sc.Parameters["@studentID"].Value = ((object)studentID ?? System.DBNull.Value);
+			_sc.Parameters["@yearID"].Value = ((object)yearID ?? System.DBNull.Value);
+			_sc.Parameters["@schoolID"].Value = ((object)schoolID ?? System.DBNull.Value);
+			_sc.Parameters["@courseID"].Value = ((object)courseID ?? System.DBNull.Value);
+			_sc.Parameters["@termID"].Value = ((object)termID ?? System.DBNull.Value);
 
 			// Execute the command
 			if(transaction == null) _db.ExecuteNonQuery(_sc); else _db.ExecuteNonQuery(_sc, transaction);
