@@ -280,13 +280,13 @@ namespace VelveRia.Classes.Data.School
 			const string commandText = "[velveria].Attendance_UPDATE";
 			DbCommand cmd = db.GetStoredProcCommand(commandText);
 			db.DiscoverParameters(cmd);
-			cmd.Parameters["@attendanceID"].Value = attendanceID;
-			cmd.Parameters["@schoolID"].Value = schoolID;
-			cmd.Parameters["@studentID"].Value = studentID;
-			cmd.Parameters["@classID"].Value = classID;
-			cmd.Parameters["@termID"].Value = termID;
-			cmd.Parameters["@present"].Value = present;
-			cmd.Parameters["@date"].Value = date;
+			cmd.Parameters["@attendanceID"].Value = (object)attendanceID ?? DBNull.Value;
+			cmd.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+			cmd.Parameters["@studentID"].Value = (object)studentID ?? DBNull.Value;
+			cmd.Parameters["@classID"].Value = (object)classID ?? DBNull.Value;
+			cmd.Parameters["@termID"].Value = (object)termID ?? DBNull.Value;
+			cmd.Parameters["@present"].Value = (object)present ?? DBNull.Value;
+			cmd.Parameters["@date"].Value = (object)date ?? DBNull.Value;
 			if(transaction == null)
 			db.ExecuteNonQuery(cmd);
 			else
