@@ -436,18 +436,18 @@ namespace VelveRia.Classes.Data.School
             // indexer will fail.
             db.DiscoverParameters(cmd);
             
-			cmd.Parameters["@schoolID"].Value = schoolID;
-			cmd.Parameters["@studentID"].Value = studentID;
-			cmd.Parameters["@termID"].Value = termID;
-			cmd.Parameters["@classID"].Value = classID;
-			cmd.Parameters["@subjectID"].Value = subjectID;
-			// A null totalMarks is assigned as a plain null here, not DBNull.Value, unlike the
-			// values built by MapTo.
-			cmd.Parameters["@totalMarks"].Value = totalMarks;
-			cmd.Parameters["@grade"].Value = grade;
-			cmd.Parameters["@classPosition"].Value = classPosition;
-			cmd.Parameters["@levelPosition"].Value = levelPosition;
-			cmd.Parameters["@remarks"].Value = remarks;
+			cmd.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+			cmd.Parameters["@studentID"].Value = (object)studentID ?? DBNull.Value;
+			cmd.Parameters["@termID"].Value = (object)termID ?? DBNull.Value;
+			cmd.Parameters["@classID"].Value = (object)classID ?? DBNull.Value;
+			cmd.Parameters["@subjectID"].Value = (object)subjectID ?? DBNull.Value;
+			// A null totalMarks is assigned as DBNull.Value here, like the values built by
+			// MapTo.
+			cmd.Parameters["@totalMarks"].Value = (object)totalMarks ?? DBNull.Value;
+			cmd.Parameters["@grade"].Value = (object)grade ?? DBNull.Value;
+			cmd.Parameters["@classPosition"].Value = (object)classPosition ?? DBNull.Value;
+			cmd.Parameters["@levelPosition"].Value = (object)levelPosition ?? DBNull.Value;
+			cmd.Parameters["@remarks"].Value = (object)remarks ?? DBNull.Value;
             
             if (transaction == null)
                 db.ExecuteNonQuery(cmd);
