@@ -432,10 +432,10 @@ namespace VelveRia.Classes.Data.School
             dbCommand.Parameters["@classID"].Value = classID;
             dbCommand.Parameters["@subjectID"].Value = subjectID;
             dbCommand.Parameters["@termID"].Value = termID;
-            // A null mark or date is passed on as the parameter value unchanged. How the procedure
+            // A null mark or date is passed on as DBNull. How the procedure
             // treats it is decided on the server.
-            dbCommand.Parameters["@mark"].Value = mark;
-            dbCommand.Parameters["@assessmentDate"].Value = assessmentDate;
+            dbCommand.Parameters["@mark"].Value = mark.HasValue ? (object)mark.Value : System.DBNull.Value;
+            dbCommand.Parameters["@assessmentDate"].Value = assessmentDate.HasValue ? (object)assessmentDate.Value : System.DBNull.Value;
             
             if (transaction == null)
                 database.ExecuteNonQuery(dbCommand);
