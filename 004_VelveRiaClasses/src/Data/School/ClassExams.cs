@@ -352,12 +352,12 @@ namespace VelveRia.Classes.Data.School
             database.DiscoverParameters(dbCommand);
             // The update by values sets each parameter directly instead of going through a
             // DataSet.
-            dbCommand.Parameters["@examID"].Value = examID;
-            dbCommand.Parameters["@classID"].Value = classID;
-            dbCommand.Parameters["@examTypeID"].Value = examTypeID;
-            dbCommand.Parameters["@examName"].Value = examName;
-            dbCommand.Parameters["@yearID"].Value = yearID;
-            dbCommand.Parameters["@schoolID"].Value = schoolID;
+            dbCommand.Parameters["@examID"].Value = (object)examID ?? System.DBNull.Value;
+            dbCommand.Parameters["@classID"].Value = (object)classID ?? System.DBNull.Value;
+            dbCommand.Parameters["@examTypeID"].Value = (object)examTypeID ?? System.DBNull.Value;
+            dbCommand.Parameters["@examName"].Value = (object)examName ?? System.DBNull.Value;
+            dbCommand.Parameters["@yearID"].Value = (object)yearID ?? System.DBNull.Value;
+            dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? System.DBNull.Value;
             // A null transaction runs the update on its own; otherwise it commits or rolls back
             // with the caller's transaction.
             if (transaction == null)
