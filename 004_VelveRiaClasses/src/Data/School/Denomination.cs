@@ -270,13 +270,13 @@ namespace VelveRia.Classes.Data.School
 			// match it, @ prefix included.
 			database.DiscoverParameters(dbCommand);
 
-			dbCommand.Parameters["@id"].Value = id;
+			dbCommand.Parameters["@id"].Value = (object)id ?? DBNull.Value;
 
-			dbCommand.Parameters["@relID"].Value = relID;
+			dbCommand.Parameters["@relID"].Value = (object)relID ?? DBNull.Value;
 
-			dbCommand.Parameters["@denomination"].Value = denomination;
+			dbCommand.Parameters["@denomination"].Value = (object)denomination ?? DBNull.Value;
 
-			dbCommand.Parameters["@sortOrder"].Value = sortOrder;
+			dbCommand.Parameters["@sortOrder"].Value = (object)sortOrder ?? DBNull.Value;
 			if (transaction == null)
 				database.ExecuteNonQuery(dbCommand);
 			else
