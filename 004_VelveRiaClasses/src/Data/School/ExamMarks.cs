@@ -297,13 +297,13 @@ namespace VelveRia.Classes.Data.School
             DbCommand cmd = database.GetStoredProcCommand(storedProc);
             database.DiscoverParameters(cmd);
 
-            cmd.Parameters["@examMarksID"].Value = examMarksID;
-            // A null Decimal? is boxed as null here, not as DBNull.Value.
-            cmd.Parameters["@examTotalMark"].Value = examTotalMark;
-            cmd.Parameters["@schoolID"].Value = schoolID;
-            cmd.Parameters["@courseID"].Value = courseID;
-            cmd.Parameters["@termID"].Value = termID;
-            cmd.Parameters["@examTypeID"].Value = examTypeID;
+            cmd.Parameters["@examMarksID"].Value = (object)examMarksID ?? DBNull.Value;
+            // A null Decimal? is boxed as null, so it is replaced by DBNull.Value.
+            cmd.Parameters["@examTotalMark"].Value = (object)examTotalMark ?? DBNull.Value;
+            cmd.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+            cmd.Parameters["@courseID"].Value = (object)courseID ?? DBNull.Value;
+            cmd.Parameters["@termID"].Value = (object)termID ?? DBNull.Value;
+            cmd.Parameters["@examTypeID"].Value = (object)examTypeID ?? DBNull.Value;
 
             if (transaction == null)
                 database.ExecuteNonQuery(cmd);
