@@ -186,13 +186,13 @@ namespace VelveRia.Classes.Data.School
             String sqlCommand = "[velveria].ExamTypes_UPDATE" ;
             DbCommand dbCommand = dB .GetStoredProcCommand ( sqlCommand ) ;
             dB .DiscoverParameters ( dbCommand ) ;
-            dbCommand .Parameters [ "@examTypeID" ].Value = examTypeID ;
-            dbCommand .Parameters [ "@examType" ].Value = examType ;
-            dbCommand .Parameters [ "@schoolID" ].Value = schoolID ;
-            dbCommand .Parameters [ "@percentage" ].Value = percentage ;
-            dbCommand .Parameters [ "@scoreTypeID" ].Value = scoreTypeID ;
-            dbCommand .Parameters [ "@classGroupID" ].Value = classGroupID ;
-            dbCommand .Parameters [ "@sortIndex" ].Value = sortIndex ;
+            dbCommand .Parameters [ "@examTypeID" ].Value = ( object ) examTypeID ?? DBNull .Value ;
+            dbCommand .Parameters [ "@examType" ].Value = ( object ) examType ?? DBNull .Value ;
+            dbCommand .Parameters [ "@schoolID" ].Value = ( object ) schoolID ?? DBNull .Value ;
+            dbCommand .Parameters [ "@percentage" ].Value = ( object ) percentage ?? DBNull .Value ;
+            dbCommand .Parameters [ "@scoreTypeID" ].Value = ( object ) scoreTypeID ?? DBNull .Value ;
+            dbCommand .Parameters [ "@classGroupID" ].Value = ( object ) classGroupID ?? DBNull .Value ;
+            dbCommand .Parameters [ "@sortIndex" ].Value = ( object ) sortIndex ?? DBNull .Value ;
             if ( transaction == null )
                 dB .ExecuteNonQuery ( dbCommand ) ;
             else
