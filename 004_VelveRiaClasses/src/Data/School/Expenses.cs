@@ -361,12 +361,12 @@ namespace VelveRia.Classes.Data.School
             command.Parameters["@expenseID"].Value = expenseID;
             command.Parameters["@schoolID"].Value = schoolID;
             command.Parameters["@termID"].Value = termID;
-            command.Parameters["@amount"].Value = amount;
-            command.Parameters["@expenseTypeID"].Value = expenseTypeID;
-            command.Parameters["@descr"].Value = descr;
-            command.Parameters["@invoiceNo"].Value = invoiceNo;
-            command.Parameters["@cashierID"].Value = cashierID;
-            command.Parameters["@expenseDate"].Value = expenseDate;
+            command.Parameters["@amount"].Value = (object)amount ?? (object)DBNull.Value;
+            command.Parameters["@expenseTypeID"].Value = (object)expenseTypeID ?? (object)DBNull.Value;
+            command.Parameters["@descr"].Value = (object)descr ?? (object)DBNull.Value;
+            command.Parameters["@invoiceNo"].Value = (object)invoiceNo ?? (object)DBNull.Value;
+            command.Parameters["@cashierID"].Value = (object)cashierID ?? (object)DBNull.Value;
+            command.Parameters["@expenseDate"].Value = (object)expenseDate ?? (object)DBNull.Value;
             if (transaction == null) 
                 database.ExecuteNonQuery(command); 
             else 
