@@ -358,13 +358,13 @@ namespace VelveRia.Classes.Data.School
             // round trip. The names below must match the procedure's exactly, or the indexer
             // throws.
             database.DiscoverParameters(dbCommand);
-            dbCommand.Parameters["@examID"].Value = examID;
-            dbCommand.Parameters["@schoolID"].Value = schoolID;
-            dbCommand.Parameters["@examName"].Value = examName;
-            dbCommand.Parameters["@organisedBy"].Value = organisedBy;
-            // A null argument leaves Value null. SqlClient sends that as an omitted parameter, not
-            // as NULL.
-            dbCommand.Parameters["@notes"].Value = notes;
+            dbCommand.Parameters["@examID"].Value = (object)examID ?? DBNull.Value;
+            dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+            dbCommand.Parameters["@examName"].Value = (object)examName ?? DBNull.Value;
+            dbCommand.Parameters["@organisedBy"].Value = (object)organisedBy ?? DBNull.Value;
+            // A null argument is stored as DBNull.Value, so SqlClient sends it as NULL rather
+            // than omitting the parameter.
+            dbCommand.Parameters["@notes"].Value = (object)notes ?? DBNull.Value;
 
             if (transaction != null)
                 database.ExecuteNonQuery(dbCommand, transaction);
