@@ -430,21 +430,21 @@ namespace VelveRia.Classes.Data.School
 			// FeesPayment_UPDATE, and their order does not matter.
 			dataBase.DiscoverParameters(dbCommand);
 			
-			dbCommand.Parameters["@paymentID"].Value = paymentID;
-			dbCommand.Parameters["@studentID"].Value = studentID;
-			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@termID"].Value = termID;
-			dbCommand.Parameters["@amount"].Value = amount;
-			dbCommand.Parameters["@payee"].Value = payee;
-			dbCommand.Parameters["@paymentAs"].Value = paymentAs;
-			dbCommand.Parameters["@paymentType"].Value = paymentType;
-			dbCommand.Parameters["@credit"].Value = credit;
-			dbCommand.Parameters["@paymentDate"].Value = paymentDate;
-			dbCommand.Parameters["@receiptNo"].Value = receiptNo;
-			dbCommand.Parameters["@cashierID"].Value = cashierID;
-			dbCommand.Parameters["@balance"].Value = balance;
-			dbCommand.Parameters["@bankID"].Value = bankID;
-			dbCommand.Parameters["@paymentVoucher"].Value = paymentVoucher;
+			dbCommand.Parameters["@paymentID"].Value = (object)paymentID ?? DBNull.Value;
+			dbCommand.Parameters["@studentID"].Value = (object)studentID ?? DBNull.Value;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+			dbCommand.Parameters["@termID"].Value = (object)termID ?? DBNull.Value;
+			dbCommand.Parameters["@amount"].Value = (object)amount ?? DBNull.Value;
+			dbCommand.Parameters["@payee"].Value = (object)payee ?? DBNull.Value;
+			dbCommand.Parameters["@paymentAs"].Value = (object)paymentAs ?? DBNull.Value;
+			dbCommand.Parameters["@paymentType"].Value = (object)paymentType ?? DBNull.Value;
+			dbCommand.Parameters["@credit"].Value = (object)credit ?? DBNull.Value;
+			dbCommand.Parameters["@paymentDate"].Value = (object)paymentDate ?? DBNull.Value;
+			dbCommand.Parameters["@receiptNo"].Value = (object)receiptNo ?? DBNull.Value;
+			dbCommand.Parameters["@cashierID"].Value = (object)cashierID ?? DBNull.Value;
+			dbCommand.Parameters["@balance"].Value = (object)balance ?? DBNull.Value;
+			dbCommand.Parameters["@bankID"].Value = (object)bankID ?? DBNull.Value;
+			dbCommand.Parameters["@paymentVoucher"].Value = (object)paymentVoucher ?? DBNull.Value;
 
 			if (transaction == null)
 				dataBase.ExecuteNonQuery(dbCommand);
