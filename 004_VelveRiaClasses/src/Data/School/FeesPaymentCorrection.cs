@@ -154,14 +154,14 @@ namespace VelveRia.Classes.Data.School
 			// DiscoverParameters asks the database for the procedure's parameters, so the "@..."
 			// names below must match the stored procedure's parameter names.
 			db.DiscoverParameters(dbCommand);
-			dbCommand.Parameters["@id"].Value = id;
-			dbCommand.Parameters["@correctedBy"].Value = correctedBy;
-			dbCommand.Parameters["@paymentID"].Value = paymentID;
-			dbCommand.Parameters["@oldAmount"].Value = oldAmount;
-			dbCommand.Parameters["@oldPaymentDate"].Value = oldPaymentDate;
-			dbCommand.Parameters["@receiptNo"].Value = receiptNo;
-			dbCommand.Parameters["@newAmount"].Value = newAmount;
-			dbCommand.Parameters["@changeDate"].Value = changeDate;
+			dbCommand.Parameters["@id"].Value = (object)id ?? System.DBNull.Value;
+			dbCommand.Parameters["@correctedBy"].Value = (object)correctedBy ?? System.DBNull.Value;
+			dbCommand.Parameters["@paymentID"].Value = (object)paymentID ?? System.DBNull.Value;
+			dbCommand.Parameters["@oldAmount"].Value = (object)oldAmount ?? System.DBNull.Value;
+			dbCommand.Parameters["@oldPaymentDate"].Value = (object)oldPaymentDate ?? System.DBNull.Value;
+			dbCommand.Parameters["@receiptNo"].Value = (object)receiptNo ?? System.DBNull.Value;
+			dbCommand.Parameters["@newAmount"].Value = (object)newAmount ?? System.DBNull.Value;
+			dbCommand.Parameters["@changeDate"].Value = (object)changeDate ?? System.DBNull.Value;
 			if (transaction == null) db.ExecuteNonQuery(dbCommand);
 			else db.ExecuteNonQuery(dbCommand, transaction);
 
