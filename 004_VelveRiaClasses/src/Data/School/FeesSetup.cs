@@ -314,15 +314,14 @@ namespace VelveRia.Classes.Data.School
 			// parameter list before the values are set by name.
 			database.DiscoverParameters(dbCommand);
 
-			dbCommand.Parameters["@feesID"].Value = feesID;
-			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@feesItemID"].Value = feesItemID;
-			dbCommand.Parameters["@termID"].Value = termID;
-			dbCommand.Parameters["@classID"].Value = classID;
-			// A null nullable value is assigned as plain null here, not as DBNull.Value, as the
-			// instance Update's mapping does.
-			dbCommand.Parameters["@boarding"].Value = boarding;
-			dbCommand.Parameters["@amount"].Value = amount;
+			dbCommand.Parameters["@feesID"].Value = (object)feesID ?? DBNull.Value;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+			dbCommand.Parameters["@feesItemID"].Value = (object)feesItemID ?? DBNull.Value;
+			dbCommand.Parameters["@termID"].Value = (object)termID ?? DBNull.Value;
+			dbCommand.Parameters["@classID"].Value = (object)classID ?? DBNull.Value;
+			// A null value is assigned as DBNull.Value, as the instance Update's mapping does.
+			dbCommand.Parameters["@boarding"].Value = (object)boarding ?? DBNull.Value;
+			dbCommand.Parameters["@amount"].Value = (object)amount ?? DBNull.Value;
 
 			if (transaction == null)
 				database.ExecuteNonQuery(dbCommand);
