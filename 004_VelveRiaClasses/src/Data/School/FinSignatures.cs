@@ -213,12 +213,12 @@ namespace VelveRia.Classes.Data.School
 			string sqlCommand = "[myfinance].FinSignatures_UPDATE";
 			DbCommand dbCommand = db.GetStoredProcCommand(sqlCommand) ;
 			db.DiscoverParameters(dbCommand);
-			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@title"].Value = title;
-			dbCommand.Parameters["@signature"].Value = signature;
-			dbCommand.Parameters["@contentType"].Value = contentType;
-			dbCommand.Parameters["@descr"].Value = descr;
-			dbCommand.Parameters["@onBill"].Value = onBill;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+			dbCommand.Parameters["@title"].Value = (object)title ?? DBNull.Value;
+			dbCommand.Parameters["@signature"].Value = (object)signature ?? DBNull.Value;
+			dbCommand.Parameters["@contentType"].Value = (object)contentType ?? DBNull.Value;
+			dbCommand.Parameters["@descr"].Value = (object)descr ?? DBNull.Value;
+			dbCommand.Parameters["@onBill"].Value = (object)onBill ?? DBNull.Value;
 
             if (transaction == null) db.ExecuteNonQuery(dbCommand); else db.ExecuteNonQuery(dbCommand, transaction);			
 
