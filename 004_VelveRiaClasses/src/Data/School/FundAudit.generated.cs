@@ -240,17 +240,17 @@ namespace VelveRia.Classes.Data.School
 			db.DiscoverParameters(cmd);
 			// Parameters are discovered from the procedure and assigned by name, so these names
 			// must match FundAudit_UPDATE's; a missing name throws when it is looked up.
-			cmd.Parameters["@auditID"].Value = auditID;
-			cmd.Parameters["@effectedBy"].Value = effectedBy;
-			cmd.Parameters["@auditType"].Value = auditType;
-			cmd.Parameters["@paymentID"].Value = paymentID;
-			// A null Nullable is boxed as a null reference rather than DBNull.Value.
-			cmd.Parameters["@oldAmount"].Value = oldAmount;
-			cmd.Parameters["@oldRecordDate"].Value = oldRecordDate;
-			cmd.Parameters["@receiptNo"].Value = receiptNo;
-			cmd.Parameters["@newAmount"].Value = newAmount;
-			cmd.Parameters["@changeDate"].Value = changeDate;
-			cmd.Parameters["@comments"].Value = comments;
+			cmd.Parameters["@auditID"].Value = (object)auditID ?? System.DBNull.Value;
+			cmd.Parameters["@effectedBy"].Value = (object)effectedBy ?? System.DBNull.Value;
+			cmd.Parameters["@auditType"].Value = (object)auditType ?? System.DBNull.Value;
+			cmd.Parameters["@paymentID"].Value = (object)paymentID ?? System.DBNull.Value;
+			// A null Nullable is boxed as a null reference, so it is replaced with DBNull.Value.
+			cmd.Parameters["@oldAmount"].Value = (object)oldAmount ?? System.DBNull.Value;
+			cmd.Parameters["@oldRecordDate"].Value = (object)oldRecordDate ?? System.DBNull.Value;
+			cmd.Parameters["@receiptNo"].Value = (object)receiptNo ?? System.DBNull.Value;
+			cmd.Parameters["@newAmount"].Value = (object)newAmount ?? System.DBNull.Value;
+			cmd.Parameters["@changeDate"].Value = (object)changeDate ?? System.DBNull.Value;
+			cmd.Parameters["@comments"].Value = (object)comments ?? System.DBNull.Value;
 			if (transaction == null)
 			{
 				// Not part of a transaction.
