@@ -410,12 +410,12 @@ namespace VelveRia.Classes.Data.School {
             database.DiscoverParameters(dbCommand);
 
             // Set DbCommand parameters
-            dbCommand.Parameters["@studentID"].Value = studentID ;
-            dbCommand.Parameters["@schoolID"].Value = schoolID ;
-            dbCommand.Parameters["@amount"].Value = amount ;
-            dbCommand.Parameters["@credit"].Value = credit ;
-            dbCommand.Parameters["@classID"].Value = classID ;
-            dbCommand.Parameters["@termID"].Value = termID ;
+            dbCommand.Parameters["@studentID"].Value = (object)studentID ?? System.DBNull.Value ;
+            dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? System.DBNull.Value ;
+            dbCommand.Parameters["@amount"].Value = (object)amount ?? System.DBNull.Value ;
+            dbCommand.Parameters["@credit"].Value = (object)credit ?? System.DBNull.Value ;
+            dbCommand.Parameters["@classID"].Value = (object)classID ?? System.DBNull.Value ;
+            dbCommand.Parameters["@termID"].Value = (object)termID ?? System.DBNull.Value ;
             // Same transaction rule as Insert: null means no transaction.
             if (transaction == null)
                 database.ExecuteNonQuery(dbCommand);
