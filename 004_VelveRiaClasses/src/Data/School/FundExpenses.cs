@@ -376,16 +376,16 @@ namespace VelveRia.Classes.Data.School
             // signature before every update.
             DbCommand dbCommand = db.GetStoredProcCommand(sqlCommand);
             db.DiscoverParameters(dbCommand);
-            dbCommand.Parameters["@expenseID"].Value = expenseID;
-            dbCommand.Parameters["@schoolID"].Value = schoolID;
-            dbCommand.Parameters["@termID"].Value = termID;
-            // A null amount or date is assigned to the parameter value as plain null, not DBNull.
-            dbCommand.Parameters["@amount"].Value = amount;
-            dbCommand.Parameters["@expenseTypeID"].Value = expenseTypeID;
-            dbCommand.Parameters["@descr"].Value = descr;
-            dbCommand.Parameters["@invoiceNo"].Value = invoiceNo;
-            dbCommand.Parameters["@cashierID"].Value = cashierID;
-            dbCommand.Parameters["@expenseDate"].Value = expenseDate;
+            dbCommand.Parameters["@expenseID"].Value = (object)expenseID ?? DBNull.Value;
+            dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+            dbCommand.Parameters["@termID"].Value = (object)termID ?? DBNull.Value;
+            // A null amount or date is assigned to the parameter value as DBNull.
+            dbCommand.Parameters["@amount"].Value = (object)amount ?? DBNull.Value;
+            dbCommand.Parameters["@expenseTypeID"].Value = (object)expenseTypeID ?? DBNull.Value;
+            dbCommand.Parameters["@descr"].Value = (object)descr ?? DBNull.Value;
+            dbCommand.Parameters["@invoiceNo"].Value = (object)invoiceNo ?? DBNull.Value;
+            dbCommand.Parameters["@cashierID"].Value = (object)cashierID ?? DBNull.Value;
+            dbCommand.Parameters["@expenseDate"].Value = (object)expenseDate ?? DBNull.Value;
             
             if (transaction == null)
                 db.ExecuteNonQuery(dbCommand);
