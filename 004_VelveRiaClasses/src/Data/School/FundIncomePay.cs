@@ -233,15 +233,15 @@ namespace VelveRia.Classes.Data.School
             Database db = DatabaseFactory.CreateDatabase();
             DbCommand cmd = db.GetStoredProcCommand("[myfinance].FundIncomePay_UPDATE");
             db.DiscoverParameters(cmd);
-            cmd.Parameters["@paymentID"].Value = paymentID;
-            cmd.Parameters["@schoolID"].Value = schoolID;
-            cmd.Parameters["@termID"].Value = termID;
-            cmd.Parameters["@amount"].Value = amount;
-            cmd.Parameters["@paymentTypeID"].Value = paymentTypeID;
-            cmd.Parameters["@descr"].Value = descr;
-            cmd.Parameters["@receiptNo"].Value = receiptNo;
-            cmd.Parameters["@cashierID"].Value = cashierID;
-            cmd.Parameters["@paymentDate"].Value = paymentDate;
+            cmd.Parameters["@paymentID"].Value = (object)paymentID ?? DBNull.Value;
+            cmd.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+            cmd.Parameters["@termID"].Value = (object)termID ?? DBNull.Value;
+            cmd.Parameters["@amount"].Value = (object)amount ?? DBNull.Value;
+            cmd.Parameters["@paymentTypeID"].Value = (object)paymentTypeID ?? DBNull.Value;
+            cmd.Parameters["@descr"].Value = (object)descr ?? DBNull.Value;
+            cmd.Parameters["@receiptNo"].Value = (object)receiptNo ?? DBNull.Value;
+            cmd.Parameters["@cashierID"].Value = (object)cashierID ?? DBNull.Value;
+            cmd.Parameters["@paymentDate"].Value = (object)paymentDate ?? DBNull.Value;
             if (transaction == null)
                 db.ExecuteNonQuery(cmd);
             else
