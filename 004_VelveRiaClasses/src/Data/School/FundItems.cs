@@ -199,8 +199,8 @@ namespace VelveRia.Classes.Data.School
 		#region UPDATE METHODS
 		/// <summary>
 		/// Parameters are discovered from the procedure and then set by name, so each name here
-		/// must match a procedure parameter. Values are assigned as given and a null is not turned
-		/// into DBNull here, while the instance Update goes through MapTo, which does that
+		/// must match a procedure parameter. Values are assigned as given and a null is turned
+		/// into DBNull here, as the instance Update does through MapTo, which does that
 		/// conversion.
 		/// </summary>
 		public static void Update(System.String feesItemID, System.String schoolID, System.String itemName, System.String descr, System.String priority, DbTransaction transaction) {
@@ -209,11 +209,11 @@ namespace VelveRia.Classes.Data.School
 			DbCommand dbCommand = db.GetStoredProcCommand(sqlCommand);
 			db.DiscoverParameters(dbCommand);
 
-			dbCommand.Parameters["@feesItemID"].Value = feesItemID;
-			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@itemName"].Value = itemName;
-			dbCommand.Parameters["@descr"].Value = descr;
-			dbCommand.Parameters["@priority"].Value = priority;
+			dbCommand.Parameters["@feesItemID"].Value = (object)feesItemID ?? DBNull.Value;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+			dbCommand.Parameters["@itemName"].Value = (object)itemName ?? DBNull.Value;
+			dbCommand.Parameters["@descr"].Value = (object)descr ?? DBNull.Value;
+			dbCommand.Parameters["@priority"].Value = (object)priority ?? DBNull.Value;
 
             if (transaction == null) db.ExecuteNonQuery(dbCommand);
             else db.ExecuteNonQuery(dbCommand, transaction);
