@@ -473,20 +473,20 @@ namespace VelveRia.Classes.Data.School {
 			// DiscoverParameters asks the server for the procedure's parameter list. The indexers
 			// below throw if a name such as "@amount" is not a parameter of that procedure.
 			database.DiscoverParameters(dbCommand);
-			dbCommand.Parameters["@paymentID"].Value = paymentID;
-			dbCommand.Parameters["@studentID"].Value = studentID;
-			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@termID"].Value = termID;
-			dbCommand.Parameters["@amount"].Value = amount;
-			dbCommand.Parameters["@payee"].Value = payee;
-			dbCommand.Parameters["@paymentAs"].Value = paymentAs;
-			dbCommand.Parameters["@paymentType"].Value = paymentType;
-			dbCommand.Parameters["@paymentDate"].Value = paymentDate;
-			dbCommand.Parameters["@receiptNo"].Value = receiptNo;
-			dbCommand.Parameters["@cashierID"].Value = cashierID;
-			dbCommand.Parameters["@balance"].Value = balance;
-			dbCommand.Parameters["@bankID"].Value = bankID;
-			dbCommand.Parameters["@paymentVoucher"].Value = paymentVoucher;
+			dbCommand.Parameters["@paymentID"].Value = (object)paymentID ?? System.DBNull.Value;
+			dbCommand.Parameters["@studentID"].Value = (object)studentID ?? System.DBNull.Value;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? System.DBNull.Value;
+			dbCommand.Parameters["@termID"].Value = (object)termID ?? System.DBNull.Value;
+			dbCommand.Parameters["@amount"].Value = (object)amount ?? System.DBNull.Value;
+			dbCommand.Parameters["@payee"].Value = (object)payee ?? System.DBNull.Value;
+			dbCommand.Parameters["@paymentAs"].Value = (object)paymentAs ?? System.DBNull.Value;
+			dbCommand.Parameters["@paymentType"].Value = (object)paymentType ?? System.DBNull.Value;
+			dbCommand.Parameters["@paymentDate"].Value = (object)paymentDate ?? System.DBNull.Value;
+			dbCommand.Parameters["@receiptNo"].Value = (object)receiptNo ?? System.DBNull.Value;
+			dbCommand.Parameters["@cashierID"].Value = (object)cashierID ?? System.DBNull.Value;
+			dbCommand.Parameters["@balance"].Value = (object)balance ?? System.DBNull.Value;
+			dbCommand.Parameters["@bankID"].Value = (object)bankID ?? System.DBNull.Value;
+			dbCommand.Parameters["@paymentVoucher"].Value = (object)paymentVoucher ?? System.DBNull.Value;
 			// With a transaction, the caller owns commit and rollback. Without one, the command
 			// runs on its own connection.
 			if (transaction == null) database.ExecuteNonQuery(dbCommand);
