@@ -172,11 +172,11 @@ namespace VelveRia.Classes.Data.School
 			// DiscoverParameters asks the database for the procedure's parameter list, so the
 			// names used below must match it exactly or the indexer throws.
 			db.DiscoverParameters(dbCommand);
-			dbCommand.Parameters["@fundID"].Value = fundID;
-			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@termID"].Value = termID;
-			dbCommand.Parameters["@feesItemID"].Value = feesItemID;
-			dbCommand.Parameters["@amount"].Value = amount;
+			dbCommand.Parameters["@fundID"].Value = (object)fundID ?? DBNull.Value;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+			dbCommand.Parameters["@termID"].Value = (object)termID ?? DBNull.Value;
+			dbCommand.Parameters["@feesItemID"].Value = (object)feesItemID ?? DBNull.Value;
+			dbCommand.Parameters["@amount"].Value = (object)amount ?? DBNull.Value;
 			if (transaction != null) db.ExecuteNonQuery(dbCommand, transaction);
 			else db.ExecuteNonQuery(dbCommand);
 		}
