@@ -363,12 +363,12 @@ namespace VelveRia.Classes.Data.School {
 			
 			database.DiscoverParameters(dbCommand);
 
-			((SqlParameter)dbCommand.Parameters["@schoolID"]).Value = schoolID;
-			((SqlParameter)dbCommand.Parameters["@title"]).Value = title;
-			((SqlParameter)dbCommand.Parameters["@signature"]).Value = signature;
-			((SqlParameter)dbCommand.Parameters["@contentType"]).Value = contentType;
-			((SqlParameter)dbCommand.Parameters["@descr"]).Value = descr;
-			((SqlParameter)dbCommand.Parameters["@onBill"]).Value = onBill;
+			((SqlParameter)dbCommand.Parameters["@schoolID"]).Value = (object)schoolID ?? System.DBNull.Value;
+			((SqlParameter)dbCommand.Parameters["@title"]).Value = (object)title ?? System.DBNull.Value;
+			((SqlParameter)dbCommand.Parameters["@signature"]).Value = (object)signature ?? System.DBNull.Value;
+			((SqlParameter)dbCommand.Parameters["@contentType"]).Value = (object)contentType ?? System.DBNull.Value;
+			((SqlParameter)dbCommand.Parameters["@descr"]).Value = (object)descr ?? System.DBNull.Value;
+			((SqlParameter)dbCommand.Parameters["@onBill"]).Value = (object)onBill ?? System.DBNull.Value;
 
 			if ( transaction == null )			
 				database.ExecuteNonQuery(dbCommand);			
