@@ -378,12 +378,12 @@ namespace VelveRia.Classes.Data.School
 			// Asks the server for the parameter list on every call, adding a round trip per
 			// update.
 			db.DiscoverParameters(dbCommand);
-			dbCommand.Parameters["@auditID"].Value = (object)auditID;
-			dbCommand.Parameters["@effectedBy"].Value = (object)effectedBy;
-			dbCommand.Parameters["@fieldAffect"].Value = (object)fieldAffect;
-			dbCommand.Parameters["@action"].Value = (object)action;
-			dbCommand.Parameters["@actionDetails"].Value = (object)actionDetails;
-			dbCommand.Parameters["@effectedDate"].Value = (object)effectedDate;
+			dbCommand.Parameters["@auditID"].Value = (object)auditID ?? DBNull.Value;
+			dbCommand.Parameters["@effectedBy"].Value = (object)effectedBy ?? DBNull.Value;
+			dbCommand.Parameters["@fieldAffect"].Value = (object)fieldAffect ?? DBNull.Value;
+			dbCommand.Parameters["@action"].Value = (object)action ?? DBNull.Value;
+			dbCommand.Parameters["@actionDetails"].Value = (object)actionDetails ?? DBNull.Value;
+			dbCommand.Parameters["@effectedDate"].Value = (object)effectedDate ?? DBNull.Value;
 			// The affected-row count is discarded, so a missing AuditID produces no error here.
 			if (transaction == null)
 				db.ExecuteNonQuery(dbCommand);
