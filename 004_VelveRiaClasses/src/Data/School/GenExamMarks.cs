@@ -267,14 +267,14 @@ namespace VelveRia.Classes.Data.School
 			// the parameter.
 			database.DiscoverParameters(dbCommand);
 
-			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@studentID"].Value = studentID;
-			dbCommand.Parameters["@termID"].Value = termID;
-			dbCommand.Parameters["@examID"].Value = examID;
-			dbCommand.Parameters["@classID"].Value = classID;
-			dbCommand.Parameters["@marks"].Value = marks;
-			dbCommand.Parameters["@classPosition"].Value = classPosition;
-			dbCommand.Parameters["@levelPosition"].Value = levelPosition;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? System.DBNull.Value;
+			dbCommand.Parameters["@studentID"].Value = (object)studentID ?? System.DBNull.Value;
+			dbCommand.Parameters["@termID"].Value = (object)termID ?? System.DBNull.Value;
+			dbCommand.Parameters["@examID"].Value = (object)examID ?? System.DBNull.Value;
+			dbCommand.Parameters["@classID"].Value = (object)classID ?? System.DBNull.Value;
+			dbCommand.Parameters["@marks"].Value = (object)marks ?? System.DBNull.Value;
+			dbCommand.Parameters["@classPosition"].Value = (object)classPosition ?? System.DBNull.Value;
+			dbCommand.Parameters["@levelPosition"].Value = (object)levelPosition ?? System.DBNull.Value;
 
 			if (transaction == null)
 				database.ExecuteNonQuery(dbCommand);
