@@ -215,7 +215,7 @@ namespace VelveRia.Classes.Data.School
 		/// <summary>
 		/// Parameters are discovered from the procedure and then set by name, so each name must
 		/// match a procedure parameter. Nullables with no value and null strings are assigned as
-		/// they are, not as DBNull, while the instance Update converts them through MapTo.
+		/// DBNull, as the instance Update does through MapTo.
 		/// </summary>
 		public static void Update(System.String schoolID, System.String examID, System.String termID, System.String examName, System.Nullable<System.Double> totalMarks, System.Nullable<System.Boolean> onTermReport, DbTransaction transaction) {
 			Database db = DatabaseFactory.CreateDatabase();
@@ -223,12 +223,12 @@ namespace VelveRia.Classes.Data.School
 			DbCommand dbCommand = db.GetStoredProcCommand(sqlCommand);
 			db.DiscoverParameters(dbCommand);
 
-			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@examID"].Value = examID;
-			dbCommand.Parameters["@termID"].Value = termID;
-			dbCommand.Parameters["@examName"].Value = examName;
-			dbCommand.Parameters["@totalMarks"].Value = totalMarks;
-			dbCommand.Parameters["@onTermReport"].Value = onTermReport;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+			dbCommand.Parameters["@examID"].Value = (object)examID ?? DBNull.Value;
+			dbCommand.Parameters["@termID"].Value = (object)termID ?? DBNull.Value;
+			dbCommand.Parameters["@examName"].Value = (object)examName ?? DBNull.Value;
+			dbCommand.Parameters["@totalMarks"].Value = (object)totalMarks ?? DBNull.Value;
+			dbCommand.Parameters["@onTermReport"].Value = (object)onTermReport ?? DBNull.Value;
 
             if (transaction == null) db.ExecuteNonQuery(dbCommand);
             else db.ExecuteNonQuery(dbCommand, transaction);
