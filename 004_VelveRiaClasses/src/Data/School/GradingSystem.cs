@@ -379,14 +379,14 @@ namespace VelveRia.Classes.Data.School
 
             dB.DiscoverParameters(dbCommand);
 
-            dbCommand.Parameters["@gradeID"].Value = gradeID;
-            dbCommand.Parameters["@schoolID"].Value = schoolID;
-            dbCommand.Parameters["@marksFrom"].Value = marksFrom;
-            dbCommand.Parameters["@marksTo"].Value = marksTo;
-            dbCommand.Parameters["@grade"].Value = grade;
-            dbCommand.Parameters["@points"].Value = points;
-            dbCommand.Parameters["@remark"].Value = remark;
-            dbCommand.Parameters["@classGroupID"].Value = classGroupID;
+            dbCommand.Parameters["@gradeID"].Value = (object)gradeID ?? DBNull.Value;
+            dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+            dbCommand.Parameters["@marksFrom"].Value = (object)marksFrom ?? DBNull.Value;
+            dbCommand.Parameters["@marksTo"].Value = (object)marksTo ?? DBNull.Value;
+            dbCommand.Parameters["@grade"].Value = (object)grade ?? DBNull.Value;
+            dbCommand.Parameters["@points"].Value = (object)points ?? DBNull.Value;
+            dbCommand.Parameters["@remark"].Value = (object)remark ?? DBNull.Value;
+            dbCommand.Parameters["@classGroupID"].Value = (object)classGroupID ?? DBNull.Value;
 
                 // A null transaction runs on its own connection. Otherwise the update joins the
                 // caller's transaction.
