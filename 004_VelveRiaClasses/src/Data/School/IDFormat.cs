@@ -262,10 +262,10 @@ namespace VelveRia.Classes.Data.School
             // order here does not matter.
             DbCommand dbCommand = database.GetStoredProcCommand(sqlCommand);
             database.DiscoverParameters(dbCommand);
-            dbCommand.Parameters["@idType"].Value = idType;
-            dbCommand.Parameters["@schoolID"].Value = schoolID;
-            dbCommand.Parameters["@idFormat"].Value = idFormat;
-            dbCommand.Parameters["@idLength"].Value = idLength;
+            dbCommand.Parameters["@idType"].Value = (object)idType ?? DBNull.Value;
+            dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+            dbCommand.Parameters["@idFormat"].Value = (object)idFormat ?? DBNull.Value;
+            dbCommand.Parameters["@idLength"].Value = (object)idLength ?? DBNull.Value;
 
             if (transaction == null) { database.ExecuteNonQuery(dbCommand); }
             else { database.ExecuteNonQuery(dbCommand, transaction); }
