@@ -230,11 +230,11 @@ namespace VelveRia.Classes.Data.School
 			// Insert.
 			database.DiscoverParameters(dbCommand);
 
-			dbCommand.Parameters["@studentID"].Value = studentID;
-			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@feesItemID"].Value = feesItemID;
-			dbCommand.Parameters["@itemDesc"].Value = itemDesc;
-			dbCommand.Parameters["@amount"].Value = amount;
+			dbCommand.Parameters["@studentID"].Value = (object)studentID ?? System.DBNull.Value;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? System.DBNull.Value;
+			dbCommand.Parameters["@feesItemID"].Value = (object)feesItemID ?? System.DBNull.Value;
+			dbCommand.Parameters["@itemDesc"].Value = (object)itemDesc ?? System.DBNull.Value;
+			dbCommand.Parameters["@amount"].Value = (object)amount ?? System.DBNull.Value;
 
 			if (transaction == null)
 				database.ExecuteNonQuery(dbCommand);
