@@ -320,12 +320,12 @@ namespace VelveRia.Classes.Data.School
             dbCommand.Parameters["@schoolID"].Value = schoolID;
             dbCommand.Parameters["@studentID"].Value = studentID;
             dbCommand.Parameters["@feesItemID"].Value = feesItemID;
-            dbCommand.Parameters["@termID"].Value = termID;
-            // A null nullable value is assigned as plain null, not DBNull.Value.
-            dbCommand.Parameters["@amount"].Value = amount;
-            dbCommand.Parameters["@paid"].Value = paid;
-            dbCommand.Parameters["@datePaid"].Value = datePaid;
-            dbCommand.Parameters["@receiptNo"].Value = receiptNo;
+            dbCommand.Parameters["@termID"].Value = (object)termID ?? DBNull.Value;
+            // A null nullable value is assigned as DBNull.Value.
+            dbCommand.Parameters["@amount"].Value = (object)amount ?? DBNull.Value;
+            dbCommand.Parameters["@paid"].Value = (object)paid ?? DBNull.Value;
+            dbCommand.Parameters["@datePaid"].Value = (object)datePaid ?? DBNull.Value;
+            dbCommand.Parameters["@receiptNo"].Value = (object)receiptNo ?? DBNull.Value;
             if (transaction == null)
                 database.ExecuteNonQuery(dbCommand);
             else
