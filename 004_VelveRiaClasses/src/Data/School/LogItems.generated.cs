@@ -413,15 +413,15 @@ namespace VelveRia.Classes.Data.School
             // Each name must match the procedure's, or the indexer throws.
             database.DiscoverParameters(dbCommand);
 
-            dbCommand.Parameters["@eventId"].Value = eventId;
-            dbCommand.Parameters["@logDateTime"].Value = logDateTime;
-            dbCommand.Parameters["@source"].Value = source;
-            dbCommand.Parameters["@message"].Value = message;
-            dbCommand.Parameters["@form"].Value = form;
-            dbCommand.Parameters["@queryString"].Value = queryString;
-            dbCommand.Parameters["@targetSite"].Value = targetSite;
-            dbCommand.Parameters["@stackTrace"].Value = stackTrace;
-            dbCommand.Parameters["@referer"].Value = referer;
+            dbCommand.Parameters["@eventId"].Value = (object)eventId ?? DBNull.Value;
+            dbCommand.Parameters["@logDateTime"].Value = (object)logDateTime ?? DBNull.Value;
+            dbCommand.Parameters["@source"].Value = (object)source ?? DBNull.Value;
+            dbCommand.Parameters["@message"].Value = (object)message ?? DBNull.Value;
+            dbCommand.Parameters["@form"].Value = (object)form ?? DBNull.Value;
+            dbCommand.Parameters["@queryString"].Value = (object)queryString ?? DBNull.Value;
+            dbCommand.Parameters["@targetSite"].Value = (object)targetSite ?? DBNull.Value;
+            dbCommand.Parameters["@stackTrace"].Value = (object)stackTrace ?? DBNull.Value;
+            dbCommand.Parameters["@referer"].Value = (object)referer ?? DBNull.Value;
 
 
             // With a transaction, the command runs inside it and nothing is committed or rolled
