@@ -236,9 +236,9 @@ namespace VelveRia.Classes.Data.School
 			// procedure's, or the lookup throws.
 			db.DiscoverParameters(procCommand);
 
-			procCommand.Parameters["@schoolID"].Value = schoolID;
-			procCommand.Parameters["@termID"].Value = termID;
-			procCommand.Parameters["@beginDate"].Value = beginDate;
+			procCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+			procCommand.Parameters["@termID"].Value = (object)termID ?? DBNull.Value;
+			procCommand.Parameters["@beginDate"].Value = (object)beginDate ?? DBNull.Value;
 
 			if (transaction == null)
 				db.ExecuteNonQuery(procCommand);
