@@ -317,15 +317,15 @@ namespace VelveRia.Classes.Data.School
 			// names used below must exist on OtherPayment_UPDATE or the indexer throws.
 			db.DiscoverParameters(cmd);
             
-			cmd.Parameters["@paymentID"].Value = paymentID;
-			cmd.Parameters["@schoolID"].Value = schoolID;
-			cmd.Parameters["@termID"].Value = termID;
-			cmd.Parameters["@amount"].Value = amount;
-			cmd.Parameters["@paymentTypeID"].Value = paymentTypeID;
-			cmd.Parameters["@descr"].Value = descr;
-			cmd.Parameters["@receiptNo"].Value = receiptNo;
-			cmd.Parameters["@cashierID"].Value = cashierID;
-			cmd.Parameters["@paymentDate"].Value = paymentDate;
+			cmd.Parameters["@paymentID"].Value = (object)paymentID ?? System.DBNull.Value;
+			cmd.Parameters["@schoolID"].Value = (object)schoolID ?? System.DBNull.Value;
+			cmd.Parameters["@termID"].Value = (object)termID ?? System.DBNull.Value;
+			cmd.Parameters["@amount"].Value = (object)amount ?? System.DBNull.Value;
+			cmd.Parameters["@paymentTypeID"].Value = (object)paymentTypeID ?? System.DBNull.Value;
+			cmd.Parameters["@descr"].Value = (object)descr ?? System.DBNull.Value;
+			cmd.Parameters["@receiptNo"].Value = (object)receiptNo ?? System.DBNull.Value;
+			cmd.Parameters["@cashierID"].Value = (object)cashierID ?? System.DBNull.Value;
+			cmd.Parameters["@paymentDate"].Value = (object)paymentDate ?? System.DBNull.Value;
 
 			if(transaction == null)
 				db.ExecuteNonQuery(cmd);
