@@ -453,13 +453,12 @@ namespace VelveRia.Classes.Data.School
             dbCommand.Parameters["@schoolID"].Value = schoolID;
             dbCommand.Parameters["@studentID"].Value = studentID;
             dbCommand.Parameters["@termID"].Value = termID;
-            dbCommand.Parameters["@classID"].Value = classID;
-            // A null argument leaves Value null. SqlClient sends that as an omitted parameter, not
-            // as NULL.
-            dbCommand.Parameters["@totalMarks"].Value = totalMarks;
-            dbCommand.Parameters["@overallClassPos"].Value = overallClassPos;
-            dbCommand.Parameters["@overallLevelPos"].Value = overallLevelPos;
-            dbCommand.Parameters["@catID"].Value = catID;
+            dbCommand.Parameters["@classID"].Value = (object)classID ?? DBNull.Value;
+            // A null argument is stored as DBNull.Value, so the procedure receives NULL.
+            dbCommand.Parameters["@totalMarks"].Value = (object)totalMarks ?? DBNull.Value;
+            dbCommand.Parameters["@overallClassPos"].Value = (object)overallClassPos ?? DBNull.Value;
+            dbCommand.Parameters["@overallLevelPos"].Value = (object)overallLevelPos ?? DBNull.Value;
+            dbCommand.Parameters["@catID"].Value = (object)catID ?? DBNull.Value;
 
             if (transaction != null)
                 database.ExecuteNonQuery(dbCommand, transaction);
