@@ -195,10 +195,10 @@ namespace VelveRia.Classes.Data.School
             // below. This costs an extra round trip on each call.
             database.DiscoverParameters(dbCommand);
 
-            dbCommand.Parameters["@schoolID"].Value = schoolID;
-            dbCommand.Parameters["@parentUserID"].Value = parentUserID;
-            dbCommand.Parameters["@studentID"].Value = studentID;
-            dbCommand.Parameters["@assignedDate"].Value = assignedDate;
+            dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+            dbCommand.Parameters["@parentUserID"].Value = (object)parentUserID ?? DBNull.Value;
+            dbCommand.Parameters["@studentID"].Value = (object)studentID ?? DBNull.Value;
+            dbCommand.Parameters["@assignedDate"].Value = (object)assignedDate ?? DBNull.Value;
                         
             // Execute the query taking note of transaction state.
             if (transaction == null)
