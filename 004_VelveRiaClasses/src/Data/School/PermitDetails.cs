@@ -210,13 +210,13 @@ namespace VelveRia.Classes.Data.School
 			
 			db.DiscoverParameters(dbCommand);
 			
-			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@termID"].Value = termID;
-			dbCommand.Parameters["@studentID"].Value = studentID;
-			dbCommand.Parameters["@permitNo"].Value = permitNo;
-			dbCommand.Parameters["@permitDate"].Value = permitDate;
-			dbCommand.Parameters["@expiry"].Value = expiry;
-			dbCommand.Parameters["@type"].Value = type;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+			dbCommand.Parameters["@termID"].Value = (object)termID ?? DBNull.Value;
+			dbCommand.Parameters["@studentID"].Value = (object)studentID ?? DBNull.Value;
+			dbCommand.Parameters["@permitNo"].Value = (object)permitNo ?? DBNull.Value;
+			dbCommand.Parameters["@permitDate"].Value = permitDate.HasValue ? (object)permitDate.Value : DBNull.Value;
+			dbCommand.Parameters["@expiry"].Value = expiry.HasValue ? (object)expiry.Value : DBNull.Value;
+			dbCommand.Parameters["@type"].Value = (object)type ?? DBNull.Value;
 			
 			if (transaction == null) db.ExecuteNonQuery(dbCommand);
 			else db.ExecuteNonQuery(dbCommand, transaction);
