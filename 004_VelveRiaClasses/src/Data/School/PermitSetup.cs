@@ -204,9 +204,9 @@ namespace VelveRia.Classes.Data.School {
 			// name; the names used below must match the procedure's parameter names.
 			db.DiscoverParameters(dbCommand);
 
-			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@percentage"].Value = percentage;
-			dbCommand.Parameters["@expiry"].Value = expiry;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+			dbCommand.Parameters["@percentage"].Value = (object)percentage ?? DBNull.Value;
+			dbCommand.Parameters["@expiry"].Value = (object)expiry ?? DBNull.Value;
 
 			if (transaction == null) {
 				db.ExecuteNonQuery(dbCommand);
