@@ -178,7 +178,7 @@ namespace VelveRia.Classes.Data.School
 	
 		/// <summary>
 		/// Parameters are found by name after discovery, so every @ name must exist in the
-		/// procedure. Null values go in as plain null, not DBNull.
+		/// procedure. Null values go in as DBNull.
 		/// </summary>
 		public static void Update(string remarkID, string schoolID, string remarkName, string descr, bool? reportshow, string classGroupID, bool? canEdit, DbTransaction transaction)
 		{
@@ -186,13 +186,13 @@ namespace VelveRia.Classes.Data.School
 			Database db = DatabaseFactory.CreateDatabase();
 			DbCommand dbCommand = db.GetStoredProcCommand(SP);
 			db.DiscoverParameters(dbCommand);
-			dbCommand.Parameters["@remarkID"].Value = remarkID;
-			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@remarkName"].Value = remarkName;
-			dbCommand.Parameters["@descr"].Value = descr;
-			dbCommand.Parameters["@reportshow"].Value = reportshow;
-			dbCommand.Parameters["@classGroupID"].Value = classGroupID;
-			dbCommand.Parameters["@canEdit"].Value = canEdit;
+			dbCommand.Parameters["@remarkID"].Value = (object)remarkID ?? DBNull.Value;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+			dbCommand.Parameters["@remarkName"].Value = (object)remarkName ?? DBNull.Value;
+			dbCommand.Parameters["@descr"].Value = (object)descr ?? DBNull.Value;
+			dbCommand.Parameters["@reportshow"].Value = (object)reportshow ?? DBNull.Value;
+			dbCommand.Parameters["@classGroupID"].Value = (object)classGroupID ?? DBNull.Value;
+			dbCommand.Parameters["@canEdit"].Value = (object)canEdit ?? DBNull.Value;
 			
 			if (transaction == null)
 			db.ExecuteNonQuery(dbCommand);
