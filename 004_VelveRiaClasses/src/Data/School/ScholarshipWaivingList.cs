@@ -141,11 +141,11 @@ namespace VelveRia.Classes.Data.School
 			database.DiscoverParameters(dbCommand);
 
 			// map the object properties to the parameters
-			dbCommand.Parameters["@waivingID"].Value = waivingID;
-			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@scholarshipID"].Value = scholarshipID;
-			dbCommand.Parameters["@feesItemID"].Value = feesItemID;
-			dbCommand.Parameters["@percentage"].Value = percentage;
+			dbCommand.Parameters["@waivingID"].Value = (object)waivingID ?? DBNull.Value;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+			dbCommand.Parameters["@scholarshipID"].Value = (object)scholarshipID ?? DBNull.Value;
+			dbCommand.Parameters["@feesItemID"].Value = (object)feesItemID ?? DBNull.Value;
+			dbCommand.Parameters["@percentage"].Value = (object)percentage ?? DBNull.Value;
 
 			// execute the command
 			if (transaction == null)
