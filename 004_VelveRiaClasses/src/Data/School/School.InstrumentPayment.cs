@@ -442,16 +442,16 @@ namespace VelveRia.Classes.Data.School
 			// DiscoverParameters queries the database for the procedure's parameters, which costs
 			// an extra round trip on every call.
 			db.DiscoverParameters(dbCommand);			// ##### Set the parameter values.
-			dbCommand.Parameters["@itemID"].Value = itemID;
-			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@studentID"].Value = studentID;
-			dbCommand.Parameters["@feesItemID"].Value = feesItemID;
-			dbCommand.Parameters["@itemDesc"].Value = itemDesc;
-			dbCommand.Parameters["@termID"].Value = termID;
-			dbCommand.Parameters["@amount"].Value = amount;
-			dbCommand.Parameters["@receiptNo"].Value = receiptNo;
-			dbCommand.Parameters["@datePaid"].Value = datePaid;
-			dbCommand.Parameters["@paid"].Value = paid;
+			dbCommand.Parameters["@itemID"].Value = (object)itemID ?? DBNull.Value;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+			dbCommand.Parameters["@studentID"].Value = (object)studentID ?? DBNull.Value;
+			dbCommand.Parameters["@feesItemID"].Value = (object)feesItemID ?? DBNull.Value;
+			dbCommand.Parameters["@itemDesc"].Value = (object)itemDesc ?? DBNull.Value;
+			dbCommand.Parameters["@termID"].Value = (object)termID ?? DBNull.Value;
+			dbCommand.Parameters["@amount"].Value = (object)amount ?? DBNull.Value;
+			dbCommand.Parameters["@receiptNo"].Value = (object)receiptNo ?? DBNull.Value;
+			dbCommand.Parameters["@datePaid"].Value = (object)datePaid ?? DBNull.Value;
+			dbCommand.Parameters["@paid"].Value = (object)paid ?? DBNull.Value;
 
 			// ###### Execute the update, using the transaction if available.
 			if (transaction == null)
