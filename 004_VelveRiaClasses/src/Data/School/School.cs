@@ -372,21 +372,21 @@ public class School
         // Parameters are set by name after discovery, so the order of these assignments does not
         // matter. Only the names must match the procedure.
         database.DiscoverParameters(dbCommand);
-        dbCommand.Parameters["@schoolID"].Value = schoolID;
-        dbCommand.Parameters["@name"].Value = name;
-        dbCommand.Parameters["@head"].Value = head;
-        dbCommand.Parameters["@address"].Value = address;
-        dbCommand.Parameters["@email"].Value = email;
-        dbCommand.Parameters["@phoneNo"].Value = phoneNo;
-        dbCommand.Parameters["@place"].Value = place;
-        dbCommand.Parameters["@countryID"].Value = countryID;
-        dbCommand.Parameters["@themeID"].Value = themeID;
-        dbCommand.Parameters["@generateID"].Value = generateID;
-        dbCommand.Parameters["@initials"].Value = initials;
-        dbCommand.Parameters["@logo"].Value = logo;
-        dbCommand.Parameters["@contentType"].Value = contentType;
-        dbCommand.Parameters["@feesReceiptTempID"].Value = feesReceiptTempID;
-        dbCommand.Parameters["@otherPmtReceiptTempID"].Value = otherPmtReceiptTempID;
+        dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? System.DBNull.Value;
+        dbCommand.Parameters["@name"].Value = (object)name ?? System.DBNull.Value;
+        dbCommand.Parameters["@head"].Value = (object)head ?? System.DBNull.Value;
+        dbCommand.Parameters["@address"].Value = (object)address ?? System.DBNull.Value;
+        dbCommand.Parameters["@email"].Value = (object)email ?? System.DBNull.Value;
+        dbCommand.Parameters["@phoneNo"].Value = (object)phoneNo ?? System.DBNull.Value;
+        dbCommand.Parameters["@place"].Value = (object)place ?? System.DBNull.Value;
+        dbCommand.Parameters["@countryID"].Value = (object)countryID ?? System.DBNull.Value;
+        dbCommand.Parameters["@themeID"].Value = (object)themeID ?? System.DBNull.Value;
+        dbCommand.Parameters["@generateID"].Value = (object)generateID ?? System.DBNull.Value;
+        dbCommand.Parameters["@initials"].Value = (object)initials ?? System.DBNull.Value;
+        dbCommand.Parameters["@logo"].Value = (object)logo ?? System.DBNull.Value;
+        dbCommand.Parameters["@contentType"].Value = (object)contentType ?? System.DBNull.Value;
+        dbCommand.Parameters["@feesReceiptTempID"].Value = (object)feesReceiptTempID ?? System.DBNull.Value;
+        dbCommand.Parameters["@otherPmtReceiptTempID"].Value = (object)otherPmtReceiptTempID ?? System.DBNull.Value;
         
         if (transaction == null)
             database.ExecuteNonQuery(dbCommand);
