@@ -192,11 +192,11 @@ namespace VelveRia.Classes.Data.School
             // This round-trip discovers the procedure's parameters so they can be set by name
             // rather than by position.
             db.DiscoverParameters(dbCmd);
-            dbCmd.Parameters["@schoolID"].Value = schoolID;
-            dbCmd.Parameters["@yearID"].Value = yearID;
-            dbCmd.Parameters["@academicYear"].Value = academicYear;
-            dbCmd.Parameters["@abbrev"].Value = abbrev;
-            dbCmd.Parameters["@isCurrent"].Value = isCurrent;
+            dbCmd.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+            dbCmd.Parameters["@yearID"].Value = (object)yearID ?? DBNull.Value;
+            dbCmd.Parameters["@academicYear"].Value = (object)academicYear ?? DBNull.Value;
+            dbCmd.Parameters["@abbrev"].Value = (object)abbrev ?? DBNull.Value;
+            dbCmd.Parameters["@isCurrent"].Value = (object)isCurrent ?? DBNull.Value;
 
             if (transaction == null) db.ExecuteNonQuery(dbCmd);
             else db.ExecuteNonQuery(dbCmd, transaction);
