@@ -290,12 +290,12 @@ namespace VelveRia.Classes.Data.School
             database.DiscoverParameters(dbCommand);
 	
 
-            dbCommand.Parameters["@scoreTypeID"].Value = scoreTypeID;
-            dbCommand.Parameters["@schoolID"].Value = schoolID;
-            dbCommand.Parameters["@scoreType"].Value = scoreType;
-            dbCommand.Parameters["@percentage"].Value = percentage;
-            dbCommand.Parameters["@classGroupID"].Value = classGroupID;
-            dbCommand.Parameters["@sortIndex"].Value = sortIndex;
+            dbCommand.Parameters["@scoreTypeID"].Value = (object)scoreTypeID ?? DBNull.Value;
+            dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+            dbCommand.Parameters["@scoreType"].Value = (object)scoreType ?? DBNull.Value;
+            dbCommand.Parameters["@percentage"].Value = (object)percentage ?? DBNull.Value;
+            dbCommand.Parameters["@classGroupID"].Value = (object)classGroupID ?? DBNull.Value;
+            dbCommand.Parameters["@sortIndex"].Value = (object)sortIndex ?? DBNull.Value;
 
             if (transaction == null)
                 database.ExecuteNonQuery(dbCommand);
