@@ -258,13 +258,13 @@ namespace VelveRia.Classes.Data.School {
 			// procedure's declared parameter names exactly.
 			db.DiscoverParameters(dbCommand);
 			
-			dbCommand.Parameters["@signID"].Value				= signID;
-			dbCommand.Parameters["@schoolID"].Value				= schoolID;
-			dbCommand.Parameters["@title"].Value				= title;
-			dbCommand.Parameters["@signature"].Value			= signature;
-			dbCommand.Parameters["@contentType"].Value			= contentType;
-			dbCommand.Parameters["@descr"].Value				= descr;
-			dbCommand.Parameters["@terminalReport"].Value		= terminalReport;
+			dbCommand.Parameters["@signID"].Value				= (object)signID ?? DBNull.Value;
+			dbCommand.Parameters["@schoolID"].Value				= (object)schoolID ?? DBNull.Value;
+			dbCommand.Parameters["@title"].Value				= (object)title ?? DBNull.Value;
+			dbCommand.Parameters["@signature"].Value			= (object)signature ?? DBNull.Value;
+			dbCommand.Parameters["@contentType"].Value			= (object)contentType ?? DBNull.Value;
+			dbCommand.Parameters["@descr"].Value				= (object)descr ?? DBNull.Value;
+			dbCommand.Parameters["@terminalReport"].Value		= (object)terminalReport ?? DBNull.Value;
 
 			if (transaction != null)
 				db.ExecuteNonQuery(dbCommand, transaction);
