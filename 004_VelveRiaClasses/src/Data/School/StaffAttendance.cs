@@ -225,12 +225,12 @@ namespace VelveRia.Classes.Data.School
 			// names indexed below must match the stored procedure's declared parameter names
 			// exactly.
 			dB.DiscoverParameters(dbCommand);
-			dbCommand.Parameters["@attendanceID"].Value = attendanceID;
-			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@teacherID"].Value = teacherID;
-			dbCommand.Parameters["@termID"].Value = termID;
-			dbCommand.Parameters["@present"].Value = present;
-			dbCommand.Parameters["@date"].Value = date;
+			dbCommand.Parameters["@attendanceID"].Value = (object)attendanceID ?? System.DBNull.Value;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? System.DBNull.Value;
+			dbCommand.Parameters["@teacherID"].Value = (object)teacherID ?? System.DBNull.Value;
+			dbCommand.Parameters["@termID"].Value = (object)termID ?? System.DBNull.Value;
+			dbCommand.Parameters["@present"].Value = (object)present ?? System.DBNull.Value;
+			dbCommand.Parameters["@date"].Value = (object)date ?? System.DBNull.Value;
 			
 			if (transaction == null) dB.ExecuteNonQuery(dbCommand);
 			else dB.ExecuteNonQuery(dbCommand, transaction);
