@@ -404,14 +404,14 @@ namespace VelveRia.Classes.Data.School
 			// Asks the server for the procedure's parameter list on every call, which costs one
 			// extra round trip per update.
 			db.DiscoverParameters(dbCommand);
-			dbCommand.Parameters["@staffID"].Value = (object)staffID;
-			dbCommand.Parameters["@schoolID"].Value = (object)schoolID;
-			dbCommand.Parameters["@title"].Value = (object)title;
-			dbCommand.Parameters["@contactName"].Value = (object)contactName;
-			dbCommand.Parameters["@phone"].Value = (object)phone;
-			dbCommand.Parameters["@email"].Value = (object)email;
-			dbCommand.Parameters["@countryID"].Value = (object)countryID;
-			dbCommand.Parameters["@notes"].Value = (object)notes;
+			dbCommand.Parameters["@staffID"].Value = (object)staffID ?? DBNull.Value;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+			dbCommand.Parameters["@title"].Value = (object)title ?? DBNull.Value;
+			dbCommand.Parameters["@contactName"].Value = (object)contactName ?? DBNull.Value;
+			dbCommand.Parameters["@phone"].Value = (object)phone ?? DBNull.Value;
+			dbCommand.Parameters["@email"].Value = (object)email ?? DBNull.Value;
+			dbCommand.Parameters["@countryID"].Value = (object)countryID ?? DBNull.Value;
+			dbCommand.Parameters["@notes"].Value = (object)notes ?? DBNull.Value;
 			// The affected-row count is discarded, so updating a key that does not exist raises no
 			// error here.
 			if (transaction == null)
