@@ -265,11 +265,11 @@ namespace VelveRia.Classes.Data.School
 			database.DiscoverParameters(dbCommand);
 
 
-			dbCommand.Parameters["@posID"].Value = posID;   
-			dbCommand.Parameters["@schoolID"].Value = schoolID;   
-			dbCommand.Parameters["@position"].Value = position;   
-			// A null Teach is assigned as null, not DBNull.Value.
-			dbCommand.Parameters["@teach"].Value = teach;   
+			dbCommand.Parameters["@posID"].Value = (object)posID ?? System.DBNull.Value;   
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? System.DBNull.Value;   
+			dbCommand.Parameters["@position"].Value = (object)position ?? System.DBNull.Value;   
+			// A null Teach is assigned as DBNull.Value.
+			dbCommand.Parameters["@teach"].Value = (object)teach ?? System.DBNull.Value;   
 			
 			if (transaction == null)
 				database.ExecuteNonQuery(dbCommand);
