@@ -207,10 +207,10 @@ namespace VelveRia.Classes.Data.School
             DbCommand dbCommand = db.GetStoredProcCommand(spName);
 
             db.DiscoverParameters(dbCommand);
-            dbCommand.Parameters["@schoolID"].Value = schoolID;
-            dbCommand.Parameters["@idFormat"].Value = idFormat;
-            dbCommand.Parameters["@idLength"].Value = idLength;
-            dbCommand.Parameters["@genID"].Value = genID;
+            dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+            dbCommand.Parameters["@idFormat"].Value = (object)idFormat ?? DBNull.Value;
+            dbCommand.Parameters["@idLength"].Value = (object)idLength ?? DBNull.Value;
+            dbCommand.Parameters["@genID"].Value = (object)genID ?? DBNull.Value;
 
             if (transaction == null)
                 db.ExecuteNonQuery(dbCommand);
