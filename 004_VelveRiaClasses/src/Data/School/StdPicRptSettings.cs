@@ -213,10 +213,10 @@ namespace VelveRia.Classes.Data.School
             DbCommand dbCommand = db.GetStoredProcCommand(spName);
 
             db.DiscoverParameters(dbCommand);
-            dbCommand.Parameters["@settingID"].Value = settingID;
-            dbCommand.Parameters["@schoolD"].Value = schoolD;
-            dbCommand.Parameters["@reportName"].Value = reportName;
-            dbCommand.Parameters["@showPic"].Value = showPic;
+            dbCommand.Parameters["@settingID"].Value = (object)settingID ?? DBNull.Value;
+            dbCommand.Parameters["@schoolD"].Value = (object)schoolD ?? DBNull.Value;
+            dbCommand.Parameters["@reportName"].Value = (object)reportName ?? DBNull.Value;
+            dbCommand.Parameters["@showPic"].Value = (object)showPic ?? DBNull.Value;
 
             if (transaction == null)
                 db.ExecuteNonQuery(dbCommand);
