@@ -218,11 +218,11 @@ namespace VelveRia.Classes.Data.School
 
 			dbCommand.Parameters["@studentID"].Value = studentID;
 			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@classID"].Value = classID;
+			dbCommand.Parameters["@classID"].Value = (object) classID ?? DBNull.Value;
 			dbCommand.Parameters["@termID"].Value = termID;
-			dbCommand.Parameters["@dateAssigned"].Value = dateAssigned;
-			dbCommand.Parameters["@dormID"].Value = dormID;
-			dbCommand.Parameters["@scholarshipID"].Value = scholarshipID;
+			dbCommand.Parameters["@dateAssigned"].Value = (object) dateAssigned ?? DBNull.Value;
+			dbCommand.Parameters["@dormID"].Value = (object) dormID ?? DBNull.Value;
+			dbCommand.Parameters["@scholarshipID"].Value = (object) scholarshipID ?? DBNull.Value;
 		  
 			if (transaction == null)
 				db.ExecuteNonQuery(dbCommand);
