@@ -343,10 +343,10 @@ namespace VelveRia.Classes.Data.School
 			procCommand.Parameters["@examID"].Value = examID;
 			procCommand.Parameters["@studentID"].Value = studentID;
 			procCommand.Parameters["@schoolID"].Value = schoolID;
-			procCommand.Parameters["@extExamID"].Value = extExamID;
-			procCommand.Parameters["@location"].Value = location;
-			procCommand.Parameters["@examDate"].Value = examDate;
-			procCommand.Parameters["@comment"].Value = comment;
+			procCommand.Parameters["@extExamID"].Value = (object)extExamID ?? DBNull.Value;
+			procCommand.Parameters["@location"].Value = (object)location ?? DBNull.Value;
+			procCommand.Parameters["@examDate"].Value = (object)examDate ?? DBNull.Value;
+			procCommand.Parameters["@comment"].Value = (object)comment ?? DBNull.Value;
 
 			if (transaction == null)
 				db.ExecuteNonQuery(procCommand);
