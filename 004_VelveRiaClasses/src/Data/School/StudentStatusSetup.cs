@@ -178,7 +178,7 @@ namespace VelveRia.Classes.Data.School
 		/// <summary>
 		/// Parameters are discovered from the procedure and set by name, so order does not matter
 		/// here but every name must exist or the indexer fails. A null bool? or string is assigned
-		/// as a plain null rather than DBNull.
+		/// as DBNull.
 		/// </summary>
 		public static void Update(string statusID, string schoolID, string statusName, bool? isDefault, string descr, bool? allowReg, DbTransaction transaction)
 		{
@@ -186,12 +186,12 @@ namespace VelveRia.Classes.Data.School
 			Database db = DatabaseFactory.CreateDatabase();
 			DbCommand dbCommand = db.GetStoredProcCommand(SP);
 			db.DiscoverParameters(dbCommand);
-			dbCommand.Parameters["@statusID"].Value = statusID;
-			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@statusName"].Value = statusName;
-			dbCommand.Parameters["@isDefault"].Value = isDefault;
-			dbCommand.Parameters["@descr"].Value = descr;
-			dbCommand.Parameters["@allowReg"].Value = allowReg;
+			dbCommand.Parameters["@statusID"].Value = (object)statusID ?? DBNull.Value;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+			dbCommand.Parameters["@statusName"].Value = (object)statusName ?? DBNull.Value;
+			dbCommand.Parameters["@isDefault"].Value = (object)isDefault ?? DBNull.Value;
+			dbCommand.Parameters["@descr"].Value = (object)descr ?? DBNull.Value;
+			dbCommand.Parameters["@allowReg"].Value = (object)allowReg ?? DBNull.Value;
 			
 			if (transaction == null)
 			db.ExecuteNonQuery(dbCommand);
