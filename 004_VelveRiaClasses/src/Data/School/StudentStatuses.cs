@@ -212,11 +212,11 @@ namespace VelveRia.Classes.Data.School
             dbCommand.Parameters["@stdStatusID"].Value = stdStatusID;
             dbCommand.Parameters["@statusID"].Value = statusID;
             dbCommand.Parameters["@studentID"].Value = studentID;
-            dbCommand.Parameters["@termID"].Value = termID;
-            // A null nullable date is passed as the parameter value as it stands.
-            dbCommand.Parameters["@effectiveFrom"].Value = effectiveFrom;
-            dbCommand.Parameters["@expiry"].Value = expiry;
-            dbCommand.Parameters["@notes"].Value = notes;
+            dbCommand.Parameters["@termID"].Value = (object)termID ?? System.DBNull.Value;
+            // A null nullable date or null notes is passed as DBNull.
+            dbCommand.Parameters["@effectiveFrom"].Value = (object)effectiveFrom ?? System.DBNull.Value;
+            dbCommand.Parameters["@expiry"].Value = (object)expiry ?? System.DBNull.Value;
+            dbCommand.Parameters["@notes"].Value = (object)notes ?? System.DBNull.Value;
             if (transaction == null) database.ExecuteNonQuery(dbCommand); else database.ExecuteNonQuery(dbCommand, transaction);
         }
         [System.ComponentModel.DataObjectMethod(System.ComponentModel.DataObjectMethodType.Update, true)]
