@@ -1598,6 +1598,11 @@ namespace VelveRia.Classes.Data.School
 			dbCommand.Parameters["@disabilities"].Value = disabilities;
 			dbCommand.Parameters["@bloodGroup"].Value = bloodGroup;
 			dbCommand.Parameters["@specialNeed"].Value = specialNeed;
+			foreach (DbParameter parameter in dbCommand.Parameters)
+			{
+				if (parameter.Value == null)
+					parameter.Value = DBNull.Value;
+			}
 
 			// ExecuteNonQuery runs the update, and its affected-row count is not returned to the
 			// caller.
