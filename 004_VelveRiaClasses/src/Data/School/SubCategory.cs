@@ -189,8 +189,8 @@ namespace VelveRia.Classes.Data.School
 			database.DiscoverParameters(dbCommand);
 			dbCommand.Parameters["@subCatID"].Value = subCatID;
 			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@category"].Value = category;
-			dbCommand.Parameters["@sortIndex"].Value = sortIndex;
+			dbCommand.Parameters["@category"].Value = (object)category ?? DBNull.Value;
+			dbCommand.Parameters["@sortIndex"].Value = (object)sortIndex ?? DBNull.Value;
 			if (transaction == null) database.ExecuteNonQuery(dbCommand);
 			else database.ExecuteNonQuery(dbCommand, transaction);
 		}// end of Update(...)
