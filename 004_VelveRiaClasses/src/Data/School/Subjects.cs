@@ -155,13 +155,13 @@ namespace VelveRia.Classes.Data.School
 			database.DiscoverParameters(dbCommand);
 
 			// map the object properties to the parameters
-			dbCommand.Parameters["@subjectID"].Value = subjectID;
-			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@subjectName"].Value = subjectName;
-			dbCommand.Parameters["@abbrev"].Value = abbrev;
-			dbCommand.Parameters["@sIndex"].Value = sIndex;
-			dbCommand.Parameters["@subAttestName"].Value = subAttestName;
-			dbCommand.Parameters["@subCat"].Value = subCat;
+			dbCommand.Parameters["@subjectID"].Value = (object)subjectID ?? DBNull.Value;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+			dbCommand.Parameters["@subjectName"].Value = (object)subjectName ?? DBNull.Value;
+			dbCommand.Parameters["@abbrev"].Value = (object)abbrev ?? DBNull.Value;
+			dbCommand.Parameters["@sIndex"].Value = (object)sIndex ?? DBNull.Value;
+			dbCommand.Parameters["@subAttestName"].Value = (object)subAttestName ?? DBNull.Value;
+			dbCommand.Parameters["@subCat"].Value = (object)subCat ?? DBNull.Value;
 
 			// execute the command
 			if (transaction == null)
