@@ -262,14 +262,14 @@ ds.Tables[TABLE_NAME].Columns.Add("sortIndex", typeof(System.Int32));
 			DbCommand dbCommand = database.GetStoredProcCommand(sqlCommand);
 			database.DiscoverParameters(dbCommand);	
 						
-			dbCommand.Parameters["@termID"].Value = termID;
-			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@yearID"].Value = yearID;
-			dbCommand.Parameters["@termName"].Value = termName;
-			dbCommand.Parameters["@beginningDate"].Value = beginningDate;
-			dbCommand.Parameters["@endingDate"].Value = endingDate;
-			dbCommand.Parameters["@isCurrent"].Value = isCurrent;
-			dbCommand.Parameters["@sortIndex"].Value = sortIndex;
+			dbCommand.Parameters["@termID"].Value = (object)termID ?? DBNull.Value;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+			dbCommand.Parameters["@yearID"].Value = (object)yearID ?? DBNull.Value;
+			dbCommand.Parameters["@termName"].Value = (object)termName ?? DBNull.Value;
+			dbCommand.Parameters["@beginningDate"].Value = (object)beginningDate ?? DBNull.Value;
+			dbCommand.Parameters["@endingDate"].Value = (object)endingDate ?? DBNull.Value;
+			dbCommand.Parameters["@isCurrent"].Value = (object)isCurrent ?? DBNull.Value;
+			dbCommand.Parameters["@sortIndex"].Value = (object)sortIndex ?? DBNull.Value;
 			
 			//Check if there is a transaction
 			if(transaction == null)
