@@ -259,13 +259,13 @@ namespace VelveRia.Classes.Data.School
             // key must match the procedure's parameter name or the indexer throws.
             database.DiscoverParameters(dbCommand);
 
-            dbCommand.Parameters["@id"            ].Value = id;
-            dbCommand.Parameters["@name"          ].Value = name;
-            dbCommand.Parameters["@path"          ].Value = path;
-            dbCommand.Parameters["@bulkPath"      ].Value = bulkPath;
-            dbCommand.Parameters["@previewPic"    ].Value = previewPic;
-            dbCommand.Parameters["@contentType"   ].Value = contentType;
-            dbCommand.Parameters["@notes"         ].Value = notes;
+            dbCommand.Parameters["@id"            ].Value = (object)id ?? DBNull.Value;
+            dbCommand.Parameters["@name"          ].Value = (object)name ?? DBNull.Value;
+            dbCommand.Parameters["@path"          ].Value = (object)path ?? DBNull.Value;
+            dbCommand.Parameters["@bulkPath"      ].Value = (object)bulkPath ?? DBNull.Value;
+            dbCommand.Parameters["@previewPic"    ].Value = (object)previewPic ?? DBNull.Value;
+            dbCommand.Parameters["@contentType"   ].Value = (object)contentType ?? DBNull.Value;
+            dbCommand.Parameters["@notes"         ].Value = (object)notes ?? DBNull.Value;
 
             if (transaction == null)
                 database.ExecuteNonQuery(dbCommand);
