@@ -169,9 +169,9 @@ namespace VelveRia.Classes.Data.School
 			// Parameters are fetched from the server and looked up by name, so "@id", "@repID" and
 			// "@genExam" must match the stored procedure's parameter names or the lookup throws.
 			database.DiscoverParameters(dbCommand);
-			dbCommand.Parameters["@id"].Value = id;
-			dbCommand.Parameters["@repID"].Value = repID;
-			dbCommand.Parameters["@genExam"].Value = genExam;
+			dbCommand.Parameters["@id"].Value = (object)id ?? DBNull.Value;
+			dbCommand.Parameters["@repID"].Value = (object)repID ?? DBNull.Value;
+			dbCommand.Parameters["@genExam"].Value = (object)genExam ?? DBNull.Value;
 			if (transaction == null) database.ExecuteNonQuery(dbCommand);
 			else database.ExecuteNonQuery(dbCommand, transaction);
 		}// end of Update(...)
