@@ -275,14 +275,14 @@ namespace VelveRia.Classes.Data.School
 			// DiscoverParameters asks the server for the procedure's parameters, so the names set
 			// below must match those declared in Classes_UPDATE.
 			database.DiscoverParameters(dbCommand);
-			dbCommand.Parameters["@classID"].Value=classID;	
-			dbCommand.Parameters["@schoolID"].Value=schoolID;	
-			dbCommand.Parameters["@className"].Value=className;	
-			dbCommand.Parameters["@programID"].Value=programID;	
-			dbCommand.Parameters["@categoryID"].Value=categoryID;	
-			dbCommand.Parameters["@teacherID"].Value=teacherID;	
-			dbCommand.Parameters["@idFormat"].Value=idFormat;	
-			dbCommand.Parameters["@sortIndex"].Value=sortIndex;
+			dbCommand.Parameters["@classID"].Value=(object)classID ?? System.DBNull.Value;	
+			dbCommand.Parameters["@schoolID"].Value=(object)schoolID ?? System.DBNull.Value;	
+			dbCommand.Parameters["@className"].Value=(object)className ?? System.DBNull.Value;	
+			dbCommand.Parameters["@programID"].Value=(object)programID ?? System.DBNull.Value;	
+			dbCommand.Parameters["@categoryID"].Value=(object)categoryID ?? System.DBNull.Value;	
+			dbCommand.Parameters["@teacherID"].Value=(object)teacherID ?? System.DBNull.Value;	
+			dbCommand.Parameters["@idFormat"].Value=(object)idFormat ?? System.DBNull.Value;	
+			dbCommand.Parameters["@sortIndex"].Value=(object)sortIndex ?? System.DBNull.Value;
 			if (transaction == null) database.ExecuteNonQuery(dbCommand);
 			else database.ExecuteNonQuery(dbCommand, transaction);
 		}
