@@ -103,6 +103,7 @@ namespace VelveRia.Classes.Data.Script
                 if (!item.IsSystemObject)
                 {
                     scripter.Options.FileName = Path.Combine("C:\\Scripts", item.Name + ".sql");
+                    scripter.Script(new SqlSmoObject[] { item });
                 }
             }
         }
