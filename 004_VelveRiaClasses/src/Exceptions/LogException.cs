@@ -75,7 +75,8 @@ namespace velveRia.Classes.Exceptions
             catch (Exception)
             {
                // The UInt16.MaxValue event id marks a failure of the database logging itself.
-               EventLog.WriteEntry(ex.Source, "Database Error From Exception Log!", EventLogEntryType.Error, UInt16.MaxValue);
+               try { EventLog.WriteEntry(ex.Source, "Database Error From Exception Log!", EventLogEntryType.Error, UInt16.MaxValue); }
+               catch (Exception) { }
                 
             }
 
