@@ -34,14 +34,20 @@ namespace VelveRia.Classes.Library
                 member.IsApproved = true;
                 // An update that throws is taken to mean the member is not there yet, so the
                 // record is inserted instead; any other update failure also falls through to
-                // Insert.
+                // Insert. If that insert fails as well, this member is skipped and the copy goes on.
                 try
                 {
                     member.Update();
                 }
                 catch
                 {
-                    member.Insert();
+                    try
+                    {
+                        member.Insert();
+                    }
+                    catch
+                    {
+                    }
                 }
             }
         }
