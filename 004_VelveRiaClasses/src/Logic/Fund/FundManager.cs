@@ -1,6 +1,8 @@
 using System;
 using System.Linq;
 using System.Data;
+using System.Collections.Generic;
+using System.Web;
 using VelveRia.Classes.Utilities.Services;
 using VelveRia.Classes.Data.School;
 using VelveRia.Classes.Utilities;
@@ -8,16 +10,16 @@ using VelveRia.Classes.Utilities;
 namespace VelveRia.Classes.Logic.Fund
 {
     /// <summary>
-    /// The fee list, edit key and total are static, so one copy is shared by every request in the
-    /// application domain. setFeesItemColumns must run first because the table starts out null.
+    /// The fee list, edit key, total, term and student are kept in the current user's session, so each
+    /// user has their own. setFeesItemColumns must run first because the table starts out null.
     /// </summary>
     public class FundManager
     {
-        static DataTable _feesltemlist;
-        static int _feesltemEditKey;
-        static float _TotalAmount;
+        static DataTable _feesltemlist { get { return (DataTable)HttpContext.Current.Session["FundManager._feesltemlist"]; } set { HttpContext.Current.Session["FundManager._feesltemlist"] = value; } }
+        static int _feesltemEditKey { get { return (int)(HttpContext.Current.Session["FundManager._feesltemEditKey"] ?? 0); } set { HttpContext.Current.Session["FundManager._feesltemEditKey"] = value; } }
+        static float _TotalAmount { get { return (float)(HttpContext.Current.Session["FundManager._TotalAmount"] ?? 0f); } set { HttpContext.Current.Session["FundManager._TotalAmount"] = value; } }
 
-        static string _termID;
+        static string _termID { get { return (string)HttpContext.Current.Session["FundManager._termID"]; } set { HttpContext.Current.Session["FundManager._termID"] = value; } }
         public static String TermID
         {
             get { return _termID; }
@@ -25,7 +27,7 @@ namespace VelveRia.Classes.Logic.Fund
             { _termID = value; }
         }
 
-        static string _studentID;
+        static string _studentID { get { return (string)HttpContext.Current.Session["FundManager._studentID"]; } set { HttpContext.Current.Session["FundManager._studentID"] = value; } }
         public static String StudentID
         {
             get { return _studentID; }
@@ -155,15 +157,15 @@ namespace VelveRia.Classes.Logic.Fund
                 return false;
             }
 
-            // The term's existing fund rows are deleted before the inserts, outside any
-            // transaction. A failed insert leaves the rows already written and returns false.
-            if (DeleteFees(termID) == false) return false;
-
+            // The new fund rows are written before the term's old rows are deleted. A failed insert
+            // deletes the new rows already written, keeps the old ones and returns false.
             bool success = false;
             string schoolid = new GetUser().SchoolID;
-            // One FundSetup instance is reused, and each Insert writes its current property values
-            // with a newly generated FundID.
-            FundSetup setup = new FundSetup();
+            FundSetup search = new FundSetup();
+            search.TermID = termID;
+            search.SchoolID = schoolid;
+            FundSetup[] oldFees = FundSetup.Search(search);
+            List<FundSetup> written = new List<FundSetup>();
             StringFunctions fun = new StringFunctions();
             GenerateID gen = new GenerateID("FS", "", "FundSetup", "FundID", 3, 6);
             try
@@ -171,12 +173,15 @@ namespace VelveRia.Classes.Logic.Fund
                 int i = 0;
                 while (i < _feesltemlist.Rows.Count)
                 {
+                    // Each row gets its own FundSetup and a newly generated FundID.
+                    FundSetup setup = new FundSetup();
                     setup.FundID = gen.getID(5, "velveria");
                     setup.SchoolID = schoolid;
                     setup.FeesItemID = _feesltemlist.Rows[i][0].ToString();
                     setup.TermID = termID;
                     setup.Amount = double.Parse(_feesltemlist.Rows[i][2].ToString());
                     setup.Insert();
+                    written.Add(setup);
                     i++;
 
                     success = true;
@@ -185,9 +190,11 @@ namespace VelveRia.Classes.Logic.Fund
             }
             catch
             {
+                foreach (FundSetup setup in written) setup.Delete();
                 success = false;
             }
 
+            if (success) foreach (FundSetup old in oldFees) old.Delete();
             return success;
         }
 
