@@ -837,8 +837,8 @@ LANGUAGE sql STABLE AS $$
 $$;
 
 -- Students of the current term by whether their payments reach the permit share of their fees.
-CREATE FUNCTION velveria.rptpermitstudents(schoolid text DEFAULT NULL, studentid text DEFAULT NULL,
-                                           ispermited boolean DEFAULT NULL)
+CREATE FUNCTION velveria.rptpermitstudents(schoolid text DEFAULT NULL, classid text DEFAULT NULL,
+                                           studentid text DEFAULT NULL, ispermited boolean DEFAULT NULL)
 RETURNS TABLE (schoolid citext, studentid citext, studentname text, classname citext, termname citext,
                academicyear citext, totaltermfees double precision, currentbalance double precision,
                totalpmmts double precision, dayboarding text, percentage numeric, expiry timestamp,
@@ -850,6 +850,7 @@ LANGUAGE sql STABLE AS $$
     FROM myfinance.currentbalance b
     JOIN velveria.permitsetup p ON p.schoolid = b.schoolid
     WHERE b.schoolid = rptpermitstudents.schoolid::citext
+      AND (nullif(rptpermitstudents.classid, '') IS NULL OR b.classid = rptpermitstudents.classid::citext)
       AND (nullif(rptpermitstudents.studentid, '') IS NULL OR b.studentid = rptpermitstudents.studentid::citext)
       AND (rptpermitstudents.ispermited IS NULL
            OR (b.totalpmmts >= b.totaltermfees * p.percentage::double precision / 100) = rptpermitstudents.ispermited)

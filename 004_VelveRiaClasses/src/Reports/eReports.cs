@@ -1517,6 +1517,7 @@ namespace VelveRia.Classes.Reports
 
             //Parameters, Grand report
             db.AddInParameter(cmdReport, "SchoolID", DbType.String, schoolID());
+            db.AddInParameter(cmdReport, "ClassID", DbType.String, ClassID);
             db.AddInParameter(cmdReport, "StudentID", DbType.String, StudentID);
             db.AddInParameter(cmdReport, "IsPermited", DbType.Boolean, IsPermited);
 
