@@ -70,7 +70,7 @@ namespace VelveRia.Classes.Security
             profile.ProfileID = roleName;
             profile.SeenByAdmin = true;
             profile.ProfileID = roleName;
-            // Insert failures are swallowed, so a role that fails to save gives no error to the
+            // Insert failures are passed on, so a role that fails to save gives an error to the
             // caller.
             try
             {
@@ -78,6 +78,7 @@ namespace VelveRia.Classes.Security
             }
             catch
             {
+                throw;
             }
         }
 
@@ -240,14 +241,14 @@ namespace VelveRia.Classes.Security
        
 
         /// <summary>
-        /// getProfileID runs outside the try, so a role name with no matching profile does not
-        /// return false here.
+        /// getProfileID runs inside the try, so a role name with no matching profile returns
+        /// false here.
         /// </summary>
         public override bool RoleExists(string roleName)
         {
-            string profileID=getProfileID(roleName);
             try
             {
+                string profileID=getProfileID(roleName);
                 VelveRia.Classes.Data.School.Profiles profile = VelveRia.Classes.Data.School.Profiles.Get(profileID);
 
                 return true;
