@@ -159,7 +159,7 @@ namespace VelveRia.Classes.Security
                 obUser.Password = EncodePassword(password);
                 obUser.Email = email;
                 obUser.PasswordQuestion = passwordQuestion;
-                obUser.PasswordAnswer = EncodePassword(passwordAnswer);
+                obUser.PasswordAnswer = passwordAnswer == null ? null : EncodePassword(passwordAnswer);
                 obUser.IsApproved = isApproved;
                 obUser.Comment = "";
                 obUser.CreationDate = createDate;
