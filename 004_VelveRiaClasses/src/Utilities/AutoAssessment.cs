@@ -10,13 +10,21 @@ using VelveRia.Classes.Data;
 namespace VelveRia.Classes.Utilities
 {
     /// <summary>
-    /// Holds the mark grid for one page between building and saving. The fields are static, so all
-    /// requests and users of the application share them.
+    /// Holds the mark grid for one page between building and saving. The tables are kept in the
+    /// current user's session, so each user has their own.
     /// </summary>
     public class AutoAssessment
     {
-        private static DataTable _Assessmentlist;
-        private static DataTable _AssessmentExamID;
+        private static DataTable _Assessmentlist
+        {
+            get { return HttpContext.Current.Session["AutoAssessment.Assessmentlist"] as DataTable; }
+            set { HttpContext.Current.Session["AutoAssessment.Assessmentlist"] = value; }
+        }
+        private static DataTable _AssessmentExamID
+        {
+            get { return HttpContext.Current.Session["AutoAssessment.AssessmentExamID"] as DataTable; }
+            set { HttpContext.Current.Session["AutoAssessment.AssessmentExamID"] = value; }
+        }
         private static DataGrid _grd;
 
         /// <summary>
