@@ -356,8 +356,7 @@ namespace VelveRia.Classes.Utilities
         }
 
         /// <summary>
-        /// The query filters on ClassID only, not SchoolID, so it relies on class IDs being unique
-        /// across schools.
+        /// The query filters on both ClassID and the current user's SchoolID.
         /// </summary>
         public string getClassGroupID(string ClassID)
         {
@@ -365,10 +364,10 @@ namespace VelveRia.Classes.Utilities
             DataUtil db = new DataUtil();
 
             string strSQL = "select cg.GroupID from velveria.ClassCategory cg inner join velveria.Classes c " +
-                " on c.CategoryID=cg.CategoryID " +
-                " where c.ClassID='" + EscapeSql(ClassID) + "'";
+                " on c.CategoryID=cg.CategoryID and cg.SchoolID=c.SchoolID " +
+                " where c.ClassID='" + EscapeSql(ClassID) + "' and c.SchoolID = @SchoolID";
 
-            return db.fetchSingleValue(strSQL).ToString();
+            return db.fetchSingleValue(strSQL, new string[] { "@SchoolID" }, new string[] { schoolID }, false).ToString();
         }
 
         public DataTable getAttendance(string ClassID, DateTime Date, string StudentID)
@@ -458,9 +457,8 @@ namespace VelveRia.Classes.Utilities
             classes.SchoolID = new GetUser().SchoolID;
 
             Data.School.Classes[] ARRclasses = Data.School.Classes.Search(classes);
-            // clHistory.SchoolID has not been set yet at this point, so the term lookup gets the
-            // default value of the new object.
-            string currentTerm = new school(clHistory.SchoolID).getCurrentTerm();
+            // The term is looked up for the current user's school.
+            string currentTerm = new school(classes.SchoolID).getCurrentTerm();
 
             for (int i = 0; i < ARRclasses.Length; i++)
             {
