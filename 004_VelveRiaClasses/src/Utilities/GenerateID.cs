@@ -86,8 +86,8 @@ namespace VelveRia.Classes.Utilities
             return GenerateID;
         }
         /// <summary>
-        /// Returns false only when the query succeeds and finds no row. An exception falls through
-        /// to true.
+        /// Returns false only when the query succeeds and finds no row. An exception is passed
+        /// to the caller.
         /// </summary>
         public Boolean Exits(string TableName, string ColumnName, string Value, string ConnectionString, string Schema = "dbo")
         {
@@ -118,6 +118,7 @@ namespace VelveRia.Classes.Utilities
             }
             catch
             {
+                throw;
             }
             finally
             {
@@ -168,10 +169,9 @@ namespace VelveRia.Classes.Utilities
             do
             {
                 Byte[] mBytes = Guid.NewGuid().ToByteArray();
-                // The first 8 bytes of a new GUID are read as a long. It can be negative, so the
-                // string may start with "-". Substring throws if the length is greater than the
-                // number of characters.
-                string PermitNo = BitConverter.ToInt64(mBytes, 0).ToString();
+                // The first 8 bytes of a new GUID are read as an unsigned long. Substring throws
+                // if the length is greater than the number of characters.
+                string PermitNo = BitConverter.ToUInt64(mBytes, 0).ToString();
                 BarcodeNum = PermitNo.Substring(0,Len);
                 Start_No += 1;
             }
@@ -186,18 +186,19 @@ namespace VelveRia.Classes.Utilities
 			int Count = 0;
 			SqlConnection Connection = new SqlConnection(this.connectionString);
 			// SUBSTRING is 1-based. For field "STU0042" with startlength 4 and endLength 4 it
-			// yields "0042", which becomes 42 and then 43. A NULL MAX on an empty table fails the
-			// cast, so the count restarts at 1.
+			// yields "0042", which becomes 42 and then 43. A NULL MAX on an empty table is read
+			// as 0, so the count starts at 1.
 			SqlCommand Command = new SqlCommand("Select Max(Convert(int, SubString([" + this.field + "], " + this.startlength + " , " + this.endLength + " ))) from " + this.table + " ", Connection);
 			
 			try
 			{
 				Connection.Open();
-				Count = (int)Command.ExecuteScalar();
+				object Result = Command.ExecuteScalar();
+				Count = (Result == null || Result == DBNull.Value) ? 0 : (int)Result;
 			}
 			catch
 			{
-				Count = 0;
+				throw;
 			}
 			finally
 			{
@@ -231,11 +232,12 @@ namespace VelveRia.Classes.Utilities
 			try
 			{
 				Connection.Open();
-				Count = (int)Command.ExecuteScalar();
+				object Result = Command.ExecuteScalar();
+				Count = (Result == null || Result == DBNull.Value) ? 0 : (int)Result;
 			}
 			catch
 			{
-				Count = 0;
+				throw;
 			}
 			finally
 			{
@@ -256,7 +258,7 @@ namespace VelveRia.Classes.Utilities
             do 
             {
              Byte[] mBytes =  Guid.NewGuid().ToByteArray();
-                    // Same construction as the barcode. The result is checked for uniqueness
+                    // Built like the barcode, but from a signed long. The result is checked for uniqueness
                     // against myfinance.PermitDetails.PermitNo.
                     PermitNo = BitConverter.ToInt64(mBytes,0).ToString() ;
                     PermitNo = PermitNo.Substring(0, len);
@@ -285,11 +287,12 @@ namespace VelveRia.Classes.Utilities
 			try
 			{
 				Connection.Open();
-				Count = (int)Command.ExecuteScalar();
+				object Result = Command.ExecuteScalar();
+				Count = (Result == null || Result == DBNull.Value) ? 0 : (int)Result;
 			}
 			catch
 			{
-				Count = 0;
+				throw;
 			}
 			finally
 			{
