@@ -408,7 +408,9 @@ namespace VelveRia.Classes.Utilities.Services
 
                 }
                 catch
-                { }
+                {
+                    throw;
+                }
                 finally
                 {
                     if (dr != null)
