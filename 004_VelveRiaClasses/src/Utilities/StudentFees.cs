@@ -326,15 +326,33 @@ namespace VelveRia.Classes.Utilities
         }
 
         /// <summary>
-        /// The setter clears the table it currently holds before replacing it. That shared static
-        /// table is used by every request.
+        /// The setter clears the table it currently holds before replacing it. The table is kept
+        /// per session; the shared static table is used only when no web session is available.
         /// </summary>
         public static DataTable toItemizedReceipt
         {
-            get { return ItemizedData; }
-            set { ItemizedData.Clear(); ItemizedData = value; }
+            get
+            {
+                var session = HttpContext.Current == null ? null : HttpContext.Current.Session;
+                if (session == null) return ItemizedData;
+                DataTable dt = session[ItemizedDataKey] as DataTable;
+                if (dt == null)
+                {
+                    dt = new DataTable("rptItemizedData");
+                    session[ItemizedDataKey] = dt;
+                }
+                return dt;
+            }
+            set
+            {
+                var session = HttpContext.Current == null ? null : HttpContext.Current.Session;
+                if (session == null) { ItemizedData.Clear(); ItemizedData = value; return; }
+                toItemizedReceipt.Clear();
+                session[ItemizedDataKey] = value;
+            }
         }
 
+        private const string ItemizedDataKey = "StudentFees.ItemizedData";
         static DataTable ItemizedData = new DataTable("rptItemizedData");
        
 
