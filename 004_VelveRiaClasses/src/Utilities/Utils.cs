@@ -275,10 +275,11 @@ namespace VelveRia.Classes.Utilities
             try
             {
                 myConn.Open();
-                val = (string)myCmd.ExecuteScalar();                
+                val = Convert.ToString(myCmd.ExecuteScalar());                
             }
             catch
             {
+                throw;
             }
             finally
             {
@@ -297,11 +298,12 @@ namespace VelveRia.Classes.Utilities
             try
             {
                 myConn.Open();
-                cNo = (int)myCmd.ExecuteScalar();
+                object maxNo = myCmd.ExecuteScalar();
+                cNo = (maxNo == null || maxNo == DBNull.Value) ? 0 : Convert.ToInt32(maxNo);
             }
             catch
             { 
-                cNo = 0; 
+                throw; 
             }
             finally
             {
