@@ -9,20 +9,19 @@ namespace VelveRia.Classes.Utilities
     public class dataImports
     {
         /// <summary>
-        /// Returns an empty string for any extension other than ".xls" or ".xlsx", including
-        /// different letter case.
+        /// Returns an empty string for any extension other than ".xls" or ".xlsx", in any letter case.
         /// </summary>
         public string getConnString(string fileName, string extension)
         {
             string connString = "";
-            if (extension == ".xls")
+            if (string.Equals(extension, ".xls", System.StringComparison.OrdinalIgnoreCase))
             {
                 // HDR=Yes takes the first row as column names; IMEX=1 reads mixed-type columns as
                 // text.
                 connString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source="
                 + fileName + ";Extended Properties=\"Excel 8.0;HDR=Yes;IMEX=1\"";
             }
-            else if (extension == ".xlsx")
+            else if (string.Equals(extension, ".xlsx", System.StringComparison.OrdinalIgnoreCase))
             {
                 connString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source="
                 + fileName + ";Extended Properties=\"Excel 12.0;HDR=Yes;IMEX=1\"";
@@ -56,9 +55,10 @@ namespace VelveRia.Classes.Utilities
                 }
                 catch (OleDbException ex)
                 {
-                    // After an OLE DB error the command is left without text or connection, so the
-                    // Fill below fails.
+                    // After an OLE DB error the message is shown and the exception is rethrown, so
+                    // the Fill below is not reached.
                     Alert.Show(ex.Message);
+                    throw;
                 }
 
                 OleDbDataAdapter excelData = new OleDbDataAdapter(excelCmd);
