@@ -111,7 +111,7 @@ Namespace ASP
             typeValidator.ValidationGroup = "upload"
             typeValidator.ErrorMessage = "Only excel file is allowed!"
             typeValidator.ToolTip = "Only excel file is allowed!"
-            typeValidator.ValidationExpression = "^.+(.xls|.xlsx)$"
+            typeValidator.ValidationExpression = "^.+\.([xX][lL][sS]|[xX][lL][sS][xX])$"
             Dim parser As IParserAccessor = typeValidator
             parser.AddParsedSubObject(New LiteralControl("*"))
             Return typeValidator
