@@ -268,6 +268,7 @@ Namespace ASP
             ctrl.ID = "btnSave"
             ctrl.Text = "Add New"
             ctrl.CssClass = "button"
+            ctrl.ValidationGroup = "Validator"
             AddHandler ctrl.Click, AddressOf btnSave_Click
             Return ctrl
         End Function
