@@ -212,6 +212,7 @@ Namespace ASP
             validator.ID = "cmpValid"
             validator.ControlToValidate = "txtTotalMark"
             validator.ErrorMessage = "Total Marks must be a Number"
+            validator.ValidationGroup = "Validator"
             validator.Type = ValidationDataType.Double
             ' Only checks that the text parses as a Double in the current culture: "85", "85.5"
             ' and "-5" pass, "abc" fails.
