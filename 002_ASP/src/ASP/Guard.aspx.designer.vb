@@ -125,7 +125,7 @@ Namespace ASP
             ctrl.ValidationGroup = "upload"
             ctrl.ErrorMessage = "Only excel file is allowed!"
             ctrl.ToolTip = "Only excel file is allowed!"
-            ctrl.ValidationExpression = "^.+(.xls|.xlsx)$"
+            ctrl.ValidationExpression = "^.+\.[xX][lL][sS][xX]?$"
             Dim parser As IParserAccessor = ctrl
             parser.AddParsedSubObject(New LiteralControl("*"))
             Return ctrl
