@@ -115,6 +115,7 @@ Namespace ASP
             ctrl.ID = "btnLoad"
             ctrl.Text = "Load"
             ctrl.CssClass = "button"
+            ctrl.ValidationGroup = "val"
             AddHandler ctrl.Click, AddressOf Me.btnLoad_Click
             Return ctrl
         End Function
