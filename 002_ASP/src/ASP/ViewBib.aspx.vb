@@ -242,8 +242,8 @@ Public Class mylibrary_cataloging_viewbib_aspx
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "    </p>" & vbCrLf & "    <p>&nbsp;&nbsp;</p>" & vbCrLf & "    <p>" & vbCrLf & "        "))
         Dim bibDataHolder As System.Web.UI.WebControls.PlaceHolder = __BuildControlplBibData()
         parser.AddParsedSubObject(bibDataHolder)
-        ' getBibID reads the value of the element whose id is exactly "hdnBibID".
-        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "    </p>" & vbCrLf & "    <script type=""text/javascript"">" & vbCrLf & "        function getBibID()" & vbCrLf & "        {" & vbCrLf & "            var vBib = document.getElementById(""hdnBibID"").value;" & vbCrLf & "            return vBib;" & vbCrLf & "        }" & vbCrLf & "    </script>" & vbCrLf))
+        ' getBibID reads the value of the input whose id is "hdnBibID" or ends with "_hdnBibID".
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "    </p>" & vbCrLf & "    <script type=""text/javascript"">" & vbCrLf & "        function getBibID()" & vbCrLf & "        {" & vbCrLf & "            var inputs = document.getElementsByTagName(""input"");" & vbCrLf & "            for (var i = 0; i < inputs.length; i++)" & vbCrLf & "            {" & vbCrLf & "                var id = inputs[i].id;" & vbCrLf & "                if (id == ""hdnBibID"" || id.substring(id.length - 9) == ""_hdnBibID"")" & vbCrLf & "                    return inputs[i].value;" & vbCrLf & "            }" & vbCrLf & "            return null;" & vbCrLf & "        }" & vbCrLf & "    </script>" & vbCrLf))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
