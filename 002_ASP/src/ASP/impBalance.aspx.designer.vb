@@ -124,7 +124,7 @@ Namespace ASP
             __ctrl.ValidationGroup = "upload"
             __ctrl.ErrorMessage = "Only excel file is allowed!"
             __ctrl.ToolTip = "Only excel file is allowed!"
-            __ctrl.ValidationExpression = "^.+(.xls|.xlsx)$"
+            __ctrl.ValidationExpression = "^.+\.([xX][lL][sS]|[xX][lL][sS][xX])$"
             Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
             __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("*"))
             Return __ctrl
