@@ -186,6 +186,7 @@ Namespace ASP
             ctrl.ID = "btnSave"
             ctrl.Text = "Display"
             ctrl.CssClass = "button"
+            ctrl.ValidationGroup = "Validator"
             AddHandler ctrl.Click, AddressOf btnSave_Click
             Return ctrl
         End Function
