@@ -15,13 +15,13 @@ Partial Class myAdministrator_Setups_Academic_Remarks
             Try
                 Dim ID As String = Request.QueryString("ID")
 
-                ' When ID is absent, reading its Length throws and the Catch skips loading, so the
+                ' When ID is absent or empty, loading is skipped, so the
                 ' form opens empty.
-                If ID.Length > 0 OrElse ID IsNot Nothing Then
+                If ID IsNot Nothing AndAlso ID.Length > 0 Then
                     getDetail(ID)
                 End If
             Catch
-
+                Utilities.Alert.Show("The remark could not be loaded. Please try again")
             End Try
             Me.txtAggFrom.Focus()
         End If
