@@ -134,12 +134,14 @@ Public Class myRecords_Teacher_Add
     Protected Sub btnSubmit_Click(sender As Object, e As EventArgs)
         ' hdnEdit is set only by a fillValues call that got through every field. An empty value
         ' means this is an insert.
+        Page.Validate()
+        If Not Page.IsValid Then Exit Sub
         If hdnEdit.Value.Length > 0 Then
             ' The record key comes from the hidden field, not from the text box.
             If updateTeacher(hdnTeacherID.Value) = True Then
                 ' The redirect happens only after a successful save. On failure the page stays as
                 ' posted and shows no message.
-                Response.Redirect("Emergency.aspx?TeacherID=" & txtTeacherID.Text)
+                Response.Redirect("Emergency.aspx?TeacherID=" & hdnTeacherID.Value)
             End If
         Else
             If saveNewTeacher() Then
@@ -162,8 +164,8 @@ Public Class myRecords_Teacher_Add
             txtPost.Text = t.PostAddress
             txtOthername.Text = t.OtherNames
             txtEmail.Text = t.Email
-            drpCountry.SelectedValue = t.CountryID
-            drpJobTitle.SelectedValue = t.JobTitle
+            If drpCountry.Items.FindByValue(t.CountryID) IsNot Nothing Then drpCountry.SelectedValue = t.CountryID
+            If drpJobTitle.Items.FindByValue(t.JobTitle) IsNot Nothing Then drpJobTitle.SelectedValue = t.JobTitle
             drpReligion.SelectedValue = t.Religion
             drpMaritalStatus.SelectedValue = t.MaritalStatus
             radResidence.SelectedValue = t.Residence
