@@ -182,8 +182,9 @@ Partial Class myRecords_Classes_AssesHist
         objDetails.TermID = hdnTermID.Value
         objDetails.SchoolID = SchoolID
 
-        ' No ClassID is set here, so this matches the student's assessments for the subject and
-        ' term in any class.
+        ' ClassID is set here, so this matches the student's assessments for the subject and
+        ' term in the selected class only.
+        objAssesment.ClassID = hdnClassID.Value
         objAssesment.TermID = hdnTermID.Value
         objAssesment.StudentID = studentID
         objAssesment.SubjectID = hdnSubjectID.Value
