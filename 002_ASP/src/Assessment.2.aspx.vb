@@ -13,6 +13,8 @@ Public Class myRecords_Classes_Assessment
     Inherits BasePage
     Implements System.Web.SessionState.IRequiresSessionState
 
+    Private saveFailed As Boolean
+
     Protected WithEvents hdnStudentID As Global.System.Web.UI.WebControls.HiddenField
     Protected WithEvents hdnClassID As Global.System.Web.UI.WebControls.HiddenField
     Protected WithEvents lblError As Global.System.Web.UI.WebControls.Label
@@ -162,6 +164,8 @@ Public Class myRecords_Classes_Assessment
         dopClass.Enabled = False
         dopSubject.Enabled = False
         dopExamType.Enabled = False
+        drpCurrentAcademicYear.Enabled = False
+        drpCurrentTerm.Enabled = False
 
         fillData()
 
@@ -220,6 +224,7 @@ Public Class myRecords_Classes_Assessment
             End If
         Catch
             ' Errors are not rethrown, so btnSubmitAll_Click carries on with the remaining rows.
+            saveFailed = True
             Alert.Show("Invalid Entry! Please check and try again")
         End Try
     End Sub
@@ -241,9 +246,11 @@ Public Class myRecords_Classes_Assessment
 
         Next
 
-        Alert.Show("All Marks Submited!")
-        ' Reloads the page after one second, which clears all selections.
-        Response.AddHeader("REFRESH", "1, url='Assessment.aspx'")
+        If Not saveFailed Then
+            Alert.Show("All Marks Submited!")
+            ' Reloads the page after one second, which clears all selections.
+            Response.AddHeader("REFRESH", "1, url='Assessment.aspx'")
+        End If
 
     End Sub
 
