@@ -36,6 +36,8 @@ Public Class myTeacher_Classes_Assessment
 
 #End Region
 
+    Private saveFailed As Boolean
+
     Protected Shadows ReadOnly Property Profile() As System.Web.Profile.DefaultProfile
         Get
             Return CType(Me.Context.Profile, System.Web.Profile.DefaultProfile)
@@ -166,6 +168,7 @@ Public Class myTeacher_Classes_Assessment
                 obj.Update()
             End If
         Catch
+            saveFailed = True
             Alert.Show("Invalid Entry! Please check and try again")
         End Try
     End Sub
@@ -178,15 +181,18 @@ Public Class myTeacher_Classes_Assessment
 
         ' Each row is saved on its own, so a failing row shows its alert and the loop moves on to
         ' the next.
+        saveFailed = False
         For i = 0 To grdAssessment.Rows.Count - 1
             AssessmentID = grdAssessment.DataKeys(i).Values(0).ToString()
             StudentID = grdAssessment.DataKeys(i).Values(1).ToString
             txtMarks = CType(grdAssessment.Rows(i).FindControl("txtMarks"), TextBox)
             saveAssessment(AssessmentID, StudentID, txtMarks)
         Next
-        Alert.Show("All Marks Submited!")
-        ' Reloads the page after one second, so the selections start over.
-        Response.AddHeader("REFRESH", "1, url='Assessment.aspx'")
+        If Not saveFailed Then
+            Alert.Show("All Marks Submited!")
+            ' Reloads the page after one second, so the selections start over.
+            Response.AddHeader("REFRESH", "1, url='Assessment.aspx'")
+        End If
     End Sub
 
     Protected Sub btnConfirm_Click(ByVal sender As Object, ByVal e As System.EventArgs)
