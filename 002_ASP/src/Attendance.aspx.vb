@@ -7,6 +7,8 @@ Partial Class myRecords_Students_Attendance
     Inherits VelveRia.Classes.Utilities.BasePage
     Implements System.Web.SessionState.IRequiresSessionState
 
+    Private saveFailed As Boolean = False
+
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Combos are filled only on first load, so postbacks keep the chosen values.
@@ -62,8 +64,9 @@ Partial Class myRecords_Students_Attendance
         If btnContinue.Text = "Add New" Then
             Response.AddHeader("REFRESH", "0, url='Attendance.aspx'")
         Else
-            ' Locking the class keeps saves on the class the grid was filled for.
+            ' Locking the class and date keeps saves on the values the grid was filled for.
             dopClass.Enabled = False
+            bdpDate.Enabled = False
             fillData()
             btnContinue.Text = "Add New"
 
@@ -124,6 +127,7 @@ Partial Class myRecords_Students_Attendance
 
             ' Any failure is turned into one alert, so in the submit-all loop the remaining rows
             ' are still saved.
+            saveFailed = True
             VelveRia.Classes.Utilities.Alert.Show("Invalid Entry! Please check and try again")
 
         End Try
@@ -146,9 +150,11 @@ Partial Class myRecords_Students_Attendance
 
         Next
 
-        VelveRia.Classes.Utilities.Alert.Show("All Attendance Submited!")
-        ' The one-second delay lets the alert appear before the page reloads.
-        Response.AddHeader("REFRESH", "1, url='Attendance.aspx'")
+        If Not saveFailed Then
+            VelveRia.Classes.Utilities.Alert.Show("All Attendance Submited!")
+            ' The one-second delay lets the alert appear before the page reloads.
+            Response.AddHeader("REFRESH", "1, url='Attendance.aspx'")
+        End If
     End Sub
 
     Protected Sub btnMarkAll_Click(ByVal sender As Object, ByVal e As System.EventArgs)
