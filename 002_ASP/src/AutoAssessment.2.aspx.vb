@@ -115,7 +115,18 @@ Partial Public Class myRecords_Classes_AutoAssessment
                         Dim m As Integer = 5
                         Dim n As Integer = 2
                         While m < j
-                            values(n) = xSheet.GetRow(i).GetCell(m).NumericCellValue.ToString()
+                            Try
+                                values(n) = xSheet.GetRow(i).GetCell(m).NumericCellValue.ToString()
+                            Catch
+                                If Trim(values(0)) = "" Then Exit Do
+                                AutoAssessment.InitAssessmentTable()
+                                Me.fuAssessment.Visible = True
+                                Me.btnLoad.Visible = True
+                                Me.pnlClassDetails.Visible = False
+                                Me.pnlError.Visible = True
+                                Me.lblError.Text = "Missing or invalid mark in row " & (i + 1).ToString() & ". Please check the file and try again"
+                                Return
+                            End Try
                             m += 1
                             n += 1
                         End While
