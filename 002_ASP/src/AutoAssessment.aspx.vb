@@ -124,6 +124,14 @@ Partial Class myTeacher_Classes_AutoAssessment
                         AutoAssessment.AddToList(ar)
 
                     Catch ex As Exception
+                        If sheet.GetRow(a) IsNot Nothing AndAlso sheet.GetRow(a).GetCell(1) IsNot Nothing AndAlso sheet.GetRow(a).GetCell(1).ToString.Trim <> "" Then
+                            pnlError.Visible = True
+                            lblError.Text = "Invalid or missing mark in row " & (a + 1).ToString & ". Please check the file and try again"
+                            Me.fuAssessment.Visible = True
+                            Me.btnLoad.Visible = True
+                            Me.pnlClassDetails.Visible = False
+                            Exit Sub
+                        End If
                         Exit While
 
                     End Try
