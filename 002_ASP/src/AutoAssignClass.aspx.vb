@@ -135,12 +135,15 @@ Partial Class myRecords_Classes_AutoAssignClass
                     End Try
                 End If
             Else
+                Dim oStudentClass As StudentClasses = Nothing
                 Try
-                    Dim oStudentClass As StudentClasses = StudentClasses.Get(StudentID, SchoolID, drpCurrentTerm.SelectedValue)
-                    oStudentClass.Delete()
+                    oStudentClass = StudentClasses.Get(StudentID, SchoolID, drpCurrentTerm.SelectedValue)
                 Catch
 
                 End Try
+                If oStudentClass IsNot Nothing Then
+                    oStudentClass.Delete()
+                End If
             End If
         Catch ex As Exception
             Alert.Show("Critical Error! Please contact system administrator")
