@@ -56,7 +56,6 @@ Partial Public Class myAdministrator_Setups_AutoAssignSubj
 
         Dim ct As New CoursesTeachers
         Dim SchoolID As String = New GetUser().SchoolID
-        clean(SchoolID, dopToSchoolYear.SelectedValue)
 
         ct.SchoolID = SchoolID
         ct.YearID = dopFromSchoolYear.SelectedValue
@@ -64,6 +63,7 @@ Partial Public Class myAdministrator_Setups_AutoAssignSubj
             Dim temp() As CoursesTeachers = CoursesTeachers.Search(ct)
 
             Dim i As New GenerateID("CT", "", "CoursesTeachers", "ID", 3, 6)
+            clean(SchoolID, dopToSchoolYear.SelectedValue)
             ' One object is reused; every field is overwritten and a new Id drawn before each
             ' Insert.
             Dim c As New CoursesTeachers
@@ -77,9 +77,9 @@ Partial Public Class myAdministrator_Setups_AutoAssignSubj
                 c.Insert()
             Next
             Response.Redirect("AssignSubjects.aspx?SchoolYear=" & dopToSchoolYear.SelectedValue)
-        Catch
-            ' Reached on any exception in the copy, after the target year was already cleared.
-            Alert.Show("No subjects assigned to teacher(s) in the current year")
+        Catch ex As Exception When Not TypeOf ex Is System.Threading.ThreadAbortException
+            ' Reached on any exception in the read or the copy; the target year may already be cleared.
+            Alert.Show("Copying the assignments failed; the target School Year's assignments may be incomplete.")
         End Try
 
     End Sub
