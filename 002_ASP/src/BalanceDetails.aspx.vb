@@ -71,6 +71,7 @@ Public Class myCashier_BalanceDetails
             ' Hides the previous student's details before the lookup, so a failed search does not
             ' leave them on screen.
             clear()
+            pnlError.Visible = False
             'First get live records from myfinance.CurrentBalance
             Dim ds As New DataUtil()
             Dim sql As String = "Select * from  myfinance.CurrentBalance where StudentID='" + txtStudentID.Text.Replace("'", "''") + "'"
