@@ -27,14 +27,14 @@ Partial Class myLibrary_Cataloging_Biblio_Add
             Me.txtCallNum2.Text = oBiblio.CallNmbr2
             Me.txtCallNum3.Text = oBiblio.CallNmbr3
             Me.txtPersName.Text = oBiblio.Author
-            Me.chkOpac.Checked = oBiblio.OpacFlg.Value
+            Me.chkOpac.Checked = oBiblio.OpacFlg.GetValueOrDefault()
             Me.txtTitle.Text = oBiblio.Title
             Me.txtTitleRem.Text = oBiblio.TitleRemainder
             Me.txtTopicalTerm.Text = oBiblio.Topic
             Me.txtResStatement.Text = oBiblio.ResStmt
             loadFields(bibID)
         Catch
-
+            VelveRia.Classes.Utilities.Alert.Show("The Bibliography could not be loaded. Please try again")
         End Try
     End Sub
 
@@ -117,6 +117,7 @@ Partial Class myLibrary_Cataloging_Biblio_Add
             Return True
         Catch
             Try
+                oBiblio.CreateDate = VelveRia.Classes.Data.Library.Biblio.Get(bibid).CreateDate
                 oBiblio.Update()
                 Return True
             Catch
