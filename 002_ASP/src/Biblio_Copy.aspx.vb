@@ -57,10 +57,11 @@ Public Class myLibrary_Cataloging_Biblio_Copy
 
                 Try
                     .Insert()
-                    Response.Redirect("ViewBib.aspx?BibID=" & hdnBibID.Value)
-                Catch
-
+                Catch ex As Exception
+                    VelveRia.Classes.Utilities.Alert.Show("The copy could not be saved. Please check the barcode and try again.")
+                    Return
                 End Try
+                Response.Redirect("ViewBib.aspx?BibID=" & hdnBibID.Value)
             End With
 
         End If
