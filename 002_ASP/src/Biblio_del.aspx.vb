@@ -22,6 +22,9 @@ Partial Class myLibrary_Cataloging_Biblio_del
         oBibFlds.BibID = Me.hdnBibID.Value
         oBibFlds.Delete()
         oBib2Del.Delete()
+        lblMess.Text = "The Bibliography has been deleted."
+        btnDel.Visible = False
+        btnCancel.Visible = False
     End Sub
 
     Private Sub getDetail(ByVal bibid As String)
