@@ -35,8 +35,8 @@ Public Class myLibrary_Cataloging_Bibliocopy_del
             Try
                 .Delete()
                 Response.Redirect("ViewBib.aspx?BibID=" & hdnBibID.Value)
-            Catch
-
+            Catch ex As Exception When Not TypeOf ex Is System.Threading.ThreadAbortException
+                lblMess.Text = "Could not delete copy. Please try again."
             End Try
 
         End With
