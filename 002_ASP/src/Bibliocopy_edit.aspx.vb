@@ -48,8 +48,8 @@ Public Class myLibrary_Cataloging_Bibliocopy_edit
                     ' raises again after the Catch. If Update throws, no redirect happens and the
                     ' typed values re-render.
                     Response.Redirect("ViewBib.aspx?BibID=" & hdnBibID.Value)
-                Catch
-
+                Catch ex As Exception
+                    Utilities.Alert.Show("The copy could not be saved.")
                 End Try
             End With
 
@@ -73,6 +73,9 @@ Public Class myLibrary_Cataloging_Bibliocopy_edit
             hdnBibID.Value = .BibID
             hdnCopyID.Value = .CopyID.ToString()
             txtDesc.Text = .CopyDesc
+            If dopBibStatus.Items.FindByValue(.StatusCode) Is Nothing Then
+                dopBibStatus.Items.Add(New System.Web.UI.WebControls.ListItem(.StatusCode, .StatusCode))
+            End If
             dopBibStatus.SelectedValue = .StatusCode
         End With
     End Sub
