@@ -42,6 +42,7 @@ Partial Class myUsers_ChPassword
 
     Protected Sub CancelPushButton_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim strPrev As String
+        If Me.Session("Prev") Is Nothing Then Return
         strPrev = Me.Session("Prev").ToString
         Response.Redirect(strPrev)
 
