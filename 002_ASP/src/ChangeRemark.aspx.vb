@@ -86,6 +86,9 @@ Public Class myRecords_Students_ChangeRemark
             clear()
             fillData()
         Catch
+            pnlError.Visible = True
+            lblError.Text = "The remark could not be saved"
+            fillData()
         End Try
     End Sub
     Private Sub ClearRmks(ByVal DetailID As String)
