@@ -57,6 +57,7 @@ Public Class myLibrary_Circulation_CheckIn
             bc.Update()
             FillShelving(grdShelveList)
         Catch
+            Classes.Utilities.Alert.Show("Unable to shelve the copy with this Barcode!")
         End Try
     End Sub
 
@@ -128,6 +129,7 @@ Public Class myLibrary_Circulation_CheckIn
             bc.DueBackDate = Nothing
             bc.Update()
         Catch
+            Classes.Utilities.Alert.Show("Unable to check in the copy with Barcode " & barcodeNm & "!")
         End Try
     End Sub
 
