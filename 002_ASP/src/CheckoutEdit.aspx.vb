@@ -37,7 +37,7 @@ Partial Class myLibrary_Setups_CheckoutEdit
         Try
             'Insert
             cp.Insert()
-            Response.Redirect("CheckoutPriv_List.aspx")
+            Response.Redirect("CheckoutPriv_List.aspx", False)
         Catch
             'Update
             cp.Update()
