@@ -72,13 +72,15 @@ Partial Class myAdministrator_Setups_Cities
     End Sub
 
     Protected Sub grd_RowDeleting(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewDeleteEventArgs)
-        ' If Get or Delete fails, the error is swallowed and the grid is not refreshed.
+        ' If Get or Delete fails, the user is told and the grid is refreshed.
         Dim clsID As String = grdCities.DataKeys(e.RowIndex).Values(0).ToString
         Try
             Dim cls As Data.School.City = Data.School.City.Get(clsID)
             cls.Delete()
             FillData()
         Catch ex As Exception
+            FillData()
+            Utilities.Alert.Show("The city could not be deleted.")
         End Try
     End Sub
 
