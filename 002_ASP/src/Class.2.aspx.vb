@@ -143,12 +143,12 @@ Partial Class myAdministrator_Setups_Class
         Dim ClassID As String = Me.grd.DataKeys(e.RowIndex).Values(0).ToString()
         Dim bp As School.Classes = School.Classes.Get(ClassID, schoolID)
 
-        ' A failed delete is ignored and the grid is not refreshed.
+        ' A failed delete shows a message and the grid is not refreshed.
         Try
             bp.Delete()
             fillData()
         Catch
-
+            Utilities.Alert.Show("Class could not be deleted")
         End Try
     End Sub
 
