@@ -24,6 +24,7 @@ Public Class myAdministrator_Tools_Imports_Class
     Protected btnUpload As ImageButton
     Protected grdClasses As GridView
     Protected grdDorm As GridView
+    Private Shared ReadOnly templateLock As New Object()
 
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs)
@@ -71,9 +72,9 @@ Public Class myAdministrator_Tools_Imports_Class
         Dim ixls As New dataImports
 
         Dim dtInit As DataTable = ixls.getExcelRecords(fileName, extension)
-        Dim dt As DataTable = prepareTable(dtInit)
 
         Try
+            Dim dt As DataTable = prepareTable(dtInit)
 
             If (ixls.bulkInsert(dt, "velveria.StudentClasses")) Then
                 Alert.Show("StudentClass Data Imported Successfully")
@@ -95,7 +96,7 @@ Public Class myAdministrator_Tools_Imports_Class
         Dim schoolID As String = New GetUser().SchoolID
 
         ' dtNew is the same table as dt. If the sheet already has a SchoolID, DateAssigned or
-        ' TermID column, Add throws and the table comes back with no rows stamped.
+        ' TermID column, Add throws and the error is passed up so the table is not imported.
         Dim dtNew As DataTable = dt
         Try
             'Add SchoolID, DateAssigned, TermID to the Table being Imported
@@ -109,7 +110,7 @@ Public Class myAdministrator_Tools_Imports_Class
             Next
             Return dtNew
         Catch
-            Return dt
+            Throw
         End Try
     End Function
 
@@ -130,6 +131,8 @@ Public Class myAdministrator_Tools_Imports_Class
             ' The template is built once and cached in Application state under "Classes", shared
             ' by every user; while it is cached, changes to the table's columns do not reach the
             ' download.
+            Dim fileBytes As Byte()
+            SyncLock templateLock
             If (Application(SignedInUserID) Is Nothing) Then
                 ep = New ExcelPackage()
                 ep.Workbook.Properties.Author = "velveRia"
@@ -157,10 +160,12 @@ Public Class myAdministrator_Tools_Imports_Class
             ' Each download opens a new package over a fresh MemoryStream, with the cached stream
             ' as its template.
             ep = New ExcelPackage(New MemoryStream(), TryCast(Application(SignedInUserID), Stream))
+            fileBytes = ep.GetAsByteArray()
+            End SyncLock
             Response.Clear()
             Response.ContentType = "application/vnd.openxmlformats-officedocument.spreadsheetml.sheet"
             Response.AddHeader("content-disposition", String.Format(System.Globalization.CultureInfo.InvariantCulture, "attachment; filename={0}", SignedInUserID & ".xlsx"))
-            Response.BinaryWrite(ep.GetAsByteArray())
+            Response.BinaryWrite(fileBytes)
             Response.[End]()
         Catch
             Alert.Show("Template not loaded!")
