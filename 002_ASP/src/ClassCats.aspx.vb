@@ -36,8 +36,8 @@ Partial Public Class myAdministrator_Setups_ClassCats
         txtDescription.Text = cls.Description
         ' gID must match a group that loadCombo loaded. Otherwise setting SelectedValue throws,
         ' and the empty Catch in Page_Load swallows it.
-        dopGroupID.SelectedValue = gID
         hdnID.Value = cls.CategoryID
+        dopGroupID.SelectedValue = gID
     End Sub
 
     Private Sub loadCombo()
@@ -105,11 +105,12 @@ Partial Public Class myAdministrator_Setups_ClassCats
         Try
             Dim cls As VelveRia.Classes.Data.School.ClassCategory = VelveRia.Classes.Data.School.ClassCategory.Get(id, sch)
             cls.Delete()
-            ' Failures in Get or Delete are ignored. The grid is refreshed only when the delete
+            ' Failures in Get or Delete show a message. The grid is refreshed only when the delete
             ' succeeds.
             fillData(dopGroupID.SelectedValue)
 
         Catch
+            Alert.Show("The category could not be deleted.")
         End Try
     End Sub
 
