@@ -29,12 +29,18 @@ Partial Class myRecords_Classes_ClassDetails
             ' Only the first row is used, even if several come back. With no rows, the student has
             ' no class for the current term.
             If dt.Rows.Count > 0 Then
+                pnlError.Visible = False
                 lblClass.Text = dt.Rows(0)("ClassName").ToString
                 lblDorm.Text = dt.Rows(0)("Dormitory").ToString
                 lblScholraship.Text = dt.Rows(0)("Name").ToString
                 lblAccYear.Text = dt.Rows(0)("AcademicYear").ToString
                 lblTerm.Text = dt.Rows(0)("TermName").ToString
             Else
+                lblClass.Text = ""
+                lblDorm.Text = ""
+                lblScholraship.Text = ""
+                lblAccYear.Text = ""
+                lblTerm.Text = ""
                 pnlError.Visible = True
                 lblError.Text = "This Student has not registered for current term"
             End If
