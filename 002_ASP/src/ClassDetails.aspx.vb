@@ -56,14 +56,20 @@ Public Class myTeacher_Classes_ClassDetails
             Dim classMgt As ClassesManager = New ClassesManager
             Dim dt As DataTable = classMgt.getClassList(txtStudentID.Text)
             ' Only the first row is shown. With no rows, the class, dorm, scholarship, year and
-            ' term labels keep whatever they held before.
+            ' term labels are emptied.
             If dt.Rows.Count > 0 Then
+                pnlError.Visible = False
                 lblClass.Text = dt.Rows(0).Item("ClassName").ToString
                 lblDorm.Text = dt.Rows(0).Item("Dormitory").ToString
                 lblScholraship.Text = dt.Rows(0).Item("Name").ToString
                 lblAccYear.Text = dt.Rows(0).Item("AcademicYear").ToString
                 lblTerm.Text = dt.Rows(0).Item("TermName").ToString
             Else
+                lblClass.Text = ""
+                lblDorm.Text = ""
+                lblScholraship.Text = ""
+                lblAccYear.Text = ""
+                lblTerm.Text = ""
                 ' The panel starts hidden, so setting Visible is what makes the message appear.
                 pnlError.Visible = True
                 lblError.Text = "This Student has not registered for current term"
