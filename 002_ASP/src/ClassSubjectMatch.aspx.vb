@@ -128,7 +128,8 @@ Public Class myAdministrator_Setups_ClassSubjectMatch
         Try
             itm.Delete()
             FillData(dopClass.SelectedValue)
-        Catch
+        Catch ex As Exception
+            Alert.Show(ex.Message)
         End Try
     End Sub
     Protected Sub dopClass_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
