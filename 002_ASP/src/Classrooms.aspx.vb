@@ -10,9 +10,9 @@ Partial Public Class myAdministrator_Setups_Classrooms
             fillData()
             Try
                 Dim ID = Request.QueryString("ID")
-                ' With no ID in the query string, ID is Nothing and ID.Length throws; the empty
-                ' Catch absorbs that and the form opens blank.
-                If ID.Length > 0 OrElse (Not ID Is Nothing) Then
+                ' With no ID in the query string the detail load is skipped and the form opens
+                ' blank.
+                If Not String.IsNullOrEmpty(ID) Then
                     getDetail(ID)
                 End If
             Catch
