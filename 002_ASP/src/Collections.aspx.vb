@@ -38,10 +38,15 @@ Public Class myLibrary_Setups_Collections
     Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim obj As VelveRia.Classes.Data.Library.Collections = New  _
             VelveRia.Classes.Data.Library.Collections()
+        Dim fetched As Boolean
         If hdnCollectID.Value = "" Then
-            FetchData(obj, False)
+            fetched = FetchData(obj, False)
         Else
-            FetchData(obj, True)
+            fetched = FetchData(obj, True)
+        End If
+        If Not fetched Then
+            VelveRia.Classes.Utilities.Alert.Show("Days Due and Daily Fee must be numeric.")
+            Exit Sub
         End If
         ' Insert is tried first. Any exception from it runs Update with the same fields, so an
         ' existing CollectID is overwritten instead of added.
