@@ -778,6 +778,7 @@ Partial Public Class myReports_Default
                 If dt.Rows.Count > 0 Then
                     For i As Integer = 0 To dt.Rows.Count - 1
                         ds = rr.rptStdTerminalReport(Me.YearID, Me.TermID, Me.ClassID, dt.Rows(i).Item("StudentID").ToString(), Nothing, Nothing, Nothing, Nothing, getNoSign)
+                        CloseDocument(rd)
                         rd = New CrystalDecisions.CrystalReports.Engine.ReportDocument
                         reportPath(rd, desPath)
                         rd.SetDataSource(ds)
@@ -931,6 +932,7 @@ Partial Public Class myReports_Default
                 If dt.Rows.Count > 0 Then
                     For i As Integer = 0 To dt.Rows.Count - 1
                         ds = rr.rptStdBill(dt.Rows(i).Item("StudentID").ToString(), Me.TermID, Me.ClassID, Me.Boarding)
+                        CloseDocument(rd)
                         rd = New CrystalDecisions.CrystalReports.Engine.ReportDocument
                         reportPath(rd, desPath)
                         rd.SetDataSource(ds)
@@ -1538,8 +1540,10 @@ Partial Public Class myReports_Default
         Dim imageStream As New System.IO.MemoryStream
         Dim width As Integer = 128
         Dim height As Integer = 103
-        Dim objNewImage As New System.Drawing.Bitmap(noSign, height, width)
+        Dim objNewImage As New System.Drawing.Bitmap(noSign, width, height)
         objNewImage.Save(imageStream, System.Drawing.Imaging.ImageFormat.Bmp)
+        objNewImage.Dispose()
+        noSign.Dispose()
         Return imageStream.ToArray()
     End Function
 #Region "Statistics"
