@@ -86,10 +86,11 @@ Partial Public Class myFund_OIncome_Default
                     Response.AddHeader("REFRESH", "1, url='Default.aspx'")
 
                 Catch
-
+                    Utilities.Alert.Show("Payment could not be saved or printed. Please check the payment list before trying again.")
                 End Try
             End With
         Catch
+            Utilities.Alert.Show("Payment not saved. Please enter a valid amount.")
         End Try
     End Sub
 
@@ -115,10 +116,10 @@ Partial Public Class myFund_OIncome_Default
         Dim dt As Date = dbpPaymentDate.SelectedDate
         Try
             Dim sets As Data.School.PaymentSettings = Data.School.PaymentSettings.Get((New Utilities.GetUser().SchoolID))
-            ' Date.Now includes the time of day, so both checks compare against the current
-            ' moment, not just today's date.
+            ' The backward check compares against the start of today; the future check compares
+            ' against the current moment.
             If Boolean.Parse(sets.AllowBackDate.ToString()) = False Then
-                If dt < Date.Now Then
+                If dt < Date.Today Then
                     dbpPaymentDate.SelectedDate = Date.Now()
                     lblDateError.Text = "Backward Date not allowed"
                 End If
