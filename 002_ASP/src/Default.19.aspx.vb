@@ -101,7 +101,7 @@ Public Class myFund_Expense_Default
                 ' the form and rebinds the list.
                 Response.AddHeader("REFRESH", "1, url='Default.aspx'")
             Catch ex As Exception
-
+                Utilities.Alert.Show("Expense could not be saved!")
             End Try
         Catch ex As Exception
 
