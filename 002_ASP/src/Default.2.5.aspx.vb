@@ -39,7 +39,7 @@ Partial Class myLibrary_Opac_Default
         Try
             rp.DataBind()
         Catch ex As Exception
-
+            VelveRia.Classes.Utilities.Alert.Show("The copies of a title could not be listed.")
         End Try
     End Sub
 
