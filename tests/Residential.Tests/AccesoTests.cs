@@ -71,6 +71,23 @@ namespace Residential.Tests
         }
 
         [Fact]
+        public void MasterRefusedAtLoginOrByQrCodeGetsNoSession()
+        {
+            const string YaIngreso = "El usuario maestro ya realizo su proceso de 1er acceso, favor de usar el usuario y contraseña que generaron.";
+            using (var sitio = new Sitio())
+            {
+                Assert.Equal("/Acceso/Primer_Ingreso", (string)sitio.Post("/Acceso/Acceso_Vigilante", "codigo", "USUARIO|1|maestro|maestro123")["Message"]);
+                Assert.Equal("Se crea el usuario, espere a que se autorice.", PrimerIngreso(sitio));
+
+                sitio.OtroNavegador();
+                Assert.Equal(YaIngreso, (string)sitio.Post("/Acceso/Index", "usuario", "maestro", "clave", "maestro123")["responseText"]);
+                Assert.Equal("/", sitio.Redireccion("/Acceso/Primer_Ingreso"));
+                Assert.Equal(YaIngreso, (string)sitio.Post("/Acceso/Acceso_Vigilante", "codigo", "USUARIO|1|maestro|maestro123")["responseText"]);
+                Assert.Equal("/", sitio.Redireccion("/Acceso/Primer_Ingreso"));
+            }
+        }
+
+        [Fact]
         public void MailVerificationLinkOfTheNewResident()
         {
             using (var sitio = new Sitio())

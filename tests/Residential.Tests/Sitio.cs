@@ -25,7 +25,7 @@ namespace Residential.Tests
         public readonly string WebRoot = Path.Combine(Path.GetTempPath(), "residential-" + Guid.NewGuid().ToString("N"));
         readonly Process api, host;
         readonly List<string> correos = new List<string>();
-        readonly HttpClient cliente;
+        HttpClient cliente;
 
         public Sitio()
         {
@@ -52,9 +52,22 @@ namespace Residential.Tests
             // A host that never answers is stopped with the other, so a failed start leaves nothing running.
             try { Esperar(puertoApi); Esperar(puertoWeb); }
             catch { Dispose(); throw; }
-            cliente = new HttpClient(new HttpClientHandler { CookieContainer = new CookieContainer(), AllowAutoRedirect = false })
+            cliente = Navegador(new Uri("http://127.0.0.1:" + puertoWeb));
+        }
+
+        /// <summary>Closes the browser and opens another, with a session of its own.</summary>
+        public void OtroNavegador()
+        {
+            Uri direccion = cliente.BaseAddress;
+            cliente.Dispose();
+            cliente = Navegador(direccion);
+        }
+
+        static HttpClient Navegador(Uri direccion)
+        {
+            return new HttpClient(new HttpClientHandler { CookieContainer = new CookieContainer(), AllowAutoRedirect = false })
             {
-                BaseAddress = new Uri("http://127.0.0.1:" + puertoWeb),
+                BaseAddress = direccion,
                 Timeout = TimeSpan.FromMinutes(2)
             };
         }
