@@ -279,8 +279,8 @@ namespace VelveRia.Classes.Data.Library
 			cmd.Parameters["@bibID"].Value = bibID; 
 			cmd.Parameters["@copyID"].Value = copyID; 
 			cmd.Parameters["@holdID"].Value = holdID; 
-			cmd.Parameters["@holdBeginDate"].Value = holdBeginDate; 
-			cmd.Parameters["@memberID"].Value = memberID; 
+			cmd.Parameters["@holdBeginDate"].Value = (object)holdBeginDate ?? DBNull.Value; 
+			cmd.Parameters["@memberID"].Value = (object)memberID ?? DBNull.Value; 
 
 			if (transaction == null) db.ExecuteNonQuery(cmd);
 			else db.ExecuteNonQuery(cmd, transaction);
