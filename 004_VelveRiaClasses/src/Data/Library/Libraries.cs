@@ -248,9 +248,9 @@ namespace VelveRia.Classes.Data.Library
 			// declared parameters.
 			database.DiscoverParameters(dbCommand);
 			dbCommand.Parameters["@libraryID"].Value = libraryID;
-			dbCommand.Parameters["@library"].Value = library;
-			dbCommand.Parameters["@parentLibrary"].Value = parentLibrary;
-			dbCommand.Parameters["@location"].Value = location;
+			dbCommand.Parameters["@library"].Value = (object)library ?? DBNull.Value;
+			dbCommand.Parameters["@parentLibrary"].Value = (object)parentLibrary ?? DBNull.Value;
+			dbCommand.Parameters["@location"].Value = (object)location ?? DBNull.Value;
 			if (transaction == null)
 				database.ExecuteNonQuery(dbCommand);
 			else
