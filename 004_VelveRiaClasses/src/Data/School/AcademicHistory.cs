@@ -214,8 +214,8 @@ namespace VelveRia.Classes.Data.School
             // set parameters
             dbc.Parameters["@schoolID"].Value = schoolID;
             dbc.Parameters["@personID"].Value = personID;
-            dbc.Parameters["@gPA"].Value = gPA;
-            dbc.Parameters["@timestamp"].Value = timestamp;
+            dbc.Parameters["@gPA"].Value = (object)gPA ?? DBNull.Value;
+            dbc.Parameters["@timestamp"].Value = (object)timestamp ?? DBNull.Value;
             if (transaction == null) db.ExecuteNonQuery(dbc); else db.ExecuteNonQuery(dbc,transaction);
         }
 
