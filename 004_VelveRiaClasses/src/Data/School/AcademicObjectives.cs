@@ -275,9 +275,9 @@ namespace VelveRia.Classes.Data.School
             dbc.Parameters["@termID"].Value = termID;
             dbc.Parameters["@courseID"].Value = courseID;
             dbc.Parameters["@objectiveID"].Value = objectiveID;
-            dbc.Parameters["@attainmentID"].Value = attainmentID;
-            dbc.Parameters["@achievedTo"].Value = achievedTo;
-            dbc.Parameters["@timestamp"].Value = timestamp;
+            dbc.Parameters["@attainmentID"].Value = (object)attainmentID ?? DBNull.Value;
+            dbc.Parameters["@achievedTo"].Value = (object)achievedTo ?? DBNull.Value;
+            dbc.Parameters["@timestamp"].Value = (object)timestamp ?? DBNull.Value;
             if (transaction == null) db.ExecuteNonQuery(dbc); else db.ExecuteNonQuery(dbc,transaction);
         }
 
