@@ -161,7 +161,7 @@ namespace VelveRia.Classes.Data.School
       // Parameter names must match the procedure's own names, because they come from
       // DiscoverParameters.
       dbCommand.Parameters["@schoolID"].Value = schoolID;
-      dbCommand.Parameters["@info"].Value = info;
+      dbCommand.Parameters["@info"].Value = (object)info ?? DBNull.Value;
 
       if (transaction == null) db.ExecuteNonQuery(dbCommand);
       else db.ExecuteNonQuery(dbCommand, transaction);
