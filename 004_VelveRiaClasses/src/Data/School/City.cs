@@ -214,8 +214,8 @@ namespace VelveRia.Classes.Data.School
             database.DiscoverParameters(dbCommand);
 
             dbCommand.Parameters["@cityID"].Value = cityID;
-            dbCommand.Parameters["@city"].Value = city;
-            dbCommand.Parameters["@countryID"].Value = countryID;
+            dbCommand.Parameters["@city"].Value = (object)city ?? DBNull.Value;
+            dbCommand.Parameters["@countryID"].Value = (object)countryID ?? DBNull.Value;
 
             if(transaction == null)
                 database.ExecuteNonQuery(dbCommand);
