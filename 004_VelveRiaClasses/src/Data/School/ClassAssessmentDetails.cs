@@ -197,7 +197,7 @@ namespace VelveRia.Classes.Data.School
 			dbCommand.Parameters["@classID"].Value = classID;
 			dbCommand.Parameters["@subjectID"].Value = subjectID;
 			dbCommand.Parameters["@termID"].Value = termID;
-			dbCommand.Parameters["@scoreTotal"].Value = scoreTotal;
+			dbCommand.Parameters["@scoreTotal"].Value = (object)scoreTotal ?? DBNull.Value;
 			if (transaction != null) db.ExecuteNonQuery(dbCommand, transaction);
 			else db.ExecuteNonQuery(dbCommand);
 		}
