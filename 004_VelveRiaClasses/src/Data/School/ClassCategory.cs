@@ -181,8 +181,8 @@ namespace VelveRia.Classes.Data.School
 			database.DiscoverParameters(dbCommand);
 			dbCommand.Parameters["@categoryID"].Value = categoryID;
 			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@description"].Value = description;
-			dbCommand.Parameters["@groupID"].Value = groupID;
+			dbCommand.Parameters["@description"].Value = (object)description ?? DBNull.Value;
+			dbCommand.Parameters["@groupID"].Value = (object)groupID ?? DBNull.Value;
 			// execute command
 			if ( transaction == null )
 				database.ExecuteNonQuery(dbCommand);
