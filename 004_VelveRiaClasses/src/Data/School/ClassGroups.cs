@@ -248,7 +248,7 @@ namespace VelveRia.Classes.Data.School
 
 			dbCommand.Parameters["@schoolID"].Value = schoolID;
 
-			dbCommand.Parameters["@description"].Value = description;
+			dbCommand.Parameters["@description"].Value = (object)description ?? DBNull.Value;
 			if (transaction == null)
 				database.ExecuteNonQuery(dbCommand);
 			else
