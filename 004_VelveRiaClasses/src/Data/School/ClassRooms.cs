@@ -182,10 +182,10 @@ namespace	VelveRia.Classes.Data.School
 			
 			dbCommand.Parameters["@schoolID"].Value = schoolID;
 			dbCommand.Parameters["@roomID"].Value = roomID;
-			dbCommand.Parameters["@title"].Value = title;
-			dbCommand.Parameters["@descr"].Value = descr;
-			dbCommand.Parameters["@noSeats"].Value = noSeats;
-			dbCommand.Parameters["@availClasses"].Value = availClasses;
+			dbCommand.Parameters["@title"].Value = (object)title ?? DBNull.Value;
+			dbCommand.Parameters["@descr"].Value = (object)descr ?? DBNull.Value;
+			dbCommand.Parameters["@noSeats"].Value = (object)noSeats ?? DBNull.Value;
+			dbCommand.Parameters["@availClasses"].Value = (object)availClasses ?? DBNull.Value;
 			
 			if (transaction == null) 
 				database.ExecuteNonQuery(dbCommand); 
