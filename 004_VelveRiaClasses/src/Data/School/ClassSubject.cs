@@ -200,8 +200,8 @@ namespace VelveRia.Classes.Data.School
 			// overwrite parameters so they directly map to the data object properties
 			dbCommand.Parameters["@classSubjID"].Value = classSubjID;
 			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@classID"].Value = classID;
-			dbCommand.Parameters["@subjectID"].Value = subjectID;
+			dbCommand.Parameters["@classID"].Value = (object)classID ?? DBNull.Value;
+			dbCommand.Parameters["@subjectID"].Value = (object)subjectID ?? DBNull.Value;
 
 			if (transaction == null)
 				database.ExecuteNonQuery(dbCommand);
