@@ -246,7 +246,7 @@ namespace VelveRia.Classes.Data.School
             dbCommand.Parameters["@classID"].Value = classID;
             dbCommand.Parameters["@schoolID"].Value = schoolID;
             dbCommand.Parameters["@termID"].Value = termID;
-            dbCommand.Parameters["@teacherID"].Value = teacherID;
+            dbCommand.Parameters["@teacherID"].Value = (object)teacherID ?? DBNull.Value;
 
             if(transaction == null)
                 database.ExecuteNonQuery(dbCommand);
