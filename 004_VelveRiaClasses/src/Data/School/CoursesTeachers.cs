@@ -198,8 +198,8 @@ namespace VelveRia.Classes.Data.School
             dbCommand.Parameters["@schoolID"].Value = (System.String)schoolID;
             dbCommand.Parameters["@courseID"].Value = (System.String)courseID;
             dbCommand.Parameters["@teacherID"].Value = (System.String)teacherID;
-            dbCommand.Parameters["@yearID"].Value = (System.String)yearID;
-            dbCommand.Parameters["@classID"].Value = (System.String)classID;
+            dbCommand.Parameters["@yearID"].Value = (object)yearID ?? DBNull.Value;
+            dbCommand.Parameters["@classID"].Value = (object)classID ?? DBNull.Value;
             if (transaction == null) db.ExecuteNonQuery(dbCommand); else db.ExecuteNonQuery(dbCommand, transaction);
         }        [System.ComponentModel.DataObjectMethod(System.ComponentModel.DataObjectMethodType.Update, true)]
         public static void Update(System.String id, System.String schoolID, System.String courseID, System.String teacherID, System.String yearID, System.String classID)
