@@ -172,7 +172,7 @@ namespace VelveRia.Classes.Data.School
 			db.DiscoverParameters(dbCommand);
 			dbCommand.Parameters["@schoolID"].Value = schoolID;
 			dbCommand.Parameters["@disciplineID"].Value = disciplineID;
-			dbCommand.Parameters["@discipline"].Value = discipline;
+			dbCommand.Parameters["@discipline"].Value = (object)discipline ?? DBNull.Value;
 			if (transaction == null)
 				db.ExecuteNonQuery(dbCommand);
 			else db.ExecuteNonQuery(dbCommand, transaction);
