@@ -163,9 +163,9 @@ namespace VelveRia.Classes.Data.School
             dB .DiscoverParameters ( dbCommand ) ;
             dbCommand .Parameters [ "@dormID" ].Value = dormID ;
             dbCommand .Parameters [ "@schoolID" ].Value = schoolID ;
-            dbCommand .Parameters [ "@dormitory" ].Value = dormitory ;
-            dbCommand .Parameters [ "@houseMaster" ].Value = houseMaster ;
-            dbCommand .Parameters [ "@idFormat" ].Value = idFormat ;
+            dbCommand .Parameters [ "@dormitory" ].Value = (object)dormitory ?? DBNull.Value ;
+            dbCommand .Parameters [ "@houseMaster" ].Value = (object)houseMaster ?? DBNull.Value ;
+            dbCommand .Parameters [ "@idFormat" ].Value = (object)idFormat ?? DBNull.Value ;
             if ( transaction == null )
                 dB .ExecuteNonQuery ( dbCommand ) ;
             else
