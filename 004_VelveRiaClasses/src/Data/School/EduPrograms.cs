@@ -258,9 +258,9 @@ namespace VelveRia.Classes.Data.School
 
 			dbCommand.Parameters["@schoolID"].Value = schoolID;
 			dbCommand.Parameters["@programID"].Value = programID;
-			dbCommand.Parameters["@programName"].Value = programName;
-			dbCommand.Parameters["@programCode"].Value = programCode;
-			dbCommand.Parameters["@idFormat"].Value = idFormat;
+			dbCommand.Parameters["@programName"].Value = (object)programName ?? DBNull.Value;
+			dbCommand.Parameters["@programCode"].Value = (object)programCode ?? DBNull.Value;
+			dbCommand.Parameters["@idFormat"].Value = (object)idFormat ?? DBNull.Value;
 
 			if (transaction == null)
 				database.ExecuteNonQuery(dbCommand);
