@@ -272,12 +272,12 @@ namespace VelveRia.Classes.Data.School
 			database.DiscoverParameters(dbCommand);
 			dbCommand.Parameters["@studentID"].Value = studentID;
 			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@title"].Value = title;
-			dbCommand.Parameters["@contactName"].Value = contactName;
-			dbCommand.Parameters["@phone"].Value = phone;
-			dbCommand.Parameters["@email"].Value = email;
-			dbCommand.Parameters["@countryID"].Value = countryID;
-			dbCommand.Parameters["@notes"].Value = notes;
+			dbCommand.Parameters["@title"].Value = (object)title ?? DBNull.Value;
+			dbCommand.Parameters["@contactName"].Value = (object)contactName ?? DBNull.Value;
+			dbCommand.Parameters["@phone"].Value = (object)phone ?? DBNull.Value;
+			dbCommand.Parameters["@email"].Value = (object)email ?? DBNull.Value;
+			dbCommand.Parameters["@countryID"].Value = (object)countryID ?? DBNull.Value;
+			dbCommand.Parameters["@notes"].Value = (object)notes ?? DBNull.Value;
 			if (transaction == null)
 				database.ExecuteNonQuery(dbCommand);
 			else
