@@ -232,7 +232,7 @@ namespace VelveRia.Classes.Data.School {
 			// Populate the command's parameters
 			dbCommand.Parameters["@expenseTypeID"].Value = expenseTypeID;
 			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@expenseType"].Value = expenseType;
+			dbCommand.Parameters["@expenseType"].Value = (object)expenseType ?? DBNull.Value;
 			if (transaction == null) {
 			    database.ExecuteNonQuery(dbCommand);
 			}
