@@ -236,7 +236,7 @@ namespace VelveRia.Classes.Data.School
             database.DiscoverParameters(dbCommand);
             dbCommand.Parameters["@schoolID"].Value = schoolID;
             dbCommand.Parameters["@expenseType"].Value = expenseType;
-            dbCommand.Parameters["@feesItem"].Value = feesItem;
+            dbCommand.Parameters["@feesItem"].Value = (object)feesItem ?? DBNull.Value;
 
             if (transaction == null) { database.ExecuteNonQuery(dbCommand); }
             else { database.ExecuteNonQuery(dbCommand, transaction); }
