@@ -305,9 +305,9 @@ namespace VelveRia.Classes.Data.School
             database.DiscoverParameters(dbCommand);
             dbCommand.Parameters["@feesItemID"].Value = FeesItemID;
             dbCommand.Parameters["@schoolID"].Value = SchoolID;
-            dbCommand.Parameters["@itemName"].Value = ItemName;
-            dbCommand.Parameters["@descr"].Value = Descr;
-            dbCommand.Parameters["@priority"].Value = Priority;
+            dbCommand.Parameters["@itemName"].Value = (object)ItemName ?? DBNull.Value;
+            dbCommand.Parameters["@descr"].Value = (object)Descr ?? DBNull.Value;
+            dbCommand.Parameters["@priority"].Value = (object)Priority ?? DBNull.Value;
 
             if (transaction == null)
                 database.ExecuteNonQuery(dbCommand);
