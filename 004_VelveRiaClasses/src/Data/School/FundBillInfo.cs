@@ -195,7 +195,7 @@ namespace VelveRia.Classes.Data.School
 			database.DiscoverParameters(dbCommand);
 
 			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@info"].Value = info;
+			dbCommand.Parameters["@info"].Value = (object)info ?? DBNull.Value;
 
 			if (transaction == null)
 				database.ExecuteNonQuery(dbCommand);
