@@ -247,7 +247,7 @@ namespace VelveRia.Classes.Data.School
             db.DiscoverParameters(dbCommand);
             dbCommand.Parameters["@expenseTypeID"].Value = expenseTypeID;
             dbCommand.Parameters["@schoolID"].Value = schoolID;
-            dbCommand.Parameters["@expenseType"].Value = expenseType;
+            dbCommand.Parameters["@expenseType"].Value = (object)expenseType ?? DBNull.Value;
             
             if (transaction == null)
                 db.ExecuteNonQuery(dbCommand);
