@@ -165,7 +165,7 @@ namespace VelveRia.Classes.Data.School
 			database.DiscoverParameters(dbCommand);
 			dbCommand.Parameters["@typeID"].Value = typeID;
 			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@type"].Value = type;
+			dbCommand.Parameters["@type"].Value = (object)type ?? DBNull.Value;
 			if(transaction == null) database.ExecuteNonQuery(dbCommand);
 			else database.ExecuteNonQuery(dbCommand, transaction);
 		}
