@@ -219,7 +219,7 @@ namespace VelveRia.Classes.Data.School
             // the procedure's names exactly, or the indexer throws.
             database.DiscoverParameters(dbCommand);
             dbCommand.Parameters["@schoolID"].Value = SchoolID;
-            dbCommand.Parameters["@title"].Value = Title;
+            dbCommand.Parameters["@title"].Value = (object)Title ?? DBNull.Value;
 
             if (transaction == null)
                 database.ExecuteNonQuery(dbCommand);
