@@ -159,7 +159,7 @@ namespace VelveRia.Classes.Data.School
 			// must exist in the procedure or the indexer lookup fails.
 			database.DiscoverParameters(dbCommand);
 			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@reportTitle"].Value = reportTitle;
+			dbCommand.Parameters["@reportTitle"].Value = (object)reportTitle ?? DBNull.Value;
 			if(transaction == null) database.ExecuteNonQuery(dbCommand);
 			else database.ExecuteNonQuery(dbCommand, transaction);
 		}
