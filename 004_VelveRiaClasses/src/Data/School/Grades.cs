@@ -432,14 +432,14 @@ namespace VelveRia.Classes.Data.School
 			// parameters does not matter here, unlike in Insert, Delete and Search.
 			db.DiscoverParameters(dbCommand);
 			dbCommand.Parameters["@gradeID"].Value = gradeID;
-			dbCommand.Parameters["@courseID"].Value = courseID;
-			dbCommand.Parameters["@studentID"].Value = studentID;
-			dbCommand.Parameters["@classID"].Value = classID;
-			dbCommand.Parameters["@academicYearID"].Value = academicYearID;
-			dbCommand.Parameters["@termID"].Value = termID;
+			dbCommand.Parameters["@courseID"].Value = (object)courseID ?? DBNull.Value;
+			dbCommand.Parameters["@studentID"].Value = (object)studentID ?? DBNull.Value;
+			dbCommand.Parameters["@classID"].Value = (object)classID ?? DBNull.Value;
+			dbCommand.Parameters["@academicYearID"].Value = (object)academicYearID ?? DBNull.Value;
+			dbCommand.Parameters["@termID"].Value = (object)termID ?? DBNull.Value;
 			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@totalMark"].Value = totalMark;
-			dbCommand.Parameters["@grade"].Value = grade;
+			dbCommand.Parameters["@totalMark"].Value = (object)totalMark ?? DBNull.Value;
+			dbCommand.Parameters["@grade"].Value = (object)grade ?? DBNull.Value;
 			if (transaction == null)
 				db.ExecuteNonQuery(dbCommand);
 			else
