@@ -481,19 +481,19 @@ namespace VelveRia.Classes.Data.School
 
             dbCommand.Parameters["@studentID"].Value = studentID;
             dbCommand.Parameters["@schoolID"].Value = schoolID;
-            dbCommand.Parameters["@title"].Value = title;
-            dbCommand.Parameters["@guardName"].Value = guardName;
-            dbCommand.Parameters["@gender"].Value = gender;
-            dbCommand.Parameters["@maritalStatus"].Value = maritalStatus;
-            dbCommand.Parameters["@countryID"].Value = countryID;
-            dbCommand.Parameters["@guardType"].Value = guardType;
-            dbCommand.Parameters["@occupation"].Value = occupation;
-            dbCommand.Parameters["@workPhone"].Value = workPhone;
-            dbCommand.Parameters["@homePhone"].Value = homePhone;
-            dbCommand.Parameters["@address"].Value = address;
-            dbCommand.Parameters["@email"].Value = email;
-            dbCommand.Parameters["@highestEducationID"].Value = highestEducationID;
-            dbCommand.Parameters["@religion"].Value = religion;
+            dbCommand.Parameters["@title"].Value = (object)title ?? DBNull.Value;
+            dbCommand.Parameters["@guardName"].Value = (object)guardName ?? DBNull.Value;
+            dbCommand.Parameters["@gender"].Value = (object)gender ?? DBNull.Value;
+            dbCommand.Parameters["@maritalStatus"].Value = (object)maritalStatus ?? DBNull.Value;
+            dbCommand.Parameters["@countryID"].Value = (object)countryID ?? DBNull.Value;
+            dbCommand.Parameters["@guardType"].Value = (object)guardType ?? DBNull.Value;
+            dbCommand.Parameters["@occupation"].Value = (object)occupation ?? DBNull.Value;
+            dbCommand.Parameters["@workPhone"].Value = (object)workPhone ?? DBNull.Value;
+            dbCommand.Parameters["@homePhone"].Value = (object)homePhone ?? DBNull.Value;
+            dbCommand.Parameters["@address"].Value = (object)address ?? DBNull.Value;
+            dbCommand.Parameters["@email"].Value = (object)email ?? DBNull.Value;
+            dbCommand.Parameters["@highestEducationID"].Value = (object)highestEducationID ?? DBNull.Value;
+            dbCommand.Parameters["@religion"].Value = (object)religion ?? DBNull.Value;
             // A null transaction runs the command on its own connection; otherwise the caller's
             // transaction governs commit.
             if (transaction == null)
