@@ -149,7 +149,7 @@ namespace VelveRia.Classes.Data.School
             
 			dbCommand.Parameters["@schoolID"].Value = schoolID;
 			dbCommand.Parameters["@tableName"].Value = tableName;
-			dbCommand.Parameters["@columns"].Value = columns;
+			dbCommand.Parameters["@columns"].Value = (object)columns ?? DBNull.Value;
 									
 			if (transaction == null)
 				db.ExecuteNonQuery(dbCommand);
