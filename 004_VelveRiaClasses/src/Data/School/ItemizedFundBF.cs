@@ -226,8 +226,8 @@ namespace VelveRia.Classes.Data.School
             dbCommand.Parameters["@studentID"].Value = studentID;
             dbCommand.Parameters["@schoolID"].Value = schoolID;
             dbCommand.Parameters["@feesItemID"].Value = feesItemID;
-            dbCommand.Parameters["@itemDesc"].Value = itemDesc;
-            dbCommand.Parameters["@amount"].Value = amount;
+            dbCommand.Parameters["@itemDesc"].Value = (object)itemDesc ?? DBNull.Value;
+            dbCommand.Parameters["@amount"].Value = (object)amount ?? DBNull.Value;
             if (transaction == null)
                 database.ExecuteNonQuery(dbCommand);
             else
