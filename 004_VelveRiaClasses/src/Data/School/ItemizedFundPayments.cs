@@ -273,10 +273,10 @@ namespace VelveRia.Classes.Data.School
             dbc.Parameters["@studentID"].Value = studentID;
             dbc.Parameters["@feesItemID"].Value = feesItemID;
             dbc.Parameters["@termID"].Value = termID;
-            dbc.Parameters["@amount"].Value = amount;
-            dbc.Parameters["@paid"].Value = paid;
-            dbc.Parameters["@datePaid"].Value = datePaid;
-            dbc.Parameters["@receiptNo"].Value = receiptNo;
+            dbc.Parameters["@amount"].Value = (object)amount ?? DBNull.Value;
+            dbc.Parameters["@paid"].Value = (object)paid ?? DBNull.Value;
+            dbc.Parameters["@datePaid"].Value = (object)datePaid ?? DBNull.Value;
+            dbc.Parameters["@receiptNo"].Value = (object)receiptNo ?? DBNull.Value;
             if (transaction == null) db.ExecuteNonQuery(dbc); else db.ExecuteNonQuery(dbc,transaction);
         }
 
