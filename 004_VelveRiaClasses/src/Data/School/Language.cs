@@ -165,7 +165,7 @@ namespace VelveRia.Classes.Data.School
 			DbCommand dbCommand = db.GetStoredProcCommand(sqlCommand);
 			db.DiscoverParameters(dbCommand);
 			dbCommand.Parameters["@languageID"].Value = languageID;
-			dbCommand.Parameters["@language"].Value = language;
+			dbCommand.Parameters["@language"].Value = (object)language ?? DBNull.Value;
 			if (transaction == null)
 				db.ExecuteNonQuery(dbCommand);
 			else db.ExecuteNonQuery(dbCommand, transaction);
