@@ -264,7 +264,7 @@ namespace VelveRia.Classes.Data.School
       // names must still match those declared by Levels_UPDATE.
       database.DiscoverParameters(command);
 
-      command.Parameters["@levelName"].Value = levelName;
+      command.Parameters["@levelName"].Value = (object)levelName ?? DBNull.Value;
       command.Parameters["@levelID"].Value = levelID;
       command.Parameters["@schoolID"].Value = schoolID;
 
