@@ -249,7 +249,7 @@ namespace VelveRia.Classes.Data.School
 
 			dbCommand.Parameters[string.Concat(database.BuildParameterName("schoolID"))].Value = schoolID;
 			dbCommand.Parameters[string.Concat(database.BuildParameterName("compID"))].Value = compID;
-			dbCommand.Parameters[string.Concat(database.BuildParameterName("enabled"))].Value = enabled;
+			dbCommand.Parameters[string.Concat(database.BuildParameterName("enabled"))].Value = (object)enabled ?? DBNull.Value;
 			
 			if(transaction == null)
 				database.ExecuteNonQuery(dbCommand);
