@@ -68,7 +68,7 @@ namespace VelveRia.Classes.Data.School
 
 			// set the data binding
 			dbCommand.Parameters["@compID"].Value = compID;
-			dbCommand.Parameters["@component"].Value = component;
+			dbCommand.Parameters["@component"].Value = (object)component ?? System.DBNull.Value;
 
 			// execute the save
 			if (transaction == null)
