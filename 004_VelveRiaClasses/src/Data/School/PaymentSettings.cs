@@ -179,9 +179,9 @@ namespace VelveRia.Classes.Data.School
 			db.DiscoverParameters(dbCommand);
 			
 			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@allowBackDate"].Value = allowBackDate;
-			dbCommand.Parameters["@allowFutureDate"].Value = allowFutureDate;
-			dbCommand.Parameters["@itemized"].Value = itemized;
+			dbCommand.Parameters["@allowBackDate"].Value = (object)allowBackDate ?? DBNull.Value;
+			dbCommand.Parameters["@allowFutureDate"].Value = (object)allowFutureDate ?? DBNull.Value;
+			dbCommand.Parameters["@itemized"].Value = (object)itemized ?? DBNull.Value;
 			
 			if (transaction == null) db.ExecuteNonQuery(dbCommand);
 			else db.ExecuteNonQuery(dbCommand, transaction);
