@@ -191,7 +191,7 @@ namespace VelveRia.Classes.Data.School
 
 			dbCommand.Parameters["@typeID"].Value = typeID;
 			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@type"].Value = type;
+			dbCommand.Parameters["@type"].Value = (object)type ?? DBNull.Value;
 
 			if (transaction == null)
 			{
