@@ -174,7 +174,7 @@ namespace VelveRia.Classes.Data.School {
 			DbCommand dbCommand = database.GetStoredProcCommand(sqlCommand);
 			database.DiscoverParameters(dbCommand);
 			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@termID"].Value = termID;
+			dbCommand.Parameters["@termID"].Value = (object)termID ?? DBNull.Value;
 			if (transaction ==null)
 				database.ExecuteNonQuery(dbCommand);
 			else database.ExecuteNonQuery(dbCommand, transaction);
