@@ -267,9 +267,9 @@ namespace VelveRia.Classes.Data.School
 			db.DiscoverParameters(cmd); 
 
 			cmd.Parameters["@profileID"].Value = profileID; 
-			cmd.Parameters["@desiredName"].Value = desiredName; 
-			cmd.Parameters["@linkPath"].Value = linkPath; 
-			cmd.Parameters["@seenByAdmin"].Value = seenByAdmin; 
+			cmd.Parameters["@desiredName"].Value = (object)desiredName ?? DBNull.Value; 
+			cmd.Parameters["@linkPath"].Value = (object)linkPath ?? DBNull.Value; 
+			cmd.Parameters["@seenByAdmin"].Value = (object)seenByAdmin ?? DBNull.Value; 
 
 			if (transaction == null) db.ExecuteNonQuery(cmd);
 			else db.ExecuteNonQuery(cmd, transaction);
