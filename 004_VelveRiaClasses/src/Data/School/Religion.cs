@@ -147,8 +147,8 @@ namespace VelveRia.Classes.Data.School
             // set by name rather than by position.
             database.DiscoverParameters(dbCommand);
             dbCommand.Parameters["@id"].Value = id;
-            dbCommand.Parameters["@religion"].Value = religion;
-            dbCommand.Parameters["@sortOrder"].Value = sortOrder;
+            dbCommand.Parameters["@religion"].Value = (object)religion ?? DBNull.Value;
+            dbCommand.Parameters["@sortOrder"].Value = (object)sortOrder ?? DBNull.Value;
             if (transaction == null)
                 database.ExecuteNonQuery(dbCommand);
             else
