@@ -211,8 +211,8 @@ namespace VelveRia.Classes.Data.School {
 			
 			dbCommand.Parameters["@detailID"].Value				= detailID;
 			dbCommand.Parameters["@remarkID"].Value				= remarkID;
-			dbCommand.Parameters["@remark"].Value				= remark;
-			dbCommand.Parameters["@defaultFlg"].Value			= defaultFlg;
+			dbCommand.Parameters["@remark"].Value				= (object)remark ?? DBNull.Value;
+			dbCommand.Parameters["@defaultFlg"].Value			= (object)defaultFlg ?? DBNull.Value;
 
 			if (transaction != null)
 				db.ExecuteNonQuery(dbCommand, transaction);
