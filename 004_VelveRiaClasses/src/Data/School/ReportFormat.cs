@@ -184,8 +184,8 @@ namespace VelveRia.Classes.Data.School
 			db.DiscoverParameters(dbCommand);
 
 			dbCommand.Parameters["@format"].Value = format;
-			dbCommand.Parameters["@id"].Value = id;
-			dbCommand.Parameters["@descr"].Value = descr;
+			dbCommand.Parameters["@id"].Value = (object)id ?? DBNull.Value;
+			dbCommand.Parameters["@descr"].Value = (object)descr ?? DBNull.Value;
 
 			if (transaction == null)
 			{
