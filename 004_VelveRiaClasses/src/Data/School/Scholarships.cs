@@ -257,10 +257,10 @@ namespace VelveRia.Classes.Data.School
 		    db.DiscoverParameters(oCommand);
 		    oCommand.Parameters["@scholarshipID"].Value = scholarshipID;
 		    oCommand.Parameters["@schoolID"].Value = schoolID;
-		    oCommand.Parameters["@name"].Value = name;
-		    oCommand.Parameters["@sponsor"].Value = sponsor;
-		    oCommand.Parameters["@sponsorAddress"].Value = sponsorAddress;
-		    oCommand.Parameters["@descr"].Value = descr;
+		    oCommand.Parameters["@name"].Value = (object)name ?? DBNull.Value;
+		    oCommand.Parameters["@sponsor"].Value = (object)sponsor ?? DBNull.Value;
+		    oCommand.Parameters["@sponsorAddress"].Value = (object)sponsorAddress ?? DBNull.Value;
+		    oCommand.Parameters["@descr"].Value = (object)descr ?? DBNull.Value;
 
 		    if (transaction == null)
 			    db.ExecuteNonQuery(oCommand);
