@@ -228,9 +228,9 @@ namespace VelveRia.Classes.Data.School
 
             dbCommand.Parameters["@examID"].Value = examID;
             dbCommand.Parameters["@stdExtExamID"].Value = stdExtExamID;
-            dbCommand.Parameters["@subjectID"].Value = subjectID;
-            dbCommand.Parameters["@grade"].Value = grade;
-            dbCommand.Parameters["@remark"].Value = remark;
+            dbCommand.Parameters["@subjectID"].Value = (object)subjectID ?? DBNull.Value;
+            dbCommand.Parameters["@grade"].Value = (object)grade ?? DBNull.Value;
+            dbCommand.Parameters["@remark"].Value = (object)remark ?? DBNull.Value;
 
             if (transaction == null)
                 database.ExecuteNonQuery(dbCommand);
