@@ -202,7 +202,7 @@ namespace VelveRia.Classes.Data.School
 
 			dbCommand.Parameters["@optionID"].Value = optionID;
 			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@optionName"].Value = optionName;
+			dbCommand.Parameters["@optionName"].Value = (object)optionName ?? DBNull.Value;
 
 			if (transaction == null)
 			{
