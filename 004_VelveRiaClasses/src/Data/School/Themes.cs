@@ -224,7 +224,7 @@ namespace VelveRia.Classes.Data.School
 			db.DiscoverParameters(dbCommand);
 
 			dbCommand.Parameters["@themeID"].Value = themeID;
-			dbCommand.Parameters["@name"].Value = name;
+			dbCommand.Parameters["@name"].Value = (object)name ?? DBNull.Value;
 
 			if (transaction != null) 
 			{
