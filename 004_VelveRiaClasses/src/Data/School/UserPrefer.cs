@@ -299,10 +299,10 @@ namespace VelveRia.Classes.Data.School
 			db.DiscoverParameters(dbCommand);
 
 			dbCommand.Parameters["@userID"].Value = userID;
-			dbCommand.Parameters["@reportIn"].Value = reportIn;
-			dbCommand.Parameters["@orderNames"].Value = orderNames;
-			dbCommand.Parameters["@orderCourses"].Value = orderCourses;
-			dbCommand.Parameters["@orderLecturers"].Value = orderLecturers;
+			dbCommand.Parameters["@reportIn"].Value = (object)reportIn ?? DBNull.Value;
+			dbCommand.Parameters["@orderNames"].Value = (object)orderNames ?? DBNull.Value;
+			dbCommand.Parameters["@orderCourses"].Value = (object)orderCourses ?? DBNull.Value;
+			dbCommand.Parameters["@orderLecturers"].Value = (object)orderLecturers ?? DBNull.Value;
 
 			if (transaction != null) 
 			{
