@@ -199,8 +199,8 @@ namespace VelveRia.Classes.Data.School
         DbCommand dbCommand = db.GetStoredProcCommand(sqlCommand);
         db.DiscoverParameters(dbCommand);
         dbCommand.Parameters["@userID"].Value = userID;
-        dbCommand.Parameters["@printerName"].Value = printerName;
-        dbCommand.Parameters["@netPrinter"].Value = netPrinter;
+        dbCommand.Parameters["@printerName"].Value = (object)printerName ?? DBNull.Value;
+        dbCommand.Parameters["@netPrinter"].Value = (object)netPrinter ?? DBNull.Value;
 
 			if (transaction == null)
 				db.ExecuteNonQuery(dbCommand);
