@@ -748,30 +748,30 @@ namespace VelveRia.Classes.Data.School
 			// Parameters are set by name here, unlike Insert, so the argument order need not
 			// follow the procedure, but every name must exist on it.
 			dbCommand.Parameters["@userID"].Value = userID;
-			dbCommand.Parameters["@pkid"].Value = pkid;
-			dbCommand.Parameters["@schoolID"].Value = schoolID;
-			dbCommand.Parameters["@profileID"].Value = profileID;
-			dbCommand.Parameters["@userName"].Value = userName;
-			dbCommand.Parameters["@email"].Value = email;
-			dbCommand.Parameters["@comment"].Value = comment;
-			dbCommand.Parameters["@password"].Value = password;
-			dbCommand.Parameters["@passwordQuestion"].Value = passwordQuestion;
-			dbCommand.Parameters["@passwordAnswer"].Value = passwordAnswer;
-			dbCommand.Parameters["@isApproved"].Value = isApproved;
-			dbCommand.Parameters["@lastActivityDate"].Value = lastActivityDate;
-			dbCommand.Parameters["@lastLoginDate"].Value = lastLoginDate;
-			dbCommand.Parameters["@lastPasswordChangedDate"].Value = lastPasswordChangedDate;
-			dbCommand.Parameters["@creationDate"].Value = creationDate;
-			dbCommand.Parameters["@isOnline"].Value = isOnline;
-			dbCommand.Parameters["@isLockedOut"].Value = isLockedOut;
-			dbCommand.Parameters["@lastLockedOutDate"].Value = lastLockedOutDate;
-			dbCommand.Parameters["@failedPasswordAttemptCount"].Value = failedPasswordAttemptCount;
-			dbCommand.Parameters["@failedPasswordAttemptWindowStart"].Value = failedPasswordAttemptWindowStart;
-			dbCommand.Parameters["@failedPasswordAnswerAttemptCount"].Value = failedPasswordAnswerAttemptCount;
-			dbCommand.Parameters["@failedPasswordAnswerAttemptWindowStart"].Value = failedPasswordAnswerAttemptWindowStart;
-			dbCommand.Parameters["@subGroup"].Value = subGroup;
-			dbCommand.Parameters["@hallID"].Value = hallID;
-			dbCommand.Parameters["@libraryID"].Value = libraryID;
+			dbCommand.Parameters["@pkid"].Value = (object)pkid ?? DBNull.Value;
+			dbCommand.Parameters["@schoolID"].Value = (object)schoolID ?? DBNull.Value;
+			dbCommand.Parameters["@profileID"].Value = (object)profileID ?? DBNull.Value;
+			dbCommand.Parameters["@userName"].Value = (object)userName ?? DBNull.Value;
+			dbCommand.Parameters["@email"].Value = (object)email ?? DBNull.Value;
+			dbCommand.Parameters["@comment"].Value = (object)comment ?? DBNull.Value;
+			dbCommand.Parameters["@password"].Value = (object)password ?? DBNull.Value;
+			dbCommand.Parameters["@passwordQuestion"].Value = (object)passwordQuestion ?? DBNull.Value;
+			dbCommand.Parameters["@passwordAnswer"].Value = (object)passwordAnswer ?? DBNull.Value;
+			dbCommand.Parameters["@isApproved"].Value = (object)isApproved ?? DBNull.Value;
+			dbCommand.Parameters["@lastActivityDate"].Value = (object)lastActivityDate ?? DBNull.Value;
+			dbCommand.Parameters["@lastLoginDate"].Value = (object)lastLoginDate ?? DBNull.Value;
+			dbCommand.Parameters["@lastPasswordChangedDate"].Value = (object)lastPasswordChangedDate ?? DBNull.Value;
+			dbCommand.Parameters["@creationDate"].Value = (object)creationDate ?? DBNull.Value;
+			dbCommand.Parameters["@isOnline"].Value = (object)isOnline ?? DBNull.Value;
+			dbCommand.Parameters["@isLockedOut"].Value = (object)isLockedOut ?? DBNull.Value;
+			dbCommand.Parameters["@lastLockedOutDate"].Value = (object)lastLockedOutDate ?? DBNull.Value;
+			dbCommand.Parameters["@failedPasswordAttemptCount"].Value = (object)failedPasswordAttemptCount ?? DBNull.Value;
+			dbCommand.Parameters["@failedPasswordAttemptWindowStart"].Value = (object)failedPasswordAttemptWindowStart ?? DBNull.Value;
+			dbCommand.Parameters["@failedPasswordAnswerAttemptCount"].Value = (object)failedPasswordAnswerAttemptCount ?? DBNull.Value;
+			dbCommand.Parameters["@failedPasswordAnswerAttemptWindowStart"].Value = (object)failedPasswordAnswerAttemptWindowStart ?? DBNull.Value;
+			dbCommand.Parameters["@subGroup"].Value = (object)subGroup ?? DBNull.Value;
+			dbCommand.Parameters["@hallID"].Value = (object)hallID ?? DBNull.Value;
+			dbCommand.Parameters["@libraryID"].Value = (object)libraryID ?? DBNull.Value;
 			if (transaction == null) 
 				db.ExecuteNonQuery(dbCommand); 
 			else 
