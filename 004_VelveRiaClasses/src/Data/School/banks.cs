@@ -236,9 +236,9 @@ namespace VelveRia.Classes.Data.School
 			database.DiscoverParameters(dbCommand);
 			dbCommand.Parameters["@bankID"].Value=bankID;	
 			dbCommand.Parameters["@schoolID"].Value=schoolID;	
-			dbCommand.Parameters["@bankName"].Value=bankName;	
-			dbCommand.Parameters["@address"].Value=address;	
-			dbCommand.Parameters["@tel"].Value=tel;
+			dbCommand.Parameters["@bankName"].Value=(object)bankName ?? DBNull.Value;	
+			dbCommand.Parameters["@address"].Value=(object)address ?? DBNull.Value;	
+			dbCommand.Parameters["@tel"].Value=(object)tel ?? DBNull.Value;
 			if (transaction == null) database.ExecuteNonQuery(dbCommand);
 			else database.ExecuteNonQuery(dbCommand, transaction);
 		}
