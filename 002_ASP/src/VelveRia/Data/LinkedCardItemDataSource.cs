@@ -78,13 +78,15 @@ namespace VelveRia.Data
         public async Task<IEnumerable<LinkedCardItem>> GetItemsAsync(bool forceRefresh = false)
         {
 
-            // Same non-atomic busy wait as the own-card source; an exception before isBusy is
-            // reset leaves later callers waiting.
+            // Same non-atomic busy wait as the own-card source; isBusy is reset in the finally
+            // block below even if the account fetch throws.
             while (isBusy)
             {
                 await Task.Delay(10);
             }
             isBusy = true;
+            try
+            {
 
             AccountItemDatasource ds = new AccountItemDatasource();
             IEnumerable<JSONAccountItem> accountList = (await ds.GetItemsAsync(forceRefresh));
@@ -112,7 +114,11 @@ namespace VelveRia.Data
             }
             // Set here but never read in this class, so the cache is refetched on every call.
             isDirty = false;
-            isBusy = false;
+            }
+            finally
+            {
+                isBusy = false;
+            }
 
             return await Task.FromResult(items);
         }
