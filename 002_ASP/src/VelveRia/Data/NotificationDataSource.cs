@@ -60,6 +60,8 @@ namespace VelveRia.Data
             }
 
             isBusy = true;
+            try
+            {
 
             // An empty cache always triggers a fetch, so a user with no notifications hits the
             // server on every call.
@@ -82,8 +84,11 @@ namespace VelveRia.Data
 
                 isDirty = false;
             }
-
-            isBusy = false;
+            }
+            finally
+            {
+                isBusy = false;
+            }
 
             // Returns the shared list itself, which later refreshes clear and refill.
             return await Task.FromResult(items);
