@@ -39,6 +39,8 @@ namespace VelveRia.Views
             {
                 _viewModel.FirstPage(searchHandler.Query);
             }
+            // Added on the first appearance only, so handlers do not pile up on each return.
+            if (appearances == 1)
             BeneficiarySearchListView.ItemAppearing += (sender, e) =>
             {
                 // More is fetched only when the last loaded item scrolls into view, no fetch is
