@@ -121,7 +121,7 @@ namespace VelveRia.Views
         public async Task<string> GetOtpToken()
         {
             string channel = regexEmail.IsMatch(EmailOrCellNumber.ToUpper()) ? "email" : "cellno";
-            JSONOtpToken otpToken = await new OtpApi().CreateOtpAsync(EmailOrCellNumber, channel, FirstName);
+            JSONOtpToken otpToken = await new OtpApi().CreateOtpAsync(channel == "cellno" ? EmailOrCellNumber.Replace(" ", "").Replace("-", "").Replace("(", "").Replace(")", "") : EmailOrCellNumber, channel, FirstName);
             return otpToken?.token;
         }
     }
