@@ -105,6 +105,24 @@ namespace Supporters.Tests
         }
 
         [Fact]
+        public async Task RemovingTheDefaultCardLeavesNoDefault()
+        {
+            var s = await api.NewSupporter();
+            var (view, cards) = await OpenCards(s);
+            string number = "590001" + System.DateTime.Now.Ticks.ToString().Substring(8, 10);
+            PromptAnswers.Enqueue(number);
+            Tap(Find<Button>(view, "Add a velveria card"));
+            WaitFor(() => !cards.IsBusy && cards.CardListItems.Count == 2, "the added card");
+            TapItem(Find<ListView>(view, "CardListView"), cards.CardListItems.Single(c => c.CardNumber == number));
+            var card = WaitForPage<CardPage>();
+            Tap(Find<Switch>(card, "swDefaultCard"));
+            Tap(Find<Button>(card, "Remove this card"));
+            WaitForPage<ManageCardsPage>();
+            WaitFor(() => !cards.IsBusy && cards.CardListItems.Count == 1, "the card list without the removed card");
+            Assert.Equal(string.Empty, Preferences.Get("DefaultCard", string.Empty));
+        }
+
+        [Fact]
         public async Task QuickScanNeedsADefaultCard()
         {
             await SignedIn(await api.NewSupporter());
