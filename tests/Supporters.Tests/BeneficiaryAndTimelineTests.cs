@@ -187,5 +187,23 @@ namespace Supporters.Tests
             Assert.True(Find<ListView>(page, "lvNotifications").IsVisible);
             Assert.False(Find<StackLayout>(page, "stkNoItems").IsVisible);
         }
+
+        [Fact]
+        public async Task TheCommentsStopRefreshingWhenTheyCannotLoad()
+        {
+            await SignedIn(await api.NewSupporter());
+            VelveRia.Statics.HasConnection = false;
+            try
+            {
+                await GoTo("BeneficiaryPostCommentPage?id=201");
+                var page = WaitForPage<BeneficiaryPostCommentPage>();
+                var comments = (BeneficiaryPostCommentPageViewModel)page.BindingContext;
+                WaitFor(() => comments.Post != null && !Find<ListView>(page, "lvComments").IsRefreshing, "the refresh to end");
+            }
+            finally
+            {
+                VelveRia.Statics.HasConnection = true;
+            }
+        }
     }
 }
