@@ -106,7 +106,9 @@ namespace VelveRia.Views
             // for invalid input.
             if (_viewModel.ValidateForm(true))
             {
+                btnSubmit.IsEnabled = false;
                 string token = await _viewModel.GetOtpToken();
+                btnSubmit.IsEnabled = !_viewModel.HasErrors;
 
                 // A null or empty token leaves the user on this page with nothing sent.
                 if (!string.IsNullOrEmpty(token))
