@@ -2,10 +2,17 @@ using System;
 using System.Configuration;
 using System.Data;
 using System.Data.SqlClient;
+using System.IO;
 using System.Linq;
+using System.Reflection;
+using System.Security.Principal;
+using System.Web;
+using System.Web.SessionState;
 using Microsoft.Practices.EnterpriseLibrary.Data;
 using VelveRia.Classes.Data.Library;
 using VelveRia.Classes.Data.Logic.iLibrary;
+using VelveRia.Classes.Logic.Fund;
+using VelveRia.Classes.Reports;
 using Xunit;
 using School = VelveRia.Classes.Data.School;
 
@@ -30,7 +37,11 @@ delete from ilibrary.bibliocopy where barcodenm like 'ZT%';
 delete from ilibrary.biblio where bibid like 'ZT%';
 delete from ilibrary.checkoutpriv where checkid like 'ZT%';
 delete from myaccount.academichistory where personid like 'ZT%';
-delete from velveria.religion where religion like 'ZT%'";
+delete from velveria.religion where religion like 'ZT%';
+delete from velveria.fundsetup where termid like 'ZT%';
+delete from velveria.term where termid like 'ZT%';
+delete from velveria.permitsetup where schoolid like 'ZT%';
+delete from velveria.users where userid like 'ZT%'";
 
         public SchoolDatabase()
         {
@@ -50,6 +61,22 @@ delete from velveria.religion where religion like 'ZT%'";
             }
         }
 
+        /// <summary>
+        /// A request, with its session, signed in as a user of the school, for the classes that take the school from
+        /// the signed-in user (GetUser). The first request installs ASP.NET's configuration, which finds no web.config
+        /// here, so the test's own configuration is put back.
+        /// </summary>
+        public void SignIn(string userID, string schoolID)
+        {
+            new School.Users { UserID = userID, SchoolID = schoolID }.Insert();
+            FieldInfo configSystem = typeof(ConfigurationManager).GetField("configSystem", BindingFlags.NonPublic | BindingFlags.Static);
+            object config = configSystem.GetValue(null);
+            HttpContext.Current = new HttpContext(new HttpRequest("", "http://localhost/", ""), new HttpResponse(TextWriter.Null));
+            configSystem.SetValue(null, config);
+            HttpContext.Current.User = new GenericPrincipal(new GenericIdentity(userID), new string[0]);
+            SessionStateUtility.AddHttpSessionStateToContext(HttpContext.Current, new HttpSessionStateContainer("", new SessionStateItemCollection(), null, 20, true, HttpCookieMode.UseCookies, SessionStateMode.InProc, false));
+        }
+
         public void Dispose()
         {
             Execute(Cleanup);
@@ -57,8 +84,20 @@ delete from velveria.religion where religion like 'ZT%'";
         }
     }
 
-    public class SchemaTests : IClassFixture<SchoolDatabase>
+    public class SchemaTests : IClassFixture<SchoolDatabase>, IDisposable
     {
+        private readonly SchoolDatabase db;
+
+        public SchemaTests(SchoolDatabase db)
+        {
+            this.db = db;
+        }
+
+        public void Dispose()
+        {
+            HttpContext.Current = null;
+        }
+
         [Fact]
         public void InsertOfAnIdentityTableGivesTheNewID()
         {
@@ -192,6 +231,50 @@ delete from velveria.religion where religion like 'ZT%'";
                 new BiblioCopy { BarcodeNm = "ZTC5" + copy, BibID = "ZTBIB5", CopyID = copy, StatusCode = "out", MemberID = "ZTM5" }.Insert();
                 Assert.Equal(copy >= 2, shelving.maxCheckoutReached("ZTM5", "ZTBIB5"));
             }
+        }
+
+        /// <summary>
+        /// The fund setup page saves the term's fund items in place of those stored. A save that fails on an item
+        /// (here an amount that does not parse) leaves the stored items as they were.
+        /// </summary>
+        [Fact]
+        public void FundSaveThatFailsKeepsTheTermsStoredItems()
+        {
+            db.SignIn("ZTU1", "SCH01");
+            Func<string[]> stored = () => School.FundSetup.Search(new School.FundSetup { SchoolID = "SCH01", TermID = "ZTT1" })
+                .Select(f => f.FeesItemID).OrderBy(f => f).ToArray();
+            FundManager.setFeesItemColumns();
+            FundManager.addToFeeslist("ZTF1", "Sports", "5");
+            Assert.True(FundManager.save("ZTT1"));
+
+            FundManager.setFeesItemColumns();
+            FundManager.addToFeeslist("ZTF2", "Library", "7");
+            FundManager.feesItemsList.Rows.Add("ZTF3", "Clinic", "seven");
+            Assert.False(FundManager.save("ZTT1"));
+            Assert.Equal(new[] { "ZTF1" }, stored());
+
+            FundManager.feesItemsList.Rows.RemoveAt(1);
+            Assert.True(FundManager.save("ZTT1"));
+            Assert.Equal(new[] { "ZTF2" }, stored());
+        }
+
+        /// <summary>The report page's permitted-students report for one class lists that class's students only.</summary>
+        [Fact]
+        public void PermitReportListsTheGivenClassOnly()
+        {
+            db.SignIn("ZTU2", "ZTS1");
+            db.Execute("insert into velveria.term (termid, schoolid, yearid, iscurrent) values ('ZTT2', 'ZTS1', 'ZTY2', true);" +
+                "insert into velveria.permitsetup (schoolid, percentage) values ('ZTS1', 50)");
+            foreach (string id in new[] { "ZT701", "ZT702" })
+            {
+                new School.Students { StudentID = id, SchoolID = "ZTS1", Surname = "Darko", FirstName = "Efua", Gender = "Female" }.Insert();
+                new School.StudentClasses { StudentID = id, SchoolID = "ZTS1", ClassID = "ZTC" + id, TermID = "ZTT2",
+                    DateAssigned = DateTime.Today }.Insert();
+            }
+
+            DataTable permitted = new eReports().rptPermitStudents("ZTCZT701", null, true).Tables["rptPermitStudents"];
+
+            Assert.Equal("ZT701", Assert.Single(permitted.Rows.Cast<DataRow>())["StudentID"]);
         }
     }
 }
