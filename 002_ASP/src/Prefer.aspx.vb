@@ -51,7 +51,8 @@ Partial Class myUsers_Prefer
         End Try
 
         Dim prev As String
-        ' Session("Prev") must hold the return URL. If it is missing, ToString throws.
+        ' Session("Prev") holds the return URL. If it is missing, the page stays.
+        If Me.Session("Prev") Is Nothing Then Return
         prev = Me.Session("Prev").ToString
         Response.Redirect(prev)
 
@@ -64,6 +65,7 @@ Partial Class myUsers_Prefer
 
     Protected Sub btnCancel_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim prev As String
+        If Me.Session("Prev") Is Nothing Then Return
         prev = Me.Session("Prev").ToString
         Response.Redirect(prev)
 
