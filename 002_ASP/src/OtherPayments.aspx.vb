@@ -110,7 +110,7 @@ Public Class myFinance_OtherPayments_OtherPayments
         Try
             Dim ps As VelveRia.Classes.Data.School.PaymentSettings = VelveRia.Classes.Data.School.PaymentSettings.Get(New GetUser().SchoolID)
             If Boolean.Parse(ps.AllowBackDate.ToString) = False Then
-                If selectedDate < DateTime.Now Then
+                If selectedDate < DateTime.Today Then
                     dbpPaymentDate.SelectedDate = DateTime.Now
                     lblDateError.Text = "Backward Date not allowed"
                 End If
