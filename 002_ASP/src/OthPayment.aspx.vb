@@ -139,10 +139,8 @@ Partial Public Class myCashier_Payments_OthPayment
             Dim SchoolID As String = (New GetUser).SchoolID
             Dim objpmtsetting As VelveRia.Classes.Data.School.PaymentSettings = VelveRia.Classes.Data.School.PaymentSettings.Get(SchoolID)
             If Not Boolean.Parse(objpmtsetting.AllowBackDate.ToString) Then
-                ' This compares against the current time as well as the date. A pick for today
-                ' with a time earlier than now counts as back-dated and is reset to now, which is
-                ' still the same day.
-                If PaymentDate < DateTime.Now Then
+                ' This compares against the start of today, so a pick for today is not back-dated.
+                If PaymentDate < DateTime.Today Then
                     Me.dbpPaymentDate.SelectedDate = DateTime.Now
                     Me.lblDateError.Text = "Backward Date not allowed"
                 End If
