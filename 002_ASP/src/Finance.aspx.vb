@@ -217,8 +217,8 @@ Partial Public Class myFund_Students_Pay
         Alert.ShowReport("ItemizedReceipt", param)
     End Sub
     ''' <summary>
-    ''' Both checks compare with DateTime.Now including the time. A picked date at midnight today
-    ''' counts as earlier than now, so it is reset when back-dating is off.
+    ''' The backward check compares with the start of today and the future check with
+    ''' DateTime.Now, so a picked date of today passes both.
     ''' </summary>
     Protected Sub dbpPaymentDate_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim selectedDate As Date = Me.dbpPaymentDate.SelectedDate
@@ -226,7 +226,7 @@ Partial Public Class myFund_Students_Pay
 
         Try
             Dim ps As PaymentSettings = PaymentSettings.Get(New GetUser().SchoolID)
-            If Not Boolean.Parse(ps.AllowBackDate.ToString()) AndAlso selectedDate < DateTime.Now Then
+            If Not Boolean.Parse(ps.AllowBackDate.ToString()) AndAlso selectedDate < DateTime.Today Then
 
                 Me.dbpPaymentDate.SelectedDate = DateTime.Now
                 Me.lblDateError.Text = "Backward Date not allowed"
