@@ -250,8 +250,9 @@ Partial Public Class myCashier_Payments_Default
 
         Try
             Dim payset As VelveRia.Classes.Data.School.PaymentSettings = VelveRia.Classes.Data.School.PaymentSettings.Get(New GetUser().SchoolID)
-            ' Both checks compare the date as first picked against Date.Now, time included.
-            If Not Boolean.Parse(payset.AllowBackDate.ToString) AndAlso dt < Date.Now Then
+            ' The backward check compares the date as first picked against the start of today, the
+            ' future check against Date.Now.
+            If Not Boolean.Parse(payset.AllowBackDate.ToString) AndAlso dt < Date.Today Then
                 dbpPaymentDate.SelectedDate = Date.Now
                 lblDateError.Text = "Backward Date not allowed"
             End If
