@@ -216,7 +216,7 @@ Partial Class myFinance_Students_PayFees
         Try
             Dim ps As PaymentSettings = PaymentSettings.Get(New GetUser().SchoolID)
             Dim bd As Boolean? = ps.AllowBackDate
-            If (Not Boolean.Parse(bd.ToString) AndAlso PD < Date.Now) Then
+            If (Not Boolean.Parse(bd.ToString) AndAlso PD < Date.Today) Then
                 dbpPaymentDate.SelectedDate = Date.Now
                 lblDateError.Text = "Backward Date not allowed"
             End If
