@@ -1,3 +1,4 @@
+Imports System.Net
 Imports System.Text.RegularExpressions
 
 ''' <summary>The library's circulation desk, through the member page.</summary>
@@ -26,6 +27,44 @@ Public Class LibraryTests
         Finally
             site.Sql("delete from ilibrary.bibliostatus_hist where bibid = @p0; delete from ilibrary.bibliocopy where barcodenm = @p0;" &
                      "delete from ilibrary.biblio where bibid = @p0; delete from ilibrary.members where memberid = @p0", id)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CheckoutPrivilegeEditShowsAndSavesTheListedPair()
+        Dim id As String = "LC" & DateTime.Now.Ticks.ToString().Substring(10)
+        site.Sql("insert into ilibrary.membertypes (typeid, description, maxfines, default_flg) values (@p0, @p2, 0, false);" &
+                 "insert into ilibrary.mediatypes (mediaid, description, default_flg) values (@p1, @p3, false);" &
+                 "insert into ilibrary.checkoutpriv (checkid, typeid, chklimit, renlimit) values (@p0, @p1, 3, 2)", id, "M" & id, "Staff " & id, "Tape " & id)
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            ' The edit link as the privilege list writes it for that member type and material type.
+            Dim link As String = Regex.Match(b.Get("/myLibrary/Setups/CheckoutPriv_List.aspx").Body, "CheckoutEdit\.aspx\?[^""]*M" & id & "[^""]*").Value
+            Dim edit As Answer = b.Get("/myLibrary/Setups/" & WebUtility.HtmlDecode(link))
+            Assert.Equal(200, edit.Status)
+            Assert.Contains("Staff " & id, edit.Body)
+            Assert.Contains("Tape " & id, edit.Body)
+            Assert.Matches("<input [^>]*value=""3""[^>]*\$txtChkLimit""", edit.Body)
+            Dim saved As Answer = b.Post(edit, New Dictionary(Of String, String) From {{"txtChkLimit", "5"}, {"txtRenLimit", "2"}, {"btnSubmit", "Save"}})
+            Assert.Equal("/myLibrary/Setups/CheckoutPriv_List.aspx", saved.LocationPath)
+            Assert.Equal(5, CInt(site.Sql("select chklimit from ilibrary.checkoutpriv where checkid = @p0 and typeid = @p1", id, "M" & id).Rows(0)(0)))
+        Finally
+            site.Sql("delete from ilibrary.checkoutpriv where checkid = @p0; delete from ilibrary.mediatypes where mediaid = @p1;" &
+                     "delete from ilibrary.membertypes where typeid = @p0", id, "M" & id)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CheckedOutCopyOpensForEditing()
+        Dim id As String = "LE" & DateTime.Now.Ticks.ToString().Substring(10)
+        site.Sql("insert into ilibrary.biblio (bibid, mediaid, collectid, title) values (@p0, 'BK', 'GEN', 'Anowa');" &
+                 "insert into ilibrary.bibliocopy (barcodenm, bibid, copyid, statuscode, statusbegindate) values (@p0, @p0, 1, 'out', '2020-01-01')", id)
+        Try
+            Dim edit As Answer = site.SignedIn(site.AdminID, "Administrator").Get("/myLibrary/Cataloging/Bibliocopy_edit.aspx?BCode=" & id & "&BibID=" & id)
+            Assert.Equal(200, edit.Status)
+            Assert.Contains("value=""out""", edit.Body)
+        Finally
+            site.Sql("delete from ilibrary.bibliocopy where barcodenm = @p0; delete from ilibrary.biblio where bibid = @p0", id)
         End Try
     End Sub
 End Class
