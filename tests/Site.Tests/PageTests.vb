@@ -87,4 +87,29 @@ Public Class PageTests
         Assert.Equal("image/jpeg", answer.ContentType)
         Assert.Equal(File.ReadAllBytes(Path.Combine(site.Repo, "002_ASP", "src", "images", "nophoto.jpg")), answer.Bytes)
     End Sub
+
+    <Fact>
+    Public Sub ClassDetailsShowsOnlyTheLastFoundStudent()
+        Dim id As String = "CD" & DateTime.Now.Ticks.ToString().Substring(10)
+        site.Sql("INSERT INTO velveria.ClassCategory (CategoryID, SchoolID) VALUES (@p0, 'SCH01');" &
+                 "INSERT INTO velveria.Classes (ClassID, SchoolID, ClassName, CategoryID) VALUES (@p0, 'SCH01', @p1, @p0);" &
+                 "INSERT INTO pupil.Students (StudentID, SchoolID, Surname, FirstName) VALUES (@p0, 'SCH01', 'Owusu', 'Kofi'), (@p2, 'SCH01', 'Asante', 'Efua');" &
+                 "INSERT INTO velveria.StudentClasses (StudentID, SchoolID, ClassID, TermID) VALUES (@p0, 'SCH01', @p0, 'TE001')", id, "Form " & id, id & "N")
+        Try
+            For Each url In {"/myRecords/Classes/ClassDetails.aspx", "/myTeacher/Classes/ClassDetails.aspx"}
+                Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+                Dim page As Answer = b.Post(b.Get(url), New Dictionary(Of String, String) From {{"txtStudentID", "NO" & id}, {"btnFind", "Find"}})
+                Assert.Contains("StudentID could Not be found", page.Body)
+                page = b.Post(page, New Dictionary(Of String, String) From {{"txtStudentID", id}, {"btnFind", "Find"}})
+                Assert.Contains("Form " & id, page.Body)
+                Assert.DoesNotContain("<dl id=""system-message"">", page.Body)
+                page = b.Post(page, New Dictionary(Of String, String) From {{"txtStudentID", id & "N"}, {"btnFind", "Find"}})
+                Assert.Contains("This Student has not registered for current term", page.Body)
+                Assert.DoesNotContain("Form " & id, page.Body)
+            Next
+        Finally
+            site.Sql("DELETE FROM velveria.StudentClasses WHERE StudentID = @p0; DELETE FROM pupil.Students WHERE StudentID IN (@p0, @p1);" &
+                     "DELETE FROM velveria.Classes WHERE ClassID = @p0; DELETE FROM velveria.ClassCategory WHERE CategoryID = @p0", id, id & "N")
+        End Try
+    End Sub
 End Class
