@@ -58,4 +58,23 @@ Public Class DatePickerTests
             site.Sql("delete from pupil.students where studentid = @p0", id)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub OtherIncomeTakesTodayWhenBackDatingIsOff()
+        Dim settings As DataTable = site.Sql("select allowbackdate, allowfuturedate, itemized from myfinance.paymentsettings where schoolid = 'SCH01'")
+        site.Sql("delete from myfinance.paymentsettings where schoolid = 'SCH01';" &
+                 "insert into myfinance.paymentsettings (schoolid, allowbackdate, allowfuturedate, itemized) values ('SCH01', @p0, @p1, @p0)", False, True)
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            Dim page As Answer = b.Post(b.Get("/myFund/OIncome/Default.aspx"), New Dictionary(Of String, String) From {{"dbpPaymentDate", Date.Today.AddDays(1).ToString("yyyy-MM-dd")}})
+            page = b.Post(page, New Dictionary(Of String, String) From {{"dbpPaymentDate", Date.Today.ToString("yyyy-MM-dd")}})
+            Assert.Equal(200, page.Status)
+            Assert.DoesNotContain("Backward Date not allowed", page.Body)
+        Finally
+            site.Sql("delete from myfinance.paymentsettings where schoolid = 'SCH01'")
+            For Each row As DataRow In settings.Rows
+                site.Sql("insert into myfinance.paymentsettings (schoolid, allowbackdate, allowfuturedate, itemized) values ('SCH01', @p0, @p1, @p2)", row(0), row(1), row(2))
+            Next
+        End Try
+    End Sub
 End Class
