@@ -35,7 +35,7 @@ Partial Class myLibrary_Setups_LibSetup
         ' Insert is tried first. Any exception from it falls through to Update.
         Try
             libsetup.Insert()
-            Response.Redirect("Libraries.aspx")
+            Response.Redirect("Libraries.aspx", False)
         Catch
             libsetup.Update()
             Response.Redirect("Libraries.aspx")
