@@ -55,6 +55,7 @@ Partial Class myFinance_Students_BalanceDetails
     Private Sub find()
         Try
             clear()
+            pnlError.Visible = False
 
             Dim stdID As String = txtStudentID.Text.Trim()
 
