@@ -4,6 +4,7 @@ Imports VelveRia.Classes.Data.School
 Partial Class myTeacher_Attend_Default
     Inherits BasePage
 
+    Private saveFailed As Boolean
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs)
         If Not IsPostBack Then
@@ -56,8 +57,8 @@ Partial Class myTeacher_Attend_Default
     End Sub
 
     ''' <summary>
-    ''' The button text acts as the state: the first click loads the grid and locks the class, and
-    ''' the second click reloads to a fresh page.
+    ''' The button text acts as the state: the first click loads the grid and locks the class and
+    ''' date, and the second click reloads to a fresh page.
     ''' </summary>
     Protected Sub btnContinue_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         If btnContinue.Text = "Add New" Then
@@ -65,6 +66,7 @@ Partial Class myTeacher_Attend_Default
             Exit Sub
         End If
         dopClass.Enabled = False
+        bdpDate.Enabled = False
         Call fillData()
         btnContinue.Text = "Add New"
     End Sub
@@ -109,6 +111,7 @@ Partial Class myTeacher_Attend_Default
         Catch
             ' Any failure shows one generic message; in Submit All the loop then goes on to the
             ' next row.
+            saveFailed = True
             Alert.Show("Invalid Entry! Please check and try again")
         End Try
 
@@ -127,9 +130,11 @@ Partial Class myTeacher_Attend_Default
             saveAttendance(AttendanceID, StudentID, chkPresent)
         Next
 
-        Alert.Show("All Attendance Submited!")
+        If Not saveFailed Then
+            Alert.Show("All Attendance Submited!")
 
-        Response.AddHeader("REFRESH", "1, url='Default.aspx'")
+            Response.AddHeader("REFRESH", "1, url='Default.aspx'")
+        End If
     End Sub
 
     ''' <summary>
