@@ -9,6 +9,7 @@ Public Class myRecords_Teacher_TeacherAttendance
     Inherits BasePage
     Implements IRequiresSessionState
 
+    Private saveFailed As Boolean
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs)
         ' The lists are filled only on the first request and kept across postbacks.
@@ -63,6 +64,7 @@ Public Class myRecords_Teacher_TeacherAttendance
         If btnContinue.Text.Equals("Add New") Then
             Response.AddHeader("REFRESH", "0, url='TeacherAttendance.aspx'")
         Else
+            bdpDate.Enabled = False
             fillData()
             btnContinue.Text = "Add New"
 
@@ -117,6 +119,7 @@ Public Class myRecords_Teacher_TeacherAttendance
             End If
         Catch
             ' Any failure ends in this one alert. In Submit All the loop goes on to the next row.
+            saveFailed = True
             Alert.Show("Invalid Entry! Please check and try again")
         End Try
 
@@ -139,9 +142,11 @@ Public Class myRecords_Teacher_TeacherAttendance
 
         Next
 
-        Alert.Show("All Attendance Submited!")
-        ' The one-second delay lets the alert show before the page reloads.
-        Response.AddHeader("REFRESH", "1, url='TeacherAttendance.aspx'")
+        If Not saveFailed Then
+            Alert.Show("All Attendance Submited!")
+            ' The one-second delay lets the alert show before the page reloads.
+            Response.AddHeader("REFRESH", "1, url='TeacherAttendance.aspx'")
+        End If
 
     End Sub
 
