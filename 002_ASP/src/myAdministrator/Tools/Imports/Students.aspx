@@ -40,7 +40,7 @@
                         ValidationGroup="upload">*</asp:RequiredFieldValidator>
                     <asp:RegularExpressionValidator ID="reFileType" runat="server" ControlToValidate="fpUpload"
                         ValidationGroup="upload" ErrorMessage="Only excel file is allowed!" ToolTip="Only excel file is allowed!"
-                        ValidationExpression="^.+(.xls|.xlsx)$">*</asp:RegularExpressionValidator>
+                        ValidationExpression="^.+\.([xX][lL][sS]|[xX][lL][sS][xX])$">*</asp:RegularExpressionValidator>
                 </td>
                 <th>
                     <asp:ImageButton ImageUrl="~/images/import.png" ID="btnUpload" ValidationGroup="upload"
