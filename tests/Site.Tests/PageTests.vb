@@ -1,3 +1,4 @@
+Imports System.Data
 Imports System.Net
 Imports System.Text.RegularExpressions
 
@@ -110,6 +111,31 @@ Public Class PageTests
         Finally
             site.Sql("DELETE FROM velveria.StudentClasses WHERE StudentID = @p0; DELETE FROM pupil.Students WHERE StudentID IN (@p0, @p1);" &
                      "DELETE FROM velveria.Classes WHERE ClassID = @p0; DELETE FROM velveria.ClassCategory WHERE CategoryID = @p0", id, id & "N")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AssessmentHistoryDeletesTheTickedStudentsMarksOfTheSelectedClassOnly()
+        Dim id As String = "AH" & DateTime.Now.Ticks.ToString().Substring(10)
+        Dim classA As String = id & "A", classB As String = id & "B"
+        site.Sql("insert into velveria.classes (classid, schoolid, classname) values (@p1, 'SCH01', @p1), (@p2, 'SCH01', @p2);" &
+                 "insert into velveria.subjects (subjectid, schoolid, subjectname) values (@p0, 'SCH01', 'History');" &
+                 "insert into velveria.classsubject (classsubjid, schoolid, classid, subjectid) values (@p0, 'SCH01', @p1, @p0);" &
+                 "insert into velveria.classassessmentsummary (schoolid, studentid, termid, classid, subjectid, totalmarks) values ('SCH01', @p0, 'TE001', @p1, @p0, 60);" &
+                 "insert into velveria.classassessments (assessmentid, schoolid, studentid, examtypeid, classid, subjectid, termid, mark) values " &
+                 "(@p1, 'SCH01', @p0, 'EX', @p1, @p0, 'TE001', 60), (@p2, 'SCH01', @p0, 'EX', @p2, @p0, 'TE001', 70)", id, classA, classB)
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            Dim page As Answer = b.Get("/myRecords/Classes/AssesHist.aspx")
+            page = b.Post(page, New Dictionary(Of String, String) From {{"dopClass", classA}})
+            page = b.Post(page, New Dictionary(Of String, String) From {{"dopClass", classA}, {"dopSubject", id}, {"btnSubmit", "Submit"}})
+            b.Post(page, New Dictionary(Of String, String) From {{"dopClass", classA}, {"dopSubject", id}, {"chkSelect", "on"}, {"btnSave", "Save All"}})
+            Dim left As DataTable = site.Sql("select classid from velveria.classassessments where studentid = @p0", id)
+            Assert.Equal({classB}, left.Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()))
+        Finally
+            site.Sql("delete from velveria.classassessments where studentid = @p0; delete from velveria.classassessmentsummary where studentid = @p0;" &
+                     "delete from velveria.classsubject where classsubjid = @p0; delete from velveria.subjects where subjectid = @p0;" &
+                     "delete from velveria.classes where classid in (@p1, @p2)", id, classA, classB)
         End Try
     End Sub
 End Class
