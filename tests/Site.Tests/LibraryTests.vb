@@ -67,4 +67,21 @@ Public Class LibraryTests
             site.Sql("delete from ilibrary.bibliocopy where barcodenm = @p0; delete from ilibrary.biblio where bibid = @p0", id)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub EditingABibliographyKeepsItsCreationDate()
+        Dim id As String = "LE" & DateTime.Now.Ticks.ToString().Substring(10)
+        site.Sql("insert into ilibrary.biblio (bibid, createdate, mediaid, collectid, callnmbr1, author, title) values (@p0, '2020-01-01', 'BK', 'GEN', '823', 'Ama Ata Aidoo', 'Anowa')", id)
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            Dim page As Answer = b.Get("/myLibrary/Cataloging/Biblio_Add.aspx?BibID=" & id)
+            Dim saved As Answer = b.Post(page, New Dictionary(Of String, String) From {
+                {"dopMaterialType", "BK"}, {"dopCollection", "GEN"}, {"txtCallNum1", "823"}, {"txtPersName", "Ama Ata Aidoo"},
+                {"txtTitle", "Anowa"}, {"btnSubmit", "Submit"}})
+            Assert.Equal("/myLibrary/Cataloging/ViewBib.aspx?BibID=" & id, saved.LocationPath)
+            Assert.Equal(New Date(2020, 1, 1), CDate(site.Sql("select createdate from ilibrary.biblio where bibid = @p0", id).Rows(0)(0)))
+        Finally
+            site.Sql("delete from ilibrary.bibliofield where bibid = @p0; delete from ilibrary.biblio where bibid = @p0", id)
+        End Try
+    End Sub
 End Class
