@@ -268,58 +268,9 @@ namespace velveRia.DataBase
             Encriptar_DesEncriptar.CCryptorEngine oCrypto = new Encriptar_DesEncriptar.CCryptorEngine();
 
             List<Residente> lista = new List<Residente>();
-            Clases.RequestWebApi oRequestWA = new Clases.RequestWebApi();
-            Clases.Reply olReply = new Clases.Reply();
-            Models.Request.EntradaRequest oEntradaRequest = new Models.Request.EntradaRequest();
-
-            Models.Request.ResidenteRequest oResidenteRequest = new Models.Request.ResidenteRequest();
-
             try
             {
-                var url = ConfigurationManager.AppSettings["Direccion_wa"].ToString();
-
-                oEntradaRequest.Id_Ambiente = 1;
-                oEntradaRequest.Usuario = entrada.Usuario;
-                oEntradaRequest.Clave = entrada.Clave;
-                oEntradaRequest.Aplicacion = 1;
-                oEntradaRequest.Equipo = "WEB";
-                oEntradaRequest.Sesion = entrada.Id_Num_cnxSesion;
-                oEntradaRequest.Pantalla = "ResidenteDB.Dato_Residente";
-
-                oResidenteRequest.oEntrada = oEntradaRequest;
-                oResidenteRequest.Id_Usuario = entrada.Id_Usuario;
-                oResidenteRequest.Cve_Operacion = "LP";
-                oResidenteRequest.Desc_Residencia = "";
-                oResidenteRequest.Codigo_Residencia = "";
-                oResidenteRequest.Id_Residencia = 0;
-                oResidenteRequest.Id_Residente = pId;
-                oResidenteRequest.Login_Usuario = "";
-                oResidenteRequest.Clave_Usuario = "";
-                oResidenteRequest.Nombre = "";
-                oResidenteRequest.Ap_Paterno = "";
-                oResidenteRequest.Ap_Materno = "";
-                oResidenteRequest.eMail = "";
-                oResidenteRequest.Telefono_Fijo = "";
-                oResidenteRequest.Telefono_Celular = "";
-                oResidenteRequest.Archivos_IMG = "";
-                oResidenteRequest.Bit_Renta = 0;
-                oResidenteRequest.Bit_Datos = 0;
-
-                olReply = oRequestWA.Send<Models.Request.ResidenteRequest>(url + "api/Residente/Residente_pUP", oResidenteRequest, "POST"); // GET/POST
-
-                if (olReply.result == 0)
-                {
-                    throw new Exception(olReply.message);
-                }
-
-                var results = olReply.data.ToString();
-
-                if (results.Contains("ERROR"))
-                {
-                    throw new Exception(results.ToString());
-                }
-
-                DataSet dtSet = JsonConvert.DeserializeObject<DataSet>(results);
+                DataSet dtSet = Consulta_Residente(entrada, pId);
 
                 foreach (DataRow row in dtSet.Tables[0].Rows)
                 {
@@ -381,10 +332,15 @@ namespace velveRia.DataBase
                 return 0;
         }
 
-        private string GetClaveResidente(Acceso entrada, int pId)
+        /// <summary>
+        /// The API's read of one resident (operation LP): his row, then his files.
+        /// </summary>
+        private DataSet Consulta_Residente(Acceso entrada, int pId)
         {
             Clases.RequestWebApi oRequestWA = new Clases.RequestWebApi();
+            Clases.Reply olReply = new Clases.Reply();
             Models.Request.EntradaRequest oEntradaRequest = new Models.Request.EntradaRequest();
+
             Models.Request.ResidenteRequest oResidenteRequest = new Models.Request.ResidenteRequest();
 
             var url = ConfigurationManager.AppSettings["Direccion_wa"].ToString();
@@ -416,17 +372,26 @@ namespace velveRia.DataBase
             oResidenteRequest.Bit_Renta = 0;
             oResidenteRequest.Bit_Datos = 0;
 
-            Clases.Reply olReply = oRequestWA.Send<Models.Request.ResidenteRequest>(url + "api/Residente/Residente_pUP", oResidenteRequest, "POST");
+            olReply = oRequestWA.Send<Models.Request.ResidenteRequest>(url + "api/Residente/Residente_pUP", oResidenteRequest, "POST"); // GET/POST
 
             if (olReply.result == 0)
+            {
                 throw new Exception(olReply.message);
+            }
 
             var results = olReply.data.ToString();
 
             if (results.Contains("ERROR"))
-                throw new Exception(results);
+            {
+                throw new Exception(results.ToString());
+            }
 
-            DataSet dtSet = JsonConvert.DeserializeObject<DataSet>(results);
+            return JsonConvert.DeserializeObject<DataSet>(results);
+        }
+
+        private string GetClaveResidente(Acceso entrada, int pId)
+        {
+            DataSet dtSet = Consulta_Residente(entrada, pId);
 
             return dtSet.Tables[0].Rows.Count > 0 ? dtSet.Tables[0].Rows[0]["Clave_Usuario"].ToString() : string.Empty;
         }
