@@ -83,7 +83,9 @@ Partial Class iAdmin_Comp_Default
         Try
             Comp.Delete()
             fillData()
-        Catch : End Try
+        Catch ex As Exception
+            VelveRia.Classes.Utilities.Alert.Show("The component could not be deleted.")
+        End Try
     End Sub
 
     Protected Sub btnSaveSetup_Click(sender As Object, e As EventArgs)
@@ -91,7 +93,11 @@ Partial Class iAdmin_Comp_Default
         ' CompID is set only when the page was opened with an ID.
         setup.CompID = hdnID.Value
         setup.SchoolID = dopSchool.SelectedValue
-        ' radEnabled values must parse as Boolean. With no selection, this throws.
+        ' radEnabled values must parse as Boolean. With no selection, the user is asked to choose one.
+        If String.IsNullOrEmpty(radEnabled.SelectedValue) Then
+            VelveRia.Classes.Utilities.Alert.Show("Please choose whether the component is enabled.")
+            Exit Sub
+        End If
         setup.Enabled = Convert.ToBoolean(radEnabled.SelectedValue)
         Try
             ' Any Update failure falls through to Insert, which creates the setup row on first
