@@ -25,7 +25,8 @@ Partial Public Class myRecords_Classes_Default2
         Dim schoolid As String = New GetUser().SchoolID
         Dim studentClass As StudentClasses = StudentClasses.Get(studentid, schoolid, termID)
         hdnClassID.Value = studentClass.ClassID
-        drpCurrentAcademicYear.SelectedItem.Text = FieldNames.TermAccYear(studentClass.TermID)
+        drpCurrentAcademicYear.SelectedIndex = drpCurrentAcademicYear.Items.IndexOf(drpCurrentAcademicYear.Items.FindByText(FieldNames.TermAccYear(studentClass.TermID)))
+        fillterms()
         drpCurrentTerm.SelectedValue = studentClass.TermID
         bdpDate.SelectedDate = Date.Parse(studentClass.DateAssigned.ToString)
         hdnStudentID.Value = studentClass.StudentID
@@ -113,6 +114,7 @@ Partial Public Class myRecords_Classes_Default2
 
         Catch
             Alert.Show("Critical Error! Please contact system administrator")
+            Exit Sub
         End Try
 
         clear()
@@ -193,7 +195,7 @@ Partial Public Class myRecords_Classes_Default2
             studentClass.Delete()
             FillData()
         Catch
-
+            Alert.Show("Critical Error! Please contact system administrator")
         End Try
     End Sub
 
