@@ -261,27 +261,33 @@ Partial Public Class myCashier_Reports_Default
     Protected Sub lbtnPmtSum_Click(ByVal sender As Object, ByVal e As EventArgs)
         If String.IsNullOrEmpty(Me.DateFrom) Then
             Utilities.Alert.Show("Date From: Should be set first!")
+            Exit Sub
         End If
         If String.IsNullOrEmpty(DateTo) Then
             Utilities.Alert.Show("Date To: Should be set first!")
+            Exit Sub
         End If
         Utilities.Alert.ShowReport("AllCombinedPayments", getqString(False))
     End Sub
     Protected Sub lbtnFessDetails_Click(ByVal sender As Object, ByVal e As EventArgs)
         If String.IsNullOrEmpty(Me.DateFrom) Then
             Utilities.Alert.Show("Date From: Should be set first!")
+            Exit Sub
         End If
         If String.IsNullOrEmpty(DateTo) Then
             Utilities.Alert.Show("Date To: Should be set first!")
+            Exit Sub
         End If
         Utilities.Alert.ShowReport("AllFeesPayments", getqString(False))
     End Sub
     Protected Sub lbtnPmtDetails_Click(ByVal sender As Object, ByVal e As EventArgs)
         If String.IsNullOrEmpty(Me.DateFrom) Then
             Utilities.Alert.Show("Date From: Should be set first!")
+            Exit Sub
         End If
         If String.IsNullOrEmpty(DateTo) Then
             Utilities.Alert.Show("Date To: Should be set first!")
+            Exit Sub
         End If
         Utilities.Alert.ShowReport("AllOtherPayments", getqString(False))
     End Sub
