@@ -289,9 +289,11 @@ Partial Class myFund_Reports_Default
     Protected Sub lbtnPmtSum_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         If String.IsNullOrEmpty(DateFrom) Then
             Alert.Show("Date From: Should be set first!")
+            Exit Sub
         End If
         If String.IsNullOrEmpty(DateTo) Then
             Alert.Show("Date To: Should be set first!")
+            Exit Sub
         End If
         Dim qList() As String = getqString(False)
         Alert.ShowReport("AllCombinedPayments", qList)
@@ -300,9 +302,11 @@ Partial Class myFund_Reports_Default
     Protected Sub lbtnFessDetails_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         If String.IsNullOrEmpty(DateFrom) Then
             Alert.Show("Date From: Should be set first!")
+            Exit Sub
         End If
         If String.IsNullOrEmpty(DateTo) Then
             Alert.Show("Date To: Should be set first!")
+            Exit Sub
         End If
         Dim qList() As String = getqString(False)
         Alert.ShowReport("AllFeesPayments", qList)
@@ -311,9 +315,11 @@ Partial Class myFund_Reports_Default
     Protected Sub lbtnPmtDetails_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         If String.IsNullOrEmpty(DateFrom) Then
             Alert.Show("Date From: Should be set first!")
+            Exit Sub
         End If
         If String.IsNullOrEmpty(DateTo) Then
             Alert.Show("Date To: Should be set first!")
+            Exit Sub
         End If
         Dim qList() As String = getqString(False)
         Alert.ShowReport("AllOtherPayments", qList)
@@ -347,9 +353,11 @@ Partial Class myFund_Reports_Default
     Protected Sub lbtnItemizedperiodic_Click(sender As Object, e As EventArgs)
         If String.IsNullOrEmpty(DateFrom) Then
             Alert.Show("Date From: Should be set first!")
+            Exit Sub
         End If
         If String.IsNullOrEmpty(DateTo) Then
             Alert.Show("Date To: Should be set first!")
+            Exit Sub
         End If
         Dim qList() As String = getqString(False)
         Alert.ShowReport("PeriodicItemized", qList)
@@ -358,9 +366,11 @@ Partial Class myFund_Reports_Default
     Protected Sub lbtnFeesExpense_Click(sender As Object, e As EventArgs)
         If String.IsNullOrEmpty(DateFrom) Then
             Alert.Show("Date From: Should be set first!")
+            Exit Sub
         End If
         If String.IsNullOrEmpty(DateTo) Then
             Alert.Show("Date To: Should be set first!")
+            Exit Sub
         End If
         Dim qList() As String = getqString(False)
         Alert.ShowReport("FeesExpense", qList)
