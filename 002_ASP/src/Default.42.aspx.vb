@@ -110,8 +110,13 @@ Public Class myCashier_Expenses_Default
         tm.IsCurrent = True
         Try
             Dim p As Term() = Term.Search(tm)
-            ' An empty result leaves termID as an empty string. Only an exception stops the save.
-            If p.Length > 0 Then termID = p(0).TermID
+            ' An empty result or an exception stops the save.
+            If p.Length > 0 Then
+                termID = p(0).TermID
+            Else
+                Alert.Show("No Current Term is settup")
+                Exit Sub
+            End If
         Catch
             Alert.Show("No Current Term is settup")
             Exit Sub
@@ -138,7 +143,7 @@ Public Class myCashier_Expenses_Default
             ' The browser reloads this page one second after this response.
             Me.Response.AddHeader("REFRESH", "1, url='Default.aspx'")
         Catch
-
+            Alert.Show("Expense could not be saved. Please check the details and try again.")
         End Try
     End Sub
 End Class
