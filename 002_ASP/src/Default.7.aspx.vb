@@ -51,7 +51,7 @@ Partial Class iAdmin_Data_Default
         imp.TableName = Me.txtTable.Text.Trim
         ' Strips the trailing ';' so the stored list has none, e.g. "Name;Age;" is saved as
         ' "Name;Age".
-        imp.Columns = fields.Remove(fields.Length - 1)
+        imp.Columns = If(fields.Length > 0, fields.Remove(fields.Length - 1), fields)
         ' Update is tried first, and any exception from it falls through to Insert.
         Try
             imp.Update()
@@ -111,7 +111,8 @@ Partial Class iAdmin_Data_Default
                 'LOAD
                 Try
                     ' Columns is stored without the trailing ';', so one is added back to match
-                    ' the getFields format. Any exception from Get leaves the label as it was.
+                    ' the getFields format. Any exception from Get leaves the label empty.
+                    Me.lblFields.Text = ""
                     Dim imp As ImportSetup = ImportSetup.[Get]("SCH01", Me.txtTable.Text.Trim)
                     Me.lblFields.Text = imp.Columns & ";"
                 Catch
