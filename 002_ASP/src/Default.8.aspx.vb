@@ -304,6 +304,7 @@ Partial Class myFinance_Reports_Default
     Protected Sub lbtnPmtSum_Click(sender As Object, e As EventArgs)
         If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!")
         If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!")
+        If String.IsNullOrEmpty(DateFrom) OrElse String.IsNullOrEmpty(DateTo) Then Exit Sub
         Dim qStr As String() = getqString(False)
         Alert.ShowReport("AllCombinedPayments", qStr)
     End Sub
@@ -311,6 +312,7 @@ Partial Class myFinance_Reports_Default
     Protected Sub lbtnFessDetails_Click(sender As Object, e As EventArgs)
         If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!")
         If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!")
+        If String.IsNullOrEmpty(DateFrom) OrElse String.IsNullOrEmpty(DateTo) Then Exit Sub
         Dim qStr As String() = getqString(False)
         Alert.ShowReport("AllFeesPayments", qStr)
     End Sub
@@ -318,6 +320,7 @@ Partial Class myFinance_Reports_Default
     Protected Sub lbtnPmtDetails_Click(sender As Object, e As EventArgs)
         If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!")
         If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!")
+        If String.IsNullOrEmpty(DateFrom) OrElse String.IsNullOrEmpty(DateTo) Then Exit Sub
         Dim qStr As String() = getqString(False)
         Alert.ShowReport("AllOtherPayments", qStr)
     End Sub
@@ -377,6 +380,7 @@ Partial Class myFinance_Reports_Default
     Protected Sub lbtnItemizedperiodic_Click(sender As Object, e As EventArgs)
         If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!")
         If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!")
+        If String.IsNullOrEmpty(DateFrom) OrElse String.IsNullOrEmpty(DateTo) Then Exit Sub
         Dim rStr As String() = getqString(False)
         Alert.ShowReport("PeriodicItemized", rStr)
     End Sub
@@ -384,6 +388,7 @@ Partial Class myFinance_Reports_Default
     Protected Sub lbtnFeesExpense_Click(sender As Object, e As EventArgs)
         If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!")
         If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!")
+        If String.IsNullOrEmpty(DateFrom) OrElse String.IsNullOrEmpty(DateTo) Then Exit Sub
         Dim rStr As String() = getqString(False)
         Alert.ShowReport("FeesExpense", rStr)
     End Sub
