@@ -38,12 +38,13 @@ Partial Class iAdmin_Portals_Default
         ' DataKeyNames holds only ProfileID, so Values(0) is the clicked row's profile code.
         Dim profileID As String = grdProfiles.DataKeys(e.RowIndex).Values(0).ToString
         Dim objProfile As VelveRia.Classes.Data.School.Profiles = VelveRia.Classes.Data.School.Profiles.Get(profileID)
-        ' If Delete throws, the error is ignored and the grid is not rebound.
+        ' If Delete throws, the user is told and the grid is still rebound.
         Try
             objProfile.Delete()
-            FillData()
         Catch
+            ClientScript.RegisterStartupScript(Me.GetType(), "deleteError", "alert('The profile could not be deleted.');", True)
         End Try
+        FillData()
     End Sub
 
 
