@@ -83,8 +83,10 @@ Public Class myRecords_GenExams_Download
                     Catch
                     End Try
 
-                    Dim fs As New FileStream(Server.MapPath("../../Excel/GenAssessment.xls"), FileMode.Open, FileAccess.Read)
-                    Dim hssfworkbook As HSSFWorkbook = New HSSFWorkbook(fs, False)
+                    Dim hssfworkbook As HSSFWorkbook = Nothing
+                    Using fs As New FileStream(Server.MapPath("../../Excel/GenAssessment.xls"), FileMode.Open, FileAccess.Read)
+                        hssfworkbook = New HSSFWorkbook(fs, False)
+                    End Using
 
                     Dim sheet As HSSFSheet = hssfworkbook.GetSheet("Sheet1")
 
@@ -195,7 +197,7 @@ Public Class myRecords_GenExams_Download
         ' Clear empties only the buffered body, so the headers set above are kept.
         response.Clear()
 
-        response.BinaryWrite(memoryStream.GetBuffer())
+        response.BinaryWrite(memoryStream.ToArray())
         ' Ends the request so that no page markup is appended after the workbook bytes.
         response.[End]()
 
