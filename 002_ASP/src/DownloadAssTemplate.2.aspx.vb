@@ -80,8 +80,10 @@ Partial Public Class myRecords_Classes_DownloadAssTemplate
                     End Try
                     ' The template must already contain Sheet1 with rows 0 to 6 and these cells,
                     ' because GetRow returns null for a missing row.
-                    Dim fs As New System.IO.FileStream(Server.MapPath("../../Excel/ClassAssessment.xls"), FileMode.Open, FileAccess.Read)
-                    Dim hssfworkbook As New NPOI.HSSF.UserModel.HSSFWorkbook(fs, False)
+                    Dim hssfworkbook As NPOI.HSSF.UserModel.HSSFWorkbook
+                    Using fs As New System.IO.FileStream(Server.MapPath("../../Excel/ClassAssessment.xls"), FileMode.Open, FileAccess.Read)
+                        hssfworkbook = New NPOI.HSSF.UserModel.HSSFWorkbook(fs, False)
+                    End Using
                     Dim sheetOne As NPOI.HSSF.UserModel.HSSFSheet = hssfworkbook.GetSheet("Sheet1")
 
                     sheetOne.GetRow(0).GetCell(0).SetCellValue(schoolName)
@@ -166,10 +168,10 @@ Partial Public Class myRecords_Classes_DownloadAssTemplate
 
         Dim Response As System.Web.HttpResponse = System.Web.HttpContext.Current.Response
         Response.ContentType = "application/vnd.ms-excel"
-        Response.AddHeader("Content-Disposition", String.Format("attachment;filename={0}", fileName))
+        Response.AddHeader("Content-Disposition", String.Format("attachment;filename=""{0}""", fileName))
         ' Clear drops buffered page output but keeps the headers added above.
         Response.Clear()
-        Response.BinaryWrite(memoryStream.GetBuffer)
+        Response.BinaryWrite(memoryStream.ToArray())
         ' End stops the page after the file bytes, so no page markup is appended to the download.
         Response.End()
 
