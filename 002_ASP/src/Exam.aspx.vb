@@ -16,6 +16,7 @@ Partial Class myAdministrator_Setups_Exam
                 Dim schoolID As String = New Utilities.GetUser().SchoolID
                 If Not String.IsNullOrEmpty(examTypeID) Then getExamType(examTypeID, schoolID)
             Catch ex As Exception
+                ClientScript.RegisterStartupScript(Me.GetType(), "loadError", "alert('The exam type could not be loaded.');", True)
             End Try
         End If
     End Sub
@@ -57,6 +58,7 @@ Partial Class myAdministrator_Setups_Exam
         txtSIndex.Text = item.SortIndex.ToString
         loadScoreType()
         dopScoreType.SelectedValue = item.ScoreTypeID
+        FillData(dopScoreType.SelectedValue)
     End Sub
 
     Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -110,9 +112,10 @@ Partial Class myAdministrator_Setups_Exam
         Dim item As Data.School.ExamTypes = Data.School.ExamTypes.Get(ExamTypeID, schoolID)
         Try
             item.Delete()
-            FillData(dopScoreType.SelectedValue)
         Catch
+            ClientScript.RegisterStartupScript(Me.GetType(), "deleteError", "alert('The exam type could not be deleted.');", True)
         End Try
+        FillData(dopScoreType.SelectedValue)
     End Sub
 
     Protected Sub dopScoreType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
