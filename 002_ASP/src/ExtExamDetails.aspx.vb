@@ -21,7 +21,8 @@ Partial Public Class myRecords_Students_ExtExamDetails
                 Dim examID As String = Request.QueryString("ExamID")
                 Dim StdExtID As String = Request.QueryString("StdExamID")
 
-                If Not String.IsNullOrEmpty(examID) AndAlso Not String.IsNullOrEmpty(StdExtID) Then
+                If Not String.IsNullOrEmpty(examID) AndAlso Not String.IsNullOrEmpty(StdExtID) _
+                   AndAlso StdExtID = hdnExtExamID.Value Then
 
                     getStdExamsDetails(examID, StdExtID)
                 End If
@@ -93,7 +94,8 @@ Partial Public Class myRecords_Students_ExtExamDetails
             FillData()
 
         Catch
-
+            FillData()
+            ClientScript.RegisterStartupScript(Me.GetType(), "DeleteError", "alert('The record could not be deleted.');", True)
         End Try
     End Sub
 End Class
