@@ -144,13 +144,14 @@ Public Class myRecords_Students_ExternalExams
         ' Values(0) is the entry's ExamID and Values(1) is the ExtExamID (see grd_RowEditing), so
         ' the grid's DataKeyNames order must stay the same.
         Dim id As String = grd.DataKeys(e.RowIndex).Values(0).ToString
-        Dim obj As VelveRia.Classes.Data.School.StudentExternalExams = VelveRia.Classes.Data.School.StudentExternalExams.Get(id, txtStudentID.Text, SchoolID)
         Try
+            Dim obj As VelveRia.Classes.Data.School.StudentExternalExams = VelveRia.Classes.Data.School.StudentExternalExams.Get(id, txtStudentID.Text, SchoolID)
             ' If Delete throws, the grid is not refreshed.
             obj.Delete()
             FillData()
         Catch
-
+            pnlError.Visible = True
+            lblError.Text = "Exam entry could not be deleted"
         End Try
 
     End Sub
