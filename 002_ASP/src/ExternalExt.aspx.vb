@@ -113,6 +113,8 @@ Partial Public Class myRecords_Setups_ExternalExt
             FillData()
 
         Catch
+            ClientScript.RegisterStartupScript(Me.GetType(), "deleteFailed", "alert('The exam could not be deleted.');", True)
+            FillData()
 
         End Try
 
