@@ -14,7 +14,7 @@ Partial Class myAdministrator_Setups_FeesItems
             ' the empty Catch, and the form is left blank for a new entry.
             Try
                 Dim ID As String = Request.QueryString("ID")
-                If ID.Length > 0 OrElse ID IsNot Nothing Then
+                If ID IsNot Nothing AndAlso ID.Length > 0 Then
                     getDetail(ID)
                 End If
             Catch
