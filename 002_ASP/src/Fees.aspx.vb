@@ -119,7 +119,7 @@ Partial Class myFinance_Setups_Fees
 
     Protected Sub grd_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs)
         grd.PageIndex = e.NewPageIndex
-        fillTermFees()
+        fillClassFees()
     End Sub
 
     Protected Sub grd_OnRow(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs)
