@@ -294,23 +294,23 @@ Partial Class myHead_Financial
     End Sub
 
     Protected Sub lbtnPmtSum_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        ' A missing date only raises a message here; the report is still requested.
-        If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!")
-        If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!")
+        ' A missing date raises a message and stops the request.
+        If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!") : Exit Sub
+        If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!") : Exit Sub
         Dim qString() As String = getqString(False)
         Alert.ShowReport("AllCombinedPayments", qString)
     End Sub
 
     Protected Sub lbtnFessDetails_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!")
-        If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!")
+        If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!") : Exit Sub
+        If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!") : Exit Sub
         Dim qString() As String = getqString(False)
         Alert.ShowReport("AllFeesPayments", qString)
     End Sub
 
     Protected Sub lbtnPmtDetails_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!")
-        If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!")
+        If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!") : Exit Sub
+        If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!") : Exit Sub
         Dim qString() As String = getqString(False)
         Alert.ShowReport("AllOtherPayments", qString)
     End Sub
