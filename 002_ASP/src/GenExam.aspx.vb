@@ -106,6 +106,7 @@ Partial Class myRecords_Setups_GenExam
     End Function
     Private Sub clear()
         hdnID.Value = ""
+        hdnTermID.Value = ""
         txtExamName.Text = ""
         txtTotalMark.Text = ""
         radonRep.SelectedValue = "true"
@@ -120,13 +121,15 @@ Partial Class myRecords_Setups_GenExam
             ge.Delete()
             fillData(drpCurrentTerm.SelectedValue)
         Catch
-
+            Utilities.Alert.Show("Error in Deleting")
         End Try
 
     End Sub
 
     Protected Sub drpCurrentAcademicYear_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         fillTerm()
+        hdnTermID.Value = ""
+        fillData(drpCurrentTerm.SelectedValue)
     End Sub
 
     Protected Sub drpCurrentTerm_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
