@@ -35,16 +35,17 @@ Partial Class myAdministrator_Setups_GradingSys
     Private Sub getDetail(ByVal ID As String)
         Dim SchoolID As String = (New Classes.Utilities.GetUser()).SchoolID
         Dim gradeInfo As Classes.Data.School.GradingSystem = Classes.Data.School.GradingSystem.Get(ID, SchoolID)
+        hdnID.Value = gradeInfo.GradeID
         txtMarksFrom.Text = gradeInfo.MarksFrom.ToString
         txtMarksTo.Text = gradeInfo.MarksTo.ToString
         txtGrade.Text = gradeInfo.Grade
         txtPoints.Text = gradeInfo.Points.ToString
         txtRemark.Text = gradeInfo.Remark
         dopClassGroup.SelectedValue = gradeInfo.ClassGroupID
-        hdnID.Value = gradeInfo.GradeID
     End Sub
 
     Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
+        If Not Page.IsValid Then Exit Sub
         Dim sch As New Classes.Data.School.GradingSystem
         sch.SchoolID = (New Classes.Utilities.GetUser()).SchoolID
         Dim str As New Classes.Utilities.StringFunctions
