@@ -62,6 +62,8 @@ Partial Public Class myFinance_Students_GroupAdditionalBill
             fillItems()
             clearItems()
         Catch
+            pnlError.Visible = True
+            lblError.Text = "Item could not be added! Please check the item and amount and try again"
         End Try
     End Sub
 
