@@ -52,22 +52,27 @@ Partial Class myRecords_Students_Guardian
                 drpTitle.SelectedValue = guard.Title
             Catch
             End Try
-            drpCountry.SelectedValue = guard.CountryID
+            selectValue(drpCountry, guard.CountryID)
             txtName.Text = guard.GuardName
             txtEmail.Text = guard.Email
             txtPost.Text = guard.Address
             txtHomePhone.Text = guard.HomePhone
             txtWorkPhone.Text = guard.WorkPhone
             txtOccupation.Text = guard.Occupation
-            radType.SelectedValue = guard.GuardType
-            radGender.SelectedValue = guard.Gender
-            drpMaritalStatus.SelectedValue = guard.MaritalStatus
-            drpHighEdu.SelectedValue = guard.HighestEducationID
-            drpReligion.SelectedValue = guard.Religion
+            selectValue(radType, guard.GuardType)
+            selectValue(radGender, guard.Gender)
+            selectValue(drpMaritalStatus, guard.MaritalStatus)
+            selectValue(drpHighEdu, guard.HighestEducationID)
+            selectValue(drpReligion, guard.Religion)
         Catch
 
         End Try
 
+    End Sub
+
+    Private Sub selectValue(ByVal list As ListControl, ByVal value As Object)
+        Dim itemValue As String = Convert.ToString(value)
+        If list.Items.FindByValue(itemValue) IsNot Nothing Then list.SelectedValue = itemValue
     End Sub
 
     Protected Sub btnSubmit_Click(sender As Object, e As EventArgs)
@@ -97,7 +102,7 @@ Partial Class myRecords_Students_Guardian
                 Else
                     Response.Redirect("Emergency.aspx?StudentID=" & hdnStudentID.Value)
                 End If
-            Catch
+            Catch ex As Exception When Not TypeOf ex Is System.Threading.ThreadAbortException
                 objGuard.Update()
                 If chkUse.Checked Then
                     saveEmergency(objGuard)
