@@ -46,6 +46,7 @@ Partial Public Class myRecords_Students_HealthStatus
 
 
     Protected Sub btnSubmit_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Dim saved As Boolean = False
         Try
             ' The record is fetched again from hdnStudentID, and only these three fields are set
             ' from the form.
@@ -54,11 +55,13 @@ Partial Public Class myRecords_Students_HealthStatus
             student.BloodGroup = txtBloodGroup.Text
             student.SpecialNeed = txtSpecialNeeds.Text
             student.Update()
+            saved = True
         Catch
+            ClientScript.RegisterStartupScript(Me.GetType(), "saveError", "alert('The health details could not be saved. Please try again.');", True)
         End Try
-        ' This redirect sits outside the Try, so the photo step opens whether or not the update
+        ' This redirect sits outside the Try, and the photo step opens only when the update
         ' succeeded.
-        Response.Redirect("StdPic.aspx?StudentID=" & hdnStudentID.Value)
+        If saved Then Response.Redirect("StdPic.aspx?StudentID=" & hdnStudentID.Value)
     End Sub
 
     Protected Sub btnPrev_Click(ByVal sender As Object, ByVal e As EventArgs)
