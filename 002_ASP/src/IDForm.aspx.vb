@@ -44,11 +44,11 @@ Partial Class myAdministrator_Setups_IDForm
         Dim IDLength As Integer = 0
 
         Try
-            ' On non-numeric text the alert is shown, but the save still goes ahead with a length
-            ' of 0.
+            ' On non-numeric text the alert is shown and nothing is saved.
             IDLength = Integer.Parse(Me.txtIDLength.Text)
         Catch
             Utilities.Alert.Show("ID Length must be a whole Number!")
+            Return
         End Try
 
         If (IDType.Length > 0) Then
