@@ -118,7 +118,12 @@ Partial Class myAdministrator_Setups_IDFormStd
             obj.GenID = chkGen.Checked
             obj.IDLength = Me.getIDLength
             obj.IDFormat = hdnformula.Value
-            obj.Update()
+            Try
+                obj.Update()
+            Catch
+                Alert.Show("Info could not be saved!")
+                Return
+            End Try
 
             Alert.Show("Info Saved Successfully")
 
