@@ -102,6 +102,9 @@ Public Class myFund_Setups_IncomeTypes
 
         dt = Data.School.FundIncomeTypes.Get(ID, sc)
         dt.Delete()
+        If hdnID.Value = ID Then
+            clear()
+        End If
 
         fillData()
     End Sub
