@@ -52,6 +52,7 @@ Partial Public Class myLibrary_Setups_MediaType
         hdnMedia.Value = ""
         txtMediaID.Text = ""
         txtDesc.Text = ""
+        chkDefault.Checked = False
         txtDesc.Focus()
     End Sub
 
@@ -105,14 +106,13 @@ Partial Public Class myLibrary_Setups_MediaType
     ''' <param name="mediaID">The media type to load.</param>
     Private Sub [getType](ByVal mediaID As String)
         Try
-            ' If loading fails, the boxes keep their old values, but hdnMedia has already been set
-            ' by EditType.
+            ' If loading fails, the boxes and hdnMedia (already set by EditType) are cleared.
             Dim data As VelveRia.Classes.Data.Library.MediaTypes = VelveRia.Classes.Data.Library.MediaTypes.Get(mediaID)
             txtMediaID.Text = data.MediaID
             txtDesc.Text = data.Description
             chkDefault.Checked = Convert.ToBoolean(data.DefaultFlg)
         Catch
-
+            ClearFields()
         End Try
     End Sub
 
