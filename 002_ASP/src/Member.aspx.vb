@@ -69,17 +69,28 @@ Partial Class myLibrary_Circulation_Member
         Member.MemberType = dopMemberType.SelectedValue
         Member.Phone = txtPhone.Text
         Member.Email = fx.Lower(txtEmail.Text)
-        ' Any Insert failure is treated as an existing member and retried as Update. Fields are
-        ' cleared after either path.
+        ' A duplicate-key Insert failure is treated as an existing member and retried as Update.
+        ' Fields are cleared only after a successful save.
         Try
             Member.Insert()
             ClearFields()
-        Catch
+        Catch ex As Exception When IsDuplicateKey(ex)
             Member.Update()
             ClearFields()
+        Catch
+            Utilities.Alert.Show("Member could not be saved")
         End Try
 
     End Sub
+    Private Function IsDuplicateKey(ByVal ex As Exception) As Boolean
+        Dim cur As Exception = ex
+        Do While cur IsNot Nothing
+            Dim sqlEx As System.Data.SqlClient.SqlException = TryCast(cur, System.Data.SqlClient.SqlException)
+            If sqlEx IsNot Nothing AndAlso (sqlEx.Number = 2627 OrElse sqlEx.Number = 2601) Then Return True
+            cur = cur.InnerException
+        Loop
+        Return False
+    End Function
     ''' <summary>
     ''' Member type and radio choice are kept for the next entry.
     ''' </summary>
