@@ -24,20 +24,21 @@ Partial Public Class myLibrary_Setups_MemberTypes
         Dim data As New VelveRia.Classes.Data.Library.MemberTypes
         If hdnTypeID.Value = "" Then
             'create
-            FetchData(data, False)
+            If Not FetchData(data, False) Then Return
         Else
             'update
-            FetchData(data, True)
+            If Not FetchData(data, True) Then Return
         End If
         'Save the data
         Try
-            ' Insert is always tried first. Any exception from it, whatever the cause, falls
-            ' through to Update with the same values, so hdnTypeID only decides which ID FetchData
-            ' uses.
+            ' Insert is always tried first. An exception from it falls through to Update with the
+            ' same values, unless the ID was freshly generated, so hdnTypeID only decides which ID
+            ' FetchData uses.
             data.Insert()
             'clear the fields
             ClearFields()
         Catch
+            If hdnTypeID.Value = "" AndAlso txtTypeID.Text = "" Then Throw
             data.Update()
             ClearFields()
         End Try
