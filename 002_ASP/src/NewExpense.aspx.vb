@@ -73,9 +73,12 @@ Partial Public Class myFinance_Expenses_NewExpense
         Dim arrBeg As Term()
         Try
             arrBeg = Term.Search(objTerm)
-            ' With no current term found, TermID stays an empty string.
+            ' With no current term found, the user is told and nothing is saved.
             If arrBeg.Length > 0 Then
                 TermID = arrBeg(0).TermID
+            Else
+                Alert.Show("No Current Term is settup")
+                Exit Sub
             End If
         Catch
             Alert.Show("No Current Term is settup")
@@ -100,6 +103,7 @@ Partial Public Class myFinance_Expenses_NewExpense
             ' Reloads the page after 1 second so the form clears and the grid is rebuilt.
             Response.AddHeader("REFRESH", "1, url='NewExpense.aspx'")
         Catch
+            Alert.Show("Expense could not be saved. Please check the amount and try again.")
         End Try
 
     End Sub
