@@ -68,6 +68,7 @@ Public Class myFinance_OtherPayments_OtherPayments
             Alert.Show("Current Term Not Set")
             Exit Sub
         End If
+        Dim saved As Boolean = False
         Try
             Dim op As New VelveRia.Classes.Data.School.OtherPayment
             op.PaymentID = paymentID
@@ -80,11 +81,17 @@ Public Class myFinance_OtherPayments_OtherPayments
             op.CashierID = New GetUser().GetCurrent
             op.PaymentDate = dbpPaymentDate.SelectedDate.Add(DateTime.Now.TimeOfDay)
             op.Insert()
+            saved = True
 
             printReceipt(receiptNo)
             Alert.Show("Payment Submited Successfully!")
             Response.AddHeader("REFRESH", "1, url='OtherPayments.aspx'")
         Catch
+            If saved Then
+                Alert.Show("Payment saved, but the receipt could not be printed")
+            Else
+                Alert.Show("Payment was not saved. Please check the amount and try again")
+            End If
         End Try
 
     End Sub
