@@ -24,10 +24,12 @@ Partial Class myAdministrator_Users_ParentChildren
             txtUserID.Text = parent.UserID
             txtName.Text = parent.UserName
             txtEmail.Text = parent.Email
-            ' Any failure in the lookup is swallowed, so the fields stay blank and the grid is
+            ' A failure in the lookup shows an error, so the fields stay blank and the grid is
             ' never filled.
             Call fillGrid(ParentUserID)
         Catch
+            pnlError.Visible = True
+            lblError.Text = "Parent could not be found"
         End Try
     End Sub
 
@@ -54,12 +56,15 @@ Partial Class myAdministrator_Users_ParentChildren
         ' parent. Reordering DataKeyNames breaks this.
         Dim StudentID As String = grd.DataKeys(e.RowIndex).Values(0).ToString
         Dim ParentUserID As String = grd.DataKeys(e.RowIndex).Values(1).ToString
-        ' A failed delete is silent and the grid is not refreshed.
+        ' A failed delete shows an error and the grid is left as it was.
+        pnlError.Visible = False
         Try
             Dim C = Classes.Data.School.ParentChildren.Get(SchoolID, ParentUserID, StudentID)
             C.Delete()
             Call fillGrid(ParentUserID)
         Catch
+            pnlError.Visible = True
+            lblError.Text = "Child link could not be deleted"
         End Try
     End Sub
 
