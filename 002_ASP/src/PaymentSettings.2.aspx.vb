@@ -20,7 +20,7 @@ Partial Public Class myAdministrator_Setups_PaymentSettings
             radAllowBackward.SelectedValue = st.AllowBackDate.ToString.ToLower
             radAllowFuture.SelectedValue = st.AllowFutureDate.ToString.ToLower
         Catch ex As Exception
-
+            Alert.Show("Stored payment settings could not be loaded; the selections shown are defaults. " & ex.Message)
         End Try
     End Sub
 
