@@ -18,10 +18,11 @@ Partial Class myFinance_Setups_PaymentTypes
             Try
 
                 Dim queryID = Request.QueryString("ID")
-                If queryID.Length > 0 OrElse Not queryID Is Nothing Then
+                If Not String.IsNullOrEmpty(queryID) Then
                     getDetail(queryID)
                 End If
-            Catch
+            Catch ex As Exception
+                Alert.Show("The selected payment type could not be loaded.")
             End Try
             txtType.Focus()
         End If
