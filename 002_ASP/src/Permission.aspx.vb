@@ -41,6 +41,7 @@ Partial Class myLibrary_Users_Permission
         Dim schUser As VelveRia.Classes.Data.School.Users
         schUser = VelveRia.Classes.Data.School.Users.Get(hdnUserID.Value)
         lblUserName.Text = schUser.UserName
+        chkSuspend.Checked = Convert.ToBoolean(schUser.IsLockedOut)
 
         Try
             Dim libUser As Library.LibUsers
@@ -50,7 +51,6 @@ Partial Class myLibrary_Users_Permission
             chkCirc.Checked = Convert.ToBoolean(libUser.CircAuth)
             chkMbr.Checked = Convert.ToBoolean(libUser.CircMbrAuth)
             chkReport.Checked = Convert.ToBoolean(libUser.ReportsAuth)
-            chkSuspend.Checked = Convert.ToBoolean(schUser.IsLockedOut)
         Catch
         End Try
 
