@@ -25,16 +25,26 @@ Partial Class myAdministrator_Setups_Permit
     Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim schoolID As String = (New Utilities.GetUser()).SchoolID
         Dim dUtil As New Utilities.Services.DataUtil
-        ' All setups of this school are removed first, so a successful save leaves one row, which
-        ' Page_Load reads as results(0).
-        dUtil.CustomUpdate("delete from velveria.PermitSetup where SchoolID = '" & schoolID.Replace("'", "''") & "'")
-
         Dim genID As New Utilities.GenerateID("PMT", "", "PermitSetup", "SetupID", 4, 5)
         Dim p As New Data.School.PermitSetup
         p.SchoolID = schoolID
         p.Percentage = Decimal.Parse(txtPercentage.Text)
         p.Expiry = dpExpiry.SelectedDate
-        p.Insert()
+
+        Dim existing As New Data.School.PermitSetup
+        existing.SchoolID = schoolID
+        Dim previous() As Data.School.PermitSetup = Data.School.PermitSetup.Search(existing)
+        ' All setups of this school are removed before the insert, so a successful save leaves one row, which
+        ' Page_Load reads as results(0).
+        dUtil.CustomUpdate("delete from velveria.PermitSetup where SchoolID = '" & schoolID.Replace("'", "''") & "'")
+        Try
+            p.Insert()
+        Catch
+            For Each old As Data.School.PermitSetup In previous
+                old.Insert()
+            Next
+            Throw
+        End Try
         Utilities.Alert.Show("Saved Successfully")
 
     End Sub
