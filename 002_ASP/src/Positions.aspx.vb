@@ -97,6 +97,6 @@ Public Class myRecords_Setups_Positions
         hdnID.Value = ""
         txtPosition.Text = ""
         txtPosition.Focus()
-        radTeach.SelectedValue = ""
+        radTeach.ClearSelection()
     End Sub
 End Class
