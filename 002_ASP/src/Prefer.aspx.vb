@@ -42,11 +42,13 @@ Partial Class myUsers_Prefer
             insert.OrderNames = Me.radOrderNames.SelectedValue
             insert.OrderCourses = Me.radCourseOrd.SelectedValue
             insert.OrderLecturers = Me.radLectOrd.SelectedValue
-            ' If the insert fails, no message is shown, and the redirect below still runs.
+            ' If the insert fails, a message is shown and the page stays open without redirecting.
             Try
                 insert.Insert()
                 Alert.Show("Report Format Preference Saved")
             Catch
+                Alert.Show("Report Format Preference Not Saved")
+                Exit Sub
             End Try
         End Try
 
