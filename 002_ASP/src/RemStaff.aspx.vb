@@ -57,7 +57,7 @@ Public Class myRecords_Teacher_RemStaff
             Staff.Update()
             Alert.Show("Removed Successfully")
         Catch
-
+            Alert.Show("Staff could not be removed!")
         End Try
 
     End Sub
