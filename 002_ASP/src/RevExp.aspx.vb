@@ -61,7 +61,7 @@ Partial Public Class myFinance_Expenses_RevExp
             Dim del As VelveRia.Classes.Data.School.Expenses = VelveRia.Classes.Data.School.Expenses.Get(ID, SchoolID, TermID)
 
             ' The audit row is inserted before the delete, so if building or inserting it throws,
-            ' the outer handler is reached and the expense stays.
+            ' the outer handler is reached and the expense stays. A failed delete removes it again.
             Dim aud As New VelveRia.Classes.Data.School.GenAudit
             With aud
                 .Action = "Deleted"
@@ -81,7 +81,8 @@ Partial Public Class myFinance_Expenses_RevExp
                 fillData()
 
             Catch ex As Exception
-
+                ClientScript.RegisterStartupScript(Me.GetType(), "reverseFailed", "alert('The reversal could not be completed.');", True)
+                aud.Delete()
             End Try
         Catch : End Try
     End Sub
