@@ -17,6 +17,7 @@ Partial Class myAdministrator_Setups_SchShipWaivings
                     If schoolID.Length > 0 AndAlso waivingID.Length > 0 Then getWaivingItem(waivingID, schoolID)
                 End If
             Catch ex As Exception
+                ClientScript.RegisterStartupScript(Me.GetType(), "loadError", "alert('Unable to load the selected item.');", True)
             End Try
         End If
     End Sub
@@ -90,6 +91,8 @@ Partial Class myAdministrator_Setups_SchShipWaivings
             item.Delete()
             FillData(dopScholarship.SelectedValue)
         Catch
+            ClientScript.RegisterStartupScript(Me.GetType(), "deleteError", "alert('Unable to delete the selected item.');", True)
+            FillData(dopScholarship.SelectedValue)
         End Try
     End Sub
 
