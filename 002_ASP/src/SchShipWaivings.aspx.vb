@@ -18,7 +18,7 @@ Partial Class myFinance_Setups_SchShipWaivings
                     getWaivingItem(strwaivingID, strSchoolID)
                 End If
             Catch
-
+                ClientScript.RegisterStartupScript(Me.GetType(), "loadError", "alert('The selected waiving item could not be loaded.');", True)
             End Try
         End If
     End Sub
@@ -94,6 +94,8 @@ Partial Class myFinance_Setups_SchShipWaivings
             info.Delete()
             FillData(Me.dopScholarship.SelectedValue)
         Catch
+            ClientScript.RegisterStartupScript(Me.GetType(), "deleteError", "alert('The selected waiving item could not be deleted.');", True)
+            FillData(Me.dopScholarship.SelectedValue)
         End Try
     End Sub
 
