@@ -17,10 +17,9 @@ Partial Public Class myAdministrator_Setups_Scholarships
             'if user came to edit the record
             Try
                 Dim ID As String = Request.QueryString("ID")
-                ' A missing ID makes ID.Length throw, and the empty Catch below leaves a blank add
-                ' form; an empty ID still reaches getDetail because the second test is true for
-                ' it.
-                If ID.Length > 0 OrElse ID IsNot Nothing Then
+                ' A missing or empty ID leaves a blank add form; only a non-empty ID reaches
+                ' getDetail.
+                If ID IsNot Nothing AndAlso ID.Length > 0 Then
                     'populate user information
                     getDetail(ID)
                 End If
