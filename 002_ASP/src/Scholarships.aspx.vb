@@ -28,15 +28,16 @@ Public Class myFinance_Setups_Scholarships
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs)
         If Not IsPostBack Then
             FillData()
-            ' Any failure while loading the record is swallowed, including a missing ID query
-            ' value, so the page still renders with an empty form.
+            ' A missing ID query value renders an empty form; a failure while loading the record
+            ' is reported and saving is disabled so that the form cannot be stored as a new record.
             Try
                 Dim id As String = Request.QueryString("ID")
-                If id.Length > 0 OrElse id IsNot Nothing Then
+                If Not String.IsNullOrEmpty(id) Then
                     getDetail(id)
                 End If
             Catch
-
+                btnSave.Enabled = False
+                Utilities.Alert.Show("The scholarship could not be loaded.")
             End Try
             txtName.Focus()
         End If
