@@ -28,10 +28,14 @@ Partial Class myFinance_Students_Scholarsp
             Dim stdInfo As VelveRia.Classes.Data.School.Students = VelveRia.Classes.Data.School.Students.Get(studentID, schoolID)
             pnlDisplay.Visible = True
             txtName.Text = stdInfo.Surname & ", " & stdInfo.FirstName & " " & stdInfo.OtherName
-            dopScho.SelectedValue = stdInfo.ScholarshipID
+            If dopScho.Items.FindByValue(Convert.ToString(stdInfo.ScholarshipID)) IsNot Nothing Then
+                dopScho.SelectedValue = stdInfo.ScholarshipID
+            Else
+                dopScho.ClearSelection()
+            End If
         Catch
-            ' Any failure in the lookup lands here and shows the not-found message. That includes
-            ' a stored scholarship ID missing from the dropdown.
+            ' Any failure in the lookup lands here and shows the not-found message. A stored
+            ' scholarship ID missing from the dropdown only clears the selection.
             pnlError.Visible = True
             lblError.Text = "StudentID could not be found"
         End Try
@@ -66,7 +70,12 @@ Partial Class myFinance_Students_Scholarsp
         Catch
             ' If the term class record cannot be loaded or saved, the student record is still
             ' updated.
-            updateScholarship(studentID, dopScho.SelectedValue)
+            Try
+                updateScholarship(studentID, dopScho.SelectedValue)
+            Catch
+                Alert.Show("Scholarship could not be saved.")
+                Return
+            End Try
         End Try
         ' Reached after either path, so it does not confirm that the term record changed.
         Alert.Show("Saved Successfully!")
@@ -82,6 +91,7 @@ Partial Class myFinance_Students_Scholarsp
         Try
             stdInfo.Update()
         Catch
+            Throw
         End Try
     End Sub
 End Class
