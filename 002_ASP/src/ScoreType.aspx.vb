@@ -14,7 +14,8 @@ Partial Class myAdministrator_Setups_ScoreType
                 If ID IsNot Nothing AndAlso ID.Length > 0 Then
                     getDetail(ID)
                 End If
-            Catch
+            Catch ex As Exception
+                Utilities.Alert.Show("The selected score type could not be loaded.")
             End Try
             txtScoreType.Focus()
         End If
@@ -32,11 +33,11 @@ Partial Class myAdministrator_Setups_ScoreType
     Private Sub getDetail(ByVal ID As String)
         Dim SchoolID As String = New Utilities.GetUser().SchoolID
         Dim m_Scoretype As VelveRia.Classes.Data.School.ScoreTypes = VelveRia.Classes.Data.School.ScoreTypes.Get(ID, SchoolID)
+        hdnID.Value = m_Scoretype.ScoreTypeID
         Me.txtScoreType.Text = m_Scoretype.ScoreType
         Me.txtPercentage.Text = m_Scoretype.Percentage.ToString
         Me.dopClassGroup.SelectedValue = m_Scoretype.ClassGroupID
         Me.txtSIndex.Text = m_Scoretype.SortIndex.ToString
-        hdnID.Value = m_Scoretype.ScoreTypeID
         ' This has to run after the class group is selected, because calc totals the group
         ' currently chosen in the dropdown.
         calc()
