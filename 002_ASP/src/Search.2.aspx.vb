@@ -37,16 +37,14 @@ Public Class myTeacher_Classes_Search
 #Region  "Search Section"
 
     ''' <summary>
-    ''' Runs a fresh search and binds it. With no matches the grid is not rebound, so it keeps the
-    ''' rows from its last bind.
+    ''' Runs a fresh search and binds it. With no matches the grid is bound to the empty result, so
+    ''' no rows from its last bind remain.
     ''' </summary>
     Private Sub FillData()
         Dim dt As VelveRia.Classes.Data.School.Students() = VelveRia.Classes.Data.School.Students.Search(FindStudent())
 
-        If dt.Length > 0 Then
-            grdStudents.DataSource = dt
-            grdStudents.DataBind()
-        End If
+        grdStudents.DataSource = dt
+        grdStudents.DataBind()
     End Sub
 
     ''' <summary>
