@@ -46,12 +46,10 @@ Public Class myHead_Search : Inherits BasePage
     Private Sub FillData()
 
         Dim foundList As Data.School.Students() = Data.School.Students.Search(FindStudent)
-        ' When the search finds nothing, the grid is not rebound, so rows from an earlier search
-        ' stay on screen.
-        If foundList.Length > 0 Then
-            Me.grdStudents.DataSource = foundList
-            Me.grdStudents.DataBind()
-        End If
+        ' When the search finds nothing, the grid is bound to the empty list so no rows from an
+        ' earlier search stay on screen.
+        Me.grdStudents.DataSource = foundList
+        Me.grdStudents.DataBind()
 
     End Sub
 
