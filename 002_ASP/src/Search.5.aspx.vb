@@ -25,11 +25,9 @@ Public Class myCashier_Search
     End Sub
     Private Sub FillData()
         Dim studentList As Students() = Students.Search(FindStudent())
-        ' With no matches the grid is not rebound, so earlier results stay visible.
-        If studentList.Length > 0 Then
-            grdStudents.DataSource = studentList
-            grdStudents.DataBind()
-        End If
+        ' With no matches the grid is bound to the empty list, so earlier results are cleared.
+        grdStudents.DataSource = studentList
+        grdStudents.DataBind()
 
 
     End Sub
