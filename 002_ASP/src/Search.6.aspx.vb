@@ -23,11 +23,9 @@ Public Class myFinance_Students_Search : Inherits Utilities.BasePage
     Private Sub FillData()
         ' Fields left blank in the form are left unset on the filter object passed to Search.
         Dim objStudents As School.Students() = School.Students.Search(FindStudent)
-        ' When there are no matches, the grid is not rebound and keeps the rows it showed before.
-        If objStudents.Length > 0 Then
-            grdStudents.DataSource = objStudents
-            grdStudents.DataBind()
-        End If
+        ' When there are no matches, the grid is rebound to the empty result.
+        grdStudents.DataSource = objStudents
+        grdStudents.DataBind()
     End Sub
 
     Private Function FindStudent() As School.Students
