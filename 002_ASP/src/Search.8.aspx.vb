@@ -18,15 +18,13 @@ Partial Public Class myRecords_Students_Search
     End Sub
 
     ''' <summary>
-    ''' When the search returns nothing, the grid is not rebound, so it keeps showing the previous
-    ''' results.
+    ''' When the search returns nothing, the grid is rebound to the empty list, so no previous
+    ''' results remain.
     ''' </summary>
     Private Sub FillData()
         Dim list As VelveRia.Classes.Data.School.Students() = VelveRia.Classes.Data.School.Students.Search(FindStudent())
-        If (list.Length > 0) Then
-            Me.grdStudents.DataSource = list
-            Me.grdStudents.DataBind()
-        End If
+        Me.grdStudents.DataSource = list
+        Me.grdStudents.DataBind()
     End Sub
 
     Private Function FindStudent() As VelveRia.Classes.Data.School.Students
