@@ -12,11 +12,9 @@ Partial Class myAdministrator_Users_Search
 
     Private Sub FillData()
         Dim _DataSet As VelveRia.Classes.Data.School.Students() = VelveRia.Classes.Data.School.Students.Search(FindStudent)
-        ' An empty result skips the bind, so the grid keeps showing whatever rows it held before.
-        If _DataSet.Length > 0 Then
-            grdStudents.DataSource = _DataSet
-            grdStudents.DataBind()
-        End If
+        ' An empty result is bound too, so the grid clears the rows it held before.
+        grdStudents.DataSource = _DataSet
+        grdStudents.DataBind()
     End Sub
 
     Private Function FindStudent() As VelveRia.Classes.Data.School.Students
