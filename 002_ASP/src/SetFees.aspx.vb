@@ -41,7 +41,7 @@ Partial Public Class myFinance_Setups_SetFees
                     End If
                 End If
             Catch ex As Exception
-
+                Alert.Show("The fees could not be loaded for editing.")
             End Try
 
 
@@ -95,17 +95,17 @@ Partial Public Class myFinance_Setups_SetFees
     Protected Sub btnAddClass_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
             ' radBoarding.SelectedValue must parse as a Boolean. With nothing selected the parse
-            ' throws, the Catch swallows it, and no class entry is added.
+            ' throws, the Catch reports it, and no class entry is added.
             FeesSetupManager.addToClasslist(dopAccYear.SelectedItem.Text, dopTerm.SelectedItem.Text, dopClass.SelectedItem.Text, Boolean.Parse(radBoarding.SelectedValue), dopTerm.SelectedValue, dopClass.SelectedValue)
             fillclassItems()
             clearClassItems()
         Catch ex As Exception
-
+            Alert.Show("The class could not be added. Make sure a boarding option is selected.")
         End Try
     End Sub
 
     Protected Sub grd_Class_List_Delete(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewDeleteEventArgs)
-        FeesSetupManager.RemoveClassItem(e.RowIndex)
+        FeesSetupManager.RemoveClassItem(grd_Class_List.PageIndex * grd_Class_List.PageSize + e.RowIndex)
         fillclassItems()
     End Sub
 
@@ -116,7 +116,7 @@ Partial Public Class myFinance_Setups_SetFees
         Dim totalAmount As String = Me.lblTotalAmount.Text
         Dim lTotalAmount As Single = Single.Parse(totalAmount)
         lblTotalAmount.Text = Convert.ToString((lTotalAmount - lamount))
-        FeesSetupManager.RemoveFeesItem(e.RowIndex)
+        FeesSetupManager.RemoveFeesItem(grd_list.PageIndex * grd_list.PageSize + e.RowIndex)
         fillItems()
     End Sub
 
@@ -141,12 +141,13 @@ Partial Public Class myFinance_Setups_SetFees
 
     Protected Sub grd_Class_list_Edit(ByVal sender As System.Object, ByVal e As System.Web.UI.WebControls.GridViewEditEventArgs)
         FeesSetupManager.ClassltemEditKey = e.NewEditIndex
+        Me.dopAccYear.SelectedIndex = Me.dopAccYear.Items.IndexOf(Me.dopAccYear.Items.FindByText(grd_Class_List.DataKeys(e.NewEditIndex).Values(3).ToString))
+        fillTerm()
         Me.dopTerm.SelectedValue = grd_Class_List.DataKeys(e.NewEditIndex).Values(0).ToString
         Me.dopClass.SelectedValue = grd_Class_List.DataKeys(e.NewEditIndex).Values(1).ToString
         ' SelectedValue must match an item value exactly, otherwise it throws. The key is lowered
         ' before matching.
         Me.radBoarding.SelectedValue = grd_Class_List.DataKeys(e.NewEditIndex).Values(2).ToString.ToLower
-        Me.dopAccYear.SelectedItem.Text = grd_Class_List.DataKeys(e.NewEditIndex).Values(3).ToString.ToLower
 
     End Sub
     Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
