@@ -24,6 +24,8 @@ Public Class myRecords_Classes_StdExempt
     Protected grdClasslist As Global.System.Web.UI.WebControls.GridView
     Protected btnSave As Global.System.Web.UI.WebControls.Button
 
+    Private saveFailed As Boolean
+
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs)
 
         If Not IsPostBack Then
@@ -127,7 +129,11 @@ Public Class myRecords_Classes_StdExempt
             End If
         Next
 
-        Alert.Show("Saved Successfully!")
+        If Not saveFailed Then
+            Alert.Show("Saved Successfully!")
+        Else
+            Alert.Show("Some exemptions could not be saved.")
+        End If
     End Sub
 
     Public Sub exempt(ByVal studentID As String)
@@ -146,6 +152,9 @@ Public Class myRecords_Classes_StdExempt
         Try
             exemption.Insert()
         Catch
+            ' A student who is already exempted (the box comes checked) fails the insert as a
+            ' duplicate; only a row that is still not stored counts as a failure.
+            If Not FieldNames.exempted(studentID, hdnSubjectID.Value, hdnClassID.Value, hdnTermID.Value) Then saveFailed = True
         End Try
     End Sub
 
