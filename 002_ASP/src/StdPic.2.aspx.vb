@@ -29,6 +29,9 @@ Partial Class myRecords_Students_StdPic
     End Sub
 
     Protected Sub btnSubmit_Click(sender As Object, e As System.EventArgs)
+        If Not Page.IsValid Then
+            Exit Sub
+        End If
         If upStdPic.HasFile = True Then
 
             Try
