@@ -67,7 +67,8 @@ Partial Public Class myFinance_Students_StudentBills
             Utilities.FeesSetupManager.FeesSetupManager.addToFeeslist(txtNewItem.Text, txtAmount.Text)
             fillItems()
             clearItems()
-        Catch
+        Catch ex As Exception
+            Utilities.Alert.Show(ex.Message)
         End Try
     End Sub
     Private Sub loadSchoolYear()
@@ -131,6 +132,7 @@ Partial Public Class myFinance_Students_StudentBills
         Try
             Dim s As VelveRia.Classes.Data.School.Students = VelveRia.Classes.Data.School.Students.Get(txtStudentID.Text, schoolID)
             pnlDisplay.Visible = True
+            pnlError.Visible = False
             txtName.Text = s.Surname & ", " & s.FirstName & " " & s.OtherName
             btnFind.Enabled = False
         Catch
