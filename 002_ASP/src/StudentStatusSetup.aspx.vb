@@ -15,6 +15,7 @@ Partial Public Class myAdministrator_Setups_StudentStatusSetup
                     Me.getDetail(ID)
                 End If
             Catch ex As Exception
+                Utilities.Alert.Show("The selected status could not be loaded.")
             End Try
             txtStatusType.Focus()
         End If
@@ -79,6 +80,7 @@ Partial Public Class myAdministrator_Setups_StudentStatusSetup
         Dim ID As String = grd.DataKeys(e.RowIndex).Values(0).ToString
         Dim c As VelveRia.Classes.Data.School.StudentStatusSetup = VelveRia.Classes.Data.School.StudentStatusSetup.Get(ID, SchoolID)
         c.Delete()
+        fillData()
     End Sub
     Private Sub fillData()
         Dim t As New VelveRia.Classes.Data.School.StudentStatusSetup()
