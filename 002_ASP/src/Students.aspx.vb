@@ -42,9 +42,9 @@ Partial Class myAdministrator_Tools_Imports_Students
     ''' </summary>
     Private Sub importDataTable(ByVal fileName As String, ByVal extension As String)
         Dim [imports] As New Utilities.dataImports
-        Dim dt As DataTable = [imports].getExcelRecords(fileName, extension)
-        Dim dt2 As DataTable = prepareTable(dt)
         Try
+            Dim dt As DataTable = [imports].getExcelRecords(fileName, extension)
+            Dim dt2 As DataTable = prepareTable(dt)
             If [imports].bulkInsert(dt2, "pupil.Students") Then
                 Alert.Show("Students Data Imported Successfully")
             Else
@@ -61,7 +61,7 @@ Partial Class myAdministrator_Tools_Imports_Students
     ''' <summary>
     ''' Every row gets fixed defaults: MaritalStatus "Single", the school's country, today as DOB
     ''' and DOA, and the current term as FirstTermID. If the sheet already has one of these columns,
-    ''' Add throws and the table comes back without some defaults.
+    ''' Add throws and the error is passed to the caller.
     ''' </summary>
     Private Function prepareTable(ByVal dt As DataTable) As DataTable
         Dim SchoolID As String = New Utilities.GetUser().SchoolID
@@ -84,7 +84,7 @@ Partial Class myAdministrator_Tools_Imports_Students
             Next
             Return dt2
         Catch
-            Return dt
+            Throw
         End Try
     End Function
 
@@ -114,11 +114,11 @@ Partial Class myAdministrator_Tools_Imports_Students
                     ws.Column(I + 1).BestFit = True
                 Next
                 pkg.Save()
-                Application(fileDescription) = pkg.Stream
+                Application(fileDescription) = DirectCast(pkg.Stream, IO.MemoryStream).ToArray()
             End If
 
             Dim strm As IO.MemoryStream = New System.IO.MemoryStream()
-            Dim pkg1 As ExcelPackage = New ExcelPackage(strm, TryCast(Application(fileDescription), IO.Stream))
+            Dim pkg1 As ExcelPackage = New ExcelPackage(strm, New IO.MemoryStream(DirectCast(Application(fileDescription), Byte())))
 
             Response.Clear()
             Response.ContentType = "application/vnd.openxmlformats-officedocument.spreadsheetml.sheet"
