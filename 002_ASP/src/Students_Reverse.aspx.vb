@@ -138,8 +138,6 @@ Partial Class myFund_Students_Reverse
 
         Dim oAudit As New VelveRia.Classes.Data.School.FundAudit
         Dim getID As New GenerateID("PTT", "", "FundAudit", "AuditID", 4, 10)
-        oAudit.AuditID = getID.getID(7, "myfinance")
-
         oAudit.EffectedBy = (New VelveRia.Classes.Utilities.GetUser).GetUserName
         oAudit.ChangeDate = Date.Now
         oAudit.AuditType = "Reversal"
@@ -151,6 +149,7 @@ Partial Class myFund_Students_Reverse
         Dim Fu As VelveRia.Classes.Data.School.FundPayment()
         Fu = VelveRia.Classes.Data.School.FundPayment.Search(eFund)
         For Each ff As VelveRia.Classes.Data.School.FundPayment In Fu
+            oAudit.AuditID = getID.getID(7, "myfinance")
             oAudit.OldRecordDate = ff.PaymentDate
             oAudit.PaymentID = ff.PaymentID
             oAudit.OldAmount = ff.Amount
