@@ -29,7 +29,7 @@ Public Class myAdministrator_Setups_SubCat
             ' the form opens blank for a new entry.
             Try
                 Dim subCatID = Request.QueryString("ID")
-                If subCatID.Length > 0 OrElse subCatID IsNot Nothing Then
+                If subCatID IsNot Nothing AndAlso subCatID.Length > 0 Then
                     getDetail(subCatID)
                 End If
             Catch
