@@ -13,7 +13,7 @@ Partial Class myAdministrator_Setups_Subjects
             fillData()
             Try
                 Dim ID As String = Request.QueryString("ID")
-                If Not ID.Length = 0 Or Not ID Is Nothing Then getDetail(ID)
+                If Not String.IsNullOrEmpty(ID) Then getDetail(ID)
             Catch
             End Try
             txtSubject.Focus()
@@ -78,6 +78,7 @@ Partial Class myAdministrator_Setups_Subjects
             item.Delete()
             fillData()
         Catch
+            Utilities.Alert.Show("Could not delete the subject")
         End Try
     End Sub
 
