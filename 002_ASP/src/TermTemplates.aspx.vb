@@ -36,8 +36,14 @@ Partial Public Class iAdmin_Templates_TermTemplates
         template.BulkPath = Me.txtBulkPath.Text
         ' The preview comes from Utilities.RecieptTemplate, which clear() resets to Nothing after
         ' each save.
-        template.PreviewPic = Utilities.RecieptTemplate.PreviewPic
-        template.ContentType = Utilities.RecieptTemplate.ContentType
+        If Utilities.RecieptTemplate.PreviewPic Is Nothing AndAlso hdnID.Value.Length > 0 Then
+            Dim existing As Data.School.TermRepTemplates = Data.School.TermRepTemplates.Get(hdnID.Value)
+            template.PreviewPic = existing.PreviewPic
+            template.ContentType = existing.ContentType
+        Else
+            template.PreviewPic = Utilities.RecieptTemplate.PreviewPic
+            template.ContentType = Utilities.RecieptTemplate.ContentType
+        End If
         template.Notes = Me.txtNotes.Text
 
         ' When Update throws, the same object is inserted as a new record.
@@ -79,6 +85,7 @@ Partial Public Class iAdmin_Templates_TermTemplates
             Dim template As Data.School.TermRepTemplates = Data.School.TermRepTemplates.Get(ID)
             template.Delete()
         Catch
+            ClientScript.RegisterStartupScript(Me.GetType(), "deleteFailed", "alert('The template could not be deleted.');", True)
         End Try
         fillData()
     End Sub
