@@ -45,7 +45,7 @@ Public Class myRecords_Setups_Tit
             Dim title As VelveRia.Classes.Data.School.Titles = VelveRia.Classes.Data.School.Titles.Get(titID)
             title.Delete()
         Catch ex As Exception
-
+            VelveRia.Classes.Utilities.Alert.Show("Title Not Deleted!")
         End Try
         ' Reloads the grid so the deleted row no longer shows.
         fillData()
