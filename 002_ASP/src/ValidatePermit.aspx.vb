@@ -42,7 +42,8 @@ Partial Public Class myFinance_Students_ValidatePermit
                 Dim tmpStd As Data.School.Students = Data.School.Students.Get(result(0).StudentID, schoolID)
                 txtName.Text = tmpStd.Surname & ", " & tmpStd.FirstName & " " & tmpStd.OtherName
             Catch ex As Exception
-
+                pnlError.Visible = True
+                lblError.Text = "Student record could not be loaded for this permit!"
             End Try
 
             txtPermitExpiry.Text = result(0).Expiry.ToString
