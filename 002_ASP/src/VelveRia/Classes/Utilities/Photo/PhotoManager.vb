@@ -213,7 +213,7 @@ Public Class PhotoManager
 
                     Dim mem As New MemoryStream
                     resized.Save(mem, ImageFormat.Jpeg)
-                    target = mem.GetBuffer
+                    target = mem.ToArray
                 End Using
             End Using
         End Using
