@@ -36,11 +36,12 @@ Public Class iAdmin_Users_View
     Protected Sub grd_Delete(sender As Object, e As GridViewDeleteEventArgs)
         Dim key As String = grd.DataKeys(e.RowIndex).Values(0).ToString()
         Dim user As VelveRia.Classes.Data.School.Users = VelveRia.Classes.Data.School.Users.[Get](key)
-        ' Any failure in Delete is swallowed, and the grid is still rebuilt below, so an account
+        ' Any failure in Delete is reported to the admin, and the grid is still rebuilt below, so an account
         ' that could not be deleted simply stays in the list.
         Try
             user.Delete()
         Catch
+            ClientScript.RegisterStartupScript(Me.GetType(), "DeleteError", "alert('The user could not be deleted.');", True)
         End Try
 
         fillData()
