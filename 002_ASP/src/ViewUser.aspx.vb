@@ -14,10 +14,10 @@ Partial Class myLibrary_Users_ViewUser
         user.UserID = userID
 
         Try
-            Dim [lib] As VelveRia.Classes.Data.Library.LibUsers = VelveRia.Classes.Data.Library.LibUsers.Get(userID)
-            [lib].Delete()
+            VelveRia.Classes.Data.Library.LibUsers.Delete(userID)
         Catch
-
+            VelveRia.Classes.Utilities.Alert.Show("The librarian could not be deleted.")
+            Exit Sub
         End Try
 
         user.Delete()
