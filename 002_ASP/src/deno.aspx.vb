@@ -79,7 +79,7 @@ Public Class myRecords_Setups_Deno
             Dim de As VelveRia.Classes.Data.School.Denomination = VelveRia.Classes.Data.School.Denomination.Get(Integer.Parse(deID))
             de.Delete()
         Catch ex As Exception
-
+            VelveRia.Classes.Utilities.Alert.Show("Denomination Not Deleted!")
         End Try
         ' Reloads for the religion still selected, so the grid keeps showing that religion's list.
         fillDenomination(dopReligion.SelectedValue)
