@@ -28,7 +28,8 @@ Partial Class myLibrary_Users_eUser
 
             VelveRia.Classes.Utilities.Alert.Show("Librarian Info Updated!")
             Response.AddHeader("REFRESH", "1;URL=ViewUser.aspx")
-        Catch
+        Catch ex As Exception
+            VelveRia.Classes.Utilities.Alert.Show("Librarian Info could not be updated!")
         End Try
     End Sub
 End Class
