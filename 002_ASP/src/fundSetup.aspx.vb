@@ -58,6 +58,7 @@ Partial Class myFund_Setups_fundSetup
             fillItems()
             clearItems()
         Catch
+            Utilities.Alert.Show("The item could not be added. Check the amount and make sure the item is not already in the list.")
         End Try
     End Sub
     Private Sub clearItems()
@@ -87,7 +88,7 @@ Partial Class myFund_Setups_fundSetup
         ' 120 shows 380 while that row is edited.
         lblTotalAmount.Text = Convert.ToString(tamount - editAmt)
         'This will hold the index of the feesItem selected to be edited on the feesItemlist
-        Fund.FundManager.FeesltemEditKey = e.NewEditIndex
+        Fund.FundManager.FeesltemEditKey = grd_list.PageIndex * grd_list.PageSize + e.NewEditIndex
     End Sub
 
     Protected Sub grd_list_Delete(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewDeleteEventArgs)
@@ -99,7 +100,7 @@ Partial Class myFund_Setups_fundSetup
         ' fillItems then rewrites the label from FundManager.TotalAmount, so this subtraction
         ' shows only until that refill.
         lblTotalAmount.Text = Convert.ToString(totAmount - a)
-        Fund.FundManager.RemoveFeesItem(e.RowIndex)
+        Fund.FundManager.RemoveFeesItem(grd_list.PageIndex * grd_list.PageSize + e.RowIndex)
         fillItems()
     End Sub
     Private Sub fillItems()
