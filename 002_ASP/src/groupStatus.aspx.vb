@@ -114,6 +114,7 @@ Public Class myRecords_Students_groupStatus
                 ' One generator serves the whole loop, and getID is called for each student so
                 ' each status row gets its own ID.
                 Dim g As New Utilities.GenerateID("SST", "", "StudentStatuses", "StdStatusID", 4, 10)
+                Dim failed As Integer = 0
                 For i As Integer = 0 To dt.Rows.Count - 1
                     stat.StdStatusID = g.getID(7, "velveria")
                     stat.StatusID = dopStatus.SelectedValue
@@ -138,13 +139,18 @@ Public Class myRecords_Students_groupStatus
                         ' rest.
                         stat.Insert()
                     Catch
+                        failed += 1
                     End Try
                 Next
-                Utilities.Alert.Show("Saved Successfully")
-                ' The page reloads itself after one second, which resets the form.
-                Response.AddHeader("REFRESH", "1, url='groupStatus.aspx'")
+                If failed > 0 Then
+                    Utilities.Alert.Show(failed & " of " & dt.Rows.Count & " statuses could not be saved.")
+                Else
+                    Utilities.Alert.Show("Saved Successfully")
+                    ' The page reloads itself after one second, which resets the form.
+                    Response.AddHeader("REFRESH", "1, url='groupStatus.aspx'")
+                End If
             Catch
-
+                Utilities.Alert.Show("Some or all statuses could not be saved.")
             End Try
 
         Else
