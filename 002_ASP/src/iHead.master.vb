@@ -8,10 +8,10 @@ Partial Public Class myHead_iHead
 
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim phd As New Label
+        phd.Text = Date.Now.ToLongDateString
+        phdCurrentTime.Controls.Add(phd)
         If Not IsPostBack Then
-            Dim phd As New Label
-            phd.Text = Date.Now.ToLongDateString
-            phdCurrentTime.Controls.Add(phd)
             'get the current logged in user information and display.
             Dim usr As String = New Utilities.GetUser().GetCurrent
             lblUser.Text = Data.School.Users.Get(usr).UserName
