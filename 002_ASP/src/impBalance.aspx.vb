@@ -30,8 +30,8 @@ Partial Public Class myFinance_Students_impBalance
     Private Sub importDataTable(ByVal fileName As String, ByVal extension As String)
         Dim data As New Utilities.dataImports
         Dim dt As DataTable = data.getExcelRecords(fileName, extension)
-        Dim newDt As DataTable = prepareTable(dt)
         Try
+            Dim newDt As DataTable = prepareTable(dt)
             If data.bulkInsert(newDt, "myfinance.BalanceForward") Then
                 Utilities.Alert.Show("Student Balances Imported Successfully")
             Else
@@ -65,7 +65,7 @@ Partial Public Class myFinance_Students_impBalance
             Next
             Return newDt
         Catch
-            Return dt
+            Throw
         End Try
     End Function
     Protected Sub ltbnDownload_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -101,11 +101,11 @@ Partial Public Class myFinance_Students_impBalance
                 Next
                 ' Save our new package in the cache
                 package.Save()
-                Application(cacheKey) = package.Stream
+                Application(cacheKey) = DirectCast(package.Stream, System.IO.MemoryStream).ToArray()
             End If
 
             ' Create the package from our cache
-            Dim pkg As New ExcelPackage(New System.IO.MemoryStream, TryCast(Application(cacheKey), System.IO.Stream))
+            Dim pkg As New ExcelPackage(New System.IO.MemoryStream, New System.IO.MemoryStream(DirectCast(Application(cacheKey), Byte())))
 
 
             ' Write to the output stream
