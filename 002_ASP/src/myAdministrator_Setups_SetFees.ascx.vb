@@ -39,6 +39,7 @@ Partial Public Class myAdministrator_Setups_SetFees
                 End If
 
             Catch
+                Alert.Show("Could not load the fees for editing")
             End Try
         End If
 
@@ -77,7 +78,7 @@ Partial Public Class myAdministrator_Setups_SetFees
     Protected Sub dopTerm_SelectedIndexChanged(ByVal sender As Object, _
                  ByVal e As System.EventArgs)
         Dim yeartext As Integer = dopTerm.SelectedItem.Text.IndexOf("["c)
-        txtAccYear.Text = dopTerm.SelectedItem.Text.Substring(yeartext)
+        txtAccYear.Text = dopTerm.SelectedItem.Text.Substring(yeartext + 1).TrimEnd("]"c)
 
     End Sub
     Protected Sub btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -86,6 +87,7 @@ Partial Public Class myAdministrator_Setups_SetFees
             fillItems()
             clearItems()
         Catch
+            Alert.Show("Could not add the fees item. Check the amount entered")
 
         End Try
     End Sub
@@ -96,6 +98,7 @@ Partial Public Class myAdministrator_Setups_SetFees
             fillclassItems()
             clearClassItems()
         Catch
+            Alert.Show("Could not add the class. Make sure a boarding option is selected")
 
         End Try
     End Sub
