@@ -37,6 +37,8 @@ Public Class myRecords_Setups_Religions
         Try
             rel.Insert()
         Catch ex As Exception
+            VelveRia.Classes.Utilities.Alert.Show("The religion could not be saved.")
+            Return
         End Try
         clear()
         ' fill grid
@@ -58,6 +60,7 @@ Public Class myRecords_Setups_Religions
             Dim rel As VelveRia.Classes.Data.School.Religion = VelveRia.Classes.Data.School.Religion.Get(Integer.Parse(relID))
             rel.Delete()
         Catch ex As Exception
+            VelveRia.Classes.Utilities.Alert.Show("The religion could not be deleted.")
 
         End Try
         ' Reloads the grid so it shows the list after the delete.
