@@ -30,6 +30,8 @@ Partial Class myAdministrator_School_showLogo
 
         Catch
 
+        Finally
+            cnL.Close()
         End Try
     End Sub
 End Class
