@@ -35,8 +35,11 @@ Partial Public Class myFund_Students_Search
     Private Sub FillData()
         Dim student = Students.Search(FindStudent())
 
-        ' When nothing matches, the grid is not rebound and keeps the rows from the previous bind.
+        ' When nothing matches, the grid is rebound to the empty result so no earlier rows remain.
         If student.Length > 0 Then
+            grdStudents.DataSource = student
+            grdStudents.DataBind()
+        Else
             grdStudents.DataSource = student
             grdStudents.DataBind()
         End If
