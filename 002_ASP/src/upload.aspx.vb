@@ -85,7 +85,13 @@ Partial Public Class myRecords_GenExams_upload
                     End While
                     AutoAssessment.AddToList(objArray)
 
-                Catch : Exit While
+                Catch
+                    If sheet.GetRow(row) IsNot Nothing AndAlso sheet.GetRow(row).GetCell(1) IsNot Nothing AndAlso sheet.GetRow(row).GetCell(1).ToString.Trim <> "" Then
+                        pnlError.Visible = True : lblError.Text = "Invalid or missing mark in row " & (row + 1).ToString & ". Please check the file and try again"
+                        fuAssessment.Visible = True : btnLoad.Visible = True : pnlClassDetails.Visible = False
+                        Exit Sub
+                    End If
+                    Exit While
                 End Try
                 row += 1
             End While
