@@ -119,7 +119,7 @@ Partial Public Class myLibrary_Setups_MemberTypes
             chkDefault.Checked = Convert.ToBoolean(data.DefaultFlg)
             txtMaxFines.Text = data.MaxFines.ToString
         Catch
-
+            ClearFields()
         End Try
     End Sub
 
