@@ -32,13 +32,14 @@ Partial Public Class myLibrary_Setups_MediaType
         End If
         'Save the data
         Try
-            ' Insert is always tried first. Any exception from it, whatever the cause, falls
-            ' through to Update with the same values, so hdnMedia only decides which ID FetchData
-            ' uses.
+            ' Insert is always tried first. An exception from it falls through to Update with the
+            ' same values, unless the ID was freshly generated, so hdnMedia only decides which ID
+            ' FetchData uses.
             data.Insert()
             'clear the fields
             ClearFields()
         Catch
+            If hdnMedia.Value = "" AndAlso txtMediaID.Text = "" Then Throw
             data.Update()
             ClearFields()
         End Try
