@@ -48,12 +48,13 @@ Public Class myLibrary_Setups_Collections
             VelveRia.Classes.Utilities.Alert.Show("Days Due and Daily Fee must be numeric.")
             Exit Sub
         End If
-        ' Insert is tried first. Any exception from it runs Update with the same fields, so an
-        ' existing CollectID is overwritten instead of added.
+        ' Insert is tried first. Any exception from it, unless the ID was freshly generated, runs
+        ' Update with the same fields, so an existing CollectID is overwritten instead of added.
         Try
             obj.Insert()
             ClearFields()
         Catch ex As Exception
+            If hdnCollectID.Value = "" AndAlso txtCollectID.Text = "" Then Throw
             obj.Update()
             ClearFields()
         End Try
@@ -130,7 +131,7 @@ Public Class myLibrary_Setups_Collections
     End Function
 
     ''' <summary>
-    ''' Load errors are ignored, which can leave the form partly filled.
+    ''' A load error clears the form, so no earlier values stay under this ID.
     ''' </summary>
     Private Overloads Sub [getType](ByVal collectid As String)
         Try
@@ -141,6 +142,7 @@ Public Class myLibrary_Setups_Collections
             txtDailyFee.Text = obj.DayFine.ToString()
             txtDaysDue.Text = obj.DaysDue.ToString()
         Catch
+            ClearFields()
         End Try
 
     End Sub
