@@ -166,6 +166,7 @@ Public Class myLibrary_Setups_Libraries
             libObj.Insert()
             ClearFields()
         Catch
+            If hdnLib.Value = "" AndAlso txtLibraryID.Text = "" Then Throw
             libObj.Update()
             ClearFields()
         End Try
