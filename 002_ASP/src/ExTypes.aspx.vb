@@ -109,6 +109,7 @@ Public Class myFund_Setups_ExTypes
         Dim ID As String = grd.DataKeys(e.RowIndex).Values(0).ToString()
         Dim solunar As Data.School.FundExpTypes = Data.School.FundExpTypes.Get(ID, SchoolID)
         solunar.Delete()
+        If hdnID.Value = ID Then Call clear()
         Call fillData()
     End Sub
 
