@@ -33,7 +33,7 @@ Public Class myAdministrator_Setups_Remarks
             Try
                 ID = Request.QueryString("ID")
                 ' Any exception here is swallowed, so the form opens empty for a new remark.
-                If ID.Length > 0 OrElse ID IsNot Nothing Then
+                If ID IsNot Nothing AndAlso ID.Length > 0 Then
                     getDetail(ID)
                 End If
             Catch
