@@ -12,9 +12,8 @@ Partial Public Class myAdministrator_Setups_Signatures
             fillData()
             Try
                 Dim ID As String = Request.QueryString("ID")
-                ' With no ID in the query string, ID is Nothing and ID.Length throws. The empty
-                ' Catch then leaves the form blank.
-                If ID.Length > 0 OrElse ID IsNot Nothing Then
+                ' With no ID, or an empty one, in the query string the form is left blank.
+                If ID IsNot Nothing AndAlso ID.Length > 0 Then
                     getDetail(ID)
                 End If
             Catch
