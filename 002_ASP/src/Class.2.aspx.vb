@@ -18,8 +18,8 @@ Partial Class myAdministrator_Setups_Class
             Try
                 Dim ID As String = Request.QueryString("ID")
 
-                ' When ID is absent, reading its Length throws and the Catch skips loading.
-                If ID.Length > 0 OrElse ID IsNot Nothing Then
+                ' When ID is absent or empty, loading is skipped.
+                If ID IsNot Nothing AndAlso ID.Length > 0 Then
                     getDetail(ID)
                 End If
             Catch
