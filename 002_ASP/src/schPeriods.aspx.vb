@@ -13,9 +13,9 @@ Partial Class myAdministrator_Setups_schPeriods
             fillData()
             txtYear.Text = getCurrentYear()
             Try
-                ' With no ID, the length check throws and the empty Catch skips getDetail.
+                ' With no ID, or an empty one, getDetail is skipped.
                 Dim ID As String = Request.QueryString("ID")
-                If ID.Length > 0 OrElse ID IsNot Nothing Then
+                If ID IsNot Nothing AndAlso ID.Length > 0 Then
                     getDetail(ID)
                 End If
             Catch
