@@ -84,4 +84,17 @@ Public Class LibraryTests
             site.Sql("delete from ilibrary.bibliofield where bibid = @p0; delete from ilibrary.biblio where bibid = @p0", id)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub PermissionPageShowsALockedOutUserWithoutLibraryRightsAsSuspended()
+        Dim id As String = "LP" & DateTime.Now.Ticks.ToString().Substring(10)
+        site.Sql("insert into velveria.users (userid, schoolid, username, islockedout) values (@p0, 'SCH01', @p0, true)", id)
+        Try
+            Dim page As Answer = site.SignedIn(site.AdminID, "Administrator").Get("/myLibrary/Users/Permission.aspx?UserID=" & id)
+            Assert.Equal(200, page.Status)
+            Assert.Matches("<input (?=[^>]*\$chkSuspend"")[^>]*checked=""checked""", page.Body)
+        Finally
+            site.Sql("delete from velveria.users where userid = @p0", id)
+        End Try
+    End Sub
 End Class
