@@ -138,4 +138,23 @@ Public Class PageTests
                      "delete from velveria.classes where classid in (@p1, @p2)", id, classA, classB)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub SavingAfterDeletingTheIncomeTypeBeingEditedAddsItAnew()
+        Dim id As String = "XT" & DateTime.Now.Ticks.ToString().Substring(10)
+        site.Sql("insert into velveria.fundincometypes (typeid, schoolid, type) values (@p0, 'SCH01', 'Donations')", id)
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            Dim page As Answer = b.Get("/myFund/Setups/IncomeTypes.aspx?ID=" & id)
+            ' The row's Delete link posts back through __doPostBack, which names it in the form's __EVENTTARGET.
+            Dim delete As String = Regex.Match(page.Body, id & "</td>.*?__doPostBack\((?:'|&#39;)([^'&]*)", RegexOptions.Singleline).Groups(1).Value
+            page.Bytes = Text.Encoding.UTF8.GetBytes(page.Body.Replace("id=""__EVENTTARGET"" value=""""", "id=""__EVENTTARGET"" value=""" & delete & """"))
+            page = b.Post(page, New Dictionary(Of String, String))
+            Dim saved As Answer = b.Post(page, New Dictionary(Of String, String) From {{"txtType", "Donations " & id}, {"btnSave", "Save"}})
+            Assert.Equal(200, saved.Status)
+            Assert.Equal(1, site.Sql("select typeid from velveria.fundincometypes where schoolid = 'SCH01' and type = @p0", "Donations " & id).Rows.Count)
+        Finally
+            site.Sql("delete from velveria.fundincometypes where schoolid = 'SCH01' and (typeid = @p0 or type = @p1)", id, "Donations " & id)
+        End Try
+    End Sub
 End Class
