@@ -24,7 +24,8 @@ Partial Public Class myAdministrator_Setups_Scholarships
                     getDetail(ID)
                 End If
             Catch
-                'do nothing
+                btnSave.Enabled = False
+                Alert.Show("The scholarship could not be loaded.")
             End Try
             txtName.Focus()
         End If
