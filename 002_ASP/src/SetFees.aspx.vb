@@ -135,12 +135,12 @@ Partial Public Class myFinance_Setups_SetFees
         ' The edited amount is taken off the displayed total until the item is added again. For
         ' example, a total of 1500 with a 500 item being edited shows 1000 here.
         lblTotalAmount.Text = Convert.ToString((lTotalAmount - lamount))
-        FeesSetupManager.FeesltemEditKey = e.NewEditIndex
+        FeesSetupManager.FeesltemEditKey = grd_list.PageIndex * grd_list.PageSize + e.NewEditIndex
 
     End Sub
 
     Protected Sub grd_Class_list_Edit(ByVal sender As System.Object, ByVal e As System.Web.UI.WebControls.GridViewEditEventArgs)
-        FeesSetupManager.ClassltemEditKey = e.NewEditIndex
+        FeesSetupManager.ClassltemEditKey = grd_Class_List.PageIndex * grd_Class_List.PageSize + e.NewEditIndex
         Me.dopAccYear.SelectedIndex = Me.dopAccYear.Items.IndexOf(Me.dopAccYear.Items.FindByText(grd_Class_List.DataKeys(e.NewEditIndex).Values(3).ToString))
         fillTerm()
         Me.dopTerm.SelectedValue = grd_Class_List.DataKeys(e.NewEditIndex).Values(0).ToString
