@@ -40,9 +40,9 @@ Partial Class myAdministrator_Tools_Imports_Guard
     ''' </summary>
     Private Sub importDataTable(ByVal fileName As String, ByVal extension As String)
         Dim [imports] As New Utilities.dataImports
-        Dim dt As DataTable = [imports].getExcelRecords(fileName, extension)
-        Dim dt2 As DataTable = prepareTable(dt)
         Try
+            Dim dt As DataTable = [imports].getExcelRecords(fileName, extension)
+            Dim dt2 As DataTable = prepareTable(dt)
             If [imports].bulkInsert(dt2, "pupil.Guardian") Then
                 Alert.Show("Guardian Data Imported Successfully")
             Else
@@ -56,8 +56,8 @@ Partial Class myAdministrator_Tools_Imports_Guard
     End Sub
 
     ''' <summary>
-    ''' dt2 is the same instance as dt, so columns are added in place. Both return paths give back
-    ''' that table, including any columns added before a failure.
+    ''' dt2 is the same instance as dt, so columns are added in place. If the sheet already has one
+    ''' of these columns, Add throws and the error is passed to the caller.
     ''' </summary>
     Private Function prepareTable(ByVal dt As DataTable) As DataTable
         Dim SchoolID As String = New Utilities.GetUser().SchoolID
@@ -73,7 +73,7 @@ Partial Class myAdministrator_Tools_Imports_Guard
             Next
             Return dt2
         Catch
-            Return dt
+            Throw
         End Try
     End Function
 
@@ -101,11 +101,11 @@ Partial Class myAdministrator_Tools_Imports_Guard
                 ws.Column(I + 1).BestFit = True
             Next
             pkg.Save()
-            Application(fileDescription) = pkg.Stream
+            Application(fileDescription) = DirectCast(pkg.Stream, IO.MemoryStream).ToArray()
         End If
         Dim strm As IO.MemoryStream = New System.IO.MemoryStream()
-        ' Each download builds a new package from the cached stream used as a template.
-        Dim pkg1 As ExcelPackage = New ExcelPackage(strm, TryCast(Application(fileDescription), IO.Stream))
+        ' Each download builds a new package from the cached workbook bytes used as a template.
+        Dim pkg1 As ExcelPackage = New ExcelPackage(strm, New IO.MemoryStream(DirectCast(Application(fileDescription), Byte())))
         Response.Clear()
         Response.ContentType = "application/vnd.openxmlformats-officedocument.spreadsheetml.sheet"
         Response.AddHeader("content-disposition", String.Format(System.Globalization.CultureInfo.InvariantCulture, "attachment; filename={0}", fileDescription & ".xlsx"))
