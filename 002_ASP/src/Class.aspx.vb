@@ -71,9 +71,8 @@ Public Class myAdministrator_Tools_Imports_Class
     Private Sub importDataTable(fileName As String, extension As String)
         Dim ixls As New dataImports
 
-        Dim dtInit As DataTable = ixls.getExcelRecords(fileName, extension)
-
         Try
+            Dim dtInit As DataTable = ixls.getExcelRecords(fileName, extension)
             Dim dt As DataTable = prepareTable(dtInit)
 
             If (ixls.bulkInsert(dt, "velveria.StudentClasses")) Then
