@@ -157,4 +157,22 @@ Public Class PageTests
             site.Sql("delete from velveria.fundincometypes where schoolid = 'SCH01' and (typeid = @p0 or type = @p1)", id, "Donations " & id)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub StudentSearchWithNoMatchLeavesNoEarlierRows()
+        Dim id As String = "SS" & DateTime.Now.Ticks.ToString().Substring(10)
+        site.Sql("INSERT INTO pupil.Students (StudentID, SchoolID, Surname, FirstName) VALUES (@p0, 'SCH01', 'Mensah', 'Ama')", id)
+        Try
+            For Each url In {"/myAdministrator/Users/Search.aspx", "/myTeacher/Classes/Search.aspx", "/myHead/Search.aspx",
+                             "/myCashier/Search.aspx", "/myFinance/Students/Search.aspx", "/myRecords/Students/Search.aspx"}
+                Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+                Dim page As Answer = b.Post(b.Get(url), New Dictionary(Of String, String) From {{"txtStudentID", id}, {"btnFind", "Find"}})
+                Assert.Contains(id, page.Body)
+                page = b.Post(page, New Dictionary(Of String, String) From {{"txtStudentID", "NOSUCHSTUDENT"}, {"btnFind", "Find"}})
+                Assert.True(Not page.Body.Contains(id), url & " still lists the earlier search's student")
+            Next
+        Finally
+            site.Sql("DELETE FROM pupil.Students WHERE StudentID = @p0", id)
+        End Try
+    End Sub
 End Class
