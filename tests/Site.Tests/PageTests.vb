@@ -175,4 +175,17 @@ Public Class PageTests
             site.Sql("DELETE FROM pupil.Students WHERE StudentID = @p0", id)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub IDFormatWithAWordForItsLengthIsNotSaved()
+        Dim id As String = "IF" & DateTime.Now.Ticks.ToString().Substring(10)
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            b.Post(b.Get("/myAdministrator/Setups/IDForm.aspx"), New Dictionary(Of String, String) From {
+                {"dopIDType", "staff"}, {"txtIDForm", id}, {"txtIDLength", "six"}, {"btnSave", "Save"}})
+            Assert.Equal(0, site.Sql("select idlength from velveria.idformat where idformat = @p0", id).Rows.Count)
+        Finally
+            site.Sql("delete from velveria.idformat where idformat = @p0", id)
+        End Try
+    End Sub
 End Class
