@@ -188,4 +188,26 @@ Public Class PageTests
             site.Sql("delete from velveria.idformat where idformat = @p0", id)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ReversingAReceiptAuditsEachOfItsPayments()
+        Dim id As String = "RV" & DateTime.Now.Ticks.ToString().Substring(10)
+        site.Sql("INSERT INTO pupil.Students (StudentID, SchoolID, Surname, FirstName) VALUES (@p0, 'SCH01', 'Boateng', 'Yaw');" &
+                 "INSERT INTO myfinance.fundpayment (paymentid, studentid, schoolid, termid, amount, payee, paymentas, paymenttype, paymentdate, receiptno, cashierid, balance) VALUES " &
+                 "(@p1, @p0, 'SCH01', 'TE001', 20, 'Yaw', 'Sports', 'Cash', '2026-09-10', @p0, 'C1', 0), (@p2, @p0, 'SCH01', 'TE001', 30, 'Yaw', 'Library', 'Cash', '2026-09-10', @p0, 'C1', 0)",
+                 id, id & "A", id & "B")
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            Dim page As Answer = b.Post(b.Get("/myFund/Students/Reverse.aspx"), New Dictionary(Of String, String) From {{"txtReceiptNo", id}, {"btnFindReceipt", "Find"}})
+            ' The row's reverse link posts back through __doPostBack, which names it in the form's __EVENTTARGET.
+            Dim reverse As String = Regex.Match(page.Body, "__doPostBack\((?:'|&#39;)([^'&]*lbtnDelete)").Groups(1).Value
+            Assert.NotEqual("", reverse)
+            page.Bytes = Text.Encoding.UTF8.GetBytes(page.Body.Replace("id=""__EVENTTARGET"" value=""""", "id=""__EVENTTARGET"" value=""" & reverse & """"))
+            b.Post(page, New Dictionary(Of String, String) From {{"txtStudentID", id}, {"txtReceiptNo", id}})
+            Assert.Equal(0, site.Sql("select paymentid from myfinance.fundpayment where receiptno = @p0", id).Rows.Count)
+            Assert.Equal({id & "A", id & "B"}, site.Sql("select paymentid from myfinance.fundaudit where receiptno = @p0 order by paymentid", id).Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()))
+        Finally
+            site.Sql("delete from myfinance.fundaudit where receiptno = @p0; delete from myfinance.fundpayment where receiptno = @p0; delete from pupil.Students where StudentID = @p0", id)
+        End Try
+    End Sub
 End Class
