@@ -87,10 +87,12 @@ Partial Public Class myCashier_Payments_OthPayment
         Dim lst As VelveRia.Classes.Data.School.Term()
         Try
             lst = VelveRia.Classes.Data.School.Term.Search(objTerm)
-            ' If the search returns no rows, currentTerm stays "" and the payment is saved with an
-            ' empty term.
+            ' If the search returns no rows, the user is told and nothing is saved.
             If lst.Length > 0 Then
                 currentTerm = lst(0).TermID
+            Else
+                Alert.Show("No Current Term is settup")
+                Exit Sub
             End If
         Catch
 
