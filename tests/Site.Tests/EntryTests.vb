@@ -1,0 +1,67 @@
+''' <summary>Entry pages of the setups and the cashier: what they store, and what they refuse.</summary>
+<Collection("Site")>
+Public Class EntryTests
+    Private ReadOnly site As Site
+
+    Public Sub New(ByVal site As Site)
+        Me.site = site
+    End Sub
+
+    <Fact>
+    Public Sub ComponentSetupSavedWithNoEnabledChoiceAsksForIt()
+        Dim id As String = "CP" & DateTime.Now.Ticks.ToString().Substring(10)
+        site.Sql("insert into velveria.optcomponents (compid, component) values (@p0, @p0)", id)
+        Try
+            ' The vendor area takes the vendor's sign-in, through the start page and the password page.
+            Dim b As New Browser(site.Url)
+            Dim start As Answer = b.Get("/Default.aspx")
+            Dim passwordPage As Answer = b.Get(b.Post(start, New Dictionary(Of String, String) From {{"UserName", "velveRia"}, {"btnNext", "Next"}}).LocationPath)
+            b.Post(passwordPage, New Dictionary(Of String, String) From {{"Password", "velveRia@company.example"}, {"LoginButton", "Log In"}})
+            Dim page As Answer = b.Post(b.Get("/iAdmin/Comp/Default.aspx?ID=" & id & "&Pe=1"), New Dictionary(Of String, String) From {{"btnSaveSetup", "Save"}})
+            Assert.Equal(200, page.Status)
+            Assert.Contains("Please choose whether the component is enabled.", page.Body)
+        Finally
+            site.Sql("delete from velveria.optcompsetup where compid = @p0; delete from velveria.optcomponents where compid = @p0", id)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExpenseAndOtherPaymentAreRefusedWithNoCurrentTerm()
+        Dim id As String = "NT" & DateTime.Now.Ticks.ToString().Substring(10)
+        Dim current As Data.DataTable = site.Sql("select termid from velveria.term where schoolid = 'SCH01' and iscurrent")
+        site.Sql("update velveria.term set iscurrent = false where schoolid = 'SCH01';" &
+                 "insert into myfinance.expensetypes (expensetypeid, schoolid, expensetype) values (@p0, 'SCH01', @p0);" &
+                 "insert into velveria.paymenttypes (typeid, schoolid, type) values (@p0, 'SCH01', @p0)", id)
+        Try
+            For Each entry In {New With {.Url = "/myCashier/Expenses/Default.aspx", .Type = "dopExpenseType", .Stored = "myfinance.expenses"},
+                               New With {.Url = "/myCashier/Payments/OthPayment.aspx", .Type = "dopPaymentType", .Stored = "myfinance.otherpayment"}}
+                Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+                Dim page As Answer = b.Post(b.Get(entry.Url), New Dictionary(Of String, String) From {
+                    {"txtPmtAmount", "100"}, {entry.Type, id}, {"txtPaymentAs", id}, {"dbpPaymentDate", Date.Today.ToString("yyyy-MM-dd")}, {"btnSave", "Save"}})
+                Assert.Contains("No Current Term is settup", page.Body)
+                Assert.Equal(0, site.Sql("select * from " & entry.Stored & " where descr = @p0", id).Rows.Count)
+            Next
+        Finally
+            site.Sql("delete from myfinance.expenses where descr = @p0; delete from myfinance.otherpayment where descr = @p0;" &
+                     "delete from myfinance.expensetypes where expensetypeid = @p0; delete from velveria.paymenttypes where typeid = @p0", id)
+            For Each row As Data.DataRow In current.Rows
+                site.Sql("update velveria.term set iscurrent = true where schoolid = 'SCH01' and termid = @p0", row(0))
+            Next
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NewExamAfterAnEditedOneTakesTheSelectedTerm()
+        Dim id As String = "GE" & DateTime.Now.Ticks.ToString().Substring(10)
+        site.Sql("insert into velveria.genexamsetup (schoolid, examid, termid, examname, totalmarks, ontermreport) values ('SCH01', @p0, 'OLD', @p0, 50, true)", id)
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            Dim page As Answer = b.Post(b.Get("/myRecords/Setups/GenExam.aspx?ID=" & id), New Dictionary(Of String, String) From {
+                {"txtExamName", id}, {"txtTotalMark", "60"}, {"radonRep", "true"}, {"btnSave", "Save"}})
+            b.Post(page, New Dictionary(Of String, String) From {{"txtExamName", id & "N"}, {"txtTotalMark", "40"}, {"radonRep", "true"}, {"btnSave", "Save"}})
+            Assert.Equal("TE001", site.Sql("select termid from velveria.genexamsetup where examname = @p0", id & "N").Rows(0)(0).ToString())
+        Finally
+            site.Sql("delete from velveria.genexamsetup where examname in (@p0, @p1)", id, id & "N")
+        End Try
+    End Sub
+End Class
