@@ -48,6 +48,7 @@ Partial Class myAdministrator_Setups_ScoreType
     End Sub
 
     Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
+        If Not Page.IsValid Then Exit Sub
         ' hdnPercnt holds the total of the group's other score types. Only a sum strictly above
         ' 100 is refused, so exactly 100 is accepted.
         If Decimal.Parse(hdnPercnt.Value) + Decimal.Parse(txtPercentage.Text) > 100 Then
