@@ -193,7 +193,7 @@ Public Class myRecords_GenExams_Download
 
         Dim response As HttpResponse = HttpContext.Current.Response
         response.ContentType = "application/vnd.ms-excel"
-        response.AddHeader("Content-Disposition", String.Format("attachment;filename={0}", fileName))
+        response.AddHeader("Content-Disposition", String.Format("attachment;filename=""{0}""", fileName))
         ' Clear empties only the buffered body, so the headers set above are kept.
         response.Clear()
 
