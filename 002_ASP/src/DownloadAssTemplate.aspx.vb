@@ -141,8 +141,10 @@ Public Class myTeacher_Classes_DownloadAssTemplate
                     End Try
                     ' Every GetRow/GetCell below expects that row and cell to already exist in
                     ' this template. If one is missing, the outer Catch shows the generic error.
-                    Dim fs As FileStream = New FileStream(Server.MapPath("../../Excel/ClassAssessment.xls"), FileMode.Open, FileAccess.Read)
-                    Dim workbook As HSSFWorkbook = New HSSFWorkbook(fs, False)
+                    Dim workbook As HSSFWorkbook
+                    Using fs As FileStream = New FileStream(Server.MapPath("../../Excel/ClassAssessment.xls"), FileMode.Open, FileAccess.Read)
+                        workbook = New HSSFWorkbook(fs, False)
+                    End Using
                     Dim sheet As HSSFSheet = workbook.GetSheet("Sheet1")
                     sheet.GetRow(0).GetCell(0).SetCellValue(sName)
                     sheet.GetRow(2).GetCell(2).SetCellValue(drpCurrentAcademicYear.SelectedItem.Text)
@@ -241,7 +243,7 @@ Public Class myTeacher_Classes_DownloadAssTemplate
     Public Shared Sub ExportDataTableToExcel(ByVal memoryStream As System.IO.MemoryStream, ByVal fileName As String)
         Dim response As HttpResponse = System.Web.HttpContext.Current.Response
         response.ContentType = "application/vnd.ms-excel"
-        response.AddHeader("Content-Disposition", String.Format("attachment;filename={0}", fileName))
+        response.AddHeader("Content-Disposition", String.Format("attachment;filename=""{0}""", fileName))
 
         ' This discards any page output already buffered, so the body holds only the workbook
         ' bytes.
