@@ -15,17 +15,17 @@ Public Class myCashier_iCash
     Protected form1 As System.Web.UI.HtmlControls.HtmlForm
 
     ''' <summary>
-    ''' Runs its body only on the first request. The date label is added dynamically, so it is not
-    ''' recreated on postbacks.
+    ''' Adds the date label on every request, as a dynamically added control is not recreated on
+    ''' postbacks; the rest runs only on the first request.
     ''' </summary>
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs)
-        '..Exit if this is a postback
-        If IsPostBack Then Return
         '..Current time
         Dim lblCurrentTime As New Label()
         ' Server-local date in the current culture's long date format.
         lblCurrentTime.Text = DateTime.Now.ToLongDateString()
         phdCurrentTime.Controls.Add(lblCurrentTime)
+        '..Exit if this is a postback
+        If IsPostBack Then Return
 
         ' Resolves the signed-in user's id, then loads that record for the displayed name.
         Dim us As New GetUser()
