@@ -14,14 +14,14 @@ Public Class myFinance_Finance
     Protected form1 As System.Web.UI.HtmlControls.HtmlForm
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim lblDate As Label = New Label()
+
+        lblDate.Text = DateTime.Now.ToLongDateString()
+        Me.phdCurrentTime.Controls.Add(lblDate)
+
         ' Runs only on the first request; on postbacks the user label keeps its text through view
         ' state, so the user lookup is not repeated.
         If Not Me.IsPostBack Then
-            Dim lblDate As Label = New Label()
-
-            lblDate.Text = DateTime.Now.ToLongDateString()
-            Me.phdCurrentTime.Controls.Add(lblDate)
-
             Dim gu As New Utilities.GetUser
             Dim UserID As String = gu.GetCurrent
             Dim s As School.Users = School.Users.Get(UserID)
