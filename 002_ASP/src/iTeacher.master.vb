@@ -15,14 +15,14 @@ Public Class MyTeacher_iTeacher
     Protected AdminSiteMap As System.Web.UI.WebControls.SiteMapDataSource
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs)
-        ' Runs on first load only. The date label is added in code, so it is not rebuilt on
-        ' postback.
-        If Not IsPostBack Then
-            Dim dt As New Label
-            ' Uses server time and the long date format of the current culture.
-            dt.Text = DateTime.Now.ToLongDateString
-            phdCurrentTime.Controls.Add(dt)
+        ' The date label is added in code, so it is added again on every load, postbacks included.
+        Dim dt As New Label
+        ' Uses server time and the long date format of the current culture.
+        dt.Text = DateTime.Now.ToLongDateString
+        phdCurrentTime.Controls.Add(dt)
 
+        ' Runs on first load only.
+        If Not IsPostBack Then
             Dim cLogin As New Utilities.GetUser
             Dim userID As String = cLogin.GetCurrent
             ' Shows the name of the signed-in user's account.
