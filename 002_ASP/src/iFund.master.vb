@@ -18,14 +18,14 @@ Partial Class myFund_iFund
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        ' Filled only on first request. The label keeps its text through view state, but the
-        ' dynamically added date label is not rebuilt on postback.
+        ' The dynamically added date label is not rebuilt from view state, so it is added on every load.
+        Dim currentTime As New Label
+        currentTime.Text = DateTime.Now.ToLongDateString
+
+        phdCurrentTime.Controls.Add(currentTime)
+
+        ' Filled only on first request. The label keeps its text through view state.
         If Not Me.IsPostBack Then
-
-            Dim currentTime As New Label
-            currentTime.Text = DateTime.Now.ToLongDateString
-
-            phdCurrentTime.Controls.Add(currentTime)
 
             Dim currentUser As String = New VelveRia.Classes.Utilities.GetUser().GetCurrent
             lblUser.Text = VelveRia.Classes.Data.School.Users.Get(currentUser).UserName
