@@ -210,4 +210,23 @@ Public Class PageTests
             site.Sql("delete from myfinance.fundaudit where receiptno = @p0; delete from myfinance.fundpayment where receiptno = @p0; delete from pupil.Students where StudentID = @p0", id)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub GradeAndScoreTypeFormsSaveNothingWhereAMarkOrPercentageIsNoNumber()
+        Dim id As String = "GS" & DateTime.Now.Ticks.ToString().Substring(10)
+        site.Sql("insert into velveria.classgroups (groupid, schoolid, description) values (@p0, 'SCH01', @p0)", id)
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            Dim page As Answer = b.Post(b.Get("/myAdministrator/Setups/GradingSys.aspx"), New Dictionary(Of String, String) From {
+                {"dopClassGroup", id}, {"txtMarksFrom", ""}, {"txtMarksTo", "49"}, {"txtGrade", "F"}, {"txtPoints", "9"}, {"txtRemark", "Fail"}, {"btnSave", "Save"}})
+            Assert.Equal(200, page.Status)
+            page = b.Post(b.Get("/myAdministrator/Setups/ScoreType.aspx"), New Dictionary(Of String, String) From {
+                {"dopClassGroup", id}, {"txtScoreType", "Class Test"}, {"txtPercentage", "ten"}, {"txtSIndex", "1"}, {"btnSave", "Save"}})
+            Assert.Equal(200, page.Status)
+            Assert.Equal(0, site.Sql("select gradeid from velveria.gradingsystem where classgroupid = @p0 union all select scoretypeid from velveria.scoretypes where classgroupid = @p0", id).Rows.Count)
+        Finally
+            site.Sql("delete from velveria.gradingsystem where classgroupid = @p0; delete from velveria.scoretypes where classgroupid = @p0;" &
+                     "delete from velveria.classgroups where groupid = @p0", id)
+        End Try
+    End Sub
 End Class
