@@ -95,6 +95,9 @@ Partial Class myAdministrator_Setups_Academic_Remarks
         Dim r As School.AcademicRemarks = School.AcademicRemarks.Get(id, schoolID)
 
         r.Delete()
+        If Me.hdnID.Value = id Then
+            clear()
+        End If
         fillData()
     End Sub
 
