@@ -91,6 +91,9 @@ Public Class myFinance_Setups_Banks
         ' The lookup is limited to the signed-in user's school.
         Dim p As School.Banks = DirectCast(School.Banks.Get(ID, SchoolID), School.Banks)
         p.Delete()
+        If Me.hdnID.Value = ID Then
+            clear()
+        End If
         fillData()
     End Sub
 
