@@ -76,6 +76,9 @@ Partial Class myAdministrator_School_Behavioral_rmks
         Dim ID As String = grd.DataKeys(e.RowIndex).Values(0).ToString
         Dim sr As Data.School.RemarksDetails = Data.School.RemarksDetails.Get(ID, RemarkID)
         sr.Delete()
+        If hdnID.Value = ID Then
+            clear()
+        End If
         fillData()
     End Sub
 
