@@ -146,6 +146,9 @@ Partial Class myAdministrator_Setups_Class
         ' A failed delete shows a message and the grid is not refreshed.
         Try
             bp.Delete()
+            If Me.hdnID.Value = ClassID Then
+                clear()
+            End If
             fillData()
         Catch
             Utilities.Alert.Show("Class could not be deleted")
