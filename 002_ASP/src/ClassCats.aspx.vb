@@ -105,6 +105,9 @@ Partial Public Class myAdministrator_Setups_ClassCats
         Try
             Dim cls As VelveRia.Classes.Data.School.ClassCategory = VelveRia.Classes.Data.School.ClassCategory.Get(id, sch)
             cls.Delete()
+            If hdnID.Value = id Then
+                clear()
+            End If
             ' Failures in Get or Delete show a message. The grid is refreshed only when the delete
             ' succeeds.
             fillData(dopGroupID.SelectedValue)
