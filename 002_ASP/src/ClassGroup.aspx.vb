@@ -92,6 +92,9 @@ Public Class myAdministrator_Setups_ClassGroup
         Dim ID As String = grd.DataKeys(e.RowIndex).Values(0).ToString
         Dim s As School.ClassGroups = School.ClassGroups.Get(ID, schoolID)
         s.Delete()
+        If hdnID.Value = ID Then
+            Call clear()
+        End If
         Call fillData()
     End Sub
 
