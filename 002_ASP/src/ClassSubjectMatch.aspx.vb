@@ -127,6 +127,9 @@ Public Class myAdministrator_Setups_ClassSubjectMatch
         Dim itm As ClassSubject = ClassSubject.Get(id, schoolID)
         Try
             itm.Delete()
+            If hdnExamTypeID.Value = id Then
+                clear()
+            End If
             FillData(dopClass.SelectedValue)
         Catch ex As Exception
             Alert.Show(ex.Message)
