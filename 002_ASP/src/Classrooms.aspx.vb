@@ -69,6 +69,9 @@ Partial Public Class myAdministrator_Setups_Classrooms
         Dim RoomID As String = grd.DataKeys(e.RowIndex).Values(0).ToString
         Dim r As ClassRooms = ClassRooms.Get(SchoolID, RoomID)
         r.Delete()
+        If hdnID.Value = RoomID Then
+            clear()
+        End If
         fillData()
     End Sub
 
