@@ -76,6 +76,9 @@ Partial Class myAdministrator_Setups_Dorm
         Dim dormID As String = grd.DataKeys(e.RowIndex).Values(0).ToString
         Dim dorm As Data.School.Dormitory = Data.School.Dormitory.Get(dormID, schoolID)
         dorm.Delete()
+        If hdnID.Value = dormID Then
+            clear()
+        End If
         fillData()
     End Sub
 
