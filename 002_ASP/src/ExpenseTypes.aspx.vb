@@ -71,6 +71,9 @@ Partial Public Class myFinance_Setups_ExpenseTypes
         Dim sID As String = grd.DataKeys(e.RowIndex).Values(0).ToString
         Dim del As Data.School.ExpenseTypes = Data.School.ExpenseTypes.Get(sID, sch)
         del.Delete()
+        If hdnID.Value = sID Then
+            clear()
+        End If
         fillData()
     End Sub
 
