@@ -74,6 +74,9 @@ Partial Class myFinance_Setups_FeesItems
         Dim cID As String = grd.DataKeys(e.RowIndex).Values(0).ToString
         Dim cat As FeesItems = FeesItems.Get(cID, schID)
         cat.Delete()
+        If hdnID.Value = cID Then
+            clear()
+        End If
         fillData()
     End Sub
 
