@@ -107,6 +107,9 @@ Public Class myAdministrator_Setups_PaymentTypes
         ' The current user's SchoolID is passed to Get along with the key.
         delete = VelveRia.Classes.Data.School.PaymentTypes.Get(typeID, schoolID)
         delete.Delete()
+        If hdnID.Value = typeID Then
+            clear()
+        End If
 
         ' Rebinding refreshes the grid and its DataKeys after the delete.
         fillData()
