@@ -70,6 +70,9 @@ Partial Class myRecords_Teacher_Positions
         Dim vID As String = grd.DataKeys(e.RowIndex).Values(0).ToString
         Dim p As Data.School.StaffPositions = Data.School.StaffPositions.Get(vID, schoolid)
         p.Delete()
+        If hdnID.Value = vID Then
+            clear()
+        End If
         fillData()
     End Sub
 
