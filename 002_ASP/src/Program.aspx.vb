@@ -58,6 +58,9 @@ Partial Public Class myAdministrator_Setups_Program
     Protected Sub grd_Delete(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewDeleteEventArgs)
         Dim programID As String = grd.DataKeys(e.RowIndex).Values(0).ToString
         Data.School.EduPrograms.Delete((New Utilities.GetUser).SchoolID, programID)
+        If hdnID.Value = programID Then
+            clear()
+        End If
         fillData()
     End Sub
 
