@@ -96,6 +96,9 @@ Public Class myAdministrator_Setups_Remarks
         Dim recordID As String = grd.DataKeys(e.RowIndex).Values.Item(0).ToString()
         Dim mdata As Remarks = Remarks.Get(recordID, schoolID)
         mdata.Delete()
+        If hdnID.Value = recordID Then
+            clear()
+        End If
         ' Rebinds so the deleted row leaves the grid.
         fillData()
     End Sub
