@@ -93,6 +93,9 @@ Partial Public Class myAdministrator_Setups_Signatures
         Dim ID As String = grd.DataKeys(e.RowIndex).Values(0).ToString()
         Dim sign As Signatures = Signatures.Get(ID, schoolID)
         sign.Delete()
+        If hdnID.Value = ID Then
+            clear()
+        End If
         fillData()
     End Sub
 
