@@ -171,6 +171,9 @@ Partial Class myAdministrator_Setups_Terms
         Dim obj As VelveRia.Classes.Data.School.Term = VelveRia.Classes.Data.School.Term.Get(TermID, str, dopSchYear.SelectedValue)
         Try
             obj.Delete()
+            If hdnID.Value = TermID Then
+                Call clear()
+            End If
             Call fillData(dopSchYear.SelectedValue)
         Catch
 
