@@ -75,6 +75,9 @@ Partial Class myFund_Setups_fItems
         Dim ID As String = grd.DataKeys(e.RowIndex).Values(0).ToString
         Dim p As School.FundItems = School.FundItems.Get(ID, SchoolID)
         p.Delete()
+        If hdnID.Value = ID Then
+            clear()
+        End If
         fillData()
     End Sub
 #End Region
