@@ -111,6 +111,9 @@ Partial Class myAdministrator_Setups_schPeriods
         ' A failed delete is swallowed and the grid is not refreshed.
         Try
             entry.Delete()
+            If hdnID.Value = sID Then
+                clear()
+            End If
             fillData()
         Catch
         End Try
