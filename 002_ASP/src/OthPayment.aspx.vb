@@ -100,13 +100,14 @@ Partial Public Class myCashier_Payments_OthPayment
             Exit Sub
         End Try
 
+        Dim saved As Boolean = False
         Try
             Dim obj As New VelveRia.Classes.Data.School.OtherPayment()
             obj.PaymentID = ID
             obj.SchoolID = SchoolID
             obj.TermID = currentTerm
             ' Double.Parse uses the current culture. Any exception from here on ends the handler
-            ' with no message, even one thrown after Insert has saved the row.
+            ' with a message that says whether Insert had saved the row.
             obj.Amount = Double.Parse(Me.txtPmtAmount.Text)
             obj.PaymentTypeID = Me.dopPaymentType.SelectedValue
             obj.Descr = Me.txtPaymentAs.Text
@@ -116,11 +117,17 @@ Partial Public Class myCashier_Payments_OthPayment
             ' day keep their order.
             obj.PaymentDate = Me.dbpPaymentDate.SelectedDate.Add(DateTime.Now.TimeOfDay)
             obj.Insert()
+            saved = True
 
             printReceipt(RecNo)
             Alert.Show("Payment Submited Successfully!")
             Response.AddHeader("REFRESH", "1, url='OthPayment.aspx'")
         Catch
+            If saved Then
+                Alert.Show("Payment saved, but the receipt could not be printed")
+            Else
+                Alert.Show("Payment was not saved. Please check the amount and try again")
+            End If
         End Try
 
     End Sub
