@@ -27,7 +27,8 @@ Partial Class myFinance_Setups_PaymentSettings
             Dim sch As VelveRia.Classes.Data.School.School = VelveRia.Classes.Data.School.School.Get(schoolID)
             drpFees.SelectedValue = sch.FeesReceiptTempID
             drpOtherPmt.SelectedValue = sch.OtherPmtReceiptTempID
-        Catch
+        Catch ex As Exception
+            Alert.Show("Stored payment settings could not be loaded; the selections shown are defaults. " & ex.Message)
         End Try
     End Sub
     Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs)
