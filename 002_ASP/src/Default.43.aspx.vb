@@ -36,6 +36,7 @@ Partial Public Class myCashier_Payments_Default
         pnlPayment.Visible = False
         hdnClassID.Value = ""
         hdnTermID.Value = ""
+        hdnBTermID.Value = ""
 
     End Sub
     Private Sub find()
@@ -43,9 +44,11 @@ Partial Public Class myCashier_Payments_Default
         Dim AcaTID As String = ""
         Dim hos As Boolean = False
         Dim SchoolID As String = New GetUser().SchoolID
+        Dim loaded As Boolean = False
         Try
 
             With VelveRia.Classes.Data.School.Students.Get(txtStudentID.Text, SchoolID)
+                loaded = True
                 stdPic.StudentID = txtStudentID.Text.Trim
                 hdnStudentID.Value = txtStudentID.Text.Trim
                 Try
@@ -89,9 +92,14 @@ Partial Public Class myCashier_Payments_Default
                 pnlPayment.Visible = True
             End With
         Catch
-            ' Any failure while loading the student lands here, not only an unknown ID.
+            ' Any failure while loading the student lands here, not only an unknown ID; once the
+            ' student was found, the message says the details could not be loaded.
             pnlError.Visible = True
-            lblError.Text = "Student ID could not be found"
+            If loaded Then
+                lblError.Text = "Student details could not be loaded. Please try again"
+            Else
+                lblError.Text = "Student ID could not be found"
+            End If
             Exit Sub
         End Try
 
@@ -155,7 +163,7 @@ Partial Public Class myCashier_Payments_Default
                 Dim UserID As String = New GetUser().GetCurrent
                 .PaymentID = Idd
                 .SchoolID = SchoolID
-                .StudentID = txtStudentID.Text.ToUpper()
+                .StudentID = sd.ToUpper()
                 .TermID = hdnTermID.Value
                 .Amount = Double.Parse(txtPmtAmount.Text)
                 .Payee = txtpayee.Text
@@ -178,8 +186,12 @@ Partial Public Class myCashier_Payments_Default
                 End Try
 
                 .Insert()
-                Alert.Show("Payment Made Successfully!")
-                printReceipt(rno)
+                Try
+                    printReceipt(rno)
+                    Alert.Show("Payment Made Successfully!")
+                Catch
+                    Alert.Show("Payment recorded, but the receipt could not be generated. Do not pay again.")
+                End Try
             End With
             ' Find runs again so the screen shows the balance as it stands after the insert.
             find()
@@ -216,7 +228,8 @@ Partial Public Class myCashier_Payments_Default
             yrTerm = drpBank.SelectedItem.Text
         End If
         ' The payment amount is parsed again here without a guard, so a value that fails to parse
-        ' throws out of payFees and shows the payment error, after Insert has already run.
+        ' throws out to payFees, which reports the receipt as not generated, after Insert has
+        ' already run.
         Dim rptTable As DataTable = New StudentFees().saveItemized(TermID, hdnTermID.Value, txtStudentID.Text, hdnClassID.Value, Double.Parse(txtPmtAmount.Text), ReceiptNo)
         StudentFees.toItemizedReceipt = rptTable
         Call New StudentFees().saveForRpt(rptTable, txtStudentID.Text.ToUpper, hdnTermID.Value, ReceiptNo, dbpPaymentDate.SelectedDate)
