@@ -40,8 +40,10 @@ Partial Class myFinance_Students_PayFees
     Private Sub find()
         clear()
         Dim schoolID As String = New GetUser().SchoolID
+        Dim loaded As Boolean = False
         Try
             Dim stud As Students = Students.Get(txtStudentID.Text, schoolID)
+            loaded = True
             stdPic.StudentID = txtStudentID.Text.Trim
             hdnStudentID.Value = txtStudentID.Text.Trim
 
@@ -82,7 +84,11 @@ Partial Class myFinance_Students_PayFees
             pnlPayment.Visible = True
         Catch
             pnlError.Visible = True
-            lblError.Text = "Student ID could not be found"
+            If loaded Then
+                lblError.Text = "Student details could not be loaded. Please try again"
+            Else
+                lblError.Text = "Student ID could not be found"
+            End If
             Exit Sub
         End Try
 
@@ -140,7 +146,7 @@ Partial Class myFinance_Students_PayFees
 
                 fpmt.PaymentID = ID
                 fpmt.SchoolID = schoolID
-                fpmt.StudentID = txtStudentID.Text.ToUpper
+                fpmt.StudentID = std.ToUpper
                 fpmt.TermID = hdnTermID.Value
 
 
@@ -160,8 +166,12 @@ Partial Class myFinance_Students_PayFees
                 Catch
                 End Try
                 fpmt.Insert()
-                Alert.Show("Payment Made Successfully!")
-                printReceipt(recNo)
+                Try
+                    printReceipt(recNo)
+                    Alert.Show("Payment Made Successfully!")
+                Catch
+                    Alert.Show("Payment recorded, but the receipt could not be generated. Do not pay again.")
+                End Try
                 find()
                 Response.AddHeader("REFRESH", "1, url='PayFees.aspx'")
             Else
