@@ -35,6 +35,7 @@ Partial Public Class myFund_Students_Pay
         pnlPayment.Visible = False
         hdnClassID.Value = ""
         hdnTermID.Value = ""
+        hdnBTermID.Value = ""
 
     End Sub
     ''' <summary>
@@ -46,8 +47,10 @@ Partial Public Class myFund_Students_Pay
         Dim termID As String = ""
         Dim schoolID As String = New VelveRia.Classes.Utilities.GetUser().SchoolID
 
+        Dim loaded As Boolean = False
         Try
             Dim student As Students = Students.Get(txtStudentID.Text, schoolID)
+            loaded = True
             stdPic.StudentID = txtStudentID.Text.Trim
             hdnStudentID.Value = txtStudentID.Text.Trim
             ' A class lookup failure is ignored, leaving the class fields blank from clear().
@@ -85,7 +88,11 @@ Partial Public Class myFund_Students_Pay
         Catch ex As Exception
 
             pnlError.Visible = True
-            lblError.Text = "Student ID could not be found"
+            If loaded Then
+                lblError.Text = "Student details could not be loaded. Please try again"
+            Else
+                lblError.Text = "Student ID could not be found"
+            End If
             Exit Sub
         End Try
 
@@ -147,7 +154,7 @@ Partial Public Class myFund_Students_Pay
 
                 payment.PaymentID = ID
                 payment.SchoolID = schoolID
-                payment.StudentID = txtStudentID.Text.ToUpper
+                payment.StudentID = studentID.ToUpper
                 payment.TermID = Me.hdnTermID.Value
                 payment.Amount = Double.Parse(txtPmtAmount.Text)
                 payment.Payee = txtpayee.Text
@@ -167,11 +174,15 @@ Partial Public Class myFund_Students_Pay
 
                 End Try
                 payment.Insert()
-                Alert.Show("Payment Made Successfully!")
 
                 ' printReceipt reads txtBalance, txtClass and the term fields, so it must run
                 ' before find() clears and reloads them.
-                printReceipt(fnlID)
+                Try
+                    printReceipt(fnlID)
+                    Alert.Show("Payment Made Successfully!")
+                Catch
+                    Alert.Show("Payment recorded, but the receipt could not be generated. Do not pay again.")
+                End Try
                 find()
                 Response.AddHeader("REFRESH", "1, url='Pay.aspx'")
             Else
