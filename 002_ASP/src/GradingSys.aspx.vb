@@ -12,11 +12,11 @@ Partial Class myAdministrator_Setups_GradingSys
             ' The class groups must be loaded before getDetail runs, because getDetail selects the
             ' record's group in this list.
             loadCombo()
-            ' With no ID in the query string, the length check throws and the empty Catch skips
-            ' getDetail, so the form opens blank. A failing lookup is skipped the same way.
+            ' With no ID, or an empty one, in the query string getDetail is skipped, so the form
+            ' opens blank. A failing lookup is skipped by the empty Catch.
             Try
                 Dim ID As String = Request.QueryString("ID")
-                If ID.Length > 0 OrElse ID IsNot Nothing Then
+                If ID IsNot Nothing AndAlso ID.Length > 0 Then
                     getDetail(ID)
                 End If
             Catch
