@@ -88,7 +88,7 @@ Partial Public Class myFinance_Setups_SetFees
             fillItems()
             clearItems()
         Catch ex As Exception
-
+            Alert.Show("The item could not be added. Check the amount and make sure the item is not already in the list.")
         End Try
     End Sub
 
