@@ -112,6 +112,9 @@ Partial Class myAdministrator_Setups_Exam
         Dim item As Data.School.ExamTypes = Data.School.ExamTypes.Get(ExamTypeID, schoolID)
         Try
             item.Delete()
+            If hdnExamTypeID.Value = ExamTypeID Then
+                clear()
+            End If
         Catch
             ClientScript.RegisterStartupScript(Me.GetType(), "deleteError", "alert('The exam type could not be deleted.');", True)
         End Try
