@@ -91,6 +91,9 @@ Partial Public Class myRecords_Students_ExtExamDetails
         Dim sted As StudentExtExamsDetails = StudentExtExamsDetails.Get(ExamID, hdnExtExamID.Value)
         Try
             sted.Delete()
+            If hdnExamID.Value = ExamID Then
+                clear()
+            End If
             FillData()
 
         Catch
