@@ -148,6 +148,9 @@ Public Class myRecords_Students_ExternalExams
             Dim obj As VelveRia.Classes.Data.School.StudentExternalExams = VelveRia.Classes.Data.School.StudentExternalExams.Get(id, txtStudentID.Text, SchoolID)
             ' If Delete throws, the grid is not refreshed.
             obj.Delete()
+            If hdnExamID.Value = id Then
+                clear()
+            End If
             FillData()
         Catch
             pnlError.Visible = True
