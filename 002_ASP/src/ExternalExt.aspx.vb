@@ -108,6 +108,9 @@ Partial Public Class myRecords_Setups_ExternalExt
             ' The exam is looked up with the signed-in user's school as well as its ID.
             Dim ex As VelveRia.Classes.Data.School.ExternalExams = VelveRia.Classes.Data.School.ExternalExams.Get(examID, schoolID)
             ex.Delete()
+            If hdnExamID.Value = examID Then
+                clear()
+            End If
 
             '' Refreshing grid
             FillData()
