@@ -119,6 +119,9 @@ Partial Class myRecords_Setups_GenExam
         Dim ge As VelveRia.Classes.Data.School.GenExamSetup = VelveRia.Classes.Data.School.GenExamSetup.Get(SchoolID, ExamID)
         Try
             ge.Delete()
+            If hdnID.Value = ExamID Then
+                Call clear()
+            End If
             fillData(drpCurrentTerm.SelectedValue)
         Catch
             Utilities.Alert.Show("Error in Deleting")
