@@ -87,6 +87,9 @@ Partial Class myAdministrator_Setups_GradingSys
         Dim sID As String = grd.DataKeys(e.RowIndex).Values(0).ToString()
         Dim entry As Classes.Data.School.GradingSystem = Classes.Data.School.GradingSystem.Get(sID, SchoolID)
         entry.Delete()
+        If hdnID.Value = sID Then
+            clear()
+        End If
         fillData()
     End Sub
 
