@@ -89,6 +89,9 @@ Public Class myRecords_Setups_Positions
         ' The position is looked up with both its ID and the school ID.
         Dim p As VelveRia.Classes.Data.School.StaffPositions = VelveRia.Classes.Data.School.StaffPositions.Get(pos, yCode)
         p.Delete()
+        If hdnID.Value = pos Then
+            clear()
+        End If
         fillData()
     End Sub
 
