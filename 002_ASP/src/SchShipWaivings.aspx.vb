@@ -92,6 +92,9 @@ Partial Class myFinance_Setups_SchShipWaivings
         Dim info As ScholarshipWaivingList = ScholarshipWaivingList.Get(IDToFind, schoolID)
         Try
             info.Delete()
+            If hdnExamTypeID.Value = IDToFind Then
+                clear()
+            End If
             FillData(Me.dopScholarship.SelectedValue)
         Catch
             ClientScript.RegisterStartupScript(Me.GetType(), "deleteError", "alert('The selected waiving item could not be deleted.');", True)
