@@ -89,6 +89,9 @@ Partial Class myAdministrator_Setups_SchShipWaivings
         Dim item As Data.School.ScholarshipWaivingList = Data.School.ScholarshipWaivingList.Get(WaivingID, schoolID)
         Try
             item.Delete()
+            If hdnExamTypeID.Value = WaivingID Then
+                clear()
+            End If
             FillData(dopScholarship.SelectedValue)
         Catch
             ClientScript.RegisterStartupScript(Me.GetType(), "deleteError", "alert('Unable to delete the selected item.');", True)
