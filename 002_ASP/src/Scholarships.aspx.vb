@@ -97,6 +97,9 @@ Public Class myFinance_Setups_Scholarships
         ' The record is looked up with the user's school before deleting.
         Dim obj As Data.School.Scholarships = Data.School.Scholarships.Get(id, SchID)
         obj.Delete()
+        If hdnID.Value = id Then
+            clear()
+        End If
 
         FillData()
     End Sub
