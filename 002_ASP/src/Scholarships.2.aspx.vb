@@ -87,6 +87,9 @@ Partial Public Class myAdministrator_Setups_Scholarships
 
         Dim sch As Scholarships = Scholarships.Get(key, SchoolID)
         sch.Delete()
+        If hdnID.Value = key Then
+            clear()
+        End If
 
         fillData()
     End Sub
