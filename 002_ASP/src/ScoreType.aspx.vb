@@ -92,6 +92,9 @@ Partial Class myAdministrator_Setups_ScoreType
         Dim m_Scoretype As VelveRia.Classes.Data.School.ScoreTypes = VelveRia.Classes.Data.School.ScoreTypes.Get(ScoreTypeID, SchoolID)
 
         m_Scoretype.Delete()
+        If hdnID.Value = ScoreTypeID Then
+            clear()
+        End If
         fillData()
     End Sub
 
