@@ -80,6 +80,9 @@ Partial Public Class myAdministrator_Setups_StudentStatusSetup
         Dim ID As String = grd.DataKeys(e.RowIndex).Values(0).ToString
         Dim c As VelveRia.Classes.Data.School.StudentStatusSetup = VelveRia.Classes.Data.School.StudentStatusSetup.Get(ID, SchoolID)
         c.Delete()
+        If Me.hdnID.Value = ID Then
+            clear()
+        End If
         fillData()
     End Sub
     Private Sub fillData()
