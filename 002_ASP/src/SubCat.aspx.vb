@@ -131,6 +131,9 @@ Public Class myAdministrator_Setups_SubCat
         Dim mySubCatID As String = grd.DataKeys(e.RowIndex).Values(0).ToString
         Dim tcat As SubCategory = SubCategory.Get(mySubCatID, schoolID)
         tcat.Delete()
+        If hdnID.Value = mySubCatID Then
+            clear()
+        End If
         fillData()
     End Sub
 
