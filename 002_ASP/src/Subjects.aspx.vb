@@ -76,6 +76,9 @@ Partial Class myAdministrator_Setups_Subjects
         Try
             Dim item As Data.School.Subjects = Data.School.Subjects.Get(subjectID, schoolID)
             item.Delete()
+            If hdnID.Value = subjectID Then
+                clear()
+            End If
             fillData()
         Catch
             Utilities.Alert.Show("Could not delete the subject")
