@@ -74,6 +74,9 @@ Partial Class myAdministrator_Setups_FeesItems
         Dim ID As String = grd.DataKeys(e.RowIndex).Values(0).ToString()
         Dim item As Data.School.FeesItems = Data.School.FeesItems.Get(ID, schoolID)
         item.Delete()
+        If hdnID.Value = ID Then
+            clear()
+        End If
         fillData()
     End Sub
     Private Sub fillData()
