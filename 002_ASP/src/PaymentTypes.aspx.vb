@@ -86,6 +86,9 @@ Partial Class myFinance_Setups_PaymentTypes
 
         Dim b As VelveRia.Classes.Data.School.PaymentTypes = VelveRia.Classes.Data.School.PaymentTypes.Get(ID, sID)
         b.Delete()
+        If hdnID.Value = ID Then
+            clear()
+        End If
 
         fillData()
     End Sub
