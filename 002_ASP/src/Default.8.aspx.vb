@@ -302,25 +302,22 @@ Partial Class myFinance_Reports_Default
     End Sub
 
     Protected Sub lbtnPmtSum_Click(sender As Object, e As EventArgs)
-        If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!")
-        If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!")
-        If String.IsNullOrEmpty(DateFrom) OrElse String.IsNullOrEmpty(DateTo) Then Exit Sub
+        If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!") : Exit Sub
+        If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!") : Exit Sub
         Dim qStr As String() = getqString(False)
         Alert.ShowReport("AllCombinedPayments", qStr)
     End Sub
 
     Protected Sub lbtnFessDetails_Click(sender As Object, e As EventArgs)
-        If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!")
-        If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!")
-        If String.IsNullOrEmpty(DateFrom) OrElse String.IsNullOrEmpty(DateTo) Then Exit Sub
+        If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!") : Exit Sub
+        If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!") : Exit Sub
         Dim qStr As String() = getqString(False)
         Alert.ShowReport("AllFeesPayments", qStr)
     End Sub
 
     Protected Sub lbtnPmtDetails_Click(sender As Object, e As EventArgs)
-        If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!")
-        If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!")
-        If String.IsNullOrEmpty(DateFrom) OrElse String.IsNullOrEmpty(DateTo) Then Exit Sub
+        If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!") : Exit Sub
+        If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!") : Exit Sub
         Dim qStr As String() = getqString(False)
         Alert.ShowReport("AllOtherPayments", qStr)
     End Sub
@@ -378,17 +375,15 @@ Partial Class myFinance_Reports_Default
     End Sub
 
     Protected Sub lbtnItemizedperiodic_Click(sender As Object, e As EventArgs)
-        If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!")
-        If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!")
-        If String.IsNullOrEmpty(DateFrom) OrElse String.IsNullOrEmpty(DateTo) Then Exit Sub
+        If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!") : Exit Sub
+        If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!") : Exit Sub
         Dim rStr As String() = getqString(False)
         Alert.ShowReport("PeriodicItemized", rStr)
     End Sub
 
     Protected Sub lbtnFeesExpense_Click(sender As Object, e As EventArgs)
-        If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!")
-        If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!")
-        If String.IsNullOrEmpty(DateFrom) OrElse String.IsNullOrEmpty(DateTo) Then Exit Sub
+        If String.IsNullOrEmpty(DateFrom) Then Alert.Show("Date From: Should be set first!") : Exit Sub
+        If String.IsNullOrEmpty(DateTo) Then Alert.Show("Date To: Should be set first!") : Exit Sub
         Dim rStr As String() = getqString(False)
         Alert.ShowReport("FeesExpense", rStr)
     End Sub
