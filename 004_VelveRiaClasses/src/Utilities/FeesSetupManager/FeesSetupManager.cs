@@ -19,45 +19,15 @@ namespace VelveRia.Classes.Utilities.FeesSetupManager
     public class FeesSetupManager
     {
        
-        private static DataTable _feesltemlist
-        {
-            get { return (DataTable)SessionValue("FeesSetupManager._feesltemlist", null); }
-            set { SetSessionValue("FeesSetupManager._feesltemlist", value); }
-        }
+        // Unsaved setup state is kept per user session
+        private static DataTable _feesltemlist { get { return (DataTable)HttpContext.Current.Session["FeesSetupManager._feesltemlist"]; } set { HttpContext.Current.Session["FeesSetupManager._feesltemlist"] = value; } }
         public enum SaveMode { Edit = 0, Add = 1, Delete = 2 }
 
-        // Unsaved setup state is kept per user session
-        private static object SessionValue(string key, object fallback)
-        {
-            object value = HttpContext.Current.Session[key];
-            return value ?? fallback;
-        }
-        private static void SetSessionValue(string key, object value)
-        {
-            HttpContext.Current.Session[key] = value;
-        }
+          public static string TermID { get { return (string)HttpContext.Current.Session["FeesSetupManager.TermID"]; } set { HttpContext.Current.Session["FeesSetupManager.TermID"] = value; } }
+          public static string StudentID { get { return (string)HttpContext.Current.Session["FeesSetupManager.StudentID"]; } set { HttpContext.Current.Session["FeesSetupManager.StudentID"] = value; } }
 
-          public static string TermID
-          {
-              get { return (string)SessionValue("FeesSetupManager.TermID", null); }
-              set { SetSessionValue("FeesSetupManager.TermID", value); }
-          }
-          public static string StudentID
-          {
-              get { return (string)SessionValue("FeesSetupManager.StudentID", null); }
-              set { SetSessionValue("FeesSetupManager.StudentID", value); }
-          }
-
-        private static int _feesltemEditKey
-        {
-            get { return (int)SessionValue("FeesSetupManager._feesltemEditKey", 0); }
-            set { SetSessionValue("FeesSetupManager._feesltemEditKey", value); }
-        }
-        private static float _TotalAmount
-        {
-            get { return (float)SessionValue("FeesSetupManager._TotalAmount", 0f); }
-            set { SetSessionValue("FeesSetupManager._TotalAmount", value); }
-        }
+        private static int _feesltemEditKey { get { return (int)(HttpContext.Current.Session["FeesSetupManager._feesltemEditKey"] ?? 0); } set { HttpContext.Current.Session["FeesSetupManager._feesltemEditKey"] = value; } }
+        private static float _TotalAmount { get { return (float)(HttpContext.Current.Session["FeesSetupManager._TotalAmount"] ?? 0f); } set { HttpContext.Current.Session["FeesSetupManager._TotalAmount"] = value; } }
         /// <summary>
         /// Hold Unsaved feess items
         /// add
@@ -164,16 +134,8 @@ namespace VelveRia.Classes.Utilities.FeesSetupManager
             VelveRia.Classes.Utilities.FeesSetupManager.FeesSetupManager.TotalAmount = VelveRia.Classes.Utilities.FeesSetupManager.FeesSetupManager.TotalAmount;
         }
 
-        private static DataTable _classltemlist
-        {
-            get { return (DataTable)SessionValue("FeesSetupManager._classltemlist", null); }
-            set { SetSessionValue("FeesSetupManager._classltemlist", value); }
-        }
-        private static int _classltemEditKey
-        {
-            get { return (int)SessionValue("FeesSetupManager._classltemEditKey", 0); }
-            set { SetSessionValue("FeesSetupManager._classltemEditKey", value); }
-        }
+        private static DataTable _classltemlist { get { return (DataTable)HttpContext.Current.Session["FeesSetupManager._classltemlist"]; } set { HttpContext.Current.Session["FeesSetupManager._classltemlist"] = value; } }
+        private static int _classltemEditKey { get { return (int)(HttpContext.Current.Session["FeesSetupManager._classltemEditKey"] ?? 0); } set { HttpContext.Current.Session["FeesSetupManager._classltemEditKey"] = value; } }
 
         /// <summary>
         /// Hold Unsaved Class items
@@ -249,11 +211,7 @@ namespace VelveRia.Classes.Utilities.FeesSetupManager
             _classltemlist.Rows.Clear();
         }
         
-        public static SaveMode Mode
-        {
-            get { return (SaveMode)SessionValue("FeesSetupManager.Mode", default(SaveMode)); }
-            set { SetSessionValue("FeesSetupManager.Mode", value); }
-        }
+        public static SaveMode Mode { get { return (SaveMode)(HttpContext.Current.Session["FeesSetupManager.Mode"] ?? default(SaveMode)); } set { HttpContext.Current.Session["FeesSetupManager.Mode"] = value; } }
 
 
         private static bool validateAdd()
