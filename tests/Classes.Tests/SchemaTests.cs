@@ -46,9 +46,10 @@ delete from velveria.users where userid like 'ZT%'";
         public SchoolDatabase()
         {
             string port = Environment.GetEnvironmentVariable("SQLSERVER_PORT") ?? "1433";
-            // No pooling: a pool's cleanup timer can hang Mono when the runner unloads the test domain.
+            // Pooled: under Mono each new connection leaves a timer behind, and many live timers can hang the runner
+            // when it unloads the test domain.
             ConfigurationManager.ConnectionStrings["VelveRiaConn"].ConnectionString =
-                "Data Source=127.0.0.1," + port + ";Initial Catalog=velveria;User ID=sa;Password=sa;Pooling=false";
+                "Data Source=127.0.0.1," + port + ";Initial Catalog=velveria;User ID=sa;Password=sa";
             Execute(Cleanup);
         }
 

@@ -89,7 +89,7 @@ Public Class Site
 
     ''' <summary>Runs SQL on the site's database, its values as the parameters @p0, @p1, ...; answers its first result set.</summary>
     Public Function Sql(ByVal query As String, ByVal ParamArray values As Object()) As DataTable
-        Using connection As New SqlClient.SqlConnection("Data Source=127.0.0.1," & sqlPort & ";Initial Catalog=velveria;User ID=sa;Password=sa;Pooling=false")
+        Using connection As New SqlClient.SqlConnection("Data Source=127.0.0.1," & sqlPort & ";Initial Catalog=velveria;User ID=sa;Password=sa")
             Dim command As New SqlClient.SqlCommand(query, connection)
             For i = 0 To values.Length - 1
                 command.Parameters.AddWithValue("@p" & i, values(i))
@@ -102,6 +102,7 @@ Public Class Site
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        SqlClient.SqlConnection.ClearAllPools()
         If host IsNot Nothing AndAlso Not host.HasExited Then host.Kill()
         If postgresWasRunning Then
             Dim pid As String = Path.Combine(Repo, ".data", "sqlserver-" & sqlPort & ".pid")

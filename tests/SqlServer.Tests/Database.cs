@@ -39,8 +39,9 @@ create function sqlserver_tests.item_update(code varchar, name varchar, out rowc
         public Database()
         {
             string port = Environment.GetEnvironmentVariable("SQLSERVER_PORT") ?? "1433";
-            // No pooling: a pool's cleanup timer can hang Mono when the runner unloads the test domain.
-            ConnectionString = "Data Source=127.0.0.1," + port + ";Initial Catalog=velveria;User ID=sa;Password=sa;Pooling=false";
+            // Pooled: under Mono each new connection leaves a timer behind, and many live timers can hang the runner
+            // when it unloads the test domain.
+            ConnectionString = "Data Source=127.0.0.1," + port + ";Initial Catalog=velveria;User ID=sa;Password=sa";
             if (!Listening(int.Parse(port)))
             {
                 RunDb("");
