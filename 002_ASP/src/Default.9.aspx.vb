@@ -42,7 +42,7 @@ Partial Class iAdmin_Portals_Default
         Try
             objProfile.Delete()
         Catch
-            ClientScript.RegisterStartupScript(Me.GetType(), "deleteError", "alert('The profile could not be deleted.');", True)
+            Utilities.Alert.Show("The profile could not be deleted.")
         End Try
         FillData()
     End Sub

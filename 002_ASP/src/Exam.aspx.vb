@@ -16,7 +16,7 @@ Partial Class myAdministrator_Setups_Exam
                 Dim schoolID As String = New Utilities.GetUser().SchoolID
                 If Not String.IsNullOrEmpty(examTypeID) Then getExamType(examTypeID, schoolID)
             Catch ex As Exception
-                ClientScript.RegisterStartupScript(Me.GetType(), "loadError", "alert('The exam type could not be loaded.');", True)
+                Utilities.Alert.Show("The exam type could not be loaded.")
             End Try
         End If
     End Sub
@@ -116,7 +116,7 @@ Partial Class myAdministrator_Setups_Exam
                 clear()
             End If
         Catch
-            ClientScript.RegisterStartupScript(Me.GetType(), "deleteError", "alert('The exam type could not be deleted.');", True)
+            Utilities.Alert.Show("The exam type could not be deleted.")
         End Try
         FillData(dopScoreType.SelectedValue)
     End Sub

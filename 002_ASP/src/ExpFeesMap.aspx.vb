@@ -50,7 +50,7 @@ Partial Class myFinance_Setups_ExpFeesMap
                 newitem.Insert()
             End Try
         Catch
-            ClientScript.RegisterStartupScript(Me.GetType(), "saveError", "alert('The mapping could not be saved.');", True)
+            Alert.Show("The mapping could not be saved.")
         End Try
         fillData()
     End Sub

@@ -98,7 +98,7 @@ Partial Public Class myRecords_Students_ExtExamDetails
 
         Catch
             FillData()
-            ClientScript.RegisterStartupScript(Me.GetType(), "DeleteError", "alert('The record could not be deleted.');", True)
+            Alert.Show("The record could not be deleted.")
         End Try
     End Sub
 End Class

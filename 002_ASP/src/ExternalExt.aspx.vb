@@ -116,7 +116,7 @@ Partial Public Class myRecords_Setups_ExternalExt
             FillData()
 
         Catch
-            ClientScript.RegisterStartupScript(Me.GetType(), "deleteFailed", "alert('The exam could not be deleted.');", True)
+            VelveRia.Classes.Utilities.Alert.Show("The exam could not be deleted.")
             FillData()
 
         End Try

@@ -57,7 +57,7 @@ Partial Public Class myRecords_Students_HealthStatus
             student.Update()
             saved = True
         Catch
-            ClientScript.RegisterStartupScript(Me.GetType(), "saveError", "alert('The health details could not be saved. Please try again.');", True)
+            Utilities.Alert.Show("The health details could not be saved. Please try again.")
         End Try
         ' This redirect sits outside the Try, and the photo step opens only when the update
         ' succeeded.

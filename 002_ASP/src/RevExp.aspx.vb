@@ -81,7 +81,7 @@ Partial Public Class myFinance_Expenses_RevExp
                 fillData()
 
             Catch ex As Exception
-                ClientScript.RegisterStartupScript(Me.GetType(), "reverseFailed", "alert('The reversal could not be completed.');", True)
+                Alert.Show("The reversal could not be completed.")
                 aud.Delete()
             End Try
         Catch : End Try

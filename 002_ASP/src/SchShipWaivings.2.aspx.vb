@@ -17,7 +17,7 @@ Partial Class myAdministrator_Setups_SchShipWaivings
                     If schoolID.Length > 0 AndAlso waivingID.Length > 0 Then getWaivingItem(waivingID, schoolID)
                 End If
             Catch ex As Exception
-                ClientScript.RegisterStartupScript(Me.GetType(), "loadError", "alert('Unable to load the selected item.');", True)
+                Utilities.Alert.Show("Unable to load the selected item.")
             End Try
         End If
     End Sub
@@ -94,7 +94,7 @@ Partial Class myAdministrator_Setups_SchShipWaivings
             End If
             FillData(dopScholarship.SelectedValue)
         Catch
-            ClientScript.RegisterStartupScript(Me.GetType(), "deleteError", "alert('Unable to delete the selected item.');", True)
+            Utilities.Alert.Show("Unable to delete the selected item.")
             FillData(dopScholarship.SelectedValue)
         End Try
     End Sub

@@ -18,7 +18,7 @@ Partial Class myFinance_Setups_SchShipWaivings
                     getWaivingItem(strwaivingID, strSchoolID)
                 End If
             Catch
-                ClientScript.RegisterStartupScript(Me.GetType(), "loadError", "alert('The selected waiving item could not be loaded.');", True)
+                Utilities.Alert.Show("The selected waiving item could not be loaded.")
             End Try
         End If
     End Sub
@@ -97,7 +97,7 @@ Partial Class myFinance_Setups_SchShipWaivings
             End If
             FillData(Me.dopScholarship.SelectedValue)
         Catch
-            ClientScript.RegisterStartupScript(Me.GetType(), "deleteError", "alert('The selected waiving item could not be deleted.');", True)
+            Utilities.Alert.Show("The selected waiving item could not be deleted.")
             FillData(Me.dopScholarship.SelectedValue)
         End Try
     End Sub

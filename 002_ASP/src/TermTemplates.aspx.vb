@@ -85,7 +85,7 @@ Partial Public Class iAdmin_Templates_TermTemplates
             Dim template As Data.School.TermRepTemplates = Data.School.TermRepTemplates.Get(ID)
             template.Delete()
         Catch
-            ClientScript.RegisterStartupScript(Me.GetType(), "deleteFailed", "alert('The template could not be deleted.');", True)
+            Utilities.Alert.Show("The template could not be deleted.")
         End Try
         fillData()
     End Sub

@@ -41,7 +41,7 @@ Public Class iAdmin_Users_View
         Try
             user.Delete()
         Catch
-            ClientScript.RegisterStartupScript(Me.GetType(), "DeleteError", "alert('The user could not be deleted.');", True)
+            Alert.Show("The user could not be deleted.")
         End Try
 
         fillData()
