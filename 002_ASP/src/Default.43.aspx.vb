@@ -190,7 +190,7 @@ Partial Public Class myCashier_Payments_Default
                     printReceipt(rno)
                     Alert.Show("Payment Made Successfully!")
                 Catch
-                    Alert.Show("Payment recorded, but the receipt could not be generated. Do not pay again.")
+                    Alert.Show("Payment saved, but the receipt could not be printed")
                 End Try
             End With
             ' Find runs again so the screen shows the balance as it stands after the insert.
@@ -228,7 +228,7 @@ Partial Public Class myCashier_Payments_Default
             yrTerm = drpBank.SelectedItem.Text
         End If
         ' The payment amount is parsed again here without a guard, so a value that fails to parse
-        ' throws out to payFees, which reports the receipt as not generated, after Insert has
+        ' throws out to payFees, which reports the receipt as not printed, after Insert has
         ' already run.
         Dim rptTable As DataTable = New StudentFees().saveItemized(TermID, hdnTermID.Value, txtStudentID.Text, hdnClassID.Value, Double.Parse(txtPmtAmount.Text), ReceiptNo)
         StudentFees.toItemizedReceipt = rptTable

@@ -181,7 +181,7 @@ Partial Public Class myFund_Students_Pay
                     printReceipt(fnlID)
                     Alert.Show("Payment Made Successfully!")
                 Catch
-                    Alert.Show("Payment recorded, but the receipt could not be generated. Do not pay again.")
+                    Alert.Show("Payment saved, but the receipt could not be printed")
                 End Try
                 find()
                 Response.AddHeader("REFRESH", "1, url='Pay.aspx'")

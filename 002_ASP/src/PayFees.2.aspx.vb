@@ -170,7 +170,7 @@ Partial Class myFinance_Students_PayFees
                     printReceipt(recNo)
                     Alert.Show("Payment Made Successfully!")
                 Catch
-                    Alert.Show("Payment recorded, but the receipt could not be generated. Do not pay again.")
+                    Alert.Show("Payment saved, but the receipt could not be printed")
                 End Try
                 find()
                 Response.AddHeader("REFRESH", "1, url='PayFees.aspx'")
