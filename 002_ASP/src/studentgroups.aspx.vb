@@ -35,14 +35,9 @@ Partial Public Class myFund_Students_Search
     Private Sub FillData()
         Dim student = Students.Search(FindStudent())
 
-        ' When nothing matches, the grid is rebound to the empty result so no earlier rows remain.
-        If student.Length > 0 Then
-            grdStudents.DataSource = student
-            grdStudents.DataBind()
-        Else
-            grdStudents.DataSource = student
-            grdStudents.DataBind()
-        End If
+        ' An empty result is bound too, so the grid clears the rows it held before.
+        grdStudents.DataSource = student
+        grdStudents.DataBind()
 
     End Sub
 
