@@ -88,10 +88,6 @@ Partial Class myFinance_Students_Scholarsp
         Else
             stdInfo.ScholarshipID = Nothing
         End If
-        Try
-            stdInfo.Update()
-        Catch
-            Throw
-        End Try
+        stdInfo.Update()
     End Sub
 End Class
