@@ -9,12 +9,9 @@ Public Class FeesTests
         Me.site = site
     End Sub
 
-    ''' <summary>Posts the page back as its link or pager does, naming the control (by the end of its name) in __EVENTTARGET.</summary>
+    ''' <summary>Posts the page back as its link or pager does, naming the control by the end of its name.</summary>
     Private Shared Function Click(ByVal b As Browser, ByVal page As Answer, ByVal control As String, Optional ByVal argument As String = "") As Answer
-        Dim target As String = Regex.Match(page.Body, "[\w$]*\$" & control).Value
-        page.Bytes = Text.Encoding.UTF8.GetBytes(page.Body.Replace("id=""__EVENTTARGET"" value=""""", "id=""__EVENTTARGET"" value=""" & target & """") _
-                                                          .Replace("id=""__EVENTARGUMENT"" value=""""", "id=""__EVENTARGUMENT"" value=""" & argument & """"))
-        Return b.Post(page, New Dictionary(Of String, String))
+        Return b.PostBack(page, Regex.Match(page.Body, "[\w$]*\$" & control).Value, New Dictionary(Of String, String), argument)
     End Function
 
     <Fact>

@@ -21,8 +21,7 @@ Public Class LibraryTests
             Dim page As Answer = b.Get("/myLibrary/Circulation/ViewMem.aspx?MemID=" & id)
             ' The Renew link posts back through __doPostBack, which names it in the form's __EVENTTARGET.
             Dim renew As String = Regex.Match(page.Body, "__doPostBack\((?:'|&#39;)([^'&]*lbtnRenew)").Groups(1).Value
-            page.Bytes = Text.Encoding.UTF8.GetBytes(page.Body.Replace("id=""__EVENTTARGET"" value=""""", "id=""__EVENTTARGET"" value=""" & renew & """"))
-            b.Post(page, New Dictionary(Of String, String))
+            b.PostBack(page, renew, New Dictionary(Of String, String))
             Assert.Equal(Date.Today.AddDays(14), CDate(site.Sql("select duebackdate from ilibrary.bibliocopy where barcodenm = @p0", id).Rows(0)(0)).Date)
         Finally
             site.Sql("delete from ilibrary.bibliostatus_hist where bibid = @p0; delete from ilibrary.bibliocopy where barcodenm = @p0;" &

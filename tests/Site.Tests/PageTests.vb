@@ -148,8 +148,7 @@ Public Class PageTests
             Dim page As Answer = b.Get("/myFund/Setups/IncomeTypes.aspx?ID=" & id)
             ' The row's Delete link posts back through __doPostBack, which names it in the form's __EVENTTARGET.
             Dim delete As String = Regex.Match(page.Body, id & "</td>.*?__doPostBack\((?:'|&#39;)([^'&]*)", RegexOptions.Singleline).Groups(1).Value
-            page.Bytes = Text.Encoding.UTF8.GetBytes(page.Body.Replace("id=""__EVENTTARGET"" value=""""", "id=""__EVENTTARGET"" value=""" & delete & """"))
-            page = b.Post(page, New Dictionary(Of String, String))
+            page = b.PostBack(page, delete, New Dictionary(Of String, String))
             Dim saved As Answer = b.Post(page, New Dictionary(Of String, String) From {{"txtType", "Donations " & id}, {"btnSave", "Save"}})
             Assert.Equal(200, saved.Status)
             Assert.Equal(1, site.Sql("select typeid from velveria.fundincometypes where schoolid = 'SCH01' and type = @p0", "Donations " & id).Rows.Count)
@@ -202,8 +201,7 @@ Public Class PageTests
             ' The row's reverse link posts back through __doPostBack, which names it in the form's __EVENTTARGET.
             Dim reverse As String = Regex.Match(page.Body, "__doPostBack\((?:'|&#39;)([^'&]*lbtnDelete)").Groups(1).Value
             Assert.NotEqual("", reverse)
-            page.Bytes = Text.Encoding.UTF8.GetBytes(page.Body.Replace("id=""__EVENTTARGET"" value=""""", "id=""__EVENTTARGET"" value=""" & reverse & """"))
-            b.Post(page, New Dictionary(Of String, String) From {{"txtStudentID", id}, {"txtReceiptNo", id}})
+            b.PostBack(page, reverse, New Dictionary(Of String, String) From {{"txtStudentID", id}, {"txtReceiptNo", id}})
             Assert.Equal(0, site.Sql("select paymentid from myfinance.fundpayment where receiptno = @p0", id).Rows.Count)
             Assert.Equal({id & "A", id & "B"}, site.Sql("select paymentid from myfinance.fundaudit where receiptno = @p0 order by paymentid", id).Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()))
         Finally

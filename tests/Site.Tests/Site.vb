@@ -196,6 +196,13 @@ Public Class Browser
         Return Send(New Uri(page.Url, action), String.Join("&", form))
     End Function
 
+    ''' <summary>Posts the answer's form back as the control named target does through __doPostBack, which names it in __EVENTTARGET.</summary>
+    Public Function PostBack(ByVal page As Answer, ByVal target As String, ByVal fields As IDictionary(Of String, String), Optional ByVal argument As String = "") As Answer
+        page.Bytes = Text.Encoding.UTF8.GetBytes(page.Body.Replace("id=""__EVENTTARGET"" value=""""", "id=""__EVENTTARGET"" value=""" & target & """") _
+                                                          .Replace("id=""__EVENTARGUMENT"" value=""""", "id=""__EVENTARGUMENT"" value=""" & argument & """"))
+        Return Post(page, fields)
+    End Function
+
     ''' <summary>Follows the page's link of that text, naming the page as referrer, as a browser does.</summary>
     Public Function Follow(ByVal page As Answer, ByVal text As String) As Answer
         Return Send(New Uri(page.Url, Regex.Match(page.Body, "<a href=""([^""]*)""[^>]*>" & text & "<").Groups(1).Value), Nothing, page.Url)
