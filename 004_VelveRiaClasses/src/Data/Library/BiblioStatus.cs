@@ -81,10 +81,10 @@ namespace VelveRia.Classes.Data.Library
             ds.Tables[TABLE_NAME].Columns.Add("Default_flg", typeof(Boolean));
             dr = ds.Tables[TABLE_NAME].NewRow();
             // Null properties become DBNull so the procedure receives SQL NULL.
-            if (null == (object)this.Code) dr["Code"] = System.DBNull.Value;
+            if (null == this.Code) dr["Code"] = System.DBNull.Value;
             else dr["Code"] = this.Code; 
 
-            if (null == (object)this.Description) dr["Description"] = System.DBNull.Value;
+            if (null == this.Description) dr["Description"] = System.DBNull.Value;
             else dr["Description"] = this.Description; 
 
             if (!DefaultFlg.HasValue) dr["Default_flg"] = System.DBNull.Value;
@@ -135,7 +135,7 @@ namespace VelveRia.Classes.Data.Library
             if (null == ds) throw new System.ApplicationException("Cannot map to dataset null.");
             // No rows means an empty array is returned.
             if (ds.Tables[TABLE_NAME].Rows.Count == 0) return list.ToArray();
-            if (null == (object)ds.Tables[TABLE_NAME]) throw new System.ApplicationException("Cannot find table " + TABLE_NAME + " in DataSet.");
+            if (null == ds.Tables[TABLE_NAME]) throw new System.ApplicationException("Cannot find table " + TABLE_NAME + " in DataSet.");
             if(ds.Tables[TABLE_NAME].Rows.Count < 1 ) throw new System.ApplicationException("Table " + TABLE_NAME + " is empty.");
             foreach (DataRow dr in ds.Tables[TABLE_NAME].Rows)
             {

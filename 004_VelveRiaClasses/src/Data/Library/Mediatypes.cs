@@ -83,10 +83,10 @@ namespace VelveRia.Classes.Data.Library
             dr = ds.Tables[TABLE_NAME].NewRow();
             // A null property is stored as DBNull so the procedure receives SQL NULL and not a
             // missing value.
-            if (null == (object)this.MediaID) dr["MediaID"] = System.DBNull.Value;
+            if (null == this.MediaID) dr["MediaID"] = System.DBNull.Value;
             else dr["MediaID"] = this.MediaID; 
 
-            if (null == (object)this.Description) dr["Description"] = System.DBNull.Value;
+            if (null == this.Description) dr["Description"] = System.DBNull.Value;
             else dr["Description"] = this.Description; 
 
             if (!DefaultFlg.HasValue) dr["Default_flg"] = System.DBNull.Value;
@@ -137,7 +137,7 @@ namespace VelveRia.Classes.Data.Library
             if (null == ds) throw new System.ApplicationException("Cannot map to dataset null.");
             // A result with no rows gives an empty array, not an exception.
             if (ds.Tables[TABLE_NAME].Rows.Count == 0) return list.ToArray();
-            if (null == (object)ds.Tables[TABLE_NAME]) throw new System.ApplicationException("Cannot find table " + TABLE_NAME + " in DataSet.");
+            if (null == ds.Tables[TABLE_NAME]) throw new System.ApplicationException("Cannot find table " + TABLE_NAME + " in DataSet.");
             if(ds.Tables[TABLE_NAME].Rows.Count < 1 ) throw new System.ApplicationException("Table " + TABLE_NAME + " is empty.");
             foreach (DataRow dr in ds.Tables[TABLE_NAME].Rows)
             {

@@ -149,9 +149,9 @@ namespace VelveRia.Classes.Data.School
             System.Data.Common.DbCommand dbCommand = db.GetStoredProcCommand(sp);            db.DiscoverParameters(dbCommand);
             // Set by parameter name, so the argument order does not depend on the procedure's
             // parameter order.
-            dbCommand.Parameters["@courseName"].Value = courseName == null ? (object)DBNull.Value : (System.String)courseName;
-            dbCommand.Parameters["@courseID"].Value = courseID == null ? (object)DBNull.Value : (System.String)courseID;
-            dbCommand.Parameters["@schoolID"].Value = schoolID == null ? (object)DBNull.Value : (System.String)schoolID;
+            dbCommand.Parameters["@courseName"].Value = courseName == null ? (object)DBNull.Value : courseName;
+            dbCommand.Parameters["@courseID"].Value = courseID == null ? (object)DBNull.Value : courseID;
+            dbCommand.Parameters["@schoolID"].Value = schoolID == null ? (object)DBNull.Value : schoolID;
             if (transaction == null) db.ExecuteNonQuery(dbCommand); else db.ExecuteNonQuery(dbCommand, transaction);
         }        [System.ComponentModel.DataObjectMethod(System.ComponentModel.DataObjectMethodType.Update, true)]
         public static void Update(System.String courseName, System.String courseID, System.String schoolID)

@@ -192,12 +192,12 @@ namespace VelveRia.Classes.Data.School
             Database db = DatabaseFactory.CreateDatabase();
             string sp = "[velveria].CoursesTeachers_UPDATE";
             System.Data.Common.DbCommand dbCommand = db.GetStoredProcCommand(sp);            db.DiscoverParameters(dbCommand);
-            // The casts change nothing. Each value is set on its parameter by name, so the
-            // argument order is independent of the procedure's parameter order.
-            dbCommand.Parameters["@id"].Value = (System.String)id;
-            dbCommand.Parameters["@schoolID"].Value = (System.String)schoolID;
-            dbCommand.Parameters["@courseID"].Value = (System.String)courseID;
-            dbCommand.Parameters["@teacherID"].Value = (System.String)teacherID;
+            // Each value is set on its parameter by name, so the argument order is independent
+            // of the procedure's parameter order.
+            dbCommand.Parameters["@id"].Value = id;
+            dbCommand.Parameters["@schoolID"].Value = schoolID;
+            dbCommand.Parameters["@courseID"].Value = courseID;
+            dbCommand.Parameters["@teacherID"].Value = teacherID;
             dbCommand.Parameters["@yearID"].Value = (object)yearID ?? DBNull.Value;
             dbCommand.Parameters["@classID"].Value = (object)classID ?? DBNull.Value;
             if (transaction == null) db.ExecuteNonQuery(dbCommand); else db.ExecuteNonQuery(dbCommand, transaction);

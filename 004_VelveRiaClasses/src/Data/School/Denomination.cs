@@ -186,7 +186,7 @@ namespace VelveRia.Classes.Data.School
 			string sqlCommand = "[velveria].Denomination_SELECT";
 			// Values are assigned to the procedure's parameters by position, so their order must
 			// follow the procedure's declaration.
-			DbCommand dbCommand = database.GetStoredProcCommand(sqlCommand, (object)id);
+			DbCommand dbCommand = database.GetStoredProcCommand(sqlCommand, id);
 
 
 			DataSet ds = database.ExecuteDataSet(dbCommand);

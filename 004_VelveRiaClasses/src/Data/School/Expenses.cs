@@ -158,16 +158,16 @@ namespace VelveRia.Classes.Data.School
 
             // Null properties become DBNull so the DataRow stores a database null rather than
             // rejecting a null reference.
-            ExpensesRow["ExpenseID"] = ExpenseID == null ? (object)DBNull.Value : (object)ExpenseID;
-            ExpensesRow["SchoolID"] = SchoolID == null ? (object)DBNull.Value : (object)SchoolID;
-            ExpensesRow["TermID"] = TermID == null ? (object)DBNull.Value : (object)TermID;
+            ExpensesRow["ExpenseID"] = ExpenseID == null ? (object)DBNull.Value : ExpenseID;
+            ExpensesRow["SchoolID"] = SchoolID == null ? (object)DBNull.Value : SchoolID;
+            ExpensesRow["TermID"] = TermID == null ? (object)DBNull.Value : TermID;
             // A nullable with no value boxes to null, so the ?? falls through to DBNull.
-            ExpensesRow["Amount"] = (object)Amount ?? (object)DBNull.Value;
-            ExpensesRow["ExpenseTypeID"] = ExpenseTypeID == null ? (object)DBNull.Value : (object)ExpenseTypeID;
-            ExpensesRow["Descr"] = Descr == null ? (object)DBNull.Value : (object)Descr;
-            ExpensesRow["InvoiceNo"] = InvoiceNo == null ? (object)DBNull.Value : (object)InvoiceNo;
-            ExpensesRow["CashierID"] = CashierID == null ? (object)DBNull.Value : (object)CashierID;
-            ExpensesRow["ExpenseDate"] = (object)ExpenseDate ?? (object)DBNull.Value;
+            ExpensesRow["Amount"] = (object)Amount ?? DBNull.Value;
+            ExpensesRow["ExpenseTypeID"] = ExpenseTypeID == null ? (object)DBNull.Value : ExpenseTypeID;
+            ExpensesRow["Descr"] = Descr == null ? (object)DBNull.Value : Descr;
+            ExpensesRow["InvoiceNo"] = InvoiceNo == null ? (object)DBNull.Value : InvoiceNo;
+            ExpensesRow["CashierID"] = CashierID == null ? (object)DBNull.Value : CashierID;
+            ExpensesRow["ExpenseDate"] = (object)ExpenseDate ?? DBNull.Value;
 
             ds.Tables[TABLE_NAME].Rows.Add(ExpensesRow);
         }
@@ -361,12 +361,12 @@ namespace VelveRia.Classes.Data.School
             command.Parameters["@expenseID"].Value = expenseID;
             command.Parameters["@schoolID"].Value = schoolID;
             command.Parameters["@termID"].Value = termID;
-            command.Parameters["@amount"].Value = (object)amount ?? (object)DBNull.Value;
-            command.Parameters["@expenseTypeID"].Value = (object)expenseTypeID ?? (object)DBNull.Value;
-            command.Parameters["@descr"].Value = (object)descr ?? (object)DBNull.Value;
-            command.Parameters["@invoiceNo"].Value = (object)invoiceNo ?? (object)DBNull.Value;
-            command.Parameters["@cashierID"].Value = (object)cashierID ?? (object)DBNull.Value;
-            command.Parameters["@expenseDate"].Value = (object)expenseDate ?? (object)DBNull.Value;
+            command.Parameters["@amount"].Value = (object)amount ?? DBNull.Value;
+            command.Parameters["@expenseTypeID"].Value = (object)expenseTypeID ?? DBNull.Value;
+            command.Parameters["@descr"].Value = (object)descr ?? DBNull.Value;
+            command.Parameters["@invoiceNo"].Value = (object)invoiceNo ?? DBNull.Value;
+            command.Parameters["@cashierID"].Value = (object)cashierID ?? DBNull.Value;
+            command.Parameters["@expenseDate"].Value = (object)expenseDate ?? DBNull.Value;
             if (transaction == null) 
                 database.ExecuteNonQuery(command); 
             else 
