@@ -276,8 +276,7 @@ namespace VelveRia.Classes.Security
             {
                 VelveRia.Classes.Utilities.Services.DataUtil d = new VelveRia.Classes.Utilities.Services.DataUtil();
                 loResult = d.fetchSingleValue(selectString);
-                int liCount = int.Parse(loResult.ToString ());
-                return liCount;
+                return int.Parse(loResult.ToString ());
             }
             catch
             {

@@ -22,8 +22,7 @@ namespace VelveRia.Classes.Utilities
 
             GenerateID getStudID = new GenerateID(idPrefix,
                 "", "Students", "StudentID", idPosStart, idLength);
-            string newID = getStudID.getID("pupil");
-            return newID;
+            return getStudID.getID("pupil");
         }
 
         public string genStaffID()
@@ -34,8 +33,7 @@ namespace VelveRia.Classes.Utilities
 
             GenerateID getTeacherID = new GenerateID(idPrefix,
                 "", "Teachers", "TeacherID", idPosStart, idLength);
-            string newID = getTeacherID.getID("velveria");
-            return newID;
+            return getTeacherID.getID("velveria");
         }
 
         /// <summary>

@@ -216,9 +216,8 @@ namespace VelveRia.Classes.Utilities
 
         public DateTime getDate(DropDownList ddlday, DropDownList ddlmonth, DropDownList ddlyear)
         {
-            DateTime entDate = new DateTime(Convert.ToInt32(ddlyear.SelectedValue),
+            return new DateTime(Convert.ToInt32(ddlyear.SelectedValue),
                 Convert.ToInt16(ddlmonth.SelectedValue), Convert.ToInt16(ddlday.SelectedValue));
-            return entDate;
         }
 
         public string getOneRowItem(string sql)
@@ -430,8 +429,7 @@ namespace VelveRia.Classes.Utilities
         {
             try
             {
-                int val = int.Parse(txtBox.Text);
-                return (val); 
+                return int.Parse(txtBox.Text);
             }
             catch (Exception exp)
             {
@@ -443,8 +441,7 @@ namespace VelveRia.Classes.Utilities
         {
             try
             {
-                double val = double.Parse(txtBox.Text);
-                return (val);
+                return double.Parse(txtBox.Text);
             }
             catch (Exception exp)
             {

@@ -28,8 +28,7 @@ namespace VelveRia.Classes.Data.Script
             get
             {
                 string content = ConnectionString;
-                string[] array = content.Split(';');
-                return array;
+                return content.Split(';');
             }
         }
 

@@ -356,8 +356,7 @@ namespace VelveRia.Classes.Data.Logic.iLibrary
             {
                 Biblio retBib = Biblio.Get(bibID);
                 Collections retCollect = Collections.Get(retBib.CollectID);
-                DateTime retDate = DateTime.Now.AddDays(Convert.ToDouble(retCollect.DaysDue));
-                return retDate;
+                return DateTime.Now.AddDays(Convert.ToDouble(retCollect.DaysDue));
             }
             catch
             {
