@@ -69,7 +69,7 @@ namespace VelveRia.Classes.Logic
       // the end, so a dash inside a part's text is lost as well.
       string stdIDStatic1 = "";
       string stdIDStatic2 = "";
-      int incrementerPosition = 0;
+      int static1Position = 0;
       int customPosition = 0;
 
       string _string = format;
@@ -110,14 +110,14 @@ namespace VelveRia.Classes.Logic
       // Get static digits if are included in student id format
       if (_string.Contains("_"))
       {
-        incrementerPosition = _string.IndexOf("_"); // get position of _
+        static1Position = _string.IndexOf("_"); // get position of _
         int temp = _string.IndexOf("|");
 
         // The static text is whatever lies between "_" and the first "|". If "|" is missing or
         // comes before "_", Substring throws.
-        stdIDStatic1 = _string.Substring(incrementerPosition + 1, temp - incrementerPosition - 1);
+        stdIDStatic1 = _string.Substring(static1Position + 1, temp - static1Position - 1);
         prefixArr[3, 0] = stdIDStatic1;
-        prefixArr[3, 1] = incrementerPosition.ToString();
+        prefixArr[3, 1] = static1Position.ToString();
       }
 
       // Get static digits if are included in student id format

@@ -171,8 +171,8 @@ namespace VelveRia.Classes.Utilities
                 Byte[] mBytes = Guid.NewGuid().ToByteArray();
                 // The first 8 bytes of a new GUID are read as an unsigned long. Substring throws
                 // if the length is greater than the number of characters.
-                string PermitNo = BitConverter.ToUInt64(mBytes, 0).ToString();
-                BarcodeNum = PermitNo.Substring(0,Len);
+                string GuidNumber = BitConverter.ToUInt64(mBytes, 0).ToString();
+                BarcodeNum = GuidNumber.Substring(0,Len);
                 Start_No += 1;
             }
             while ((this.Exits(TableName, ColumnName, BarcodeNum, objCon.ConnectString,"iLibrary") == true));

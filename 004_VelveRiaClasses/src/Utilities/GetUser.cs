@@ -67,6 +67,6 @@ namespace VelveRia.Classes.Utilities
         /// <summary>
         /// The getter always asks SysUsers for the full name of GetCurrent.
         /// </summary>
-        public string GetUserName    { get { SysUsers allowedMenus = new SysUsers();  return allowedMenus.GetFullname(GetCurrent); } set { _username = value; } }
+        public string GetUserName    { get { SysUsers sysUsers = new SysUsers();  return sysUsers.GetFullname(GetCurrent); } set { _username = value; } }
     }
 }

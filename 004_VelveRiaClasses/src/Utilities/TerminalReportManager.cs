@@ -36,10 +36,10 @@ namespace VelveRia.Classes.Utilities
             // Reparsing the trimmed text gives 11, 12 and 13 their "TH" while 21, 22 and 23 keep
             // "ST", "ND" and "RD".
             pos = int.Parse(number);
-            int strPref = pos % 10;
+            int lastDigit = pos % 10;
             String suffix = "";
 
-            if (strPref == 1)
+            if (lastDigit == 1)
             {
                 if (pos == 11)
                 {
@@ -51,7 +51,7 @@ namespace VelveRia.Classes.Utilities
                     suffix = "ST";
                 }
             }
-            else if (strPref == 2)
+            else if (lastDigit == 2)
             {
                 if (pos == 12)
                 {
@@ -63,7 +63,7 @@ namespace VelveRia.Classes.Utilities
                     suffix = "ND";
                 }
             }
-            else if (strPref == 3)
+            else if (lastDigit == 3)
             {
                 if (pos == 13)
                 {

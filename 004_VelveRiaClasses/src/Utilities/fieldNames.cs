@@ -217,8 +217,8 @@ namespace VelveRia.Classes.Utilities
             try
             {
                 string schID = new GetUser().SchoolID;
-                VelveRia.Classes.Data.School.Dormitory edu = VelveRia.Classes.Data.School.Dormitory.Get(dormID.ToString(), schID);
-                return edu.DormitoryProperty;
+                VelveRia.Classes.Data.School.Dormitory dorm = VelveRia.Classes.Data.School.Dormitory.Get(dormID.ToString(), schID);
+                return dorm.DormitoryProperty;
             }
             catch
             {
