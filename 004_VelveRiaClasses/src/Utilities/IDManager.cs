@@ -16,8 +16,8 @@ namespace VelveRia.Classes.Utilities
             // One-based start of the numeric part: a prefix "ST" gives 3, so digits begin at the
             // third character.
             int idPosStart = idPrefix.Length + 1;
-            // A missing ID format gives a null prefix and a length of 0, and line 16 then throws
-            // on the null prefix.
+            // A missing ID format gives a null prefix and a length of 0, and idPrefix.Length above
+            // then throws on the null prefix.
             int idLength = getIDLength("student");
 
             GenerateID getStudID = new GenerateID(idPrefix,
