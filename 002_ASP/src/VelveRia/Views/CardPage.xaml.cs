@@ -40,14 +40,14 @@ namespace VelveRia.Views
 			// toggling on and off again within one visit never stores it.
 			if (swDefaultCard.IsToggled) {
 				Card c = _viewModel.Card;
-				JSONCardPreference swipeToCover = new JSONCardPreference
+				JSONCardPreference defaultCard = new JSONCardPreference
 				{
 					AccountId = c.AccountId,
 					CardNumber = c.CardNumber,
 					CardType = c.CardType,
 					ImageName = c.ImageName
 				};
-				Xamarin.Essentials.Preferences.Set("DefaultCard", JsonConvert.SerializeObject(swipeToCover));
+				Xamarin.Essentials.Preferences.Set("DefaultCard", JsonConvert.SerializeObject(defaultCard));
 			}
 		}
 

@@ -209,8 +209,8 @@ namespace VelveRia.Views
 
         async void lblComment_Tapped(object sender, EventArgs e)
         {
-            var CachedImage = (Label)sender;
-            var tapGesture = (TapGestureRecognizer)CachedImage.GestureRecognizers[0];
+            var label = (Label)sender;
+            var tapGesture = (TapGestureRecognizer)label.GestureRecognizers[0];
             var TimelineItem = (TimelineItem)tapGesture.CommandParameter;
 
             await Shell.Current.GoToAsync($"BeneficiaryPostCommentPage?id={TimelineItem.beneficiary_post_id}");
@@ -218,8 +218,8 @@ namespace VelveRia.Views
 
         async void lblShare_Tapped(object sender, EventArgs e)
         {
-            var CachedImage = (Label)sender;
-            var tapGesture = (TapGestureRecognizer)CachedImage.GestureRecognizers[0];
+            var label = (Label)sender;
+            var tapGesture = (TapGestureRecognizer)label.GestureRecognizers[0];
             var TimelineItem = (TimelineItem)tapGesture.CommandParameter;
 
             await Share.RequestAsync(new ShareTextRequest { Uri = "https://www.school-portal.example/portal/beneficiary/post/id/" + TimelineItem.beneficiary_post_id, Title = TimelineItem.title }); ;
