@@ -152,7 +152,7 @@ namespace VelveRia.Data
             client = new RESTClient(true);
             client.HasAuthHeader = true;
 
-            RESTResponse response = await client.PostAsync((object)filter, "/beneficiaries/beneficiary/search", typeof(JSONBeneficiarySearchResultList), true);
+            RESTResponse response = await client.PostAsync(filter, "/beneficiaries/beneficiary/search", typeof(JSONBeneficiarySearchResultList), true);
 
             if (response.IsSuccessStatusCode == true)
             {
