@@ -80,8 +80,7 @@ namespace VelveRia.Views
             IEnumerable<JSONSupporterProfileProperties> results = await supporterDataSource.SearchAsync(requestData);
             if (results.Any() == false)
             {
-                string messageBuilder = "We couldnt find an account with those details. Check your card number and try again";
-                await Xamarin.Forms.Application.Current.MainPage.DisplayAlert("", messageBuilder, "ok");
+                await Xamarin.Forms.Application.Current.MainPage.DisplayAlert("", "We couldnt find an account with those details. Check your card number and try again", "ok");
                 return;
             }
             // Phase 2 Get OTP Token
