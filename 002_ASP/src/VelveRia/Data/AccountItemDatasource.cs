@@ -79,9 +79,9 @@ namespace VelveRia.Data
                 {
                     List<JSONAccountItem> list = (List<JSONAccountItem>)response.ResponseObject;
 
-                    foreach (JSONAccountItem jbl in list)
+                    foreach (JSONAccountItem account in list)
                     {
-                        items.Add(jbl);
+                        items.Add(account);
                     }
                 }
                 // Reset even on a failed response; the empty list then forces a retry on the next
