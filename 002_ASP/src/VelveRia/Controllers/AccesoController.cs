@@ -214,11 +214,11 @@ namespace velveRia.Controllers
             string clave_usuario = lectura[3];
             AccesoBL dataAccess = new AccesoBL();
             Encriptar_DesEncriptar.CCryptorEngine ObjEncriptar = new Encriptar_DesEncriptar.CCryptorEngine();
-            string desencriptada  = ObjEncriptar.Encriptar(clave_usuario);
+            string encriptada  = ObjEncriptar.Encriptar(clave_usuario);
             string rutaSitio = string.Empty;
             try
             { 
-                Acceso acceso = dataAccess.Valida_Acceso(login_usuario, desencriptada);
+                Acceso acceso = dataAccess.Valida_Acceso(login_usuario, encriptada);
 
                 if (acceso.Mensaje.Length != 0)
                 {
