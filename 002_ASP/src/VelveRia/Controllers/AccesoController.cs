@@ -163,15 +163,15 @@ namespace velveRia.Controllers
             try
             {
 
-                string nueva_clave_11 = ObjEncriptar.Encriptar(pCveNueva);
-                bool resultado = dataAccess.Cambio_Clave(acceso, nueva_clave_11);
+                string nueva_clave = ObjEncriptar.Encriptar(pCveNueva);
+                bool resultado = dataAccess.Cambio_Clave(acceso, nueva_clave);
                 if (!resultado)
                 {
                     return Json(new Response { IsSuccess = true, Message = "No se pudo cambiar la clave", Id = -1, responseText = "No se pudo cambiar la clave" }, JsonRequestBehavior.AllowGet);
                 }
                 else
                 {
-                    acceso.Clave = nueva_clave_11;
+                    acceso.Clave = nueva_clave;
                     string cadUsuario = string.Format("{0}|{1}|{2}|{3}|{4}|{5}|{6}|{7}",
                        "1", acceso.Usuario, acceso.Clave, "1", "WEB", Convert.ToString(acceso.Id_Num_cnxSesion), "DatosUsuario_pUP", acceso.Id_Usuario);
                     SessionHelper.AddUserToSession(cadUsuario, false);
