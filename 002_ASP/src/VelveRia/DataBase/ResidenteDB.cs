@@ -13,7 +13,6 @@ namespace velveRia.DataBase
     {
         public int Cantidad_Pendientes(Acceso entrada)
         {
-            List<Residente> lista = new List<Residente>();
             Clases.RequestWebApi oRequestWA = new Clases.RequestWebApi();
             Clases.Reply olReply = new Clases.Reply();
             Models.Request.EntradaRequest oEntradaRequest = new Models.Request.EntradaRequest();
@@ -80,7 +79,6 @@ namespace velveRia.DataBase
 
         public List<Residente> Listar(Acceso entrada)
         {
-            Encriptar_DesEncriptar.CCryptorEngine oCrypto = new Encriptar_DesEncriptar.CCryptorEngine();
             List<Residente> lista = new List<Residente>();
             Clases.RequestWebApi oRequestWA = new Clases.RequestWebApi();
             Clases.Reply olReply = new Clases.Reply();
@@ -181,8 +179,6 @@ namespace velveRia.DataBase
 
         public List<Residente> Listar_Pendientes(Acceso entrada)
         {
-            Encriptar_DesEncriptar.CCryptorEngine oCrypto = new Encriptar_DesEncriptar.CCryptorEngine();
-
             List<Residente> lista = new List<Residente>();
             Clases.RequestWebApi oRequestWA = new Clases.RequestWebApi();
             Clases.Reply olReply = new Clases.Reply();
@@ -265,8 +261,6 @@ namespace velveRia.DataBase
 
         public List<Residente> Dato_Residente(Acceso entrada, int pId)
         {
-            Encriptar_DesEncriptar.CCryptorEngine oCrypto = new Encriptar_DesEncriptar.CCryptorEngine();
-
             List<Residente> lista = new List<Residente>();
             try
             {
@@ -637,7 +631,6 @@ namespace velveRia.DataBase
 
         public bool Eliminar(Acceso entrada, int pId)
         {
-            List<Residente> lista = new List<Residente>();
             Clases.RequestWebApi oRequestWA = new Clases.RequestWebApi();
             Clases.Reply olReply = new Clases.Reply();
             Models.Request.EntradaRequest oEntradaRequest = new Models.Request.EntradaRequest();
@@ -699,7 +692,6 @@ namespace velveRia.DataBase
 
         public bool Autorizar(Acceso entrada, int pId)
         {
-            List<Residente> lista = new List<Residente>();
             Clases.RequestWebApi oRequestWA = new Clases.RequestWebApi();
             Clases.Reply olReply = new Clases.Reply();
             Models.Request.EntradaRequest oEntradaRequest = new Models.Request.EntradaRequest();
@@ -761,7 +753,6 @@ namespace velveRia.DataBase
 
         public bool Rechazar(Acceso entrada, int pId)
         {
-            List<Residente> lista = new List<Residente>();
             Clases.RequestWebApi oRequestWA = new Clases.RequestWebApi();
             Clases.Reply olReply = new Clases.Reply();
             Models.Request.EntradaRequest oEntradaRequest = new Models.Request.EntradaRequest();
