@@ -18,7 +18,6 @@ namespace velveRia.Clases
             string respuestString = string.Empty;
             try
             {
-                var serializer = new System.Web.Script.Serialization.JavaScriptSerializer();
                 var jsonObj = Newtonsoft.Json.JsonConvert.SerializeObject(objectRequest);
 
                 WebRequest httpWebRequest = HttpWebRequest.Create(url);
