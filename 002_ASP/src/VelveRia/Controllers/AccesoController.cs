@@ -344,8 +344,6 @@ namespace velveRia.Controllers
             string Ap_Materno, string eMail, string Telefono_Fijo, string Telefono_Celular, string Login_Usuario,
             string Clave_Usuario, string Bit_Renta, string Bit_Datos, string archivos_add)
         {
-            string rutaSitio = string.Empty;
-
             int renta = 0;
             int datos = 0;
             if (Bit_Renta == "1") renta = 1;
