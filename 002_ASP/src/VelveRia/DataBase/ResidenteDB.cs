@@ -61,7 +61,7 @@ namespace velveRia.DataBase
 
                 if (results.Contains("ERROR"))
                 {
-                    throw new Exception(results.ToString());
+                    throw new Exception(results);
                 }
 
                 DataSet dtSet = JsonConvert.DeserializeObject<DataSet>(results);
@@ -128,7 +128,7 @@ namespace velveRia.DataBase
 
                 if (results.Contains("ERROR"))
                 {
-                    throw new Exception(results.ToString());
+                    throw new Exception(results);
                 }
 
                 DataSet dtSet = JsonConvert.DeserializeObject<DataSet>(results);
@@ -228,7 +228,7 @@ namespace velveRia.DataBase
 
                 if (results.Contains("ERROR"))
                 {
-                    throw new Exception(results.ToString());
+                    throw new Exception(results);
                 }
 
                 DataSet dtSet = JsonConvert.DeserializeObject<DataSet>(results);
@@ -377,7 +377,7 @@ namespace velveRia.DataBase
 
             if (results.Contains("ERROR"))
             {
-                throw new Exception(results.ToString());
+                throw new Exception(results);
             }
 
             return JsonConvert.DeserializeObject<DataSet>(results);
@@ -449,7 +449,7 @@ namespace velveRia.DataBase
 
                 if (results.Contains("ERROR"))
                 {
-                    throw new Exception(results.ToString());
+                    throw new Exception(results);
                 }
 
                 return true;
@@ -534,7 +534,7 @@ namespace velveRia.DataBase
 
                 if (results.Contains("ERROR"))
                 {
-                    throw new Exception(results.ToString());
+                    throw new Exception(results);
                 }
 
                 return true;
@@ -618,7 +618,7 @@ namespace velveRia.DataBase
 
                 if (results.Contains("ERROR"))
                 {
-                    throw new Exception(results.ToString());
+                    throw new Exception(results);
                 }
 
                 return true;
@@ -679,7 +679,7 @@ namespace velveRia.DataBase
 
                 if (results.Contains("ERROR"))
                 {
-                    throw new Exception(results.ToString());
+                    throw new Exception(results);
                 }
 
                 return true;
@@ -740,7 +740,7 @@ namespace velveRia.DataBase
 
                 if (results.Contains("ERROR"))
                 {
-                    throw new Exception(results.ToString());
+                    throw new Exception(results);
                 }
 
                 return true;
@@ -801,7 +801,7 @@ namespace velveRia.DataBase
 
                 if (results.Contains("ERROR"))
                 {
-                    throw new Exception(results.ToString());
+                    throw new Exception(results);
                 }
 
                 return true;
