@@ -163,15 +163,15 @@ namespace velveRia.Controllers
             try
             {
 
-                string nueva_clave_11 = ObjEncriptar.Encriptar(pCveNueva);
-                bool resultado = dataAccess.Cambio_Clave(acceso, nueva_clave_11);
+                string nueva_clave = ObjEncriptar.Encriptar(pCveNueva);
+                bool resultado = dataAccess.Cambio_Clave(acceso, nueva_clave);
                 if (!resultado)
                 {
                     return Json(new Response { IsSuccess = true, Message = "No se pudo cambiar la clave", Id = -1, responseText = "No se pudo cambiar la clave" }, JsonRequestBehavior.AllowGet);
                 }
                 else
                 {
-                    acceso.Clave = nueva_clave_11;
+                    acceso.Clave = nueva_clave;
                     string cadUsuario = string.Format("{0}|{1}|{2}|{3}|{4}|{5}|{6}|{7}",
                        "1", acceso.Usuario, acceso.Clave, "1", "WEB", Convert.ToString(acceso.Id_Num_cnxSesion), "DatosUsuario_pUP", acceso.Id_Usuario);
                     SessionHelper.AddUserToSession(cadUsuario, false);
@@ -214,11 +214,11 @@ namespace velveRia.Controllers
             string clave_usuario = lectura[3];
             AccesoBL dataAccess = new AccesoBL();
             Encriptar_DesEncriptar.CCryptorEngine ObjEncriptar = new Encriptar_DesEncriptar.CCryptorEngine();
-            string desencriptada  = ObjEncriptar.Encriptar(clave_usuario);
+            string encriptada  = ObjEncriptar.Encriptar(clave_usuario);
             string rutaSitio = string.Empty;
             try
             { 
-                Acceso acceso = dataAccess.Valida_Acceso(login_usuario, desencriptada);
+                Acceso acceso = dataAccess.Valida_Acceso(login_usuario, encriptada);
 
                 if (acceso.Mensaje.Length != 0)
                 {
@@ -344,8 +344,6 @@ namespace velveRia.Controllers
             string Ap_Materno, string eMail, string Telefono_Fijo, string Telefono_Celular, string Login_Usuario,
             string Clave_Usuario, string Bit_Renta, string Bit_Datos, string archivos_add)
         {
-            string rutaSitio = string.Empty;
-
             int renta = 0;
             int datos = 0;
             if (Bit_Renta == "1") renta = 1;

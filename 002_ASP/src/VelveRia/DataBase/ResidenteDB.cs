@@ -13,7 +13,6 @@ namespace velveRia.DataBase
     {
         public int Cantidad_Pendientes(Acceso entrada)
         {
-            List<Residente> lista = new List<Residente>();
             Clases.RequestWebApi oRequestWA = new Clases.RequestWebApi();
             Clases.Reply olReply = new Clases.Reply();
             Models.Request.EntradaRequest oEntradaRequest = new Models.Request.EntradaRequest();
@@ -62,7 +61,7 @@ namespace velveRia.DataBase
 
                 if (results.Contains("ERROR"))
                 {
-                    throw new Exception(results.ToString());
+                    throw new Exception(results);
                 }
 
                 DataSet dtSet = JsonConvert.DeserializeObject<DataSet>(results);
@@ -80,7 +79,6 @@ namespace velveRia.DataBase
 
         public List<Residente> Listar(Acceso entrada)
         {
-            Encriptar_DesEncriptar.CCryptorEngine oCrypto = new Encriptar_DesEncriptar.CCryptorEngine();
             List<Residente> lista = new List<Residente>();
             Clases.RequestWebApi oRequestWA = new Clases.RequestWebApi();
             Clases.Reply olReply = new Clases.Reply();
@@ -130,7 +128,7 @@ namespace velveRia.DataBase
 
                 if (results.Contains("ERROR"))
                 {
-                    throw new Exception(results.ToString());
+                    throw new Exception(results);
                 }
 
                 DataSet dtSet = JsonConvert.DeserializeObject<DataSet>(results);
@@ -181,8 +179,6 @@ namespace velveRia.DataBase
 
         public List<Residente> Listar_Pendientes(Acceso entrada)
         {
-            Encriptar_DesEncriptar.CCryptorEngine oCrypto = new Encriptar_DesEncriptar.CCryptorEngine();
-
             List<Residente> lista = new List<Residente>();
             Clases.RequestWebApi oRequestWA = new Clases.RequestWebApi();
             Clases.Reply olReply = new Clases.Reply();
@@ -232,7 +228,7 @@ namespace velveRia.DataBase
 
                 if (results.Contains("ERROR"))
                 {
-                    throw new Exception(results.ToString());
+                    throw new Exception(results);
                 }
 
                 DataSet dtSet = JsonConvert.DeserializeObject<DataSet>(results);
@@ -265,8 +261,6 @@ namespace velveRia.DataBase
 
         public List<Residente> Dato_Residente(Acceso entrada, int pId)
         {
-            Encriptar_DesEncriptar.CCryptorEngine oCrypto = new Encriptar_DesEncriptar.CCryptorEngine();
-
             List<Residente> lista = new List<Residente>();
             try
             {
@@ -383,7 +377,7 @@ namespace velveRia.DataBase
 
             if (results.Contains("ERROR"))
             {
-                throw new Exception(results.ToString());
+                throw new Exception(results);
             }
 
             return JsonConvert.DeserializeObject<DataSet>(results);
@@ -455,7 +449,7 @@ namespace velveRia.DataBase
 
                 if (results.Contains("ERROR"))
                 {
-                    throw new Exception(results.ToString());
+                    throw new Exception(results);
                 }
 
                 return true;
@@ -540,7 +534,7 @@ namespace velveRia.DataBase
 
                 if (results.Contains("ERROR"))
                 {
-                    throw new Exception(results.ToString());
+                    throw new Exception(results);
                 }
 
                 return true;
@@ -624,7 +618,7 @@ namespace velveRia.DataBase
 
                 if (results.Contains("ERROR"))
                 {
-                    throw new Exception(results.ToString());
+                    throw new Exception(results);
                 }
 
                 return true;
@@ -637,7 +631,6 @@ namespace velveRia.DataBase
 
         public bool Eliminar(Acceso entrada, int pId)
         {
-            List<Residente> lista = new List<Residente>();
             Clases.RequestWebApi oRequestWA = new Clases.RequestWebApi();
             Clases.Reply olReply = new Clases.Reply();
             Models.Request.EntradaRequest oEntradaRequest = new Models.Request.EntradaRequest();
@@ -686,7 +679,7 @@ namespace velveRia.DataBase
 
                 if (results.Contains("ERROR"))
                 {
-                    throw new Exception(results.ToString());
+                    throw new Exception(results);
                 }
 
                 return true;
@@ -699,7 +692,6 @@ namespace velveRia.DataBase
 
         public bool Autorizar(Acceso entrada, int pId)
         {
-            List<Residente> lista = new List<Residente>();
             Clases.RequestWebApi oRequestWA = new Clases.RequestWebApi();
             Clases.Reply olReply = new Clases.Reply();
             Models.Request.EntradaRequest oEntradaRequest = new Models.Request.EntradaRequest();
@@ -748,7 +740,7 @@ namespace velveRia.DataBase
 
                 if (results.Contains("ERROR"))
                 {
-                    throw new Exception(results.ToString());
+                    throw new Exception(results);
                 }
 
                 return true;
@@ -761,7 +753,6 @@ namespace velveRia.DataBase
 
         public bool Rechazar(Acceso entrada, int pId)
         {
-            List<Residente> lista = new List<Residente>();
             Clases.RequestWebApi oRequestWA = new Clases.RequestWebApi();
             Clases.Reply olReply = new Clases.Reply();
             Models.Request.EntradaRequest oEntradaRequest = new Models.Request.EntradaRequest();
@@ -810,7 +801,7 @@ namespace velveRia.DataBase
 
                 if (results.Contains("ERROR"))
                 {
-                    throw new Exception(results.ToString());
+                    throw new Exception(results);
                 }
 
                 return true;
