@@ -70,7 +70,7 @@ namespace BasicFrame.WebControls
         /// <summary>The selected date as a DateTime, or "" when none is selected; "" or Nothing clears it.</summary>
         public object SelectedValue
         {
-            get { object o = ViewState["SelectedDate"]; return o == null ? (object)"" : o; }
+            get { object o = ViewState["SelectedDate"]; return o == null ? "" : o; }
             set
             {
                 if (value == null || value is DBNull || (value is string && ((string)value).Trim().Length == 0)) Clear();
