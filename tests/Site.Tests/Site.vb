@@ -9,7 +9,7 @@ Imports System.Web.Security
 ''' <summary>
 ''' The school site as its start command runs it: the database (stubs/SqlServer/run-db.sh) with its SQL Server
 ''' stand-in on a free port, the web root 002_ASP/src served by the web host on another, and a first
-''' administrator made by the start step AddAdmin. The web root is served through a folder of links to it whose
+''' administrator made by AddAdmin. The web root is served through a folder of links to it whose
 ''' web.config names this stand-in's port, as the application /velveRia that the site's own links name.
 ''' </summary>
 Public Class Site
