@@ -8,14 +8,14 @@ namespace SqlServerStandIn;
 
 static class Rewriter
 {
-    enum T { Space, Word, Quoted, Str, Num, Param, Op }
+    enum TokenType { Space, Word, Quoted, Str, Num, Param, Op }
 
     sealed class Tok
     {
-        public T Type;
+        public TokenType Type;
         public string Text;
-        public Tok(T type, string text) { Type = type; Text = text; }
-        public bool Is(string word) => Type == T.Word && Text.Equals(word, StringComparison.OrdinalIgnoreCase);
+        public Tok(TokenType type, string text) { Type = type; Text = text; }
+        public bool Is(string word) => Type == TokenType.Word && Text.Equals(word, StringComparison.OrdinalIgnoreCase);
         public override string ToString() => Text;
     }
 
@@ -37,7 +37,7 @@ static class Rewriter
     {
         var list = new List<Tok>();
         foreach (Match m in Lexer.Matches(sql))
-            foreach (T t in Enum.GetValues<T>())
+            foreach (TokenType t in Enum.GetValues<TokenType>())
                 if (m.Groups[t.ToString()].Success) { list.Add(new Tok(t, m.Value)); break; }
         return list;
     }
@@ -57,7 +57,7 @@ static class Rewriter
             if (i < tokens.Count && tokens[i].Text != ";") continue;
             var statement = tokens.GetRange(start, i - start);
             start = i + 1;
-            if (statement.All(t => t.Type == T.Space)) continue;
+            if (statement.All(t => t.Type == TokenType.Space)) continue;
             result.Add(RewriteStatement(statement, names, textParams));
         }
         return result;
@@ -69,13 +69,13 @@ static class Rewriter
         var t = new List<Tok>();
         foreach (var tok in all)
         {
-            if (tok.Type == T.Space) { if (t.Count > 0 && t[^1].Text != " ") t.Add(new Tok(T.Space, " ")); continue; }
-            if (tok.Type == T.Str && t.Count > 0 && t[^1].Type == T.Word && t[^1].Text is "N" or "n") t.RemoveAt(t.Count - 1);
+            if (tok.Type == TokenType.Space) { if (t.Count > 0 && t[^1].Text != " ") t.Add(new Tok(TokenType.Space, " ")); continue; }
+            if (tok.Type == TokenType.Str && t.Count > 0 && t[^1].Type == TokenType.Word && t[^1].Text is "N" or "n") t.RemoveAt(t.Count - 1);
             t.Add(tok);
         }
         for (int i = 0; i < t.Count; i++)
         {
-            if (t[i].Type == T.Quoted)
+            if (t[i].Type == TokenType.Quoted)
                 t[i].Text = "\"" + t[i].Text[1..^1].ToLowerInvariant().Replace("\"", "\"\"") + "\"";
             else if (t[i].Is("dbo") && Next(t, i) is int dot && dot > 0 && t[dot].Text == ".")
                 t[i].Text = "public";
@@ -86,7 +86,7 @@ static class Rewriter
         var used = new List<string>();
         foreach (var tok in t)
         {
-            string name = tok.Type == T.Param ? tok.Text[1..].ToLowerInvariant() : null;
+            string name = tok.Type == TokenType.Param ? tok.Text[1..].ToLowerInvariant() : null;
             if (name == null || names == null || !names.Contains(name)) continue;
             if (!used.Contains(name)) used.Add(name);
             tok.Text = "$" + (used.IndexOf(name) + 1);
@@ -96,13 +96,13 @@ static class Rewriter
 
     static int Next(List<Tok> t, int i)
     {
-        for (i++; i < t.Count; i++) if (t[i].Type != T.Space) return i;
+        for (i++; i < t.Count; i++) if (t[i].Type != TokenType.Space) return i;
         return -1;
     }
 
     static int Prev(List<Tok> t, int i)
     {
-        for (i--; i >= 0; i--) if (t[i].Type != T.Space) return i;
+        for (i--; i >= 0; i--) if (t[i].Type != TokenType.Space) return i;
         return -1;
     }
 
@@ -140,12 +140,12 @@ static class Rewriter
             if (n < 0) continue;
             string count;
             if (t[n].Text == "(") { last = Close(t, n); if (last < 0) continue; count = string.Concat(t.GetRange(n + 1, last - n - 1)); }
-            else if (t[n].Type == T.Num || t[n].Type == T.Param) count = t[n].Text;
+            else if (t[n].Type == TokenType.Num || t[n].Type == TokenType.Param) count = t[n].Text;
             else continue;
             int end = QueryEnd(t, last + 1);
-            t.Insert(end, new Tok(T.Op, " LIMIT " + count));
+            t.Insert(end, new Tok(TokenType.Op, " LIMIT " + count));
             t.RemoveRange(i, last - i + 1);
-            t.Insert(i, new Tok(T.Space, " "));
+            t.Insert(i, new Tok(TokenType.Space, " "));
         }
     }
 
@@ -177,7 +177,7 @@ static class Rewriter
                 else if (t[j].Text == "," && depth == 0) commas.Add(j);
             }
             if (close < 0 || commas.Count == 0) continue;
-            var typeTokens = t.GetRange(open + 1, commas[0] - open - 1).Where(x => x.Type != T.Space).ToList();
+            var typeTokens = t.GetRange(open + 1, commas[0] - open - 1).Where(x => x.Type != TokenType.Space).ToList();
             string name = typeTokens.Count > 0 && Types.TryGetValue(typeTokens[0].Text, out var pg) ? pg : string.Concat(typeTokens);
             string size = string.Concat(typeTokens.Skip(1));
             if (name is "bytea" or "numeric(19,4)" || size.Contains("max", StringComparison.OrdinalIgnoreCase))
@@ -188,10 +188,10 @@ static class Rewriter
             string type = name + size;
             bool integer = name is "int" or "bigint" or "smallint";
             int expressionEnd = commas.Count > 1 ? commas[1] : close;
-            t.Insert(close, new Tok(T.Op, (integer ? " AS text), '')" : "") + " AS " + type));
+            t.Insert(close, new Tok(TokenType.Op, (integer ? " AS text), '')" : "") + " AS " + type));
             t.RemoveRange(expressionEnd, close - expressionEnd);
             t.RemoveRange(open + 1, commas[0] - open);
-            if (integer) t.Insert(open + 1, new Tok(T.Op, "NULLIF(CAST("));
+            if (integer) t.Insert(open + 1, new Tok(TokenType.Op, "NULLIF(CAST("));
             t[i].Text = "CAST";
         }
     }
@@ -215,10 +215,10 @@ static class Rewriter
                     if (opens) { depth++; continue; }
                     if (closes && --depth < 0) break;
                     if (depth > 0) continue;
-                    if (tok.Text is "," or "=" or "<" or ">" or "<=" or ">=" or "<>" or "!=" || tok.Type == T.Word && Clause.Contains(tok.Text)) break;
+                    if (tok.Text is "," or "=" or "<" or ">" or "<=" or ">=" or "<>" or "!=" || tok.Type == TokenType.Word && Clause.Contains(tok.Text)) break;
                     if (tok.Text == "+") plus.Add(j);
-                    if (tok.Type == T.Str || tok.Type == T.Param && textParams != null && textParams.Contains(tok.Text[1..].ToLowerInvariant())
-                        || tok.Type == T.Word && TextFunctions.Contains(tok.Text) && HasLiteral(t, Next(t, j)))
+                    if (tok.Type == TokenType.Str || tok.Type == TokenType.Param && textParams != null && textParams.Contains(tok.Text[1..].ToLowerInvariant())
+                        || tok.Type == TokenType.Word && TextFunctions.Contains(tok.Text) && HasLiteral(t, Next(t, j)))
                         text = true;
                 }
             if (!text) continue;
@@ -231,7 +231,7 @@ static class Rewriter
     {
         if (open < 0 || t[open].Text != "(") return false;
         int close = Close(t, open);
-        for (int j = open + 1; j < close; j++) if (t[j].Type == T.Str) return true;
+        for (int j = open + 1; j < close; j++) if (t[j].Type == TokenType.Str) return true;
         return false;
     }
 }
