@@ -123,7 +123,7 @@ Public Class myAdministrator_Tools_Imports_Class
             ' from column A.
             Dim columnList As String() = columns.Split(";"c)
             'This is the Excel Part
-            Dim SignedInUserID As String = "Classes"
+            Dim fileDescription As String = "Classes"
 
             Dim ep As ExcelPackage
             Dim ws As ExcelWorksheet
@@ -132,19 +132,19 @@ Public Class myAdministrator_Tools_Imports_Class
             ' download.
             Dim fileBytes As Byte()
             SyncLock templateLock
-            If (Application(SignedInUserID) Is Nothing) Then
+            If (Application(fileDescription) Is Nothing) Then
                 ep = New ExcelPackage()
                 ep.Workbook.Properties.Author = "velveRia"
-                ep.Workbook.Properties.Title = "velveRia " & SignedInUserID & " Data Imports"
+                ep.Workbook.Properties.Title = "velveRia " & fileDescription & " Data Imports"
                 ep.Workbook.Properties.Company = "Valbeto (GH) Systems Ltd."
                 ep.Workbook.Properties.Subject = "velveRia Imports"
 
                 'Create the WorkSheets
-                ep.Workbook.Worksheets.Add(SignedInUserID)
+                ep.Workbook.Worksheets.Add(fileDescription)
 
                 ' Set Sheet 1 properties
                 ws = ep.Workbook.Worksheets(1)
-                ws.Name = SignedInUserID
+                ws.Name = fileDescription
 
                 ' Fill Column Headers
                 For i As Integer = 0 To columnList.Length - 1
@@ -154,16 +154,16 @@ Public Class myAdministrator_Tools_Imports_Class
                     ws.Column(i + 1).BestFit = True
                 Next
                 ep.Save()
-                Application(SignedInUserID) = ep.Stream
+                Application(fileDescription) = ep.Stream
             End If
             ' Each download opens a new package over a fresh MemoryStream, with the cached stream
             ' as its template.
-            ep = New ExcelPackage(New MemoryStream(), TryCast(Application(SignedInUserID), Stream))
+            ep = New ExcelPackage(New MemoryStream(), TryCast(Application(fileDescription), Stream))
             fileBytes = ep.GetAsByteArray()
             End SyncLock
             Response.Clear()
             Response.ContentType = "application/vnd.openxmlformats-officedocument.spreadsheetml.sheet"
-            Response.AddHeader("content-disposition", String.Format(System.Globalization.CultureInfo.InvariantCulture, "attachment; filename={0}", SignedInUserID & ".xlsx"))
+            Response.AddHeader("content-disposition", String.Format(System.Globalization.CultureInfo.InvariantCulture, "attachment; filename={0}", fileDescription & ".xlsx"))
             Response.BinaryWrite(fileBytes)
             Response.[End]()
         Catch

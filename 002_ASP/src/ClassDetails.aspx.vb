@@ -45,12 +45,12 @@ Public Class myTeacher_Classes_ClassDetails
         Dim _GetUser As GetUser = New GetUser()
         ' The school ID goes to Students.Get as its second argument alongside the typed student
         ' ID.
-        Dim _currSession As String = _GetUser.SchoolID
+        Dim _schoolID As String = _GetUser.SchoolID
 
         Dim _studentID As String = txtStudentID.Text
 
         Try
-            Dim _Data As VelveRia.Classes.Data.School.Students = VelveRia.Classes.Data.School.Students.Get(_studentID, _currSession)
+            Dim _Data As VelveRia.Classes.Data.School.Students = VelveRia.Classes.Data.School.Students.Get(_studentID, _schoolID)
             ' Output is Surname, a comma and space, then FirstName and OtherName.
             lblName.Text = _Data.Surname & ", " & _Data.FirstName & " " & _Data.OtherName
             Dim classMgt As ClassesManager = New ClassesManager

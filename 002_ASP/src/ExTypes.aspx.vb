@@ -63,9 +63,9 @@ Public Class myFund_Setups_ExTypes
     End Sub
 
     Private Sub fillData()
-        Dim solunar As New Data.School.FundExpTypes
-        solunar.SchoolID = New Utilities.GetUser().SchoolID
-        Dim arr As Data.School.FundExpTypes() = Data.School.FundExpTypes.Search(solunar)
+        Dim o As New Data.School.FundExpTypes
+        o.SchoolID = New Utilities.GetUser().SchoolID
+        Dim arr As Data.School.FundExpTypes() = Data.School.FundExpTypes.Search(o)
         grd.DataSource = arr
         grd.DataBind()
     End Sub
@@ -107,8 +107,8 @@ Public Class myFund_Setups_ExTypes
         ' RowIndex counts rows on the current page only, and DataKeys holds keys for exactly those
         ' rows.
         Dim ID As String = grd.DataKeys(e.RowIndex).Values(0).ToString()
-        Dim solunar As Data.School.FundExpTypes = Data.School.FundExpTypes.Get(ID, SchoolID)
-        solunar.Delete()
+        Dim o As Data.School.FundExpTypes = Data.School.FundExpTypes.Get(ID, SchoolID)
+        o.Delete()
         If hdnID.Value = ID Then Call clear()
         Call fillData()
     End Sub

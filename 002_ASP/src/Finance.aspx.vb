@@ -107,8 +107,8 @@ Partial Public Class myFund_Students_Pay
         Else
             ' With no current balance, the brought-forward record supplies the balance, class and
             ' hdnBTermID, and the pupil is flagged as not current.
-            Dim strSqlClass As New StudentFees
-            Dim dtFwd As DataTable = strSqlClass.getFundBalBForward(txtStudentID.Text)
+            Dim sf As New StudentFees
+            Dim dtFwd As DataTable = sf.getFundBalBForward(txtStudentID.Text)
             If dtFwd.Rows.Count > 0 Then
                 txtBalance.Text = dtFwd.Rows(0)("Amount").ToString()
                 txtClass.Text = dtFwd.Rows(0)("ClassName").ToString()

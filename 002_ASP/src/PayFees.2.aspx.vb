@@ -54,14 +54,14 @@ Partial Class myFinance_Students_PayFees
             Catch
 
             End Try
-            Dim IsFound As Boolean = False
+            Dim boarding As Boolean = False
             pnlDisplay.Visible = True
             txtName.Text = stud.Surname & ", " & stud.FirstName & " " & stud.OtherName
             txtpayee.Text = txtName.Text
             If String.IsNullOrEmpty(stud.DormID) Then
-                IsFound = False
+                boarding = False
             Else
-                IsFound = True
+                boarding = True
             End If
             Dim t As DataTable = (New StudentFees).getCurrentTerm
 
@@ -72,7 +72,7 @@ Partial Class myFinance_Students_PayFees
                 tid = t.Rows(0).Item("TermID").ToString
                 hdnTermID.Value = tid
             End If
-            Dim tf As DataTable = (New FeesSetupManager.FeesSetupManager).getTermFees(tid, stud.FirstClassID, IsFound.ToString)
+            Dim tf As DataTable = (New FeesSetupManager.FeesSetupManager).getTermFees(tid, stud.FirstClassID, boarding.ToString)
             If (tf.Rows.Count > 0) Then
                 txtBalance.Text = tf.Rows(0).Item("TotalBill").ToString
                 lblBal.Text = "Current Balance"

@@ -37,8 +37,8 @@ Public Class myRecords_Setups_Positions
     End Sub
 
     Private Sub getPos(ByVal posID As String)
-        Dim userID As String = (New VelveRia.Classes.Utilities.GetUser).SchoolID
-        Dim pos As VelveRia.Classes.Data.School.StaffPositions = VelveRia.Classes.Data.School.StaffPositions.Get(posID, userID)
+        Dim schoolID As String = (New VelveRia.Classes.Utilities.GetUser).SchoolID
+        Dim pos As VelveRia.Classes.Data.School.StaffPositions = VelveRia.Classes.Data.School.StaffPositions.Get(posID, schoolID)
         txtPosition.Text = pos.Position
         ' Teach is written as lowercase "true" or "false", so radTeach's item values must use
         ' those strings.
@@ -84,10 +84,10 @@ Public Class myRecords_Setups_Positions
     End Sub
 
     Protected Sub grd_Delete(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewDeleteEventArgs)
-        Dim yCode As String = (New VelveRia.Classes.Utilities.GetUser).SchoolID
+        Dim schoolID As String = (New VelveRia.Classes.Utilities.GetUser).SchoolID
         Dim pos As String = grd.DataKeys(e.RowIndex).Values(0).ToString
         ' The position is looked up with both its ID and the school ID.
-        Dim p As VelveRia.Classes.Data.School.StaffPositions = VelveRia.Classes.Data.School.StaffPositions.Get(pos, yCode)
+        Dim p As VelveRia.Classes.Data.School.StaffPositions = VelveRia.Classes.Data.School.StaffPositions.Get(pos, schoolID)
         p.Delete()
         If hdnID.Value = pos Then
             clear()
