@@ -160,7 +160,7 @@ Public Class myRecords_Teacher_Add
             hdnTeacherID.Value = t.TeacherID
             txtSurname.Text = t.Surname
             txtFirstname.Text = t.Firstname
-            txtPhone.Text = Convert.ToString(t.Phone)
+            txtPhone.Text = t.Phone
             txtPost.Text = t.PostAddress
             txtOthername.Text = t.OtherNames
             txtEmail.Text = t.Email

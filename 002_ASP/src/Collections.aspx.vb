@@ -138,7 +138,7 @@ Public Class myLibrary_Setups_Collections
             Dim obj As VelveRia.Classes.Data.Library.Collections = VelveRia.Classes.Data.Library.Collections.Get(collectid)
             txtCollectID.Text = obj.CollectID
             txtDesc.Text = obj.Description
-            chkDefault.Checked = Convert.ToBoolean(CObj(obj.DefaultFlg))
+            chkDefault.Checked = Convert.ToBoolean(obj.DefaultFlg)
             txtDailyFee.Text = obj.DayFine.ToString()
             txtDaysDue.Text = obj.DaysDue.ToString()
         Catch

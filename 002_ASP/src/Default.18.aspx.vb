@@ -35,7 +35,7 @@ Partial Public Class myFund_OIncome_Default
     Private Sub loadCombo()
         ' The school ID is concatenated into the SQL literal, so its apostrophes are doubled.
         Dim sql As String = "select TypeID,Type from velveria.FundIncomeTypes " & _
-                            " Where SchoolID = '" & CStr(New Utilities.GetUser().SchoolID).Replace("'", "''") & "'"
+                            " Where SchoolID = '" & New Utilities.GetUser().SchoolID.Replace("'", "''") & "'"
         Call (New Utilities.Utils).PopulateCombos(Me.dopPaymentType, sql)
     End Sub
 

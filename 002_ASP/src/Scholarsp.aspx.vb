@@ -28,7 +28,7 @@ Partial Class myFinance_Students_Scholarsp
             Dim stdInfo As VelveRia.Classes.Data.School.Students = VelveRia.Classes.Data.School.Students.Get(studentID, schoolID)
             pnlDisplay.Visible = True
             txtName.Text = stdInfo.Surname & ", " & stdInfo.FirstName & " " & stdInfo.OtherName
-            If dopScho.Items.FindByValue(Convert.ToString(stdInfo.ScholarshipID)) IsNot Nothing Then
+            If dopScho.Items.FindByValue(stdInfo.ScholarshipID) IsNot Nothing Then
                 dopScho.SelectedValue = stdInfo.ScholarshipID
             Else
                 dopScho.ClearSelection()

@@ -41,7 +41,7 @@ Partial Public Class iUserLog_iUsers_forgotPass
             Dim inAnswer As String = Answer.Text.ToLower()
             Dim _sysUser As New SysUsers()
             Try
-                ltlSucess.Text = "Your Password is: <b>" & Server.HtmlEncode(DirectCast(_sysUser, MembershipProvider).GetPassword(hdnUserID.Value, inAnswer)) & "</b>"
+                ltlSucess.Text = "Your Password is: <b>" & Server.HtmlEncode(_sysUser.GetPassword(hdnUserID.Value, inAnswer)) & "</b>"
             Catch memEx As MembershipPasswordException
                 ltlSucess.Text = memEx.Message
             Catch ex As Exception

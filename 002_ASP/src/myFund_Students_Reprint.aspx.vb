@@ -15,7 +15,7 @@ Partial Class myFund_Students_Reprint
     End Sub
     Private Sub loadSchoolYear()
         Dim sql As String = "Select YearID," & _
-                               "AcademicYear from velveRia.SchoolYear where SchoolID = '" & Convert.ToString(New GetUser().SchoolID).Replace("'", "''") & "' order by isCurrent DESC"
+                               "AcademicYear from velveRia.SchoolYear where SchoolID = '" & New GetUser().SchoolID.Replace("'", "''") & "' order by isCurrent DESC"
         Dim ut As New Utils()
         ut.PopulateCombos(Me.dopSchYear, sql)
     End Sub
