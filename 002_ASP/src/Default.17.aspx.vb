@@ -439,8 +439,7 @@ Partial Public Class myReports_Default
     End Sub
 #Region "Method:Bind Reports"
     Private Sub findReport()
-        Dim reportType As String = Me.RepType
-        Select Case reportType
+        Select Case Me.RepType
             'School Related Reports
             Case "StudentDemo" : Me.BindStudentDemo()
             Case "AdmissionList" : Me.BindRptAdmissionList()

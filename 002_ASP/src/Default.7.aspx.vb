@@ -74,7 +74,6 @@ Partial Class iAdmin_Data_Default
     Function getFields(ByVal fieldName As String, ByVal allString As String, ByVal add As Boolean) As String
 
         Dim builder As StringBuilder
-        Dim result As String
         If allString.Length > 0 Then
             builder = New StringBuilder(allString)
         Else
@@ -83,8 +82,7 @@ Partial Class iAdmin_Data_Default
         If add Then
             '' add
             builder.Append(fieldName & ";")
-            result = builder.ToString
-            Return result
+            Return builder.ToString
         Else
             '' remove
             Dim resultString, temp As String

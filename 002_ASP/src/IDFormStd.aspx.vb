@@ -164,8 +164,7 @@ Partial Class myAdministrator_Setups_IDFormStd
     ''' </summary>
     Private Function getIDLength() As Integer
         Try
-            Dim len As Integer = Integer.Parse(txtIDlength.Text)
-            Return len
+            Return Integer.Parse(txtIDlength.Text)
         Catch
             Return 0
         End Try

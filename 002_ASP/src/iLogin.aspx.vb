@@ -27,8 +27,7 @@ Partial Class iUserLog_iLogin
             Dim strUserName As String = ""
             strUserName = CStr(Session("username"))
             Session("redirect") = FormsAuthentication.GetRedirectUrl(strUserName, False)
-            Dim userName As String = strUserName
-            Select Case userName
+            Select Case strUserName
                 Case Nothing, ""
                     'user is being logged in for the first time so proceed normally
                     Response.Redirect("~/Default.aspx")
