@@ -1,4 +1,4 @@
-<%@ Control Language="vb" AutoEventWireup="false" CodeBehind="myAdministrator_Setups_SetFees.ascx.vb"
+<%@ Control Language="vb" AutoEventWireup="false" CodeBehind="myAdministrator/Setups/SetFees.aspx.vb"
     Inherits="myAdministrator_Setups_SetFees" %>
 <asp:HiddenField ID="hdnID" runat="server" />
 <table class="adminlist">

@@ -1,4 +1,4 @@
-<%@ Page Title="Administrator: Payment Types" Language="VB" MasterPageFile="~/myAdministrator/iAdmin.master" AutoEventWireup="true" Inherits="myAdministrator_Setups_PaymentTypes" Codebehind="PaymentTypes.2.aspx.vb" %>
+<%@ Page Title="Administrator: Payment Types" Language="VB" MasterPageFile="~/myAdministrator/iAdmin.master" AutoEventWireup="true" Inherits="myAdministrator_Setups_PaymentTypes" Codebehind="PaymentTypes.aspx.vb" %>
 <asp:Content ID="Content1" ContentPlaceHolderID="mainContent" Runat="Server">
     <asp:HiddenField ID="hdnID" runat="server" />
     <table class="adminlist">
