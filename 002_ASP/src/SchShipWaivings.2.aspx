@@ -1,4 +1,4 @@
-<%@ page title="Untitled Page" language="vb" masterpagefile="~/myFinance/Finance.master" CodeBehind="SchShipWaivings.aspx.vb" inherits="myFinance_Setups_SchShipWaivings" %>
+<%@ page title="Untitled Page" language="vb" masterpagefile="~/myFinance/Finance.master" CodeBehind="myFinance/Setups/SchShipWaivings.aspx.vb" inherits="myFinance_Setups_SchShipWaivings" %>
 <asp:Content ID="Content1" runat="server" ContentPlaceHolderID="mainContent">
 <asp:HiddenField runat="server" id="hdnExamTypeID"/>
 <table class="adminlist">

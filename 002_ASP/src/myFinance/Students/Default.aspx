@@ -1,4 +1,4 @@
-<%@ Page Language="VB" MasterPageFile="~/myFinance/Finance.master" AutoEventWireup="true" CodeBehind="Default.31.aspx.vb" Inherits="myFinance_Students_Default" Title="Untitled Page" %>
+<%@ Page Language="VB" MasterPageFile="~/myFinance/Finance.master" AutoEventWireup="true" CodeBehind="Default.aspx.vb" Inherits="myFinance_Students_Default" Title="Untitled Page" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="mainContent" Runat="Server">
     <ul class="actions">
