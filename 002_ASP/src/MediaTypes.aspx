@@ -1,6 +1,6 @@
 <%@ Page Language="VB" MasterPageFile="~/myLibrary/Lib.master" AutoEventWireup="true"
     EnableEventValidation="false" ValidateRequest="false" 
-    CodeBehind="MediaTypes.aspx.vb" Inherits="myLibrary_Setups_MediaType" %>
+    CodeBehind="myLibrary/Setups/MediaType.aspx.vb" Inherits="myLibrary_Setups_MediaType" %>
 
 <asp:Content ContentPlaceHolderID="mainContent" runat="server">
     <table border="0" cellpadding="0" cellspacing="0" id="TABLE1" 

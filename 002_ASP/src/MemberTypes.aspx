@@ -1,6 +1,6 @@
 <%@ Page Language="VB" MasterPageFile="~/myLibrary/Lib.master" AutoEventWireup="true"
     EnableEventValidation="false" ValidateRequest="false" 
-    CodeBehind="MemberTypes.aspx.vb" Inherits="myLibrary_Setups_MemberTypes" %>
+    CodeBehind="myLibrary/Setups/MemberTypes.aspx.vb" Inherits="myLibrary_Setups_MemberTypes" %>
 
 <asp:Content ContentPlaceHolderID="mainContent" runat="server">
     <table border="0" cellpadding="0" cellspacing="0" id="TABLE1" 
