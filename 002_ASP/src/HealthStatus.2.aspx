@@ -1,4 +1,4 @@
-<%@ Page Language="VB" MasterPageFile="~/myRecords/iRecord.master" AutoEventWireup="true" CodeBehind="HealthStatus.aspx.vb" Inherits="myRecords_Students_HealthStatus" title="Untitled Page" %>
+<%@ Page Language="VB" MasterPageFile="~/myRecords/iRecord.master" AutoEventWireup="true" CodeBehind="myRecords/Students/HealthStatus.aspx.vb" Inherits="myRecords_Students_HealthStatus" title="Untitled Page" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="mainContent" Runat="Server">
     <asp:HiddenField ID="hdnStudentID" runat="server" />
