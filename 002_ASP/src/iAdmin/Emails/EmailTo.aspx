@@ -1,4 +1,4 @@
-<%@ Page Title="Administrator: Email Sent to" Language="vb" MasterPageFile="~/iAdmin/Admin.master" CodeBehind="To.aspx.vb" Inherits="iAdmin_Emails_EmailTo" %>
+<%@ Page Title="Administrator: Email Sent to" Language="vb" MasterPageFile="~/iAdmin/Admin.master" CodeBehind="EmailTo.aspx.vb" Inherits="iAdmin_Emails_EmailTo" %>
 <asp:Content ContentPlaceHolderID="headContent" runat="server">
 
 </asp:Content>
