@@ -1,4 +1,4 @@
-<%@ Page Language="VB" MasterPageFile="~/iUserLog/iLog.master" AutoEventWireup="true" CodeBehind="_Default.aspx.vb" Inherits="_Default" Title="velveRia - Login | Valbeto (GH) Systems" %>
+<%@ Page Language="VB" MasterPageFile="~/iUserLog/iLog.master" AutoEventWireup="true" CodeBehind="Default.aspx.vb" Inherits="_Default" Title="velveRia - Login | Valbeto (GH) Systems" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="mainContent" Runat="Server">
     <table cellpadding="0" style="height:100%">
