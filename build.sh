@@ -10,19 +10,19 @@ export DOTNET_NOLOGO=1 DOTNET_CLI_TELEMETRY_OPTOUT=1
 # Projects in build order: each comes after the projects it references.
 PROJECTS=(
   stubs/EnterpriseLibraryData/EnterpriseLibraryData.csproj
-  001_AuthCheck/AuthCheck.csproj
-  004_VelveRiaClasses/VelveRia.Classes.csproj
+  AuthCheck/AuthCheck.csproj
+  VelveRia.Classes/VelveRia.Classes.csproj
   stubs/WebHost/WebHost.csproj
-  002_ASP/src/App.vbproj
-  002_ASP/AddAdmin/AddAdmin.vbproj
+  ASP/src/App.vbproj
+  ASP/AddAdmin/AddAdmin.vbproj
   stubs/CCryptorEngine/CCryptorEngine.csproj
-  002_ASP/src/VelveRia/VelveRia.Web.csproj
+  ASP/src/VelveRia/VelveRia.Web.csproj
   stubs/ResidentialApi/ResidentialApi.csproj
   stubs/SqlServer/SqlServer.csproj
-  002_ASP/src/VelveRia/VelveRia.App.csproj
-  002_ASP/src/VelveRia/Example/Example.csproj
+  ASP/src/VelveRia/VelveRia.App.csproj
+  ASP/src/VelveRia/Example/Example.csproj
   stubs/SupportersApi/SupportersApi.csproj
-  003_VelveRiaDroid/VelveRia.Droid.csproj
+  VelveRia.Droid/VelveRia.Droid.csproj
 )
 
 # Test projects.

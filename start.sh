@@ -15,16 +15,16 @@ trap 'kill ${pids[@]+"${pids[@]}"} 2>/dev/null || true' EXIT
 case "${1:-}" in
   school)
     trap 'stubs/SqlServer/run-db.sh stop >/dev/null 2>&1 || true' EXIT
-    002_ASP/start-site.sh
+    ASP/start-site.sh
     ;;
   residential)
     dotnet stubs/ResidentialApi/bin/Debug/net10.0/ResidentialApi.dll --urls http://127.0.0.1:8082 & pids+=($!)
-    mono stubs/WebHost/bin/Debug/net48/WebHost.exe 002_ASP/src/VelveRia 8081
+    mono stubs/WebHost/bin/Debug/net48/WebHost.exe ASP/src/VelveRia 8081
     ;;
   supporters)
     dotnet stubs/SupportersApi/bin/Debug/net10.0/SupportersApi.dll --urls http://127.0.0.1:8083 & pids+=($!)
     until (exec 3<>/dev/tcp/127.0.0.1/8083) 2>/dev/null; do sleep 0.2; done
-    dotnet 002_ASP/src/VelveRia/Example/bin/Debug/net10.0/VelveRia.Example.dll http://127.0.0.1:8083/ "${@:2}"
+    dotnet ASP/src/VelveRia/Example/bin/Debug/net10.0/VelveRia.Example.dll http://127.0.0.1:8083/ "${@:2}"
     wait
     ;;
   *)

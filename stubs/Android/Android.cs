@@ -1,5 +1,5 @@
 // Stands in for Mono.Android, the Android device and its API, which can't be had here: only the members that
-// 003_VelveRiaDroid calls. A plain stand-in: a view keeps what it is told to show (text, size, typeface) so that
+// VelveRia.Droid calls. A plain stand-in: a view keeps what it is told to show (text, size, typeface) so that
 // a caller can see what the device would draw, and an activity keeps whether it was asked to finish.
 namespace Android.Content
 {

@@ -1,5 +1,5 @@
 // Stands in for Xamarin.Forms.Platform.Android, the Android part of Xamarin.Forms (built only against Mono.Android,
-// which can't be had here): what 003_VelveRiaDroid calls, and what that platform does to bring its renderers in.
+// which can't be had here): what VelveRia.Droid calls, and what that platform does to bring its renderers in.
 // Forms.Init keeps the activity that starts it (Forms.Context), gives Forms the device's services and registers every
 // [assembly: ExportRenderer] of the app's assemblies (Forms' registrar then registers their [assembly: Dependency]
 // services, the first time it runs); Platform.CreateRendererWithContext makes the renderer registered for an element

@@ -1,5 +1,5 @@
 // Stands in for the residential-access REST API that the MVC site calls at its appSetting Direccion_wa
-// (002_ASP/src/VelveRia): api/Residente/Residente_pUP, api/Usuario/Usuario_pUP, api/Correo/Correo_pUP and
+// (ASP/src/VelveRia): api/Residente/Residente_pUP, api/Usuario/Usuario_pUP, api/Correo/Correo_pUP and
 // api/Combo/Combo_pUP, each with the operation in Cve_Operacion. It keeps its records in memory, starting from
 // seed.json (residences and the first users; passwords are stored as the site's cipher text), and answers as the
 // site's callers parse it: a JSON string holding a serialized DataSet ({"Table":[rows],"Table1":[rows]}), or a

@@ -1,6 +1,6 @@
 #!/usr/bin/env bash
 # Starts the school database in place of SQL Server: a PostgreSQL 15 cluster in .data/pg of this checkout, the
-# school database loaded from 004_VelveRiaClasses/Database/*.sql when it is new, and the SQL Server stand-in
+# school database loaded from VelveRia.Classes/Database/*.sql when it is new, and the SQL Server stand-in
 # (TDS on 127.0.0.1) in front of it. Idempotent; `run-db.sh stop` stops both.
 # Settings (environment): PGPORT (55432), VELVERIA_DB (velveria), SQLSERVER_PORT (1433).
 set -euo pipefail
@@ -40,7 +40,7 @@ if ! (cd / && as_pg pg_ctl -D "$PGDATA" status >/dev/null 2>&1); then
 fi
 
 # The database is (re)loaded when it is new or the schema files changed since it was loaded.
-SUM="$(cat "$ROOT"/004_VelveRiaClasses/Database/*.sql 2>/dev/null | sha1sum | cut -d' ' -f1)"
+SUM="$(cat "$ROOT"/VelveRia.Classes/Database/*.sql 2>/dev/null | sha1sum | cut -d' ' -f1)"
 LOADED="$DATA/schema-$PGPORT-$DB.sha1"
 if [ -n "$(psql_ -d postgres -tAc "select 1 from pg_database where datname = '$DB'")" ] \
    && [ "$(cat "$LOADED" 2>/dev/null)" != "$SUM" ]; then
@@ -49,7 +49,7 @@ if [ -n "$(psql_ -d postgres -tAc "select 1 from pg_database where datname = '$D
 fi
 if [ -z "$(psql_ -d postgres -tAc "select 1 from pg_database where datname = '$DB'")" ]; then
   psql_ -d postgres -c "create database \"$DB\""
-  for f in "$ROOT"/004_VelveRiaClasses/Database/*.sql; do
+  for f in "$ROOT"/VelveRia.Classes/Database/*.sql; do
     [ -e "$f" ] || continue
     echo "run-db: loading $(basename "$f")"
     if ! psql_ -d "$DB" -f "$f"; then

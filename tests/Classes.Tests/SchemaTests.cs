@@ -19,7 +19,7 @@ using School = VelveRia.Classes.Data.School;
 namespace Classes.Tests
 {
     /// <summary>
-    /// The school database (004_VelveRiaClasses/Database) behind the SQL Server stand-in, as build.sh test starts
+    /// The school database (VelveRia.Classes/Database) behind the SQL Server stand-in, as build.sh test starts
     /// them (port SQLSERVER_PORT, 1433), reached through the 004 data classes. The rows the tests write have IDs
     /// starting with ZT and are removed before and after.
     /// </summary>

@@ -20,7 +20,7 @@ namespace Residential.Tests
     public sealed class Sitio : IDisposable
     {
         static readonly string Raiz = BuscarRaiz();
-        public static readonly string Web = Path.Combine(Raiz, "002_ASP", "src", "VelveRia");
+        public static readonly string Web = Path.Combine(Raiz, "ASP", "src", "VelveRia");
 
         public readonly string WebRoot = Path.Combine(Path.GetTempPath(), "residential-" + Guid.NewGuid().ToString("N"));
         readonly Process api, host;
@@ -182,7 +182,7 @@ namespace Residential.Tests
         static string BuscarRaiz()
         {
             string dir = AppDomain.CurrentDomain.BaseDirectory;
-            while (!Directory.Exists(Path.Combine(dir, "002_ASP")))
+            while (!Directory.Exists(Path.Combine(dir, "ASP")))
                 dir = Path.GetDirectoryName(dir.TrimEnd(Path.DirectorySeparatorChar));
             return dir;
         }

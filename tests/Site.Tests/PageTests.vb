@@ -86,7 +86,7 @@ Public Class PageTests
         Dim answer As Answer = site.SignedIn(site.AdminID, "Administrator").Get("/PhotoHandler.ashx?StudentID=NOBODY&Size=M")
         Assert.Equal(200, answer.Status)
         Assert.Equal("image/jpeg", answer.ContentType)
-        Assert.Equal(File.ReadAllBytes(Path.Combine(site.Repo, "002_ASP", "src", "images", "nophoto.jpg")), answer.Bytes)
+        Assert.Equal(File.ReadAllBytes(Path.Combine(site.Repo, "ASP", "src", "images", "nophoto.jpg")), answer.Bytes)
     End Sub
 
     <Fact>

@@ -8,7 +8,7 @@ Imports System.Web.Security
 
 ''' <summary>
 ''' The school site as its start command runs it: the database (stubs/SqlServer/run-db.sh) with its SQL Server
-''' stand-in on a free port, the web root 002_ASP/src served by the web host on another, and a first
+''' stand-in on a free port, the web root ASP/src served by the web host on another, and a first
 ''' administrator made by AddAdmin. The web root is served through a folder of links to it whose
 ''' web.config names this stand-in's port, as the application /velveRia that the site's own links name.
 ''' </summary>
@@ -48,7 +48,7 @@ Public Class Site
 
     ''' <summary>Makes the web root of links, the first administrator, and starts the web host on it.</summary>
     Private Sub Serve()
-        Dim web As String = Path.Combine(Repo, "002_ASP", "src")
+        Dim web As String = Path.Combine(Repo, "ASP", "src")
         Directory.CreateDirectory(Path.Combine(root, "bin"))
         For Each entry In Directory.GetFileSystemEntries(web)
             Select Case Path.GetFileName(entry).ToLowerInvariant()

@@ -1,5 +1,5 @@
 -- Report procedures (rpt*): each returns the columns of the typed DataSet table of the same name in
--- 002_ASP (Reports*.Designer.vb). Filters the pages leave out arrive as NULL or '' and are ignored;
+-- ASP (Reports*.Designer.vb). Filters the pages leave out arrive as NULL or '' and are ignored;
 -- a student list with neither term nor year is for the current term.
 
 -- ---------------------------------------------------------------- students by term

@@ -1,4 +1,4 @@
--- Tables of the data classes in 004_VelveRiaClasses/src/Data: one column per MapTo column, typed
+-- Tables of the data classes in VelveRia.Classes/src/Data: one column per MapTo column, typed
 -- as the class types it, keyed by the arguments of the table's _SELECT procedure.
 
 CREATE TABLE ilibrary.barcodelen (

@@ -1,7 +1,7 @@
 // The supporter-card app run as a device runs it, on the headless platform stand-in: the app starts
 // against the supporters API, and a new user goes from the start page to the logged-out shell and the
 // login; each screen is printed. With a card number and password it also logs in and shows the timeline.
-//   dotnet run --project 002_ASP/src/VelveRia/Example -- [API address] [card number] [password]
+//   dotnet run --project ASP/src/VelveRia/Example -- [API address] [card number] [password]
 using System;
 using VelveRia;
 using VelveRia.Data;
