@@ -64,4 +64,27 @@ Public Class EntryTests
             site.Sql("delete from velveria.genexamsetup where examname in (@p0, @p1)", id, id & "N")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub TermMarkedCurrentWithAWrongSortIndexKeepsTheCurrentTerm()
+        Dim id As String = "TM" & DateTime.Now.Ticks.ToString().Substring(10)
+        Dim current As Data.DataTable = site.Sql("select termid, yearid from velveria.term where schoolid = 'SCH01' and iscurrent")
+        Dim previous As Data.DataTable = site.Sql("select termid from velveria.prevterm where schoolid = 'SCH01'")
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            Dim page As Answer = b.Post(b.Get("/myAdministrator/Setups/Terms.aspx"), New Dictionary(Of String, String) From {
+                {"dopSchYear", current.Rows(0)(1).ToString()}, {"txtTerm", id}, {"bdpBeginningDate", "2026-01-05"}, {"bdpEndingDate", "2026-04-03"},
+                {"txtSIndex", "first"}, {"radCurrent", "true"}, {"btnSave", "Save"}})
+            Assert.Contains("Sort Index Should be a whole number", page.Body)
+            Assert.Equal(current.Rows(0)(0), site.Sql("select termid from velveria.term where schoolid = 'SCH01' and iscurrent").Rows(0)(0))
+        Finally
+            site.Sql("delete from velveria.term where termname = @p0; delete from velveria.prevterm where schoolid = 'SCH01'", id)
+            For Each row As Data.DataRow In previous.Rows
+                site.Sql("insert into velveria.prevterm (schoolid, termid) values ('SCH01', @p0)", row(0))
+            Next
+            For Each row As Data.DataRow In current.Rows
+                site.Sql("update velveria.term set iscurrent = true where schoolid = 'SCH01' and termid = @p0", row(0))
+            Next
+        End Try
+    End Sub
 End Class

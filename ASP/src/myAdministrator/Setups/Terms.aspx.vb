@@ -73,8 +73,9 @@ Partial Class myAdministrator_Setups_Terms
             obj.TermID = intID.getID(3, "velveria")
         End If
         ' Order matters: SavePrevTerm must read the school's current term before resetTerms clears
-        ' every IsCurrent flag, or it would record an empty TermID.
-        If Convert.ToBoolean(radCurrent.SelectedValue) Then
+        ' every IsCurrent flag, or it would record an empty TermID. A sort index that is not a whole
+        ' number stops the save below, so the school's current term is then left as it is.
+        If Convert.ToBoolean(radCurrent.SelectedValue) AndAlso Integer.TryParse(txtSIndex.Text, Nothing) Then
             Call SavePrevTerm(obj.SchoolID)
             Call resetTerms(obj.SchoolID)
         End If
