@@ -33,6 +33,21 @@ Public Class FeesTests
     End Sub
 
     <Fact>
+    Public Sub ScholarshipPageListsOnlyTheUsersSchoolsScholarships()
+        Dim id As String = "SS" & DateTime.Now.Ticks.ToString().Substring(10)
+        site.Sql("insert into pupil.students (studentid, schoolid, surname, firstname) values (@p0, 'SCH01', 'Mensah', 'Ama');" &
+                 "insert into velveria.scholarships (scholarshipid, schoolid, name) values (@p0, 'SCH01', @p1), (@p0, 'SCH02', @p2)", id, "Ours " & id, "Theirs " & id)
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            Dim page As Answer = b.Post(b.Get("/myFinance/Students/Scholarsp.aspx"), New Dictionary(Of String, String) From {{"txtStudentID", id}, {"btnFind", "Load"}})
+            Assert.Matches("<option value=""" & id & """>Ours " & id & "<", page.Body)
+            Assert.DoesNotContain("Theirs " & id, page.Body)
+        Finally
+            site.Sql("delete from velveria.scholarships where scholarshipid = @p0; delete from pupil.students where studentid = @p0", id)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PaymentSummaryWithoutDatesAsksForThemAndOpensNoReport()
         Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
         Dim page As Answer = Click(b, b.Get("/myHead/Financial.aspx"), "lbtnPmtSum")

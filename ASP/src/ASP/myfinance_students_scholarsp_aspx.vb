@@ -195,10 +195,10 @@ Namespace ASP
             dopScho = list
             list.ApplyStyleSheetSkin(Me)
             list.ID = "dopScho"
-            ' Each bound row must have a Name column for the text and an ID column for the value,
-            ' or DataBind throws.
+            ' Each bound row must have a Name column for the text and a ScholarshipID column for
+            ' the value, or DataBind throws.
             list.DataTextField = "Name"
-            list.DataValueField = "ID"
+            list.DataValueField = "ScholarshipID"
             ' The -None- item stays first when scholarships are bound. Binding again without
             ' clearing Items appends a second copy of every scholarship.
             list.AppendDataBoundItems = True

@@ -46,9 +46,8 @@ Partial Class myFinance_Students_Scholarsp
         pnlError.Visible = False
     End Sub
     Private Sub loadCombo()
-        Dim sql As String = "Select ScholarshipID ID, [Name] from velveRia.Scholarships"
-        Dim util As New Utilities.Utils
-        util.PopulateCombos(dopScho, sql)
+        dopScho.DataSource = (New VelveRiaDataSetTableAdapters.ScholarshipsTableAdapter).GetData((New Utilities.GetUser).SchoolID)
+        dopScho.DataBind()
     End Sub
 
     Protected Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
