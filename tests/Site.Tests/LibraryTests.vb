@@ -30,6 +30,28 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
+    Public Sub LimitsTableCountsTheMembersCopiesOfEachMaterial()
+        Dim id As String = "LM" & DateTime.Now.Ticks.ToString().Substring(10)
+        site.Sql("insert into ilibrary.members (memberid, membertype, firstname, lastname) values (@p0, 'Students', 'Yaw', 'Boateng');" &
+                 "insert into ilibrary.collections (collectid, description, default_flg, daysdue, dayfine) values (@p1, 'Two ' || @p0, false, 14, 0), (@p2, 'One ' || @p0, false, 14, 0);" &
+                 "insert into ilibrary.checkoutpriv (checkid, typeid, chklimit, renlimit) values ('Students', @p1, 5, 2), ('Students', @p2, 5, 2);" &
+                 "insert into ilibrary.biblio (bibid, mediaid, collectid, title) values (@p1, 'BK', @p1, 'Anowa'), (@p2, 'BK', @p2, 'Dilemma');" &
+                 "insert into ilibrary.bibliocopy (barcodenm, bibid, copyid, statuscode, memberid) values (@p1 || '1', @p1, 1, 'out', @p0), (@p1 || '2', @p1, 2, 'out', @p0), (@p2, @p2, 1, 'out', @p0)",
+                 id, "A" & id, "B" & id)
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            ' Hold with no barcode asks for one and draws the limits table.
+            Dim page As Answer = b.Post(b.Get("/myLibrary/Circulation/ViewMem.aspx?MemID=" & id), New Dictionary(Of String, String) From {{"btnHold", "Hold"}})
+            Assert.Matches("Two " & id & "</span></td><td><span[^>]*>2<", page.Body)
+            Assert.Matches("One " & id & "</span></td><td><span[^>]*>1<", page.Body)
+        Finally
+            site.Sql("delete from ilibrary.bibliocopy where memberid = @p0; delete from ilibrary.biblio where bibid in (@p1, @p2);" &
+                     "delete from ilibrary.checkoutpriv where typeid in (@p1, @p2); delete from ilibrary.collections where collectid in (@p1, @p2);" &
+                     "delete from ilibrary.members where memberid = @p0", id, "A" & id, "B" & id)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CheckoutPrivilegeEditShowsAndSavesTheListedPair()
         Dim id As String = "LC" & DateTime.Now.Ticks.ToString().Substring(10)
         site.Sql("insert into ilibrary.membertypes (typeid, description, maxfines, default_flg) values (@p0, @p2, 0, false);" &

@@ -118,8 +118,7 @@ Partial Public Class myLibrary_Circulation_ViewMem
             lCell2 = New TableCell()
             lLabel2 = New Label()
             lLabel2.ID = "lblCount" & i.ToString()
-            ' Counts every copy whose MemberID is this member. lCollect(i).CollectID is passed in,
-            ' but the search only sets MemberID.
+            ' Counts the copies whose MemberID is this member and whose record is in this collection.
             lLabel2.Text = getCountBorrow(hdnMemID.Value, lCollect(i).CollectID)
             lCell2.Controls.Add(lLabel2)
 
@@ -155,7 +154,7 @@ Partial Public Class myLibrary_Circulation_ViewMem
     Private Function getCountBorrow(ByVal memID As String, ByVal collectID As String) As String
         Dim lBiblioCopy As New BiblioCopy
         lBiblioCopy.MemberID = memID
-        Dim lBiblioCopys As BiblioCopy() = BiblioCopy.Search(lBiblioCopy)
+        Dim lBiblioCopys As BiblioCopy() = Array.FindAll(BiblioCopy.Search(lBiblioCopy), Function(c) Biblio.Get(c.BibID).CollectID = collectID)
 
         If lBiblioCopys.Length > 0 Then
             Return lBiblioCopys.Length.ToString
