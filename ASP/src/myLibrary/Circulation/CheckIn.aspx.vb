@@ -53,8 +53,14 @@ Public Class myLibrary_Circulation_CheckIn
         bc.DueBackDate = Nothing
 
         Try
-            bsh.Insert()
-            bc.Update()
+            ' The history row and the copy's new status are saved together, or neither is.
+            Using conn As New SqlClient.SqlConnection(New Classes.Utilities.ConnString().ConnectString)
+                conn.Open()
+                Dim tran As SqlClient.SqlTransaction = conn.BeginTransaction()
+                bsh.Insert(tran)
+                bc.Update(tran)
+                tran.Commit()
+            End Using
             FillShelving(grdShelveList)
         Catch
             Classes.Utilities.Alert.Show("Unable to shelve the copy with this Barcode!")
