@@ -87,4 +87,18 @@ Public Class EntryTests
             Next
         End Try
     End Sub
+
+    <Fact>
+    Public Sub EditingAStudentOfAnotherReligionShowsItsDenomination()
+        Dim id As String = "RS" & DateTime.Now.Ticks.ToString().Substring(10)
+        site.Sql("insert into velveria.denomination (relid, denomination, sortorder) select id, @p0, 1 from velveria.religion where religion = 'Muslim';" &
+                 "insert into pupil.students (studentid, schoolid, surname, firstname, gender, religion, denomination, dob, doa) " &
+                 "values (@p0, 'SCH01', 'Bello', 'Ade', 'Male', 'Muslim', @p0, '2010-01-01', '2020-01-01')", id)
+        Try
+            Dim page As Answer = site.SignedIn(site.AdminID, "Administrator").Get("/myRecords/Students/Add.aspx?StudentID=" & id)
+            Assert.Matches("<option selected=""selected"" value=""\d+"">" & id & "<", page.Body)
+        Finally
+            site.Sql("delete from pupil.students where studentid = @p0; delete from velveria.denomination where denomination = @p0", id)
+        End Try
+    End Sub
 End Class

@@ -102,6 +102,8 @@ Partial Class myRecords_Students_Add
             dbDOB.SelectedDate = objStd.Dob.Value
             txtNotes.Text = objStd.Notes
             drpReligion.SelectedValue = Utilities.FieldNames.RelgionID(objStd.Religion)
+            ' The denomination list is refilled for the student's religion before its value is set.
+            drpReligion_SelectedIndexChanged(Nothing, Nothing)
             dopDeno.SelectedValue = Utilities.FieldNames.DenominationID(objStd.Denomination)
             txtPrevSch.Text = objStd.PrevSch
             txtPreClass.Text = objStd.PrevClass
