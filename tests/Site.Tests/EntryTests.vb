@@ -1,4 +1,4 @@
-''' <summary>Entry pages of the setups and the cashier: what they store, and what they refuse.</summary>
+''' <summary>Entry pages of the setups, the cashier and the student records: what they store, and what they refuse.</summary>
 <Collection("Site")>
 Public Class EntryTests
     Private ReadOnly site As Site
@@ -99,6 +99,28 @@ Public Class EntryTests
             Assert.Matches("<option selected=""selected"" value=""\d+"">" & id & "<", page.Body)
         Finally
             site.Sql("delete from pupil.students where studentid = @p0; delete from velveria.denomination where denomination = @p0", id)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StudentThatCannotBeDeletedKeepsGuardianAndEmergencyContact()
+        Dim id As String = "DS" & DateTime.Now.Ticks.ToString().Substring(10)
+        ' Another record still refers to the student, so the student's own delete is refused.
+        site.Sql("insert into pupil.students (studentid, schoolid, surname, firstname) values (@p0, 'SCH01', 'Kept', 'Ama');" &
+                 "insert into pupil.guardian (studentid, schoolid, guardname) values (@p0, 'SCH01', 'Kofi');" &
+                 "insert into velveria.emergencycontact (studentid, schoolid, contactname) values (@p0, 'SCH01', 'Esi');" &
+                 "insert into velveria.studentclasses (studentid, schoolid, termid) values (@p0, 'SCH01', 'TE001');" &
+                 "alter table velveria.studentclasses add constraint del_" & id.ToLower() & " foreign key (studentid, schoolid) references pupil.students (studentid, schoolid) not valid", id)
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            Dim page As Answer = b.Post(b.Get("/myRecords/Students/Del.aspx"), New Dictionary(Of String, String) From {{"txtStudentID", id}, {"btnDel", "Delete"}})
+            Assert.Contains("Record cannot be Deleted!", page.Body)
+            Assert.Equal(1, site.Sql("select * from pupil.guardian where studentid = @p0", id).Rows.Count)
+            Assert.Equal(1, site.Sql("select * from velveria.emergencycontact where studentid = @p0", id).Rows.Count)
+        Finally
+            site.Sql("alter table velveria.studentclasses drop constraint del_" & id.ToLower() & ";" &
+                     "delete from velveria.studentclasses where studentid = @p0; delete from velveria.emergencycontact where studentid = @p0;" &
+                     "delete from pupil.guardian where studentid = @p0; delete from pupil.students where studentid = @p0", id)
         End Try
     End Sub
 End Class

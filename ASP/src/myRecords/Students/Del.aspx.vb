@@ -13,27 +13,34 @@ Partial Public Class myRecords_Students_Del
         Try
             'try to get the student
             Dim std As Students = Students.Get(stdID, schoolID)
+            ' The three deletes share one transaction, so a student that cannot be deleted keeps its guardian and emergency contact.
+            Dim cn As New SqlClient.SqlConnection(New ConnString().ConnectString)
+            cn.Open()
+            Dim tr As SqlClient.SqlTransaction = cn.BeginTransaction()
             'Try get and delete GuarDian
             Try
                 Dim g As Guardian = Guardian.Get(std.StudentID, schoolID)
-                g.Delete()
+                g.Delete(tr)
 
             Catch
             End Try
             'Try get and delete EmergencyContact
             Try
                 Dim e1 As EmergencyContact = EmergencyContact.Get(std.StudentID, schoolID)
-                e1.Delete()
+                e1.Delete(tr)
             Catch
             End Try
             'finally, try to delete the student
             Try
-                std.Delete()
+                std.Delete(tr)
+                tr.Commit()
                 txtStudentID.Text = ""
                 Alert.Show("Record Successfully Deleted!")
             Catch
+                tr.Rollback()
                 Alert.Show("Student has some Sensitive Data, Record cannot be Deleted!")
             End Try
+            cn.Close()
         Catch ex As Exception
             pnlError.Visible = True
             lblError.Text = "StudentID could Not be found, please enter StudentID or Search for it"
