@@ -41,6 +41,17 @@ namespace Supporters.Tests
         }
 
         [Fact]
+        public async Task AProfileWithoutABirthdayStillShows()
+        {
+            var s = await api.NewSupporter("Ann");
+            await api.Post(s, "supporters/supporter/save", new { firstname = "Ann", surname = "Lee", email_address = s.Email });
+            var home = await SignedIn(s);
+            Tap(home.ToolbarItems[0]);
+            var profile = WaitForPage<ProfilePage>();
+            WaitFor(() => Find<Entry>(profile, "txtEmailAddress").Text == s.Email, "the profile after the birthday");
+        }
+
+        [Fact]
         public async Task EmailSettingsAndConsents()
         {
             var s = await api.NewSupporter();

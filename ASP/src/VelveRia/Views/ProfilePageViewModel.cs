@@ -126,9 +126,9 @@ namespace VelveRia.Views
                         Surname = result.surname;
                         IdNumber = result.id_number;
                         PassportNumber = result.passport_number;
-                        // DateTime.Parse uses the current culture and throws if the server date is
-                        // null or unparseable.
-                        Birthday = DateTime.Parse(result.date_of_birth);
+                        // Parsed in the current culture; a null or unparseable server date leaves
+                        // the birthday as it was.
+                        if (DateTime.TryParse(result.date_of_birth, out DateTime birthday)) Birthday = birthday;
                         EmailAddress = result.email_address;
                         CellphoneNumber = result.cellno;
                     });
