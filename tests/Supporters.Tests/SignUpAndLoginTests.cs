@@ -148,5 +148,39 @@ namespace Supporters.Tests
             Assert.Same(login, CurrentPage);
             Assert.Equal(string.Empty, Preferences.Get("AuthenticationToken", string.Empty));
         }
+
+        [Fact]
+        public async Task ARefusedLoginIsSentOnce()
+        {
+            var port = new System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, 0);
+            port.Start();
+            string host = $"http://127.0.0.1:{((System.Net.IPEndPoint)port.LocalEndpoint).Port}/";
+            port.Stop();
+            var server = new System.Net.HttpListener { Prefixes = { host } };
+            server.Start();
+            int sent = 0;
+            _ = Task.Run(async () =>
+            {
+                while (true)
+                {
+                    var context = await server.GetContextAsync();
+                    sent++;
+                    context.Response.StatusCode = 401;
+                    context.Response.Close();
+                }
+            });
+            string apiHost = VelveRia.Data.RESTClient.APIHost;
+            VelveRia.Data.RESTClient.APIHost = host;
+            try
+            {
+                Assert.False(await VelveRia.Services.IdentityService.Login("1234", "wrong password"));
+                Assert.Equal(1, sent);
+            }
+            finally
+            {
+                VelveRia.Data.RESTClient.APIHost = apiHost;
+                server.Close();
+            }
+        }
     }
 }

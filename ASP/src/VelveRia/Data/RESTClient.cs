@@ -316,6 +316,8 @@ namespace VelveRia.Data
                                         restResponse.RESTResultType = RESTResultTypes.Error;
                                         break;
                                 }
+                                // The server has answered, so the request is not sent again.
+                                done = true;
                             }
                         }
                     }
@@ -375,7 +377,7 @@ namespace VelveRia.Data
 
         /// <summary>
         /// Sends a GET using the same URL handling, attempt count, pauses and status mapping as
-        /// PostAsync.
+        /// PostAsync; unlike a POST, a GET is sent again after a non-success status too.
         /// </summary>
         public async Task<RESTResponse> GetAsync(string restUrl, Type objType, bool logoutOnAuthFailure = true)
         {
