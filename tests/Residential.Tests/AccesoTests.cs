@@ -71,6 +71,15 @@ namespace Residential.Tests
         }
 
         [Fact]
+        public void SubmissionsWithoutASessionAreRefused()
+        {
+            using (var sitio = new Sitio())
+            {
+                Assert.False((bool)sitio.Post("/Acceso/Primer_Ingreso", "Nombre", "Ana", "Login_Usuario", "ana", "Clave_Usuario", "ana123")["IsSuccess"]);
+            }
+        }
+
+        [Fact]
         public void MasterRefusedAtLoginOrByQrCodeGetsNoSession()
         {
             const string YaIngreso = "El usuario maestro ya realizo su proceso de 1er acceso, favor de usar el usuario y contraseña que generaron.";

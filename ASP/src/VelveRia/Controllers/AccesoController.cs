@@ -350,7 +350,6 @@ namespace velveRia.Controllers
             if (Bit_Datos == "1") datos = 1;
 
             Acceso acceso = SessionHelper.DatosEntrada();
-            acceso.Codigo_Residencia = 1234;
             Residente residente = new Residente();
             residente.Nombre = Nombre;
             residente.Ap_Materno = Ap_Materno;
