@@ -76,6 +76,7 @@ namespace Residential.Tests
             using (var sitio = new Sitio())
             {
                 Assert.False((bool)sitio.Post("/Acceso/Primer_Ingreso", "Nombre", "Ana", "Login_Usuario", "ana", "Clave_Usuario", "ana123")["IsSuccess"]);
+                Assert.Equal("/Acceso", (string)sitio.Post("/Acceso/Cambio_Clave", "pCveAnterior", "residente123", "pCveNueva", "nueva456")["Message"]);
             }
         }
 

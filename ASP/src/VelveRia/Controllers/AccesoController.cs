@@ -150,6 +150,8 @@ namespace velveRia.Controllers
         public ActionResult Cambio_Clave(string pCveAnterior, string pCveNueva)
         {
             Acceso acceso = SessionHelper.DatosEntrada();
+            if (acceso == null)
+                return Json(new Response { IsSuccess = true, Message = Url.Content("~/Acceso"), Id = -1, responseText = "" }, JsonRequestBehavior.AllowGet);
             AccesoBL dataAccess = new AccesoBL();
             Encriptar_DesEncriptar.CCryptorEngine ObjEncriptar = new Encriptar_DesEncriptar.CCryptorEngine();
 
