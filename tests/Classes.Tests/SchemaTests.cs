@@ -28,6 +28,7 @@ namespace Classes.Tests
         const string Cleanup = @"
 delete from myfinance.feespayment where paymentid like 'ZT%';
 delete from velveria.studentclasses where studentid like 'ZT%';
+delete from velveria.assessment where assessment_id like 'ZT%';
 delete from velveria.feessetup where feesid like 'ZT%';
 delete from velveria.classes where classid like 'ZT%';
 delete from pupil.students where studentid like 'ZT%';
@@ -257,6 +258,21 @@ delete from velveria.users where userid like 'ZT%'";
             FundManager.feesItemsList.Rows.RemoveAt(1);
             Assert.True(FundManager.save("ZTT1"));
             Assert.Equal(new[] { "ZTF2" }, stored());
+        }
+
+        /// <summary>The marks helper's update saves the new marks of the student's assessment.</summary>
+        [Fact]
+        public void MarksUpdateSavesTheNewMarks()
+        {
+            db.Execute("insert into velveria.assessment (assessment_id, student_id, school_id, courseid, termid, marks) values ('ZTA1', 'ZT801', 'SCH01', 'ZTM1', 'TE001', 40)");
+            Type helper = typeof(VelveRia.Classes.Utilities.Services.DataUtil).Assembly.GetType("VelveRia.Classes.Utilities.Services.clsHelper");
+            helper.GetMethod("PerformUpdate").Invoke(Activator.CreateInstance(helper), new object[] { 75m, "ZT801", "TE001", "SCH01", "ZTM1", "ZTA1" });
+
+            using (var connection = new SqlConnection(ConfigurationManager.ConnectionStrings["VelveRiaConn"].ConnectionString))
+            {
+                connection.Open();
+                Assert.Equal(75m, Convert.ToDecimal(new SqlCommand("select marks from velveria.assessment where assessment_id = 'ZTA1'", connection).ExecuteScalar()));
+            }
         }
 
         /// <summary>The report page's permitted-students report for one class lists that class's students only.</summary>

@@ -112,16 +112,16 @@ namespace VelveRia.Classes.Utilities.Services
         /// </summary>
         [DataObjectMethod
         (DataObjectMethodType.Update, true)]
-        public void PerformUpdate(Decimal Marks, string StudentID, string ExamID, string SchoolID, string CourseID, string AssessmentID)
+        public void PerformUpdate(Decimal Marks, string StudentID, string TermID, string SchoolID, string CourseID, string AssessmentID)
         {
             SqlConnection objConnect = new SqlConnection(connectionString);
             SqlCommand objCmd = new SqlCommand();
             objCmd.Connection = objConnect;
-            objCmd.CommandText = "velveria.GetMarksForClass";
+            objCmd.CommandText = "velveria.UpdateAssessmentMarks";
             objCmd.CommandType = CommandType.StoredProcedure;
             objCmd.Parameters.Add(new SqlParameter("@marks", SqlDbType.Decimal)).Value = Marks;
             objCmd.Parameters.Add(new SqlParameter("@studentID", SqlDbType.VarChar, 50)).Value = StudentID;
-            objCmd.Parameters.Add(new SqlParameter("@examID", SqlDbType.VarChar, 50)).Value = ExamID;
+            objCmd.Parameters.Add(new SqlParameter("@termID", SqlDbType.VarChar, 50)).Value = TermID;
             objCmd.Parameters.Add(new SqlParameter("@schoolID", SqlDbType.VarChar, 50)).Value = SchoolID;
             objCmd.Parameters.Add(new SqlParameter("@courseID", SqlDbType.VarChar, 50)).Value = CourseID;
             objCmd.Parameters.Add(new SqlParameter("@assessmentID", SqlDbType.VarChar, 50)).Value = AssessmentID;
