@@ -140,6 +140,24 @@ Public Class PageTests
     End Sub
 
     <Fact>
+    Public Sub TeachersRemarkLinksKeepThePostedTermInsideTheLink()
+        Dim id As String = "TR" & DateTime.Now.Ticks.ToString().Substring(10)
+        site.Sql("INSERT INTO velveria.Classes (ClassID, SchoolID, ClassName) VALUES (@p0, 'SCH01', @p0);" &
+                 "INSERT INTO velveria.ClassesTeacherHistory (ClassID, SchoolID, TermID, TeacherID) VALUES (@p0, 'SCH01', 'TE001', @p1);" &
+                 "INSERT INTO pupil.Students (StudentID, SchoolID, Surname, FirstName) VALUES (@p0, 'SCH01', 'Adjei', 'Kwame');" &
+                 "INSERT INTO velveria.StudentClasses (StudentID, SchoolID, ClassID, TermID) VALUES (@p0, 'SCH01', @p0, 'TE001')", id, site.AdminID)
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            Dim page As Answer = b.Get("/myTeacher/Remarks/Default.aspx")
+            page = b.Post(page, New Dictionary(Of String, String) From {{"dopClass", id}, {"hdnTermID", "TE""1"}, {"btnSubmit", "Submit"}})
+            Assert.Contains("&TeID=TE&quot;1&Cl=" & id & """>Change</a>", page.Body)
+        Finally
+            site.Sql("DELETE FROM velveria.StudentClasses WHERE StudentID = @p0; DELETE FROM pupil.Students WHERE StudentID = @p0;" &
+                     "DELETE FROM velveria.ClassesTeacherHistory WHERE ClassID = @p0; DELETE FROM velveria.Classes WHERE ClassID = @p0", id)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SavingAfterDeletingTheIncomeTypeBeingEditedAddsItAnew()
         Dim id As String = "XT" & DateTime.Now.Ticks.ToString().Substring(10)
         site.Sql("insert into velveria.fundincometypes (typeid, schoolid, type) values (@p0, 'SCH01', 'Donations')", id)

@@ -376,11 +376,11 @@ Namespace ASP
 
         Private Sub __Render__control20(ByVal __w As HtmlTextWriter, ByVal parameterContainer As Control)
             parameterContainer.Controls(0).RenderControl(__w)
-            __w.Write(dopRemark.SelectedValue)
+            __w.Write(HttpUtility.HtmlAttributeEncode(dopRemark.SelectedValue))
             __w.Write("&TeID=")
-            __w.Write(hdnTermID.Value)
+            __w.Write(HttpUtility.HtmlAttributeEncode(hdnTermID.Value))
             __w.Write("&Cl=")
-            __w.Write(dopClass.SelectedValue)
+            __w.Write(HttpUtility.HtmlAttributeEncode(dopClass.SelectedValue))
             __w.Write(""">Change</a>" & vbCrLf & "                ")
         End Sub
 
