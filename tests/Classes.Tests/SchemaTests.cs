@@ -267,12 +267,7 @@ delete from velveria.users where userid like 'ZT%'";
             db.Execute("insert into velveria.assessment (assessment_id, student_id, school_id, courseid, termid, marks) values ('ZTA1', 'ZT801', 'SCH01', 'ZTM1', 'TE001', 40)");
             Type helper = typeof(VelveRia.Classes.Utilities.Services.DataUtil).Assembly.GetType("VelveRia.Classes.Utilities.Services.clsHelper");
             helper.GetMethod("PerformUpdate").Invoke(Activator.CreateInstance(helper), new object[] { 75m, "ZT801", "TE001", "SCH01", "ZTM1", "ZTA1" });
-
-            using (var connection = new SqlConnection(ConfigurationManager.ConnectionStrings["VelveRiaConn"].ConnectionString))
-            {
-                connection.Open();
-                Assert.Equal(75m, Convert.ToDecimal(new SqlCommand("select marks from velveria.assessment where assessment_id = 'ZTA1'", connection).ExecuteScalar()));
-            }
+            Assert.Equal(75m, School.Assessment.Get("ZTA1", "ZT801", "SCH01", "ZTM1", "TE001").Marks);
         }
 
         /// <summary>The report page's permitted-students report for one class lists that class's students only.</summary>
