@@ -89,6 +89,22 @@ Public Class EntryTests
     End Sub
 
     <Fact>
+    Public Sub NewSchoolYearIsSavedWhenAnotherSchoolHasTheSameYear()
+        Dim id As String = "SY" & DateTime.Now.Ticks.ToString().Substring(10)
+        ' Another school, of ID id, already has a year of that text.
+        site.Sql("insert into velveria.schoolyear (schoolid, yearid, academicyear, abbrev, iscurrent) values (@p0, @p0, @p0, @p0, true)", id)
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            Dim page As Answer = b.Post(b.Get("/myAdministrator/Setups/schPeriods.aspx"), New Dictionary(Of String, String) From {
+                {"txtYear", id}, {"txtAbbr", id}, {"radisCurrent", "false"}, {"btnSave", "Save"}})
+            Assert.Contains("Saved Successfully", page.Body)
+            Assert.Equal(1, site.Sql("select * from velveria.schoolyear where schoolid = 'SCH01' and academicyear = @p0", id).Rows.Count)
+        Finally
+            site.Sql("delete from velveria.schoolyear where academicyear = @p0", id)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EditingAStudentOfAnotherReligionShowsItsDenomination()
         Dim id As String = "RS" & DateTime.Now.Ticks.ToString().Substring(10)
         site.Sql("insert into velveria.denomination (relid, denomination, sortorder) select id, @p0, 1 from velveria.religion where religion = 'Muslim';" &

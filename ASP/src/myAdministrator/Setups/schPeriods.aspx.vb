@@ -71,8 +71,8 @@ Partial Class myAdministrator_Setups_schPeriods
         sch.Abbrev = str.Title(txtAbbr.Text)
         sch.IsCurrent = Convert.ToBoolean(radisCurrent.SelectedValue)
         If hdnID.Value.Length <= 0 Then
-            ' Only new records are checked. Any year with the same text blocks the insert, while
-            ' updates skip the check.
+            ' Only new records are checked. Any year of this school with the same text blocks the
+            ' insert, while updates skip the check.
             If Not yearExists(sch.AcademicYear) Then
                 sch.Insert()
                 Classes.Utilities.Alert.Show("Saved Successfully")
@@ -96,6 +96,7 @@ Partial Class myAdministrator_Setups_schPeriods
 
     Private Function yearExists(ByVal year As String) As Boolean
         Dim sch As New Classes.Data.School.SchoolYear
+        sch.SchoolID = (New Classes.Utilities.GetUser()).SchoolID
         sch.AcademicYear = year
         Dim years As Classes.Data.School.SchoolYear() = Classes.Data.School.SchoolYear.Search(sch)
         If years.Length > 0 Then
