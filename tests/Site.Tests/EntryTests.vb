@@ -105,6 +105,25 @@ Public Class EntryTests
     End Sub
 
     <Fact>
+    Public Sub SchoolYearMarkedCurrentThatExistsAlreadyKeepsTheCurrentYear()
+        Dim id As String = "SY" & DateTime.Now.Ticks.ToString().Substring(10)
+        Dim current As Data.DataTable = site.Sql("select yearid from velveria.schoolyear where schoolid = 'SCH01' and iscurrent")
+        site.Sql("insert into velveria.schoolyear (schoolid, yearid, academicyear, abbrev, iscurrent) values ('SCH01', @p0, @p0, @p0, false)", id)
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            Dim page As Answer = b.Post(b.Get("/myAdministrator/Setups/schPeriods.aspx"), New Dictionary(Of String, String) From {
+                {"txtYear", id}, {"txtAbbr", id}, {"radisCurrent", "true"}, {"btnSave", "Save"}})
+            Assert.Contains("School Year already exists", page.Body)
+            Assert.Equal(current.Rows(0)(0), site.Sql("select yearid from velveria.schoolyear where schoolid = 'SCH01' and iscurrent").Rows(0)(0))
+        Finally
+            site.Sql("delete from velveria.schoolyear where academicyear = @p0", id)
+            For Each row As Data.DataRow In current.Rows
+                site.Sql("update velveria.schoolyear set iscurrent = true where schoolid = 'SCH01' and yearid = @p0", row(0))
+            Next
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EditingAStudentOfAnotherReligionShowsItsDenomination()
         Dim id As String = "RS" & DateTime.Now.Ticks.ToString().Substring(10)
         site.Sql("insert into velveria.denomination (relid, denomination, sortorder) select id, @p0, 1 from velveria.religion where religion = 'Muslim';" &

@@ -63,8 +63,9 @@ Partial Class myAdministrator_Setups_schPeriods
             sch.YearID = genID.getID(3, "velveria")
         End If
         ' Clears the current flag on this school's other years, so the year saved here becomes the
-        ' only current one.
-        If Convert.ToBoolean(radisCurrent.SelectedValue) Then
+        ' only current one. A new year whose text this school already has is not saved below, so the
+        ' school's current year is then left as it is.
+        If Convert.ToBoolean(radisCurrent.SelectedValue) AndAlso (hdnID.Value.Length > 0 OrElse Not yearExists(txtYear.Text.Trim())) Then
             resetRemarks(sch.SchoolID)
         End If
         sch.AcademicYear = txtYear.Text.Trim()
