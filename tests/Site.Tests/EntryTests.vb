@@ -89,6 +89,22 @@ Public Class EntryTests
     End Sub
 
     <Fact>
+    Public Sub EditedTermWithNoStoredDatesIsUpdatedNotAddedAgain()
+        Dim id As String = "TD" & DateTime.Now.Ticks.ToString().Substring(10)
+        site.Sql("insert into velveria.term (termid, schoolid, yearid, termname, iscurrent, sortindex) values (@p0, 'SCH01', 'ACY001', @p0, false, 9)", id)
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            b.Post(b.Get("/myAdministrator/Setups/Terms.aspx?ID=" & id & "&yID=ACY001"), New Dictionary(Of String, String) From {
+                {"dopSchYear", "ACY001"}, {"txtTerm", id}, {"bdpBeginningDate", "2027-01-04"}, {"bdpEndingDate", "2027-04-02"},
+                {"txtSIndex", "9"}, {"radCurrent", "false"}, {"btnSave", "Save"}})
+            Assert.Equal(1, site.Sql("select * from velveria.term where termname = @p0", id).Rows.Count)
+            Assert.Equal(New DateTime(2027, 1, 4), CDate(site.Sql("select beginningdate from velveria.term where termid = @p0", id).Rows(0)(0)))
+        Finally
+            site.Sql("delete from velveria.term where termname = @p0", id)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub NewSchoolYearIsSavedWhenAnotherSchoolHasTheSameYear()
         Dim id As String = "SY" & DateTime.Now.Ticks.ToString().Substring(10)
         ' Another school, of ID id, already has a year of that text.

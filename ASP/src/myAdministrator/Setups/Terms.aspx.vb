@@ -48,10 +48,9 @@ Partial Class myAdministrator_Setups_Terms
 
         Dim obj As VelveRia.Classes.Data.School.Term = VelveRia.Classes.Data.School.Term.Get(termID, str, yearID)
         dopSchYear.SelectedValue = obj.YearID
-        ' .Value throws when the stored date is empty; Page_Load's empty Catch then leaves the
-        ' remaining fields unfilled.
-        bdpBeginningDate.SelectedValue = obj.BeginningDate.Value
-        bdpEndingDate.SelectedValue = obj.EndingDate.Value
+        ' An empty stored date leaves its picker empty.
+        bdpBeginningDate.SelectedValue = obj.BeginningDate
+        bdpEndingDate.SelectedValue = obj.EndingDate
         txtTerm.Text = obj.TermName
         txtSIndex.Text = obj.SortIndex.ToString()
         ' The radio items use lowercase values, while Boolean.ToString gives "True" or "False".
