@@ -13,6 +13,7 @@ using VelveRia.Classes.Data.Library;
 using VelveRia.Classes.Data.Logic.iLibrary;
 using VelveRia.Classes.Logic.Fund;
 using VelveRia.Classes.Reports;
+using Fees = VelveRia.Classes.Utilities.FeesSetupManager.FeesSetupManager;
 using Xunit;
 using School = VelveRia.Classes.Data.School;
 
@@ -29,7 +30,8 @@ namespace Classes.Tests
 delete from myfinance.feespayment where paymentid like 'ZT%';
 delete from velveria.studentclasses where studentid like 'ZT%';
 delete from velveria.assessment where assessment_id like 'ZT%';
-delete from velveria.feessetup where feesid like 'ZT%';
+delete from velveria.feessetup where feesid like 'ZT%' or classid like 'ZT%';
+delete from velveria.feesitems where feesitemid like 'ZT%';
 delete from velveria.classes where classid like 'ZT%';
 delete from pupil.students where studentid like 'ZT%';
 delete from myfinance.banks where bankid like 'ZT%';
@@ -287,6 +289,46 @@ delete from velveria.users where userid like 'ZT%'";
             DataTable permitted = new eReports().rptPermitStudents("ZTCZT701", null, true).Tables["rptPermitStudents"];
 
             Assert.Equal("ZT701", Assert.Single(permitted.Rows.Cast<DataRow>())["StudentID"]);
+        }
+
+        /// <summary>
+        /// The fees setup page's save in edit mode replaces the stored fees of the listed class. A save whose insert
+        /// is refused (a fee item no longer in the school's fee items, under a foreign key the test adds) keeps the
+        /// stored fees; a save of two fee items stores both.
+        /// </summary>
+        [Fact]
+        public void FeesSetupEditThatFailsKeepsTheClassesStoredFees()
+        {
+            db.SignIn("ZTU3", "SCH01");
+            db.Execute("insert into velveria.feesitems (feesitemid, schoolid, itemname) values ('ZTI1', 'SCH01', 'Tuition'), ('ZTI2', 'SCH01', 'Books');" +
+                "alter table velveria.feessetup add constraint zt_feesitem foreign key (feesitemid, schoolid) references velveria.feesitems (feesitemid, schoolid) not valid");
+            try
+            {
+                Func<string[]> stored = () => School.FeesSetup.Search(new School.FeesSetup { SchoolID = "SCH01", TermID = "ZTT3", ClassID = "ZTC3" })
+                    .Select(f => f.FeesItemID).OrderBy(f => f).ToArray();
+                Fees.setFeesItemColumns();
+                Fees.setclassItemColumns();
+                Fees.addToClasslist("ZTY3", "Term ZT", "Form ZT", false, "ZTT3", "ZTC3");
+                Fees.addToFeeslist("ZTI1", "Tuition", "100");
+                Fees.Mode = Fees.SaveMode.Add;
+                Assert.True(Fees.save());
+
+                Fees.setFeesItemColumns();
+                Fees.addToFeeslist("ZTI2", "Books", "20");
+                Fees.addToFeeslist("ZTI9", "Gone", "5");
+                Fees.Mode = Fees.SaveMode.Edit;
+                Assert.False(Fees.save());
+                Assert.Equal(new[] { "ZTI1" }, stored());
+
+                Fees.RemoveFeesItem(1);
+                Fees.addToFeeslist("ZTI1", "Tuition", "90");
+                Assert.True(Fees.save());
+                Assert.Equal(new[] { "ZTI1", "ZTI2" }, stored());
+            }
+            finally
+            {
+                db.Execute("alter table velveria.feessetup drop constraint zt_feesitem");
+            }
         }
     }
 }

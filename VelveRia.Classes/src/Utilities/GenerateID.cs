@@ -147,6 +147,15 @@ namespace VelveRia.Classes.Utilities
 			return this.prefix + new Utils().prefixZero(this.getNum(schema), zerolength) + this.surfix;
 		}
 
+		/// <summary>
+		/// Reads the largest number inside the given transaction, so numbers it has already inserted
+		/// are counted.
+		/// </summary>
+		public string getID(int zerolength, string schema, SqlTransaction transaction)
+		{
+			return this.prefix + new Utils().prefixZero(this.getNum(schema, transaction), zerolength) + this.surfix;
+		}
+
         public string getNewBarcodeNum(string TableName, string ColumnName)
         {
             int Len = 0;
@@ -209,7 +218,7 @@ namespace VelveRia.Classes.Utilities
 			return Count;
 		}
 		
-		private int getNum(string schema)
+		private int getNum(string schema, SqlTransaction transaction = null)
 		{
 			string SQLString = "";
 			int Count;
@@ -225,13 +234,14 @@ namespace VelveRia.Classes.Utilities
 				SQLString = "Select Max(Convert(int, SubString([" + this.field + "], " + this.startlength + " , " + this.endLength + " ))) from [" + schema + "].[" + this.table + "] ";
 			}
 			Count = 0;
-			SqlConnection Connection = new SqlConnection(this.connectionString);
-			SqlCommand Command = new SqlCommand(SQLString, Connection);
+			// Within a transaction the read runs on its connection, which stays open.
+			SqlConnection Connection = transaction == null ? new SqlConnection(this.connectionString) : transaction.Connection;
+			SqlCommand Command = new SqlCommand(SQLString, Connection, transaction);
 			Command.Parameters.AddWithValue("@Prefix", this.prefix);
 			
 			try
 			{
-				Connection.Open();
+				if (transaction == null) Connection.Open();
 				object Result = Command.ExecuteScalar();
 				Count = (Result == null || Result == DBNull.Value) ? 0 : (int)Result;
 			}
@@ -241,7 +251,7 @@ namespace VelveRia.Classes.Utilities
 			}
 			finally
 			{
-				Connection.Close();
+				if (transaction == null) Connection.Close();
 			}
 			
 			Count++;

@@ -289,25 +289,33 @@ namespace VelveRia.Classes.Utilities.FeesSetupManager
                         return false;
                 }
                 
-                if (Mode == SaveMode.Edit)
-                {
-                    if (!DeleteFees())
-                        return false;
-                }
-
                 string schoolID = new GetUser().SchoolID;
                 bool result = false;
                 FeesSetup fees = new FeesSetup();
                 StringFunctions sfun = new StringFunctions();
 
                 GenerateID feesID = new GenerateID("FS", "", "FeesSetup", "FeesID", 3, 6);
+                // The old fees are deleted and the new ones inserted in one transaction, so a save
+                // that fails keeps the fees as they were.
+                SqlConnection conn = new SqlConnection(new ConnString().ConnectString);
+                conn.Open();
+                SqlTransaction tran = conn.BeginTransaction();
                 try
                 {
+                    if (Mode == SaveMode.Edit)
+                    {
+                        if (!DeleteFees(tran))
+                        {
+                            tran.Rollback();
+                            return false;
+                        }
+                    }
+
                     for (int fes = 0; fes < _feesltemlist.Rows.Count; fes++)
                     {
                         for (int cla = 0; cla < _classltemlist.Rows.Count; cla++)
                         {
-                            fees.FeesID = feesID.getID(5, "velveria");
+                            fees.FeesID = feesID.getID(5, "velveria", tran);
                             fees.SchoolID = schoolID;
                             //item ID
                             fees.FeesItemID = _feesltemlist.Rows[fes][0].ToString();
@@ -320,14 +328,20 @@ namespace VelveRia.Classes.Utilities.FeesSetupManager
                             //add item amount
                             fees.Amount = double.Parse(_feesltemlist.Rows[fes][2].ToString());
 
-                            fees.Insert();
+                            fees.Insert(tran);
                         }
                     }
+                    tran.Commit();
                     result = true;
                 }
                 catch
                 {
+                    tran.Rollback();
                     result = false;
+                }
+                finally
+                {
+                    conn.Close();
                 }
                 return result;
             }
@@ -425,7 +439,7 @@ namespace VelveRia.Classes.Utilities.FeesSetupManager
         }
 
 
-        public static bool DeleteFees()
+        public static bool DeleteFees(SqlTransaction transaction)
         {
            DataUtil datutil = new DataUtil();
            string schoolID = new GetUser().SchoolID;
@@ -436,7 +450,7 @@ namespace VelveRia.Classes.Utilities.FeesSetupManager
                              +"'and termID='"+ SqlQuote(_classltemlist.Rows[i]["TermID"].ToString())
                              +"' and ClassID='"+SqlQuote(_classltemlist.Rows[i]["ClassID"].ToString())
                              +"' and Boarding='"+SqlQuote(_classltemlist.Rows[i]["Boarding"].ToString())+"'";
-                Valid = datutil.CustomUpdate(sql);
+                Valid = datutil.CustomUpdate(sql, transaction);
                 if (!Valid) break;
             }
                 return Valid;

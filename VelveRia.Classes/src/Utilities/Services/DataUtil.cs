@@ -730,6 +730,15 @@ namespace VelveRia.Classes.Utilities.Services
             }
             return status;
         }
+
+        /// <summary>
+        /// Runs the statement inside the given transaction, on its connection.
+        /// </summary>
+        public bool CustomUpdate(string sql, SqlTransaction transaction)
+        {
+            new SqlCommand(sql, transaction.Connection, transaction).ExecuteNonQuery();
+            return true;
+        }
         #endregion
     }
 }
