@@ -32,6 +32,7 @@ delete from velveria.studentclasses where studentid like 'ZT%';
 delete from velveria.assessment where assessment_id like 'ZT%';
 delete from velveria.feessetup where feesid like 'ZT%' or classid like 'ZT%';
 delete from velveria.feesitems where feesitemid like 'ZT%';
+delete from myfinance.additionalstudentfees where studentid like 'ZT%';
 delete from velveria.classes where classid like 'ZT%';
 delete from pupil.students where studentid like 'ZT%';
 delete from myfinance.banks where bankid like 'ZT%';
@@ -328,6 +329,40 @@ delete from velveria.users where userid like 'ZT%'";
             finally
             {
                 db.Execute("alter table velveria.feessetup drop constraint zt_feesitem");
+            }
+        }
+
+        /// <summary>
+        /// The student bill's additional fees in edit mode replace the student's stored ones for the term. A save
+        /// whose inserts are refused (a student not in the students table, under a foreign key the test adds) keeps
+        /// them; once the student is there, a save of two items stores both.
+        /// </summary>
+        [Fact]
+        public void AdditionalFeesEditThatFailsKeepsTheStudentsStoredFees()
+        {
+            db.SignIn("ZTU4", "SCH01");
+            db.Execute("insert into myfinance.additionalstudentfees (addfeesid, studentid, schoolid, termid, amount, itemname, credit) values ('ZTA1', 'ZT401', 'SCH01', 'ZTT4', 30, 'Bus', false);" +
+                "alter table myfinance.additionalstudentfees add constraint zt_student foreign key (studentid, schoolid) references pupil.students (studentid, schoolid) not valid");
+            try
+            {
+                Func<string[]> stored = () => School.AdditionalStudentFees.Search(new School.AdditionalStudentFees { SchoolID = "SCH01", TermID = "ZTT4", StudentID = "ZT401" })
+                    .Select(f => f.ItemName).OrderBy(f => f).ToArray();
+                Fees.TermID = "ZTT4";
+                Fees.StudentID = "ZT401";
+                Fees.setFeesItemColumns();
+                Fees.addToFeeslist("Lunch", "40");
+                Fees.addToFeeslist("Trip", "15");
+                Fees.Mode = Fees.SaveMode.Edit;
+                Assert.False(Fees.saveAdditionalFees());
+                Assert.Equal(new[] { "Bus" }, stored());
+
+                db.Execute("insert into pupil.students (studentid, schoolid, surname, firstname) values ('ZT401', 'SCH01', 'Ofori', 'Yaa')");
+                Assert.True(Fees.saveAdditionalFees());
+                Assert.Equal(new[] { "Lunch", "Trip" }, stored());
+            }
+            finally
+            {
+                db.Execute("alter table myfinance.additionalstudentfees drop constraint zt_student");
             }
         }
     }

@@ -130,7 +130,11 @@ Partial Public Class myFinance_Students_GroupAdditionalBill
                 For i As Integer = 0 To dt.Rows.Count - 1
                     'StudentID
                     Utilities.FeesSetupManager.FeesSetupManager.StudentID = dt.Rows(i).Item(0).ToString
-                    Utilities.FeesSetupManager.FeesSetupManager.saveAdditionalFees()
+                    If Not Utilities.FeesSetupManager.FeesSetupManager.saveAdditionalFees() Then
+                        pnlError.Visible = True
+                        lblError.Text = "Additional Fees could not be applied to student " & dt.Rows(i).Item(0).ToString
+                        Exit Sub
+                    End If
                 Next
                 Utilities.Alert.Show("Additional Fees Applied Successfully")
                 Response.AddHeader("REFRESH", "1, url='GroupAdditionalBill.aspx'")

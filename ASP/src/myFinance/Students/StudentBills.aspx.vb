@@ -180,6 +180,8 @@ Partial Public Class myFinance_Students_StudentBills
         If Utilities.FeesSetupManager.FeesSetupManager.saveAdditionalFees Then
             Utilities.FeesSetupManager.FeesSetupManager.Mode = Utilities.FeesSetupManager.FeesSetupManager.SaveMode.Edit
             Utilities.Alert.Show("Additional Fees Applied Successfully")
+        Else
+            Utilities.Alert.Show("Additional Fees could not be applied!")
         End If
     End Sub
 End Class

@@ -241,21 +241,29 @@ namespace VelveRia.Classes.Utilities.FeesSetupManager
             }
             else //add mode
             {
-                if (FeesSetupManager.Mode == SaveMode.Edit)
-                {
-                    if (!FeesSetupManager.DeleteAddFees())
-                        return false;
-                }
-             
                 string schoolID = new GetUser().SchoolID;
                 AdditionalStudentFees addfees = new AdditionalStudentFees();
                 GenerateID studentAdd = new GenerateID("AF", "", "AdditionalStudentFees", "AddFeesID", 3, 5);
+                // The old fees are deleted and the new ones inserted in one transaction, so a save
+                // that fails keeps the student's fees as they were.
+                SqlConnection conn = new SqlConnection(new ConnString().ConnectString);
+                conn.Open();
+                SqlTransaction tran = conn.BeginTransaction();
                 try
                 {
+                    if (FeesSetupManager.Mode == SaveMode.Edit)
+                    {
+                        if (!FeesSetupManager.DeleteAddFees(tran))
+                        {
+                            tran.Rollback();
+                            return false;
+                        }
+                    }
+
                     //Read Additional Fees rows
                     for (int fes = 0; fes < _feesltemlist.Rows.Count; fes++)
                     {
-                        addfees.AddFeesID = studentAdd.getID(3, "myfinance");
+                        addfees.AddFeesID = studentAdd.getID(3, "myfinance", tran);
                         addfees.SchoolID = schoolID;
                         addfees.TermID = FeesSetupManager.TermID; 
                         addfees.StudentID = FeesSetupManager.StudentID;
@@ -263,12 +271,18 @@ namespace VelveRia.Classes.Utilities.FeesSetupManager
                         //add item amount
                         addfees.Amount = double.Parse(_feesltemlist.Rows[fes]["Amount"].ToString());
                         addfees.ItemName = _feesltemlist.Rows[fes]["ItemName"].ToString();
-                        addfees.Insert();
+                        addfees.Insert(tran);
                     }
+                    tran.Commit();
                 }
                 catch
                 {
+                    tran.Rollback();
                     return false;
+                }
+                finally
+                {
+                    conn.Close();
                 }
                 return true;
             }
@@ -416,7 +430,7 @@ namespace VelveRia.Classes.Utilities.FeesSetupManager
             return datutil.CustomUpdate(sql);
         }
 
-        public static bool DeleteAddFees()
+        public static bool DeleteAddFees(SqlTransaction transaction)
         {
             string schoolID = new GetUser().SchoolID;
             AdditionalStudentFees studtrans = new AdditionalStudentFees();
@@ -428,7 +442,7 @@ namespace VelveRia.Classes.Utilities.FeesSetupManager
                 AdditionalStudentFees[] trans = AdditionalStudentFees.Search(studtrans);
                 for (int x = 0; x < trans.Length; x++)
                 {
-                    trans[x].Delete();
+                    trans[x].Delete(transaction);
                 }
             }
             catch
