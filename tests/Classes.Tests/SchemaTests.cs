@@ -13,6 +13,7 @@ using VelveRia.Classes.Data.Library;
 using VelveRia.Classes.Data.Logic.iLibrary;
 using VelveRia.Classes.Logic.Fund;
 using VelveRia.Classes.Reports;
+using VelveRia.Classes.Utilities;
 using Fees = VelveRia.Classes.Utilities.FeesSetupManager.FeesSetupManager;
 using Xunit;
 using School = VelveRia.Classes.Data.School;
@@ -33,6 +34,8 @@ delete from velveria.assessment where assessment_id like 'ZT%';
 delete from velveria.feessetup where feesid like 'ZT%' or classid like 'ZT%';
 delete from velveria.feesitems where feesitemid like 'ZT%';
 delete from myfinance.additionalstudentfees where studentid like 'ZT%';
+delete from velveria.classsubject where classid like 'ZT%';
+delete from velveria.subjects where subjectid like 'ZT%';
 delete from velveria.classes where classid like 'ZT%';
 delete from pupil.students where studentid like 'ZT%';
 delete from myfinance.banks where bankid like 'ZT%';
@@ -363,6 +366,35 @@ delete from velveria.users where userid like 'ZT%'";
             finally
             {
                 db.Execute("alter table myfinance.additionalstudentfees drop constraint zt_student");
+            }
+        }
+
+        /// <summary>
+        /// The class subjects page copies one class's subjects onto another in place of its own. A copy whose insert
+        /// is refused (a subject no longer in the school's subjects, under a foreign key the test adds) throws and
+        /// keeps the target's subjects; a copy of two subjects stores both.
+        /// </summary>
+        [Fact]
+        public void ClassSubjectsCopyThatFailsThrowsAndKeepsTheTargetsSubjects()
+        {
+            db.SignIn("ZTU5", "SCH01");
+            db.Execute("insert into velveria.subjects (subjectid, schoolid, subjectname) values ('ZTS1', 'SCH01', 'Maths'), ('ZTS3', 'SCH01', 'Music');" +
+                "insert into velveria.classsubject (classsubjid, schoolid, classid, subjectid) values ('ZTCS1', 'SCH01', 'ZTC5', 'ZTS1'), ('ZTCS2', 'SCH01', 'ZTC5', 'ZTS2'), ('ZTCS3', 'SCH01', 'ZTC6', 'ZTS3');" +
+                "alter table velveria.classsubject add constraint zt_subject foreign key (subjectid, schoolid) references velveria.subjects (subjectid, schoolid) not valid");
+            try
+            {
+                Func<string[]> target = () => School.ClassSubject.Search(new School.ClassSubject { SchoolID = "SCH01", ClassID = "ZTC6" })
+                    .Select(c => c.SubjectID).OrderBy(c => c).ToArray();
+                Assert.ThrowsAny<Exception>(() => new ClassesManager().saveSameClassSubjects("ZTC5", "ZTC6"));
+                Assert.Equal(new[] { "ZTS3" }, target());
+
+                db.Execute("insert into velveria.subjects (subjectid, schoolid, subjectname) values ('ZTS2', 'SCH01', 'English')");
+                new ClassesManager().saveSameClassSubjects("ZTC5", "ZTC6");
+                Assert.Equal(new[] { "ZTS1", "ZTS2" }, target());
+            }
+            finally
+            {
+                db.Execute("alter table velveria.classsubject drop constraint zt_subject");
             }
         }
     }

@@ -2,6 +2,7 @@ using System;
 using System.Data;
 using System.Web;
 using System.Security.Principal;
+using System.Data.SqlClient;
 
 using VelveRia.Classes.Data.School;
 using VelveRia.Classes.Utilities.Services;
@@ -196,8 +197,11 @@ namespace VelveRia.Classes.Utilities
             classSub.SchoolID = schoolID;
             classSub.ClassID = ClassID;
 
-            // Any failure is swallowed, so callers cannot tell a partial copy from a full one. The
-            // delete has already run by the time an insert fails.
+            // The delete and the inserts share one transaction: a failure keeps the target's
+            // subjects as they were and is passed to the caller.
+            SqlConnection conn = new SqlConnection(new ConnString().ConnectString);
+            conn.Open();
+            SqlTransaction tran = conn.BeginTransaction();
             try
             {
                 ClassSubject[] subjects = ClassSubject.Search(classSub);
@@ -206,29 +210,37 @@ namespace VelveRia.Classes.Utilities
                 {
                     // The delete happens only after the source list is known to be non-empty. This
                     // stops a copy from an empty class wiping the target.
-                    DeleteClassSubjects(onClassID);
+                    DeleteClassSubjects(onClassID, tran);
                     GenerateID genID = new GenerateID("CS", "", "ClassSubject", "ClassSubjID", 3, 5);
                     for (int i = 0; i < subjects.Length; i++)
                     {
                         // classSub is reused as the insert record. Each pass overwrites every key
                         // field before Insert.
-                        classSub.ClassSubjID = genID.getID(3, "velveria");
+                        classSub.ClassSubjID = genID.getID(3, "velveria", tran);
                         classSub.SchoolID = schoolID;
                         classSub.ClassID = onClassID;
                         classSub.SubjectID = subjects[i].SubjectID;
-                        classSub.Insert();
+                        classSub.Insert(tran);
                     }
                 }
+                tran.Commit();
             }
             catch
-            {}
+            {
+                tran.Rollback();
+                throw;
+            }
+            finally
+            {
+                conn.Close();
+            }
         }
 
-        private void DeleteClassSubjects(string ClassID)
+        private void DeleteClassSubjects(string ClassID, SqlTransaction transaction)
         {
             DataUtil seqUtil = new DataUtil();
             string sqlS = "DELETE FROM velveria.ClassSubject where ClassID='" + EscapeSql(ClassID) + "' and SchoolID = '" + EscapeSql(new GetUser().SchoolID) + "'";
-            seqUtil.CustomUpdate(sqlS);
+            seqUtil.CustomUpdate(sqlS, transaction);
         }
 
         /// <summary>

@@ -145,8 +145,14 @@ Public Class myAdministrator_Setups_ClassSubjectMatch
         For i = 0 To chkClasses.Items.Count - 1
             If chkClasses.Items(i).Selected = True Then
                 Dim selectedClassID As String = chkClasses.Items(i).Value
-                ' Each checked class receives the subjects of the class selected in dopClass.
-                nClass.saveSameClassSubjects(dopClass.SelectedValue, selectedClassID)
+                ' Each checked class receives the subjects of the class selected in dopClass. A class
+                ' whose copy fails keeps its subjects, and the classes after it are not applied.
+                Try
+                    nClass.saveSameClassSubjects(dopClass.SelectedValue, selectedClassID)
+                Catch
+                    Alert.Show("Subjects could not be applied to " & chkClasses.Items(i).Text & "!")
+                    Exit Sub
+                End Try
                 j = j + 1
             End If
         Next
