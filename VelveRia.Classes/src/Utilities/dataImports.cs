@@ -30,8 +30,8 @@ namespace VelveRia.Classes.Utilities
         }
 
         /// <summary>
-        /// Reads the first sheet of the workbook into a DataTable whose column names come from the
-        /// header row.
+        /// Reads the first worksheet the provider lists into a DataTable whose column names come from
+        /// the header row. The provider lists the worksheets by name, not in workbook order.
         /// </summary>
         public DataTable getExcelRecords(string fileName, string extension)//table as datatable for sql import
         {
@@ -45,9 +45,19 @@ namespace VelveRia.Classes.Utilities
                     excelConn.Open();
                     DataTable excelSheets = excelConn.GetOleDbSchemaTable(
                         OleDbSchemaGuid.Tables, null);
-                    // Column 2 of the Tables schema is TABLE_NAME, and only the first listed sheet
-                    // is read.
+                    // Column 2 of the Tables schema is TABLE_NAME, which lists named ranges too. A
+                    // worksheet's name ends in $ ($' when quoted), and only the first listed
+                    // worksheet is read.
                     string getSheetName = excelSheets.Rows[0][2].ToString();
+                    foreach (DataRow sheet in excelSheets.Rows)
+                    {
+                        string name = sheet[2].ToString();
+                        if (name.EndsWith("$") || name.EndsWith("$'"))
+                        {
+                            getSheetName = name;
+                            break;
+                        }
+                    }
                     string SqlValidR = "Select * FROM [" + getSheetName + "]";
                     excelCmd.CommandType = CommandType.Text;
                     excelCmd.Connection = excelConn;
