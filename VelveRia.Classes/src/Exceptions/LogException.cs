@@ -116,10 +116,10 @@ namespace velveRia.Classes.Exceptions
                     messageB.Subject = InstName() + " iCampus Error!";
                     
 
-                    // If "iCampus/" is absent, IndexOf returns -1 and Substring throws, so the
-                    // outer catch silently skips both e-mails.
+                    // The link starts with the referer up to "iCampus/"; without that segment it
+                    // starts with the scheme, host and port of this request.
                     int pos = referer.IndexOf("iCampus/");
-                    string prefix = referer.Substring(0, pos);
+                    string prefix = pos >= 0 ? referer.Substring(0, pos) : context.Request.Url.GetLeftPart(UriPartial.Authority);
                     string tgt = prefix + "/velveRia/myErrors/ErrDetail.aspx";
 
                     messageA.Body = logDetail + Environment.NewLine + "View Error: " + tgt + "?EvtId=" + evtId.ToString();
