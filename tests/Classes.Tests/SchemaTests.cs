@@ -13,6 +13,8 @@ using VelveRia.Classes.Data.Library;
 using VelveRia.Classes.Data.Logic.iLibrary;
 using VelveRia.Classes.Logic.Fund;
 using VelveRia.Classes.Reports;
+using VelveRia.Classes.Utilities;
+using Fees = VelveRia.Classes.Utilities.FeesSetupManager.FeesSetupManager;
 using Xunit;
 using School = VelveRia.Classes.Data.School;
 
@@ -29,7 +31,11 @@ namespace Classes.Tests
 delete from myfinance.feespayment where paymentid like 'ZT%';
 delete from velveria.studentclasses where studentid like 'ZT%';
 delete from velveria.assessment where assessment_id like 'ZT%';
-delete from velveria.feessetup where feesid like 'ZT%';
+delete from velveria.feessetup where feesid like 'ZT%' or classid like 'ZT%';
+delete from velveria.feesitems where feesitemid like 'ZT%';
+delete from myfinance.additionalstudentfees where studentid like 'ZT%';
+delete from velveria.classsubject where classid like 'ZT%';
+delete from velveria.subjects where subjectid like 'ZT%';
 delete from velveria.classes where classid like 'ZT%';
 delete from pupil.students where studentid like 'ZT%';
 delete from myfinance.banks where bankid like 'ZT%';
@@ -287,6 +293,109 @@ delete from velveria.users where userid like 'ZT%'";
             DataTable permitted = new eReports().rptPermitStudents("ZTCZT701", null, true).Tables["rptPermitStudents"];
 
             Assert.Equal("ZT701", Assert.Single(permitted.Rows.Cast<DataRow>())["StudentID"]);
+        }
+
+        /// <summary>
+        /// The fees setup page's save in edit mode replaces the stored fees of the listed class. A save whose insert
+        /// is refused (a fee item no longer in the school's fee items, under a foreign key the test adds) keeps the
+        /// stored fees; a save of two fee items stores both.
+        /// </summary>
+        [Fact]
+        public void FeesSetupEditThatFailsKeepsTheClassesStoredFees()
+        {
+            db.SignIn("ZTU3", "SCH01");
+            db.Execute("insert into velveria.feesitems (feesitemid, schoolid, itemname) values ('ZTI1', 'SCH01', 'Tuition'), ('ZTI2', 'SCH01', 'Books');" +
+                "alter table velveria.feessetup add constraint zt_feesitem foreign key (feesitemid, schoolid) references velveria.feesitems (feesitemid, schoolid) not valid");
+            try
+            {
+                Func<string[]> stored = () => School.FeesSetup.Search(new School.FeesSetup { SchoolID = "SCH01", TermID = "ZTT3", ClassID = "ZTC3" })
+                    .Select(f => f.FeesItemID).OrderBy(f => f).ToArray();
+                Fees.setFeesItemColumns();
+                Fees.setclassItemColumns();
+                Fees.addToClasslist("ZTY3", "Term ZT", "Form ZT", false, "ZTT3", "ZTC3");
+                Fees.addToFeeslist("ZTI1", "Tuition", "100");
+                Fees.Mode = Fees.SaveMode.Add;
+                Assert.True(Fees.save());
+
+                Fees.setFeesItemColumns();
+                Fees.addToFeeslist("ZTI2", "Books", "20");
+                Fees.addToFeeslist("ZTI9", "Gone", "5");
+                Fees.Mode = Fees.SaveMode.Edit;
+                Assert.False(Fees.save());
+                Assert.Equal(new[] { "ZTI1" }, stored());
+
+                Fees.RemoveFeesItem(1);
+                Fees.addToFeeslist("ZTI1", "Tuition", "90");
+                Assert.True(Fees.save());
+                Assert.Equal(new[] { "ZTI1", "ZTI2" }, stored());
+            }
+            finally
+            {
+                db.Execute("alter table velveria.feessetup drop constraint zt_feesitem");
+            }
+        }
+
+        /// <summary>
+        /// The student bill's additional fees in edit mode replace the student's stored ones for the term. A save
+        /// whose inserts are refused (a student not in the students table, under a foreign key the test adds) keeps
+        /// them; once the student is there, a save of two items stores both.
+        /// </summary>
+        [Fact]
+        public void AdditionalFeesEditThatFailsKeepsTheStudentsStoredFees()
+        {
+            db.SignIn("ZTU4", "SCH01");
+            db.Execute("insert into myfinance.additionalstudentfees (addfeesid, studentid, schoolid, termid, amount, itemname, credit) values ('ZTA1', 'ZT401', 'SCH01', 'ZTT4', 30, 'Bus', false);" +
+                "alter table myfinance.additionalstudentfees add constraint zt_student foreign key (studentid, schoolid) references pupil.students (studentid, schoolid) not valid");
+            try
+            {
+                Func<string[]> stored = () => School.AdditionalStudentFees.Search(new School.AdditionalStudentFees { SchoolID = "SCH01", TermID = "ZTT4", StudentID = "ZT401" })
+                    .Select(f => f.ItemName).OrderBy(f => f).ToArray();
+                Fees.TermID = "ZTT4";
+                Fees.StudentID = "ZT401";
+                Fees.setFeesItemColumns();
+                Fees.addToFeeslist("Lunch", "40");
+                Fees.addToFeeslist("Trip", "15");
+                Fees.Mode = Fees.SaveMode.Edit;
+                Assert.False(Fees.saveAdditionalFees());
+                Assert.Equal(new[] { "Bus" }, stored());
+
+                db.Execute("insert into pupil.students (studentid, schoolid, surname, firstname) values ('ZT401', 'SCH01', 'Ofori', 'Yaa')");
+                Assert.True(Fees.saveAdditionalFees());
+                Assert.Equal(new[] { "Lunch", "Trip" }, stored());
+            }
+            finally
+            {
+                db.Execute("alter table myfinance.additionalstudentfees drop constraint zt_student");
+            }
+        }
+
+        /// <summary>
+        /// The class subjects page copies one class's subjects onto another in place of its own. A copy whose insert
+        /// is refused (a subject no longer in the school's subjects, under a foreign key the test adds) throws and
+        /// keeps the target's subjects; a copy of two subjects stores both.
+        /// </summary>
+        [Fact]
+        public void ClassSubjectsCopyThatFailsThrowsAndKeepsTheTargetsSubjects()
+        {
+            db.SignIn("ZTU5", "SCH01");
+            db.Execute("insert into velveria.subjects (subjectid, schoolid, subjectname) values ('ZTS1', 'SCH01', 'Maths'), ('ZTS3', 'SCH01', 'Music');" +
+                "insert into velveria.classsubject (classsubjid, schoolid, classid, subjectid) values ('ZTCS1', 'SCH01', 'ZTC5', 'ZTS1'), ('ZTCS2', 'SCH01', 'ZTC5', 'ZTS2'), ('ZTCS3', 'SCH01', 'ZTC6', 'ZTS3');" +
+                "alter table velveria.classsubject add constraint zt_subject foreign key (subjectid, schoolid) references velveria.subjects (subjectid, schoolid) not valid");
+            try
+            {
+                Func<string[]> target = () => School.ClassSubject.Search(new School.ClassSubject { SchoolID = "SCH01", ClassID = "ZTC6" })
+                    .Select(c => c.SubjectID).OrderBy(c => c).ToArray();
+                Assert.ThrowsAny<Exception>(() => new ClassesManager().saveSameClassSubjects("ZTC5", "ZTC6"));
+                Assert.Equal(new[] { "ZTS3" }, target());
+
+                db.Execute("insert into velveria.subjects (subjectid, schoolid, subjectname) values ('ZTS2', 'SCH01', 'English')");
+                new ClassesManager().saveSameClassSubjects("ZTC5", "ZTC6");
+                Assert.Equal(new[] { "ZTS1", "ZTS2" }, target());
+            }
+            finally
+            {
+                db.Execute("alter table velveria.classsubject drop constraint zt_subject");
+            }
         }
     }
 }

@@ -241,21 +241,29 @@ namespace VelveRia.Classes.Utilities.FeesSetupManager
             }
             else //add mode
             {
-                if (FeesSetupManager.Mode == SaveMode.Edit)
-                {
-                    if (!FeesSetupManager.DeleteAddFees())
-                        return false;
-                }
-             
                 string schoolID = new GetUser().SchoolID;
                 AdditionalStudentFees addfees = new AdditionalStudentFees();
                 GenerateID studentAdd = new GenerateID("AF", "", "AdditionalStudentFees", "AddFeesID", 3, 5);
+                // The old fees are deleted and the new ones inserted in one transaction, so a save
+                // that fails keeps the student's fees as they were.
+                SqlConnection conn = new SqlConnection(new ConnString().ConnectString);
+                conn.Open();
+                SqlTransaction tran = conn.BeginTransaction();
                 try
                 {
+                    if (FeesSetupManager.Mode == SaveMode.Edit)
+                    {
+                        if (!FeesSetupManager.DeleteAddFees(tran))
+                        {
+                            tran.Rollback();
+                            return false;
+                        }
+                    }
+
                     //Read Additional Fees rows
                     for (int fes = 0; fes < _feesltemlist.Rows.Count; fes++)
                     {
-                        addfees.AddFeesID = studentAdd.getID(3, "myfinance");
+                        addfees.AddFeesID = studentAdd.getID(3, "myfinance", tran);
                         addfees.SchoolID = schoolID;
                         addfees.TermID = FeesSetupManager.TermID; 
                         addfees.StudentID = FeesSetupManager.StudentID;
@@ -263,12 +271,18 @@ namespace VelveRia.Classes.Utilities.FeesSetupManager
                         //add item amount
                         addfees.Amount = double.Parse(_feesltemlist.Rows[fes]["Amount"].ToString());
                         addfees.ItemName = _feesltemlist.Rows[fes]["ItemName"].ToString();
-                        addfees.Insert();
+                        addfees.Insert(tran);
                     }
+                    tran.Commit();
                 }
                 catch
                 {
+                    tran.Rollback();
                     return false;
+                }
+                finally
+                {
+                    conn.Close();
                 }
                 return true;
             }
@@ -289,25 +303,33 @@ namespace VelveRia.Classes.Utilities.FeesSetupManager
                         return false;
                 }
                 
-                if (Mode == SaveMode.Edit)
-                {
-                    if (!DeleteFees())
-                        return false;
-                }
-
                 string schoolID = new GetUser().SchoolID;
                 bool result = false;
                 FeesSetup fees = new FeesSetup();
                 StringFunctions sfun = new StringFunctions();
 
                 GenerateID feesID = new GenerateID("FS", "", "FeesSetup", "FeesID", 3, 6);
+                // The old fees are deleted and the new ones inserted in one transaction, so a save
+                // that fails keeps the fees as they were.
+                SqlConnection conn = new SqlConnection(new ConnString().ConnectString);
+                conn.Open();
+                SqlTransaction tran = conn.BeginTransaction();
                 try
                 {
+                    if (Mode == SaveMode.Edit)
+                    {
+                        if (!DeleteFees(tran))
+                        {
+                            tran.Rollback();
+                            return false;
+                        }
+                    }
+
                     for (int fes = 0; fes < _feesltemlist.Rows.Count; fes++)
                     {
                         for (int cla = 0; cla < _classltemlist.Rows.Count; cla++)
                         {
-                            fees.FeesID = feesID.getID(5, "velveria");
+                            fees.FeesID = feesID.getID(5, "velveria", tran);
                             fees.SchoolID = schoolID;
                             //item ID
                             fees.FeesItemID = _feesltemlist.Rows[fes][0].ToString();
@@ -320,14 +342,20 @@ namespace VelveRia.Classes.Utilities.FeesSetupManager
                             //add item amount
                             fees.Amount = double.Parse(_feesltemlist.Rows[fes][2].ToString());
 
-                            fees.Insert();
+                            fees.Insert(tran);
                         }
                     }
+                    tran.Commit();
                     result = true;
                 }
                 catch
                 {
+                    tran.Rollback();
                     result = false;
+                }
+                finally
+                {
+                    conn.Close();
                 }
                 return result;
             }
@@ -402,7 +430,7 @@ namespace VelveRia.Classes.Utilities.FeesSetupManager
             return datutil.CustomUpdate(sql);
         }
 
-        public static bool DeleteAddFees()
+        public static bool DeleteAddFees(SqlTransaction transaction)
         {
             string schoolID = new GetUser().SchoolID;
             AdditionalStudentFees studtrans = new AdditionalStudentFees();
@@ -414,7 +442,7 @@ namespace VelveRia.Classes.Utilities.FeesSetupManager
                 AdditionalStudentFees[] trans = AdditionalStudentFees.Search(studtrans);
                 for (int x = 0; x < trans.Length; x++)
                 {
-                    trans[x].Delete();
+                    trans[x].Delete(transaction);
                 }
             }
             catch
@@ -425,7 +453,7 @@ namespace VelveRia.Classes.Utilities.FeesSetupManager
         }
 
 
-        public static bool DeleteFees()
+        public static bool DeleteFees(SqlTransaction transaction)
         {
            DataUtil datutil = new DataUtil();
            string schoolID = new GetUser().SchoolID;
@@ -436,7 +464,7 @@ namespace VelveRia.Classes.Utilities.FeesSetupManager
                              +"'and termID='"+ SqlQuote(_classltemlist.Rows[i]["TermID"].ToString())
                              +"' and ClassID='"+SqlQuote(_classltemlist.Rows[i]["ClassID"].ToString())
                              +"' and Boarding='"+SqlQuote(_classltemlist.Rows[i]["Boarding"].ToString())+"'";
-                Valid = datutil.CustomUpdate(sql);
+                Valid = datutil.CustomUpdate(sql, transaction);
                 if (!Valid) break;
             }
                 return Valid;
