@@ -1,6 +1,7 @@
 Imports System.Data
+Imports System.Text.RegularExpressions
 
-''' <summary>The cashier's job of paying a student's fees.</summary>
+''' <summary>The cashier's jobs of paying a student's fees and fund, and of printing their receipts again.</summary>
 <Collection("Site")>
 Public Class PaymentTests
     Private ReadOnly site As Site
@@ -30,6 +31,40 @@ Public Class PaymentTests
             site.Sql("delete from myfinance.feespayment where trim(studentid) = @p0; delete from myfinance.itemizedfeespayments where trim(studentid) = @p0;" &
                      "delete from myfinance.itemizedfeespaymentsrpt where trim(studentid) = @p0; delete from velveria.reciepttemplates where id = @p0;" &
                      "delete from pupil.students where studentid = @p0", id)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReprintedFundReceiptsOfTwoUsersEachShowTheirOwnItems()
+        Dim id As String = "RP" & DateTime.Now.Ticks.ToString().Substring(10)
+        Dim students As String() = {id & "A", id & "B"}
+        For Each student In students
+            site.Sql("insert into pupil.students (studentid, schoolid, surname, firstname) values (@p0, 'SCH01', 'Mensah', 'Ama');" &
+                     "insert into myfinance.fundpayment (paymentid, studentid, schoolid, termid, amount, payee, paymentas, paymenttype, paymentdate, receiptno, cashierid, balance) " &
+                     "values (@p0, @p0, 'SCH01', 'TE001', 20, 'Ama', 'Sports', 'Cash', '2026-09-10', @p0, 'C1', 0);" &
+                     "insert into myfinance.itemizedfundpaymentsrpt (itemid, schoolid, studentid, termid, feesitemid, itemdesc, amount, receiptno, datepaid, paid) " &
+                     "values (@p0, 'SCH01', @p0, 'TE001', @p0, @p1, 20, @p0, '2026-09-10', 20)", student, "Levy of " & student)
+        Next
+        Try
+            ' Each user finds and prints a receipt before either opens the report the print leads to.
+            Dim reports As New List(Of String)
+            Dim browsers As New List(Of Browser)
+            For Each student In students
+                Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+                Dim found As Answer = b.Post(b.Get("/myFund/Students/Reprint.aspx"), New Dictionary(Of String, String) From {{"txtReceiptNo", student}, {"btnFindReceipt", "Find"}})
+                ' The row's Print button posts the grid back through __doPostBack with the row's Select argument.
+                Dim printed As Answer = b.PostBack(found, Regex.Match(found.Body, "[\w$]*\$grd").Value, New Dictionary(Of String, String), "Select$0")
+                reports.Add(Regex.Match(printed.Body, "window\.open\('" & Site.AppPath & "([^']*)'").Groups(1).Value)
+                browsers.Add(b)
+            Next
+            For i = 0 To 1
+                Dim report As String = browsers(i).Get(reports(i)).Body
+                Assert.Contains("<td>Levy of " & students(i) & "</td>", report)
+                Assert.DoesNotContain("<td>Levy of " & students(1 - i) & "</td>", report)
+            Next
+        Finally
+            site.Sql("delete from myfinance.itemizedfundpaymentsrpt where itemid like @p0; delete from myfinance.fundpayment where paymentid like @p0;" &
+                     "delete from pupil.students where studentid like @p0", id & "_")
         End Try
     End Sub
 End Class
