@@ -67,4 +67,32 @@ Public Class PaymentTests
                      "delete from pupil.students where studentid like @p0", id & "_")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub FundPaymentAfterFindingAStudentBroughtForwardPaysTheCurrentTermsFundItems()
+        Dim id As String = "FB" & DateTime.Now.Ticks.ToString().Substring(10)
+        ' A is not current and has a fund balance brought forward from another term; B is in a class this term.
+        site.Sql("insert into pupil.students (studentid, schoolid, surname, firstname) values (@p1, 'SCH01', 'Mensah', 'Ama'), (@p2, 'SCH01', 'Owusu', 'Kofi');" &
+                 "insert into myfinance.fundbalforward (studentid, schoolid, amount, credit, classid, termid) values (@p1, 'SCH01', 50, false, @p0, @p0);" &
+                 "insert into velveria.classcategory (categoryid, schoolid) values (@p0, 'SCH01');" &
+                 "insert into velveria.classes (classid, schoolid, classname, categoryid) values (@p0, 'SCH01', @p0, @p0);" &
+                 "insert into velveria.studentclasses (studentid, schoolid, classid, termid) values (@p2, 'SCH01', @p0, 'TE001');" &
+                 "insert into velveria.funditems (feesitemid, schoolid, itemname) values (@p0, 'SCH01', @p0);" &
+                 "insert into velveria.fundsetup (fundid, schoolid, termid, feesitemid, amount) values (@p0, 'SCH01', 'TE001', @p0, 100)", id, id & "A", id & "B")
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            Dim page As Answer = b.Post(b.Get("/myFund/Students/Pay.aspx"), New Dictionary(Of String, String) From {{"txtStudentID", id & "A"}, {"btnFind", "Find"}})
+            page = b.Post(page, New Dictionary(Of String, String) From {{"txtStudentID", id & "B"}, {"btnFind", "Find"}})
+            b.Post(page, New Dictionary(Of String, String) From {
+                {"txtStudentID", id & "B"}, {"txtPmtAmount", "100"}, {"txtPaymentAs", "Fund"}, {"txtpayee", "Kofi Owusu"}, {"btnPay", "[ Pay ]"}})
+            Dim items As DataTable = site.Sql("select feesitemid from myfinance.itemizedfundpayments where studentid = @p0", id & "B")
+            Assert.Equal({id}, items.Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()))
+        Finally
+            site.Sql("delete from myfinance.itemizedfundpaymentsrpt where studentid like @p0; delete from myfinance.itemizedfundpayments where studentid like @p0;" &
+                     "delete from myfinance.fundpayment where studentid like @p0; delete from myfinance.fundbalforward where studentid like @p0;" &
+                     "delete from velveria.studentclasses where studentid like @p0; delete from pupil.students where studentid like @p0;" &
+                     "delete from velveria.fundsetup where fundid = @p1; delete from velveria.funditems where feesitemid = @p1;" &
+                     "delete from velveria.classes where classid = @p1; delete from velveria.classcategory where categoryid = @p1", id & "_", id)
+        End Try
+    End Sub
 End Class
