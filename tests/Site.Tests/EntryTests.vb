@@ -123,4 +123,20 @@ Public Class EntryTests
                      "delete from pupil.guardian where studentid = @p0; delete from pupil.students where studentid = @p0", id)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub TeacherEmergencyContactThatCannotBeSavedIsReported()
+        Dim id As String = "TE" & DateTime.Now.Ticks.ToString().Substring(10)
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            Dim page As Answer = b.Get("/myRecords/Teacher/Emergency.aspx?TeacherID=" & id)
+            ' A contact saved for the teacher meanwhile, from another page, makes this page's insert fail.
+            site.Sql("insert into velveria.staffemergency (staffid, schoolid, contactname) values (@p0, 'SCH01', 'Esi')", id)
+            Dim saved As Answer = b.Post(page, New Dictionary(Of String, String) From {{"txtContactName", "Kofi"}, {"txtPhone", "0244000000"}, {"btnSubmit", "Next"}})
+            Assert.Equal(200, saved.Status)
+            Assert.Contains("The emergency contact could not be saved.", saved.Body)
+        Finally
+            site.Sql("delete from velveria.staffemergency where staffid = @p0", id)
+        End Try
+    End Sub
 End Class

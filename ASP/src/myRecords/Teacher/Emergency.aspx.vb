@@ -87,9 +87,10 @@ Partial Class myRecords_Teacher_Emergency
                 staff.Insert()
             End If
         Catch
+            Utilities.Alert.Show("The emergency contact could not be saved. Please try again.")
+            Return
         End Try
-        ' The redirect runs whether or not the save threw, because the exception is swallowed
-        ' above.
+        ' The redirect runs only when the save succeeded.
         Response.Redirect("StdPic.aspx?TeacherID=" & hdnStudentID.Value)
 
 
