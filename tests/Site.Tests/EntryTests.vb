@@ -125,6 +125,22 @@ Public Class EntryTests
     End Sub
 
     <Fact>
+    Public Sub StudentWithNoBirthOrAdmissionDateIsUpdatedInPlace()
+        Dim id As String = "ND" & DateTime.Now.Ticks.ToString().Substring(10)
+        site.Sql("insert into pupil.students (studentid, schoolid, surname, firstname, gender) values (@p0, 'SCH01', 'Owusu', 'Yaw', 'Male')", id)
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            b.Post(b.Get("/myRecords/Students/Add.aspx?StudentID=" & id), New Dictionary(Of String, String) From {
+                {"txtSurname", "Owusu"}, {"txtFirstName", "Yaw"}, {"radGender", "Male"}, {"dbDOB", "2011-03-04"}, {"dbDOA", "2021-09-06"}, {"btnContinue", "Next"}})
+            Dim saved As Data.DataTable = site.Sql("select dob, doa from pupil.students where studentid = @p0", id)
+            Assert.Equal(New DateTime(2011, 3, 4), CDate(saved.Rows(0)(0)))
+            Assert.Equal(New DateTime(2021, 9, 6), CDate(saved.Rows(0)(1)))
+        Finally
+            site.Sql("delete from pupil.students where studentid = @p0", id)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TeacherEmergencyContactThatCannotBeSavedIsReported()
         Dim id As String = "TE" & DateTime.Now.Ticks.ToString().Substring(10)
         Try

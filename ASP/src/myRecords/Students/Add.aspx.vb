@@ -98,8 +98,9 @@ Partial Class myRecords_Students_Add
             drpLanguage.SelectedValue = objStd.LanguageID
             radGender.SelectedValue = objStd.Gender
             drpCity.SelectedValue = objStd.CityID
-            dbDOA.SelectedDate = objStd.Doa.Value
-            dbDOB.SelectedDate = objStd.Dob.Value
+            ' A missing date leaves its picker empty, and the rest still loads.
+            dbDOA.SelectedValue = objStd.Doa
+            dbDOB.SelectedValue = objStd.Dob
             txtNotes.Text = objStd.Notes
             drpReligion.SelectedValue = Utilities.FieldNames.RelgionID(objStd.Religion)
             ' The denomination list is refilled for the student's religion before its value is set.
