@@ -245,4 +245,20 @@ Public Class PageTests
                      "delete from velveria.classgroups where groupid = @p0", id)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub GuardianTemplateWithNoColumnsSetUpSaysItWasNotLoaded()
+        Dim setup As DataTable = site.Sql("select columns from velveria.importsetup where schoolid = 'SCH01' and tablename = 'pupil.Guardian'")
+        site.Sql("delete from velveria.importsetup where schoolid = 'SCH01' and tablename = 'pupil.Guardian'")
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            Dim page As Answer = b.PostBack(b.Get("/myAdministrator/Tools/Imports/Guard.aspx"), "ctl00$mainContent$ltbnDownload", New Dictionary(Of String, String))
+            Assert.Equal(200, page.Status)
+            Assert.Contains("Template not loaded!", page.Body)
+        Finally
+            For Each row As DataRow In setup.Rows
+                site.Sql("insert into velveria.importsetup (schoolid, tablename, columns) values ('SCH01', 'pupil.Guardian', @p0)", row(0))
+            Next
+        End Try
+    End Sub
 End Class

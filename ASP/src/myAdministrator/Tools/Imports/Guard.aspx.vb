@@ -81,6 +81,11 @@ Partial Class myAdministrator_Tools_Imports_Guard
     ''' </summary>
     Protected Sub ltbnDownload_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ltbnDownload.Click
         Dim cols As String = New Utilities.dataImports().getColumns("pupil.Guardian")
+        ' getColumns gives Nothing when no column list is set up for pupil.Guardian.
+        If cols Is Nothing Then
+            Alert.Show("Template not loaded!")
+            Return
+        End If
         Dim ar() As String = cols.Split(";"c)
         Dim fileDescription As String = "Guardian"
         If Application(fileDescription) Is Nothing Then
