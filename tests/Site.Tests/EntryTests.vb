@@ -174,4 +174,36 @@ Public Class EntryTests
                      "delete from pupil.guardian where studentid = @p0; delete from pupil.students where studentid = @p0", id)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub StudentWithNoBirthOrAdmissionDateIsUpdatedInPlace()
+        Dim id As String = "ND" & DateTime.Now.Ticks.ToString().Substring(10)
+        site.Sql("insert into pupil.students (studentid, schoolid, surname, firstname, gender) values (@p0, 'SCH01', 'Owusu', 'Yaw', 'Male')", id)
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            b.Post(b.Get("/myRecords/Students/Add.aspx?StudentID=" & id), New Dictionary(Of String, String) From {
+                {"txtSurname", "Owusu"}, {"txtFirstName", "Yaw"}, {"radGender", "Male"}, {"dbDOB", "2011-03-04"}, {"dbDOA", "2021-09-06"}, {"btnContinue", "Next"}})
+            Dim saved As Data.DataTable = site.Sql("select dob, doa from pupil.students where studentid = @p0", id)
+            Assert.Equal(New DateTime(2011, 3, 4), CDate(saved.Rows(0)(0)))
+            Assert.Equal(New DateTime(2021, 9, 6), CDate(saved.Rows(0)(1)))
+        Finally
+            site.Sql("delete from pupil.students where studentid = @p0", id)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TeacherEmergencyContactThatCannotBeSavedIsReported()
+        Dim id As String = "TE" & DateTime.Now.Ticks.ToString().Substring(10)
+        Try
+            Dim b As Browser = site.SignedIn(site.AdminID, "Administrator")
+            Dim page As Answer = b.Get("/myRecords/Teacher/Emergency.aspx?TeacherID=" & id)
+            ' A contact saved for the teacher meanwhile, from another page, makes this page's insert fail.
+            site.Sql("insert into velveria.staffemergency (staffid, schoolid, contactname) values (@p0, 'SCH01', 'Esi')", id)
+            Dim saved As Answer = b.Post(page, New Dictionary(Of String, String) From {{"txtContactName", "Kofi"}, {"txtPhone", "0244000000"}, {"btnSubmit", "Next"}})
+            Assert.Equal(200, saved.Status)
+            Assert.Contains("The emergency contact could not be saved.", saved.Body)
+        Finally
+            site.Sql("delete from velveria.staffemergency where staffid = @p0", id)
+        End Try
+    End Sub
 End Class
