@@ -56,17 +56,20 @@ Partial Class myAdministrator_Tools_Imports_Guard
     End Sub
 
     ''' <summary>
-    ''' dt2 is the same instance as dt, so the column is added in place. Only SchoolID is added, as
-    ''' pupil.Guardian has no term or assignment-date column. If the sheet already has a SchoolID
-    ''' column, Add throws and the error is passed to the caller.
+    ''' dt2 is the same instance as dt, so columns are added in place. If the sheet already has one
+    ''' of these columns, Add throws and the error is passed to the caller.
     ''' </summary>
     Private Function prepareTable(ByVal dt As DataTable) As DataTable
         Dim SchoolID As String = New Utilities.GetUser().SchoolID
         Dim dt2 As DataTable = dt
         Try
             dt2.Columns.Add("SchoolID", GetType(String))
+            dt2.Columns.Add("DateAssigned", GetType(DateTime))
+            dt2.Columns.Add("TermID", GetType(String))
             For I As Integer = 0 To dt2.Rows.Count - 1
                 dt2.Rows(I)("SchoolID") = SchoolID
+                dt2.Rows(I)("DateAssigned") = Date.Today
+                dt2.Rows(I)("TermID") = hdnTermID.Value
             Next
             Return dt2
         Catch
